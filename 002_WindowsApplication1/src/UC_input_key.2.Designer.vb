@@ -1,0 +1,54 @@
+Partial Class UC_input_key
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents Pandj As System.Windows.Forms.Panel
+    Friend WithEvents ChkDefault_dj As System.Windows.Forms.CheckBox
+    Friend WithEvents txtdj As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents 退货数量超过可退数提醒ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 退货数量超过可退数ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 退货数量超过可退数不提醒ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Line退货数量超过可退数ToolStripMenuItem As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 商品备注不录入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Line商品备注ToolStripMenuItem As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 商品备注要求录入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 商品备注ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbhjh As System.Windows.Forms.ComboBox
+    Friend WithEvents Panbz As System.Windows.Forms.Panel
+    Friend WithEvents txtbz As System.Windows.Forms.TextBox
+    Friend WithEvents ChkDefault_bz As System.Windows.Forms.CheckBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents ChkDefault_hjh As System.Windows.Forms.CheckBox
+    Friend WithEvents Panbtn As System.Windows.Forms.Panel
+    Friend WithEvents Btnok As System.Windows.Forms.Button
+    Friend WithEvents btnSet_sp_find As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Panhjh As System.Windows.Forms.Panel
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents ChkDefault_zk As System.Windows.Forms.CheckBox
+    Friend WithEvents PanZk As System.Windows.Forms.Panel
+    Friend WithEvents txtzk As System.Windows.Forms.TextBox
+    Friend WithEvents 货架号不录入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 货架号要求录入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 添加新商品档案ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LineAddNewspToolStripMenuItem As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 商品录入时的筛选设置ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Line单价取值ToolStripMenuItem As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 单价取值ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 零售价ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 批发价ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 进货价ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 最后进货价ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 会员价ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 按客户信息中设定的定价方式ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Line折扣ToolStripMenuItem As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 折扣ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 折扣要求录入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 折扣不录入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Line存放的货架号ToolStripMenuItem As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 存放的货架号ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbthsl As System.Windows.Forms.Label
+    Friend WithEvents lbthsl_DispText As System.Windows.Forms.Label
+    Friend WithEvents ChkDefault_sl As System.Windows.Forms.CheckBox
+End Class

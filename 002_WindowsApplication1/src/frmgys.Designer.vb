@@ -1,0 +1,64 @@
+Partial Public Class frmgys
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmbjsfs As System.Windows.Forms.ComboBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents txtzje As System.Windows.Forms.TextBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents cmbxydj As System.Windows.Forms.ComboBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents cmbjyfw As System.Windows.Forms.ComboBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents cmbfhfs As System.Windows.Forms.ComboBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents txtfkqx As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtzql As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents txtzyif As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtzfk As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents BtnCls As System.Windows.Forms.Button
+    Friend WithEvents BtnChg As System.Windows.Forms.Button
+    Friend WithEvents BtnDel As System.Windows.Forms.Button
+    Friend WithEvents BtnAdd As System.Windows.Forms.Button
+    Friend WithEvents Btnclose As System.Windows.Forms.Button
+    Friend WithEvents Chkbh_Add_1 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkSave_xx As System.Windows.Forms.CheckBox
+    Friend WithEvents BtnLb_GEt As System.Windows.Forms.Button
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents CmbLb As System.Windows.Forms.ComboBox
+    Friend WithEvents Txtyb As System.Windows.Forms.TextBox
+    Friend WithEvents Txtcz As System.Windows.Forms.TextBox
+    Friend WithEvents cmbkhh4 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtzh4 As System.Windows.Forms.TextBox
+    Friend WithEvents cmbkhh3 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtzh3 As System.Windows.Forms.TextBox
+    Friend WithEvents cmbkhh2 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtzh2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtsh As System.Windows.Forms.TextBox
+    Friend WithEvents CmbKhh1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Txtzh1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents TxtDz As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Txthttp As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Txtemail As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TxtSj As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents TxtDh As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Panbtn As System.Windows.Forms.Panel
+    Friend WithEvents txtzyuf As System.Windows.Forms.TextBox
+
+End Class

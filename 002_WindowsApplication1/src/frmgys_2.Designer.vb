@@ -1,0 +1,65 @@
+Partial Class frmgys
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Txtbh As System.Windows.Forms.TextBox
+    Friend WithEvents LbSou_bh As System.Windows.Forms.Label
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents LbSou_mc As System.Windows.Forms.Label
+    Friend WithEvents LBmain As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents TxtMc As System.Windows.Forms.TextBox
+    Friend WithEvents BtnSelect_bh As System.Windows.Forms.Button
+    Friend WithEvents chkstop As System.Windows.Forms.CheckBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents txtqq As System.Windows.Forms.TextBox
+    Friend WithEvents txtbz As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents lbqczt As System.Windows.Forms.Label
+    Friend WithEvents btnGet_spbh As System.Windows.Forms.Button
+    Friend WithEvents paninfo As System.Windows.Forms.Panel
+    Friend WithEvents BtnHelp As System.Windows.Forms.Button
+    Friend WithEvents MnuReport As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents MnuReport_gysyfzb As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuReport_Fkd_Find As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuReport_Gyssphz As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuReport_Gysjehz As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuReport_SPDT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuReport_Sale As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuReport_ghspqd As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents txtzw1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents txtzw2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents txtzw3 As System.Windows.Forms.TextBox
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents txtqq3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtemail3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents txtsj3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtdh3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents TxtLxr3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents txtqq2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtemail2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents txtsj2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtdh2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents TxtLxr2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents txtqq1 As System.Windows.Forms.TextBox
+
+End Class

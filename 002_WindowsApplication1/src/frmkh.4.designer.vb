@@ -1,0 +1,4 @@
+Partial Class frmkh
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmpf
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmselect_ys_cm_sl_dj_zk
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Btnok As System.Windows.Forms.Button
+    Friend WithEvents btnSet_sp_find As System.Windows.Forms.Button
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 导入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 从txt文件导入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 从Excel文件导入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 从进货单导入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 从批发单导入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 从盘点单导入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 从报损单导入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 从报溢单导入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 从转仓单导入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 从调拨单导入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 按条件筛选导入商品ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 添加新商品档案ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 查看商品ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 删除商品ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LineAddNewspToolStripMenuItem As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 商品录入时的筛选设置ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Line单价取值ToolStripMenuItem As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 单价取值ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 零售价ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 批发价ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 进货价ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 最后进货价ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 会员价ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 吊牌价ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 按客户信息中设定的定价方式ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 优先使用记忆的上次进货单价ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Line折扣ToolStripMenuItem As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 折扣ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 折扣要求录入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 折扣不录入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Line商品备注ToolStripMenuItem As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 商品备注ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 商品备注要求录入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 商品备注不录入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PanZk As System.Windows.Forms.Panel
+    Friend WithEvents txtzk As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Pandj As System.Windows.Forms.Panel
+    Friend WithEvents txtdj As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Panbz As System.Windows.Forms.Panel
+    Friend WithEvents txtbz As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Panbh As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+End Class

@@ -1,0 +1,60 @@
+Partial Class frmselect_ys_cm_sl_dj_zk
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dgvyscm As ClassmeYsCm
+    Friend WithEvents lbje As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Pansp As System.Windows.Forms.Panel
+    Friend WithEvents cmbjj As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents TxtTxm As System.Windows.Forms.TextBox
+    Friend WithEvents cmbpp As System.Windows.Forms.ComboBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents CmbDw As System.Windows.Forms.ComboBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Cmbcd As System.Windows.Forms.ComboBox
+    Friend WithEvents BtnLb_GEt As System.Windows.Forms.Button
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents CmbLb As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Txtspmc As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Txtfdl As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Txtzdlszk As System.Windows.Forms.TextBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Txtlszk As System.Windows.Forms.TextBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Txtdpj As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Txtjhj As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Txtpfj As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Txthyj As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Txtlsj As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Chktjsp_flag As System.Windows.Forms.CheckBox
+    Friend WithEvents Chkfdsp_flag As System.Windows.Forms.CheckBox
+    Friend WithEvents Chkjfsp_flag As System.Windows.Forms.CheckBox
+    Friend WithEvents cmbhjh As System.Windows.Forms.ComboBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Txtcbj As System.Windows.Forms.TextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Txtspbh As System.Windows.Forms.TextBox
+    Friend WithEvents btnclose As System.Windows.Forms.Button
+    Friend WithEvents lbreadme_select As System.Windows.Forms.Label
+    Friend WithEvents lbreadme_sp As System.Windows.Forms.Label
+    Friend WithEvents btndisp_kcsl As System.Windows.Forms.Button
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents cmbcmz As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Pancmz As System.Windows.Forms.Panel
+    Friend WithEvents cmbysz As System.Windows.Forms.ComboBox
+    Friend WithEvents btnTableSet As System.Windows.Forms.Button
+    Friend WithEvents btnsetcmz As System.Windows.Forms.Button
+    Friend WithEvents btnsetysz As System.Windows.Forms.Button
+
+End Class
