@@ -131,6 +131,9 @@ Partial Public Class Class_SP
         Dim Qtsx As String '其他属性
         Dim Cmz As String
         Dim Ysz As String
+        Dim Khao As String '款号
+        Dim Ys As String '颜色
+        Dim Cm As String '尺码
     End Structure
 #End Region
 

@@ -1725,6 +1725,46 @@ Public Class Class_hy
         HYFORM.ShowDialog()
         Return True
     End Function
+    ''' <summary>
+    ''' 会员合并（菜单【会员合并】、会员信息【工具】）：把 Souhykh 的积分、余额和记录并入要保留的会员，再删除 Souhykh。
+    ''' Souhykh 为空时先选择。
+    ''' </summary>
+    Public Function OPEN_window_HY_HB(ByVal Souhykh As String) As Boolean
+        If Not OC_Check_Ygqx("删除会员", True, "") Then Return False
+        If Souhykh = "" Then
+            MessageBox.Show("请选择要被合并（合并后将被删除）的会员！", "会员合并")
+            Souhykh = Get_Simp_Hykh("", "卡号")
+            If Souhykh = "" Then Return False
+        End If
+        MessageBox.Show("请选择要保留的会员，会员【" & Souhykh & "】将合并到该会员！", "会员合并")
+        Dim Dsghykh As String = Get_Simp_Hykh("", "卡号")
+        If Dsghykh = "" Then Return False
+        If MessageBox.Show("您确认要把会员【" & Souhykh & "】合并到会员【" & Dsghykh & "】吗？" & vbCrLf & "合并后会员【" & Souhykh & "】将被删除！", "会员合并", MessageBoxButtons.YesNo) = DialogResult.No Then Return False
+        If HY_HB(Souhykh, Dsghykh) = False Then Return False
+        MessageBox.Show("会员合并完成！", "提示")
+        Return True
+    End Function
+    ''' <summary>
+    ''' 会员补卡、换卡：把会员的卡号 Souhykh 改为新卡号，积分、充值、零售等记录随之改到新卡号。
+    ''' </summary>
+    Public Function OPEN_window_Hy_Chg_Hykh(ByVal Souhykh As String) As Boolean
+        If Not OC_Check_Ygqx("更改会员", True, "") Then Return False
+        If Souhykh = "" Then Souhykh = Get_Simp_Hykh("", "卡号")
+        If Souhykh = "" Then Return False
+        If is_Exist_hykh(Souhykh) = False Then MessageBox.Show("会员卡号:" & Souhykh & " 不存在！") : Return False
+        Dim NewHykh As String = OC_Str_Rules(InputBox("请输入会员【" & Souhykh & "】的新卡号：", "会员补卡、换卡", ""))
+        If NewHykh = "" Then Return False
+        If NewHykh = Souhykh Then MessageBox.Show("新卡号与原卡号相同！") : Return False
+        If is_Exist_hykh(NewHykh) Then MessageBox.Show("新卡号:" & NewHykh & " 已经存在，不能使用！") : Return False
+        CNmain.BeginTransaction()
+        If Hy_Chg_Hykh(Souhykh, NewHykh) = False Then
+            CNmain.Rollback()
+            Return False
+        End If
+        CNmain.Commit()
+        MessageBox.Show("会员卡号已由【" & Souhykh & "】更改为【" & NewHykh & "】！", "提示")
+        Return True
+    End Function
     Public Function Get_Wx_openid_TO_hykh(ByVal openid As String) As String
         Dim dc As OleDbDataReader = Nothing
         Try

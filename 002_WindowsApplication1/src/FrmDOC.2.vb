@@ -32,7 +32,6 @@ Partial Public Class FrmDOC
     Private SqlStr As New StringBuilder, _
             Dt As New DataTable, Item_Type As String = "商品", _
      SP As New Class_SP, _
-     cmbStoreName_hjh As New ComboBox, _
      Work_State_str As String = ""
 
     ''' <summary>

@@ -54,5 +54,5 @@ Partial Class FrmDOC
     Friend WithEvents btnprn_bjq As System.Windows.Forms.Button
     Friend WithEvents btneditspys As System.Windows.Forms.Button
     Friend WithEvents btneditspcm As System.Windows.Forms.Button
-    Private WithEvents cmbStoreName_hjh As System.Windows.Forms.ComboBox
+    Private WithEvents cmbStoreName_hjh As New System.Windows.Forms.ComboBox
 End Class

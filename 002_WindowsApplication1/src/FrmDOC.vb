@@ -40,13 +40,5 @@ Partial Public Class FrmDOC
     ''' Nothing, and they stay so until assigned.
     ''' </summary>
     Dim Disp_dgv_Flag As Boolean
-    Dim Dt As DataTable
-    Dim Item_Type As String
-    ''' <summary>
-    ''' SP is only declared here, so any use before an instance is assigned throws
-    ''' NullReferenceException.
-    ''' </summary>
-    Dim SP As Class_SP
-    Dim Work_State_str As String
 
 End Class

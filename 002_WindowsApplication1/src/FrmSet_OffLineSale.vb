@@ -25,18 +25,16 @@ Public Class FrmSet_OffLineSale
         ' Check_Save only validates when offline mode is being turned on; turning it off always
         ' passes.
         If Not Check_Save() Then Exit Sub
-        With OffLineSale.Mdl_断网销售
-            .LOC_Int_OffLineSale_Use = IIf(chkOffLineSale_Use.Checked, 1, 0)
-            .LOC_Int_OffLineSale_Must = IIf(chkOffLineSale_Must.Checked, 1, 0)
+            OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Use = IIf(chkOffLineSale_Use.Checked, 1, 0)
+            OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Must = IIf(chkOffLineSale_Must.Checked, 1, 0)
             ' If no option is checked, the previous download mode is kept.
-            If OptOffLineSale_Down_EnterSoft.Checked = True Then .LOC_Int_OffLineSale_Down_Mode = 1
-            If OptOffLineSale_Down_Date.Checked = True Then .LOC_Int_OffLineSale_Down_Mode = 2
-            If OptOffLineSale_Down_No.Checked Then .LOC_Int_OffLineSale_Down_Mode = 0
-            .LOC_Int_OffLineSale_Upload_Mode_ExitSystem = IIf(ChkOffLineSale_Upload_Mode_ExitSystem.Checked, 1, 0)
-            .LOC_Int_OffLineSale_Upload_Mode_Sleep = IIf(ChkOffLineSale_Upload_Mode_Sleep.Checked, 1, 0)
-            .LOC_Int_OffLineSale_Upload_Mode_Sleep_Time = NUDOffLineSale_Upload_Mode_Sleep_Time.Value
-            .LOC_Int_OffLineSale_Down_LinkState = IIf(chkOffLineSale_Down_LinkState.Checked, 1, 0)
-        End With
+            If OptOffLineSale_Down_EnterSoft.Checked = True Then OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Down_Mode = 1
+            If OptOffLineSale_Down_Date.Checked = True Then OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Down_Mode = 2
+            If OptOffLineSale_Down_No.Checked Then OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Down_Mode = 0
+            OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Upload_Mode_ExitSystem = IIf(ChkOffLineSale_Upload_Mode_ExitSystem.Checked, 1, 0)
+            OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Upload_Mode_Sleep = IIf(ChkOffLineSale_Upload_Mode_Sleep.Checked, 1, 0)
+            OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Upload_Mode_Sleep_Time = NUDOffLineSale_Upload_Mode_Sleep_Time.Value
+            OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Down_LinkState = IIf(chkOffLineSale_Down_LinkState.Checked, 1, 0)
         write_gsxx() '保存信息
         ' A changed offline flag only takes effect after a restart, so both connections are closed
         ' and End stops the program at once, with no further form events.
@@ -77,10 +75,9 @@ Public Class FrmSet_OffLineSale
         Return True
     End Function
     Private Sub frmset_qtyw_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        With OffLineSale.Mdl_断网销售
-            Me.chkOffLineSale_Use.Checked = IIf(.LOC_Int_OffLineSale_Use = 1, True, False)
-            Me.chkOffLineSale_Must.Checked = IIf(.LOC_Int_OffLineSale_Must = 1, True, False)
-            Select Case .LOC_Int_OffLineSale_Down_Mode
+            Me.chkOffLineSale_Use.Checked = IIf(OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Use = 1, True, False)
+            Me.chkOffLineSale_Must.Checked = IIf(OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Must = 1, True, False)
+            Select Case OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Down_Mode
                 Case 1 : OptOffLineSale_Down_EnterSoft.Checked = True
                 Case 2 : OptOffLineSale_Down_Date.Checked = True
                 Case 0 : OptOffLineSale_Down_No.Checked = True
@@ -88,13 +85,12 @@ Public Class FrmSet_OffLineSale
                     ' An unknown stored mode shows as download on start, and saving then stores 1.
                     OptOffLineSale_Down_EnterSoft.Checked = True
             End Select
-            Me.ChkOffLineSale_Upload_Mode_ExitSystem.Checked = IIf(.LOC_Int_OffLineSale_Upload_Mode_ExitSystem = 1, True, False)
-            Me.ChkOffLineSale_Upload_Mode_Sleep.Checked = IIf(.LOC_Int_OffLineSale_Upload_Mode_Sleep = 1, True, False)
+            Me.ChkOffLineSale_Upload_Mode_ExitSystem.Checked = IIf(OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Upload_Mode_ExitSystem = 1, True, False)
+            Me.ChkOffLineSale_Upload_Mode_Sleep.Checked = IIf(OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Upload_Mode_Sleep = 1, True, False)
             ' A stored value below the minimum, such as 0, is shown as 10, since a lower Value is
             ' rejected.
-            Me.NUDOffLineSale_Upload_Mode_Sleep_Time.Value = IIf(.LOC_Int_OffLineSale_Upload_Mode_Sleep_Time < NUDOffLineSale_Upload_Mode_Sleep_Time.Minimum, NUDOffLineSale_Upload_Mode_Sleep_Time.Minimum, .LOC_Int_OffLineSale_Upload_Mode_Sleep_Time)
-            Me.chkOffLineSale_Down_LinkState.Checked = IIf(.LOC_Int_OffLineSale_Down_LinkState = 1, True, False)
-        End With
+            Me.NUDOffLineSale_Upload_Mode_Sleep_Time.Value = IIf(OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Upload_Mode_Sleep_Time < NUDOffLineSale_Upload_Mode_Sleep_Time.Minimum, NUDOffLineSale_Upload_Mode_Sleep_Time.Minimum, OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Upload_Mode_Sleep_Time)
+            Me.chkOffLineSale_Down_LinkState.Checked = IIf(OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Down_LinkState = 1, True, False)
 
     End Sub
 End Class

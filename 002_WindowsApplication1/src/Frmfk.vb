@@ -20,7 +20,7 @@ Public Class frmfk
     End Sub
     Private Sub Clear_val()
         Txtdjbh.Text = GetORSet_New_Djbh(YwDj_Type.Fkd)
-        Fill_JSFS(cmbjsfs, YwDj_Type.Jh_zsd)
+        Fill_JSFS(cmbjsfs, YwDj_Type.Jh_zsd, False)
         DTPrq.Value = Now()
         cmbdjbz.Text = ""
         txtStoreName.Text = OC_Curr_StoreName
@@ -39,7 +39,7 @@ Public Class frmfk
     End Sub
 
     Private Sub BtnPrn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrn.Click
-        Dim Dlg As New frmprndgv(DGV, Me.Name & "." & DGV.Name, "采购付款")
+        Dim Dlg As New frmprndgv(DGV, Me.Name & "." & DGV.Name, "采购付款", "")
         If Dlg Is Nothing OrElse Dlg.IsDisposed Then
         Else
             Dlg.ShowDialog()
@@ -342,7 +342,7 @@ Public Class frmfk
         If DGV.CurrentRow.Index = DGV.Rows.Count - 1 Then MsgBox("请先在表格中选择一行！") : Exit Sub
         If Check_DGV_ColName_Exist_Flag(DGV, "业务单据编号") Then djbh = DGV.CurrentRow.Cells("业务单据编号").Value.ToString() Else djbh = DGV.CurrentRow.Cells("单据编号").Value.ToString()
         Dim ywlx As String = DGV.CurrentRow.Cells("业务类型").Value.ToString()
-        Look_YWDJ(ywlx, djbh)
+        Look_YWDJ(ywlx, djbh, False, False)
     End Sub
 
     Private Sub btndisp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btndisp.Click

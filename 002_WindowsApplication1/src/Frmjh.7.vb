@@ -382,10 +382,4 @@ UndoJhzsd:
         End Try
     End Function
 
-    Public Property Cur_Dj_Type As String
-
-    Public Property ZF_Flag As Boolean
-
-    Public Property TH_Flag As Boolean
-
 End Class

@@ -298,7 +298,7 @@ Public Class Frmjh_Creat_Select
         ' GetSL loads this supplier's rows into the IN_ arrays before the receipt window is
         ' opened. If it finds none, no window is opened.
         If Not GetSL(gysmc) Then Return False
-        Dim NewFrmjh As Frmjh = Creat_New_Windows_Cg_jh()
+        Dim NewFrmjh As Frmjh = Creat_New_Windows_Cg_jh("")
         If IsNothing(NewFrmjh) Then Return False
         NewFrmjh.WindowState = FormWindowState.Normal
         NewFrmjh.Uc_Gys1.SetMc(gysmc)

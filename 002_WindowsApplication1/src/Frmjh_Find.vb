@@ -23,7 +23,7 @@ Public Class Frmjh_Find
         InitializeComponent()
 
         ' 在 InitializeComponent() 调用之后添加任何初始化。
-        CType(Me, Form).SetIcon()
+        SetIcon(Me)
 
         '检查员工权限
         If OC_Check_Ygqx("采购进货_查看单据", True, "") = False Then

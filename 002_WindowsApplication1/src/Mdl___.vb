@@ -443,7 +443,7 @@ Module Mdl_填充
             End If
         Next
     End Sub
-    Public Sub Fill_JSFS(ByRef cmbjsfs As System.Windows.Forms.ComboBox, DjType As String, Add_ALLJSFS_Flag As Boolean)
+    Public Sub Fill_JSFS(ByRef cmbjsfs As System.Windows.Forms.ComboBox, DjType As String, Optional Add_ALLJSFS_Flag As Boolean = False)
         cmbjsfs.Items.Clear()
         If Add_ALLJSFS_Flag = True Then
             cmbjsfs.Items.Add("所有结算方式")
@@ -518,7 +518,7 @@ Module Mdl_填充
         Next
         cmb.Items.Add(StrVal)
     End Sub
-    Public Sub Fill_StoreName(ByRef cmbStoreName As System.Windows.Forms.ComboBox, Add_ALLSotreNmae_Flag As Boolean, Optional Set_Default_StoreName_Flag As Boolean = False, Optional Ygqx_Check_Flag As Boolean = True)
+    Public Sub Fill_StoreName(ByRef cmbStoreName As System.Windows.Forms.ComboBox, Optional Add_ALLSotreNmae_Flag As Boolean = False, Optional Set_Default_StoreName_Flag As Boolean = False, Optional Ygqx_Check_Flag As Boolean = True)
         cmbStoreName.Items.Clear()
         ' DropDownList lets the user pick only listed stores. The Text assignments below are
         ' guarded by Check_CMB_samp_strval, so only listed names are chosen.
@@ -596,7 +596,7 @@ Module Mdl_填充
     ''' (operate rights), which always applies the default warehouse whatever Set_Default_Ck_Flag
     ''' says.
     ''' </summary>
-    Public Sub Fill_Ck(ByRef cmbck As System.Windows.Forms.ComboBox, DjType As String, Add_ALLCK_Flag As Boolean, Optional Set_Default_Ck_Flag As Boolean = True, Optional Ygqx_Check_Flag As Boolean = True)
+    Public Sub Fill_Ck(ByRef cmbck As System.Windows.Forms.ComboBox, Optional DjType As String = "", Optional Add_ALLCK_Flag As Boolean = True, Optional Set_Default_Ck_Flag As Boolean = True, Optional Ygqx_Check_Flag As Boolean = True)
         '员工权限设置添加显示哪些仓库
         If Ygqx_Check_Flag = False Then '不判断仓库仓库权限 全部添加
             ' Clears here because this branch fills the list itself; the helpers clear their own.

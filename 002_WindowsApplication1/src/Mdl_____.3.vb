@@ -601,6 +601,7 @@ Partial Module Mdl_读系统表
             Else
                 OffLineSale.Set_OffLine_Info(False)
             End If
+            MyProg.Mdl_读系统表.Read_gsxx_Input_Para()
         Catch ex As Exception
             ' The method returns normally after the message. Settings after the failing one keep
             ' their earlier values.

@@ -409,6 +409,7 @@ Module Mdl_全局变量
         Public Sou_Text As String '源文件标识 如零售 后台编号使用 
         Public HDname As String '活动
         Public HDtype As String '活动分类
+        Public Hjh As String '货架号
     End Structure
 
     '出入库单据中的内容 如该单据根据3种分类 则

@@ -352,7 +352,7 @@ Public Class frmMoveORDel_DJ
             ' The deletion runs inside the transaction opened before the copies, so the copy and
             ' delete commit or roll back together. Prompt_Flag False suppresses Del_Dj's own log
             ' entry and message, because this routine writes its own below.
-            Call Del_Dj(False)
+            If Del_Dj(False) = False Then GoTo TodoRollback
             CNmain.Commit()
 
             Sysrec_Add(Now(), OC_Curr_Gh, "移出单据，起始:" & DTPrq1.Value.ToString _

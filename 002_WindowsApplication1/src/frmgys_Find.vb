@@ -155,7 +155,7 @@ Public Class frmgys_Find
     Private Sub my_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         OC_Treeview_Load_lb(TVLB, Item_Type)
 
-        Fill_Uc_Find_windows_gys(UC_find_windows_gys1)
+        Fill_Uc_Find_windows_gys(UC_find_windows_gys1, True)
 
         cmbqk.Items.Clear()
         cmbqk.Items.Add("所有")
@@ -166,7 +166,7 @@ Public Class frmgys_Find
     End Sub
 
     Private Sub BtnPrn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnPrn.Click
-        Dim Frmprn As New frmprndgv(DGV, Me.Name & "." & DGV.Name, "供应商信息")
+        Dim Frmprn As New frmprndgv(DGV, Me.Name & "." & DGV.Name, "供应商信息", "")
         If Frmprn Is Nothing OrElse Frmprn.IsDisposed = True Then Exit Sub
         Frmprn.btnoutxls.Enabled = OC_Check_Ygqx("导出供应商", False)
         Frmprn.ShowDialog()
@@ -463,7 +463,7 @@ Public Class frmgys_Find
 
         Call SysVal_read("供应商")
         Dim lbtext As String = UC_find_windows_gys1.CmbLb.Text
-        Fill_Uc_Find_windows_gys(UC_find_windows_gys1)
+        Fill_Uc_Find_windows_gys(UC_find_windows_gys1, True)
         If Check_arr_samp_strval(SysVal_Gyslb_name, lbtext) Then UC_find_windows_gys1.CmbLb.Text = lbtext
         If TVLB.SelectedNode Is Nothing Then
             lbtext = ""
@@ -553,7 +553,7 @@ Public Class frmgys_Find
 
         myfrm.BtnLb_GEt.Visible = False
         myfrm.cmblb.DropDownStyle = ComboBoxStyle.DropDownList
-        Fill_StoreName(myfrm.cmblb)
+        Fill_StoreName(myfrm.cmblb, True, False, True)
 
         If myfrm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
 
@@ -576,7 +576,7 @@ Public Class frmgys_Find
 
     Private Sub DGV_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DGV.MouseUp
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
-            proc_dgv_mouse_right(sender, e, MousePosition)
+            proc_dgv_mouse_right(sender, e, MousePosition, "")
         End If
     End Sub
 

@@ -7,6 +7,32 @@ Partial Public Class frmhyxx
     Private SqlStr As New System.Text.StringBuilder
     Private Dt As New DataTable
     Private HY As New Class_hy
+    ' Frmhyxx.3.vb works on the member record through HY: Hyxx is the form's copy of HY.Hyxx, taken
+    ' after each read and handed back before each save.
+    Private Hyxx As Class_hy._HY
+    Private ReadOnly Property Hy_Pass_Check_Mode As Class_hy._Hy_Pass_Check_Mode
+        Get
+            Return HY.Hy_Pass_Check_Mode
+        End Get
+    End Property
+    Private Function HY_Read(ByVal hykh As String, ByVal Read_Xgsp_flag As Boolean) As Boolean
+        HY_Read = HY.HY_Read(hykh, Read_Xgsp_flag) : Hyxx = HY.Hyxx
+    End Function
+    Private Function HY_Add(ByVal Add_Type As String) As Boolean
+        HY.Hyxx = Hyxx : HY_Add = HY.HY_Add(Add_Type) : Hyxx = HY.Hyxx
+    End Function
+    Private Function HY_Chg(ByVal Sou_hykh As String) As Boolean
+        HY.Hyxx = Hyxx : HY_Chg = HY.HY_Chg(Sou_hykh) : Hyxx = HY.Hyxx
+    End Function
+    Private Function HY_Del(ByVal hykh() As String, ByVal Work_HyHB_Flag As Boolean) As Boolean
+        Return HY.HY_Del(hykh, Work_HyHB_Flag)
+    End Function
+    Private Function Get_Simp_Hykh(ByVal Find_hykh As String, ByVal Find_mode As String) As String
+        Return HY.Get_Simp_Hykh(Find_hykh, Find_mode)
+    End Function
+    Private Function Get_HY_New_hykh() As String
+        Return HY.Get_HY_New_hykh()
+    End Function
     Private CLass_Dgv As New Class_SQLRD_DT_DGV
     Private _Sou_hyKh As String = ""
     Public Sub New(ByVal hykh As String)

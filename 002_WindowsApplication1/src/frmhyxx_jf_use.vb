@@ -168,7 +168,7 @@ Public Class frmhyxx_jf_use
             ' Points are used by adding a negative amount, so using 200 passes -200. When products
             ' were exchanged, the retail document number is appended to the note.
             If Not HY.Jf_Add_Dec(txthykh.Text, -1 * JF_Dec_Val, DTPrq.Value, _
-                Class_hy.Jf_Add_Dec_Ywlx.UseJf, cmbbz.Text & IIf(str_SpDj = "", "", ",赠送商品，零售单号:" & str_SpDj)) Then
+                HY.Jf_Add_Dec_Ywlx.UseJf, cmbbz.Text & IIf(str_SpDj = "", "", ",赠送商品，零售单号:" & str_SpDj)) Then
                 Exit Sub
             End If
 

@@ -9,7 +9,6 @@ Imports WindowsApplication1.Mdl_全局变量
 Partial Public Class Frmjh
     Inherits System.Windows.Forms.Form
 
-    Public Property TH_Flag As Boolean
     Private Sub 复制商品编号ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
 复制商品名称ToolStripMenuItem.Click, 复制商品编号ToolStripMenuItem.Click, _
 查看商品ToolStripMenuItem.Click, 复制条形码ToolStripMenuItem.Click
@@ -207,7 +206,7 @@ Partial Public Class Frmjh
         ' Nothing means no product was matched or chosen, and then no rows are added.
         If Not IsNothing(Ret_Val) Then
             For i = 0 To Ret_Val.GetUpperBound(0)
-                Add_row(Ret_Val(i))
+                Add_row(Ret_Val(i), False, True)
             Next
         End If
         ' The box is cleared and refocused so the next code can be typed or scanned at once.
@@ -219,7 +218,7 @@ Partial Public Class Frmjh
         Dim Ret_Val() As _Ret_Input_Val = Spbh_BtnSelect(YwDj_Type.Jh_zsd, Uc_Gys1.GetBh, "表格", "多选", IIf(TH_Flag, "减少", "增加"), TxtSpbh.Text, cmbck.Text, False, False, True, True, TH_Flag)
         If Not IsNothing(Ret_Val) Then
             For i = 0 To Ret_Val.GetUpperBound(0)
-                Add_row(Ret_Val(i))
+                Add_row(Ret_Val(i), False, True)
             Next
         End If
         TxtSpbh.Text = ""

@@ -146,7 +146,7 @@ Partial Public Class frmkcpd
     ''' Asks for confirmation only when Prompt_Flag is set and the grid has rows. The form load
     ''' passes False, so the first clear never asks.
     ''' </summary>
-    Private Sub Clear_val(ByVal Prompt_Flag As Boolean)
+    Private Sub Clear_val(Optional ByVal Prompt_Flag As Boolean = False)
         If Prompt_Flag Then
             If Not IsNothing(DGV.DataSource) Then
                 If DGV.Rows.Count > 0 Then

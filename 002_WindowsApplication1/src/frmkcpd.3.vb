@@ -261,7 +261,7 @@ Partial Public Class frmkcpd
                 Case YwDj_Type.Pd_zsd
                     Lock_All()
                 Case YwDj_Type.Pd_ydd
-                    If Check_djbh_StoreName(Dj_Type, Djbh) = False Then
+                    If Check_djbh_StoreName(Dj_Type, {Djbh}) = False Then
                         Lock_All()
                         lblock_readme.Text = "当前工号的权限不允许修改删除不是自已门店录入的业务单据!"
                         lblock_readme.Visible = True

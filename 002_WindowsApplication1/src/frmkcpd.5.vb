@@ -13,7 +13,7 @@ Partial Public Class frmkcpd
     '参    数：  Creat_Cj_Flag：是否是生成草稿
     '            Djsh_Flag：单据是否是在单据审核的时候保存，是此参数为True，否则为False
     '****************************************************************************************
-    Private Function Save_dj(ByVal Creat_Cj_Flag As Boolean, ByVal Djsh_Flag As Boolean) As String
+    Private Function Save_dj(Optional ByVal Creat_Cj_Flag As Boolean = False, Optional ByVal Djsh_Flag As Boolean = False) As String
         ' Every validation failure returns "", and callers treat an empty return as "not saved".
         If cmbck.Text = "" Then
             MsgBox("您还没有选择仓库，不能保存！")

@@ -496,7 +496,7 @@ Public Partial Class frmkczc_find
         Else
             dh = Me.DGV.CurrentRow.Cells("单据编号").Value.ToString
         End If
-        Look_YWDJ(Me.Cur_Find_DJ_TYPE, dh)
+        Look_YWDJ(Me.Cur_Find_DJ_TYPE, dh, False, False)
 
     End Sub
     Private Sub optdjtype_zsd_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optdjtype_zsd.CheckedChanged

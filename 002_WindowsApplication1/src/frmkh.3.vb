@@ -328,7 +328,7 @@ Partial Public Class frmkh
     Private Sub Check_Qx()
         '------------------检查是否有查看成本和利润的权限---------------
         Dim QX_Cols() As String = {"销售成本", "销售毛利", "毛利率"}
-        Set_DGV_YgQx(DGV, QX_Cols)
+        Set_DGV_YgQx(DGV, QX_Cols, New String() {})
     End Sub
     Private Sub 表格设置ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 表格设置ToolStripMenuItem.Click
         Dim frm0 = New frmDgvMenu(Me, DGV, "", Nothing, Nothing)

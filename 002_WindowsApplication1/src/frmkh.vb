@@ -6,6 +6,23 @@ Partial Public Class frmkh
     Inherits System.Windows.Forms.Form
 
     Dim Kh As New Class_Kh
+    ' frmkh.2 uses the record and its routines as if they were the form's own: they pass through to Kh.
+    Private Khxx As Class_Kh._Khxx
+    Private Sub KH_Init(ByRef Kh_Rec As Class_Kh._Khxx)
+        Kh.KH_Init(Kh_Rec)
+    End Sub
+    Private Sub KH_Read(ByVal Khbh As String, ByVal Khmc As String)
+        Kh.KH_Read(Khbh, Khmc)
+        Khxx = Kh.Khxx
+    End Sub
+    Private Function KH_Add(ByVal Add_Type As String) As Boolean
+        Kh.Khxx = Khxx
+        Return Kh.KH_Add(Add_Type)
+    End Function
+    Private Function KH_Chg(ByVal Sou_Khbh As String, ByVal Sou_Khmc As String) As Boolean
+        Kh.Khxx = Khxx
+        Return Kh.KH_Chg(Sou_Khbh, Sou_Khmc)
+    End Function
 
     Dim _Sou_Bh As String = ""
     ''' <summary>

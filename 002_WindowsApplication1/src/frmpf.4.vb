@@ -180,7 +180,7 @@ Partial Public Class frmpf
                     Case YwDj_Type.Pf_zsd
                         Lock_All()
                     Case YwDj_Type.Pf_ydd
-                        If Not Check_djbh_StoreName(Dj_Type, Djbh) Then
+                        If Not Check_djbh_StoreName(Dj_Type, {Djbh}) Then
                             Lock_All()
                             lblock_readme.Text = "当前工号的权限不允许修改删除不是自已门店录入的业务单据!"
                             lblock_readme.Visible = True

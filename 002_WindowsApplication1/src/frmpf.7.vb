@@ -13,8 +13,6 @@ Imports NPOI.XSSF.UserModel
 Partial Public Class frmpf
     Inherits System.Windows.Forms.Form
 
-    Public Property Cur_Dj_Type As String
-    Public Property TH_Flag As Boolean
 
     Private Function Check_kc(ByVal djbh As String, ByVal Work_Type As String) As Boolean
         '检查库存

@@ -119,7 +119,7 @@ Public Class frmprndgv
         Return True
     End Function
 
-    Public Sub New(ByVal _DGV As DataGridView, ByVal _Dgv_Name As String, ByVal _MainTitle As String, ByVal _SecondTitle As String)
+    Public Sub New(ByVal _DGV As DataGridView, ByVal _Dgv_Name As String, ByVal _MainTitle As String, Optional ByVal _SecondTitle As String = "")
         ' 此调用是设计器所必需的。
         InitializeComponent()
         ' 在 InitializeComponent() 调用之后添加任何初始化。

@@ -9,7 +9,6 @@ Imports WindowsApplication1.MyVal
 Partial Public Class frmqt
     Inherits System.Windows.Forms.Form
 
-    Public Property TH_Flag As Boolean
 
     '获取零售价、零售折扣（包含促销）
     '2020.01.09 检查是否满足促销要求
@@ -112,7 +111,7 @@ Partial Public Class frmqt
     End Function
     '优化:新的更改某一行的数据当表体发生改变时，重新计算总数量、总金额，整理表格中的数据格式
     '当前正在处理某一个商品时的发生改变的数量或金额是从什么值改变而来
-    Public Sub JE_Row_Chg(ByVal Row_Proc As Integer, ByVal dr As DataGridViewRow, ByVal Sousl As Decimal, ByVal Souje As Decimal)
+    Public Sub JE_Row_Chg(ByVal Row_Proc As Integer, Optional ByVal dr As DataGridViewRow = Nothing, Optional ByVal Sousl As Decimal = 0, Optional ByVal Souje As Decimal = 0)
         Dim Ghsl As Decimal
         Class_Dgv.DgvRow_Row_Set_Color(dr, "数量")
         Dim Row_JE As Decimal : Row_JE = 0

@@ -13,8 +13,6 @@ Imports WindowsApplication1.OffLineSale
 ''' <remarks></remarks>
 Partial Public Class frmqt : Inherits System.Windows.Forms.Form
 #Region "  零售及零售退货"
-    Public Property TH_Flag As Boolean    '是否为退货
-    Private Property Str_Up_Dj_Info As String      '上传单据所包含信息，用于分析与核对
     ''' <summary>
     ''' Returns the new receipt number on success and "" on cancel or any failure. JS_Type 2 is a
     ''' points gift: cash only, no payment dialog, drawer or print. JS_Type 3 hands SouDjbh to the

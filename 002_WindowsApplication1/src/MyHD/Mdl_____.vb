@@ -80,6 +80,7 @@ Module Mdl_零售活动
     ''' expect Nothing.
     ''' </summary>
     Public Function HD_MJJE_Read_ALL(ByVal mc As String) As _HD_MJJE()
+        Dim Ret() As _HD_MJJE = Nothing
         Dim n As Integer = -1
 
         Dim rs As OleDb.OleDbDataReader = Nothing
@@ -99,27 +100,27 @@ Module Mdl_零售活动
             Do While rs.Read
 
                 n += 1
-                ReDim Preserve HD_MJJE_Read_ALL(n)
-                HD_MJJE_Read_ALL(n).mc = rs("活动名称")
-                HD_MJJE_Read_ALL(n).bz = rs("活动详情")
-                HD_MJJE_Read_ALL(n).StartTime = rs("起始时间")
-                HD_MJJE_Read_ALL(n).EndTime = rs("终止时间")
-                HD_MJJE_Read_ALL(n).HdStoreName = rs("活动范围")
-                HD_MJJE_Read_ALL(n).HDYQ = rs("活动要求")
+                ReDim Preserve Ret(n)
+                Ret(n).mc = rs("活动名称")
+                Ret(n).bz = rs("活动详情")
+                Ret(n).StartTime = rs("起始时间")
+                Ret(n).EndTime = rs("终止时间")
+                Ret(n).HdStoreName = rs("活动范围")
+                Ret(n).HDYQ = rs("活动要求")
 
-                HD_MJJE_Read_ALL(n).SaleJe = rs("满足金额")
-                HD_MJJE_Read_ALL(n).DecJe = rs("活动金额")
-                HD_MJJE_Read_ALL(n).Salesplb = OC_DbFiledVal_Ret_StrVal(rs("商品类别"))
+                Ret(n).SaleJe = rs("满足金额")
+                Ret(n).DecJe = rs("活动金额")
+                Ret(n).Salesplb = OC_DbFiledVal_Ret_StrVal(rs("商品类别"))
                 ' Bs_Flag and OnlyHY_Flag have no columns of their own. HD_mjje_Add stores them as
                 ' 0/1 in 满足数量 and 活动折扣, and any non-zero value reads back as True.
-                HD_MJJE_Read_ALL(n).Bs_Flag = IIf(rs("满足数量") = 0, False, True)
-                HD_MJJE_Read_ALL(n).OnlyHY_Flag = IIf(rs("活动折扣") = 0, False, True)
+                Ret(n).Bs_Flag = IIf(rs("满足数量") = 0, False, True)
+                Ret(n).OnlyHY_Flag = IIf(rs("活动折扣") = 0, False, True)
 
 
             Loop
 
 
-            Return HD_MJJE_Read_ALL
+            Return Ret
 
         Catch ex As Exception
             Return Nothing
@@ -174,6 +175,7 @@ Module Mdl_零售活动
     ''' Same contract as HD_MJJE_Read_ALL: Nothing on no match or on error.
     ''' </summary>
     Public Function HD_MJZK_Read_ALL(ByVal mc As String) As _HD_MJZK()
+        Dim Ret() As _HD_MJZK = Nothing
         Dim n As Integer = -1
 
         Dim rs As OleDb.OleDbDataReader = Nothing
@@ -193,20 +195,20 @@ Module Mdl_零售活动
             Do While rs.Read
 
                 n += 1
-                ReDim Preserve HD_MJZK_Read_ALL(n)
-                HD_MJZK_Read_ALL(n).mc = rs("活动名称")
-                HD_MJZK_Read_ALL(n).bz = rs("活动详情")
-                HD_MJZK_Read_ALL(n).StartTime = rs("起始时间")
-                HD_MJZK_Read_ALL(n).EndTime = rs("终止时间")
-                HD_MJZK_Read_ALL(n).HdStoreName = rs("活动范围")
-                HD_MJZK_Read_ALL(n).HDYQ = rs("活动要求")
+                ReDim Preserve Ret(n)
+                Ret(n).mc = rs("活动名称")
+                Ret(n).bz = rs("活动详情")
+                Ret(n).StartTime = rs("起始时间")
+                Ret(n).EndTime = rs("终止时间")
+                Ret(n).HdStoreName = rs("活动范围")
+                Ret(n).HDYQ = rs("活动要求")
 
-                HD_MJZK_Read_ALL(n).SaleJe = rs("满足金额")
-                HD_MJZK_Read_ALL(n).HDZK = rs("活动折扣")
+                Ret(n).SaleJe = rs("满足金额")
+                Ret(n).HDZK = rs("活动折扣")
             Loop
 
 
-            Return HD_MJZK_Read_ALL
+            Return Ret
 
         Catch ex As Exception
             Return Nothing
@@ -256,6 +258,7 @@ Module Mdl_零售活动
     ''' Same contract as HD_MJJE_Read_ALL: Nothing on no match or on error.
     ''' </summary>
     Public Function HD_GSPZSP_Read_ALL(ByVal mc As String) As _HD_GSPZSP()
+        Dim Ret() As _HD_GSPZSP = Nothing
         Dim n As Integer = -1
         Dim rs As OleDb.OleDbDataReader = Nothing
 
@@ -274,27 +277,27 @@ Module Mdl_零售活动
             Do While rs.Read
 
                 n += 1
-                ReDim Preserve HD_GSPZSP_Read_ALL(n)
-                HD_GSPZSP_Read_ALL(n).mc = rs("活动名称")
-                HD_GSPZSP_Read_ALL(n).bz = rs("活动详情")
-                HD_GSPZSP_Read_ALL(n).StartTime = rs("起始时间")
-                HD_GSPZSP_Read_ALL(n).EndTime = rs("终止时间")
-                HD_GSPZSP_Read_ALL(n).HdStoreName = rs("活动范围")
-                HD_GSPZSP_Read_ALL(n).HDYQ = rs("活动要求")
+                ReDim Preserve Ret(n)
+                Ret(n).mc = rs("活动名称")
+                Ret(n).bz = rs("活动详情")
+                Ret(n).StartTime = rs("起始时间")
+                Ret(n).EndTime = rs("终止时间")
+                Ret(n).HdStoreName = rs("活动范围")
+                Ret(n).HDYQ = rs("活动要求")
 
-                HD_GSPZSP_Read_ALL(n).SaleSPbh = rs("满足商品编号")
-                HD_GSPZSP_Read_ALL(n).SaleSPYs = rs("满足颜色")
-                HD_GSPZSP_Read_ALL(n).SaleSPCm = rs("满足尺码")
-                HD_GSPZSP_Read_ALL(n).SaleSPsl = rs("满足数量")
+                Ret(n).SaleSPbh = rs("满足商品编号")
+                Ret(n).SaleSPYs = rs("满足颜色")
+                Ret(n).SaleSPCm = rs("满足尺码")
+                Ret(n).SaleSPsl = rs("满足数量")
 
-                HD_GSPZSP_Read_ALL(n).HDspbh = rs("活动商品编号")
-                HD_GSPZSP_Read_ALL(n).HDspYs = rs("活动颜色")
-                HD_GSPZSP_Read_ALL(n).HDspCm = rs("活动尺码")
-                HD_GSPZSP_Read_ALL(n).HDspsl = rs("活动数量")
+                Ret(n).HDspbh = rs("活动商品编号")
+                Ret(n).HDspYs = rs("活动颜色")
+                Ret(n).HDspCm = rs("活动尺码")
+                Ret(n).HDspsl = rs("活动数量")
             Loop
 
 
-            Return HD_GSPZSP_Read_ALL
+            Return Ret
 
         Catch ex As Exception
             Return Nothing
@@ -1115,6 +1118,7 @@ up_done:
 
     End Function
     Public Function HD_KBXS_Read_ALL(ByVal mc As String) As _HD_KBXS()
+        Dim Ret() As _HD_KBXS = Nothing
         Dim n As Integer = -1
 
         Dim rs As OleDb.OleDbDataReader = Nothing
@@ -1135,17 +1139,17 @@ up_done:
             Do While rs.Read
 
                 n += 1
-                ReDim Preserve HD_KBXS_Read_ALL(n)
-                HD_KBXS_Read_ALL(n).mc = rs("活动名称")
-                HD_KBXS_Read_ALL(n).bz = rs("活动详情")
-                HD_KBXS_Read_ALL(n).StartTime = rs("起始时间")
-                HD_KBXS_Read_ALL(n).EndTime = rs("终止时间")
-                HD_KBXS_Read_ALL(n).HdStoreName = rs("活动范围")
-                HD_KBXS_Read_ALL(n).HDYQ = rs("活动要求")
+                ReDim Preserve Ret(n)
+                Ret(n).mc = rs("活动名称")
+                Ret(n).bz = rs("活动详情")
+                Ret(n).StartTime = rs("起始时间")
+                Ret(n).EndTime = rs("终止时间")
+                Ret(n).HdStoreName = rs("活动范围")
+                Ret(n).HDYQ = rs("活动要求")
 
                 ' Bundle totals reuse header columns: HDhjje is stored in 活动金额 and HDhjsl in 活动折扣.
-                HD_KBXS_Read_ALL(n).HDhjje = rs("活动金额")
-                HD_KBXS_Read_ALL(n).HDhjsl = rs("活动折扣")
+                Ret(n).HDhjje = rs("活动金额")
+                Ret(n).HDhjsl = rs("活动折扣")
                 ' Detail items live in 零售活动_捆绑销售, keyed only by 活动名称.
                 Strsql = "select * from 零售活动_捆绑销售 where 活动名称='" & Sql_Str(rs("活动名称").ToString) & "' "
 
@@ -1162,30 +1166,30 @@ up_done:
                 ' throws.
                 If rs_kbxs.HasRows = False Then
 
-                    HD_KBXS_Read_ALL(n).HDspbh = Nothing
-                    HD_KBXS_Read_ALL(n).HDspys = Nothing
-                    HD_KBXS_Read_ALL(n).HDspcm = Nothing
-                    HD_KBXS_Read_ALL(n).HDspsl = Nothing
-                    HD_KBXS_Read_ALL(n).HDspdj = Nothing
-                    HD_KBXS_Read_ALL(n).HDspzk = Nothing
+                    Ret(n).HDspbh = Nothing
+                    Ret(n).HDspys = Nothing
+                    Ret(n).HDspcm = Nothing
+                    Ret(n).HDspsl = Nothing
+                    Ret(n).HDspdj = Nothing
+                    Ret(n).HDspzk = Nothing
 
                 Else
                     Dim s As Integer = -1
                     Do While rs_kbxs.Read
                         s += 1
 
-                        ReDim Preserve HD_KBXS_Read_ALL(n).HDspbh(s)
-                        ReDim Preserve HD_KBXS_Read_ALL(n).HDspys(s)
-                        ReDim Preserve HD_KBXS_Read_ALL(n).HDspcm(s)
-                        ReDim Preserve HD_KBXS_Read_ALL(n).HDspsl(s)
-                        ReDim Preserve HD_KBXS_Read_ALL(n).HDspdj(s)
-                        ReDim Preserve HD_KBXS_Read_ALL(n).HDspzk(s)
-                        HD_KBXS_Read_ALL(n).HDspbh(s) = rs_kbxs("活动商品编号")
-                        HD_KBXS_Read_ALL(n).HDspys(s) = rs_kbxs("活动颜色")
-                        HD_KBXS_Read_ALL(n).HDspcm(s) = rs_kbxs("活动尺码")
-                        HD_KBXS_Read_ALL(n).HDspsl(s) = rs_kbxs("活动数量")
-                        HD_KBXS_Read_ALL(n).HDspdj(s) = rs_kbxs("活动单价")
-                        HD_KBXS_Read_ALL(n).HDspzk(s) = rs_kbxs("活动折扣")
+                        ReDim Preserve Ret(n).HDspbh(s)
+                        ReDim Preserve Ret(n).HDspys(s)
+                        ReDim Preserve Ret(n).HDspcm(s)
+                        ReDim Preserve Ret(n).HDspsl(s)
+                        ReDim Preserve Ret(n).HDspdj(s)
+                        ReDim Preserve Ret(n).HDspzk(s)
+                        Ret(n).HDspbh(s) = rs_kbxs("活动商品编号")
+                        Ret(n).HDspys(s) = rs_kbxs("活动颜色")
+                        Ret(n).HDspcm(s) = rs_kbxs("活动尺码")
+                        Ret(n).HDspsl(s) = rs_kbxs("活动数量")
+                        Ret(n).HDspdj(s) = rs_kbxs("活动单价")
+                        Ret(n).HDspzk(s) = rs_kbxs("活动折扣")
                     Loop
 
                 End If
@@ -1193,7 +1197,7 @@ up_done:
             Loop
 
 
-            Return HD_KBXS_Read_ALL
+            Return Ret
 
         Catch ex As Exception
             Return Nothing
@@ -1209,6 +1213,7 @@ up_done:
 
     End Function
     Public Function HD_GDZHXS_Read_ALL(ByVal mc As String) As _HD_GDZHXS()
+        Dim Ret() As _HD_GDZHXS = Nothing
         Dim n As Integer = -1
 
         Dim rs As OleDb.OleDbDataReader = Nothing
@@ -1229,17 +1234,17 @@ up_done:
             Do While rs.Read
 
                 n += 1
-                ReDim Preserve HD_GDZHXS_Read_ALL(n)
+                ReDim Preserve Ret(n)
                 ' GDZHXS keeps its BH in the 活动名称 column.
-                HD_GDZHXS_Read_ALL(n).BH = rs("活动名称")
-                HD_GDZHXS_Read_ALL(n).bz = rs("活动详情")
-                HD_GDZHXS_Read_ALL(n).StartTime = rs("起始时间")
-                HD_GDZHXS_Read_ALL(n).EndTime = rs("终止时间")
-                HD_GDZHXS_Read_ALL(n).HdStoreName = rs("活动范围")
-                HD_GDZHXS_Read_ALL(n).HDYQ = rs("活动要求")
+                Ret(n).BH = rs("活动名称")
+                Ret(n).bz = rs("活动详情")
+                Ret(n).StartTime = rs("起始时间")
+                Ret(n).EndTime = rs("终止时间")
+                Ret(n).HdStoreName = rs("活动范围")
+                Ret(n).HDYQ = rs("活动要求")
 
-                HD_GDZHXS_Read_ALL(n).HDhjje = rs("活动金额")
-                HD_GDZHXS_Read_ALL(n).HDhjsl = rs("活动折扣")
+                Ret(n).HDhjje = rs("活动金额")
+                Ret(n).HDhjsl = rs("活动折扣")
                 Strsql = "select * from 零售活动_捆绑销售 where 活动名称='" & Sql_Str(rs("活动名称").ToString) & "' "
 
                 If Not IsNothing(rs_kbxs) Then
@@ -1251,30 +1256,30 @@ up_done:
 
                 If rs_kbxs.HasRows = False Then
 
-                    HD_GDZHXS_Read_ALL(n).HDspbh = Nothing
-                    HD_GDZHXS_Read_ALL(n).HDspys = Nothing
-                    HD_GDZHXS_Read_ALL(n).HDspcm = Nothing
-                    HD_GDZHXS_Read_ALL(n).HDspsl = Nothing
-                    HD_GDZHXS_Read_ALL(n).HDspdj = Nothing
-                    HD_GDZHXS_Read_ALL(n).HDspzk = Nothing
+                    Ret(n).HDspbh = Nothing
+                    Ret(n).HDspys = Nothing
+                    Ret(n).HDspcm = Nothing
+                    Ret(n).HDspsl = Nothing
+                    Ret(n).HDspdj = Nothing
+                    Ret(n).HDspzk = Nothing
 
                 Else
                     Dim s As Integer = -1
                     Do While rs_kbxs.Read
                         s += 1
 
-                        ReDim Preserve HD_GDZHXS_Read_ALL(n).HDspbh(s)
-                        ReDim Preserve HD_GDZHXS_Read_ALL(n).HDspys(s)
-                        ReDim Preserve HD_GDZHXS_Read_ALL(n).HDspcm(s)
-                        ReDim Preserve HD_GDZHXS_Read_ALL(n).HDspsl(s)
-                        ReDim Preserve HD_GDZHXS_Read_ALL(n).HDspdj(s)
-                        ReDim Preserve HD_GDZHXS_Read_ALL(n).HDspzk(s)
-                        HD_GDZHXS_Read_ALL(n).HDspbh(s) = rs_kbxs("活动商品编号")
-                        HD_GDZHXS_Read_ALL(n).HDspys(s) = rs_kbxs("活动颜色")
-                        HD_GDZHXS_Read_ALL(n).HDspcm(s) = rs_kbxs("活动尺码")
-                        HD_GDZHXS_Read_ALL(n).HDspsl(s) = rs_kbxs("活动数量")
-                        HD_GDZHXS_Read_ALL(n).HDspdj(s) = rs_kbxs("活动单价")
-                        HD_GDZHXS_Read_ALL(n).HDspzk(s) = rs_kbxs("活动折扣")
+                        ReDim Preserve Ret(n).HDspbh(s)
+                        ReDim Preserve Ret(n).HDspys(s)
+                        ReDim Preserve Ret(n).HDspcm(s)
+                        ReDim Preserve Ret(n).HDspsl(s)
+                        ReDim Preserve Ret(n).HDspdj(s)
+                        ReDim Preserve Ret(n).HDspzk(s)
+                        Ret(n).HDspbh(s) = rs_kbxs("活动商品编号")
+                        Ret(n).HDspys(s) = rs_kbxs("活动颜色")
+                        Ret(n).HDspcm(s) = rs_kbxs("活动尺码")
+                        Ret(n).HDspsl(s) = rs_kbxs("活动数量")
+                        Ret(n).HDspdj(s) = rs_kbxs("活动单价")
+                        Ret(n).HDspzk(s) = rs_kbxs("活动折扣")
                     Loop
 
                 End If
@@ -1282,7 +1287,7 @@ up_done:
             Loop
 
 
-            Return HD_GDZHXS_Read_ALL
+            Return Ret
 
         Catch ex As Exception
             Return Nothing
@@ -1298,6 +1303,7 @@ up_done:
 
     End Function
     Public Function HD_RXSPZH_Read_ALL(ByVal mc As String) As _HD_RXSPZH()
+        Dim Ret() As _HD_RXSPZH = Nothing
         Dim n As Integer = -1
 
         Dim rs As OleDb.OleDbDataReader = Nothing
@@ -1318,20 +1324,20 @@ up_done:
             Do While rs.Read
 
                 n += 1
-                ReDim Preserve HD_RXSPZH_Read_ALL(n)
-                HD_RXSPZH_Read_ALL(n).mc = rs("活动名称")
-                HD_RXSPZH_Read_ALL(n).bz = rs("活动详情")
-                HD_RXSPZH_Read_ALL(n).StartTime = rs("起始时间")
-                HD_RXSPZH_Read_ALL(n).EndTime = rs("终止时间")
-                HD_RXSPZH_Read_ALL(n).HdStoreName = rs("活动范围")
-                HD_RXSPZH_Read_ALL(n).HDYQ = rs("活动要求")
+                ReDim Preserve Ret(n)
+                Ret(n).mc = rs("活动名称")
+                Ret(n).bz = rs("活动详情")
+                Ret(n).StartTime = rs("起始时间")
+                Ret(n).EndTime = rs("终止时间")
+                Ret(n).HdStoreName = rs("活动范围")
+                Ret(n).HDYQ = rs("活动要求")
 
                 ' Column reuse for RXSPZH, matching HD_RXSPZH_Add: HDsl in 满足数量, HDdj in 活动金额,
                 ' HDZK in 活动折扣 and HDspzl in 活动数量.
-                HD_RXSPZH_Read_ALL(n).HDsl = rs("满足数量")
-                HD_RXSPZH_Read_ALL(n).HDdj = rs("活动金额")
-                HD_RXSPZH_Read_ALL(n).HDZK = rs("活动折扣")
-                HD_RXSPZH_Read_ALL(n).HDspzl = rs("活动数量")
+                Ret(n).HDsl = rs("满足数量")
+                Ret(n).HDdj = rs("活动金额")
+                Ret(n).HDZK = rs("活动折扣")
+                Ret(n).HDspzl = rs("活动数量")
 
 
                 Strsql = "select * from 零售活动_捆绑销售 where 活动名称='" & Sql_Str(rs("活动名称").ToString) & "' "
@@ -1345,9 +1351,9 @@ up_done:
 
                 If rs_kbxs.HasRows = False Then
 
-                    HD_RXSPZH_Read_ALL(n).HDspbh = Nothing
-                    HD_RXSPZH_Read_ALL(n).HDspys = Nothing
-                    HD_RXSPZH_Read_ALL(n).HDspcm = Nothing
+                    Ret(n).HDspbh = Nothing
+                    Ret(n).HDspys = Nothing
+                    Ret(n).HDspcm = Nothing
                 Else
 
                     Dim s As Integer = -1
@@ -1355,12 +1361,12 @@ up_done:
                     ' written as 1 by HD_RXSPZH_Add are ignored.
                     Do While rs_kbxs.Read
                         s += 1
-                        ReDim Preserve HD_RXSPZH_Read_ALL(n).HDspbh(s)
-                        ReDim Preserve HD_RXSPZH_Read_ALL(n).HDspys(s)
-                        ReDim Preserve HD_RXSPZH_Read_ALL(n).HDspcm(s)
-                        HD_RXSPZH_Read_ALL(n).HDspbh(s) = rs_kbxs("活动商品编号")
-                        HD_RXSPZH_Read_ALL(n).HDspys(s) = rs_kbxs("活动颜色")
-                        HD_RXSPZH_Read_ALL(n).HDspcm(s) = rs_kbxs("活动尺码")
+                        ReDim Preserve Ret(n).HDspbh(s)
+                        ReDim Preserve Ret(n).HDspys(s)
+                        ReDim Preserve Ret(n).HDspcm(s)
+                        Ret(n).HDspbh(s) = rs_kbxs("活动商品编号")
+                        Ret(n).HDspys(s) = rs_kbxs("活动颜色")
+                        Ret(n).HDspcm(s) = rs_kbxs("活动尺码")
                     Loop
 
                 End If
@@ -1368,7 +1374,7 @@ up_done:
             Loop
 
 
-            Return HD_RXSPZH_Read_ALL
+            Return Ret
 
         Catch ex As Exception
             Return Nothing
@@ -1385,6 +1391,7 @@ up_done:
     End Function
 
     Public Function HD_DPZK_Read_ALL(ByVal mc As String) As _HD_DPZK()
+        Dim Ret() As _HD_DPZK = Nothing
         Dim n As Integer = -1
         Dim rs As OleDb.OleDbDataReader = Nothing
         Dim rs_kbxs As OleDb.OleDbDataReader = Nothing
@@ -1404,15 +1411,15 @@ up_done:
             Do While rs.Read
 
                 n += 1
-                ReDim Preserve HD_DPZK_Read_ALL(n)
-                HD_DPZK_Read_ALL(n).mc = rs("活动名称")
-                HD_DPZK_Read_ALL(n).bz = rs("活动详情")
-                HD_DPZK_Read_ALL(n).StartTime = rs("起始时间")
-                HD_DPZK_Read_ALL(n).EndTime = rs("终止时间")
-                HD_DPZK_Read_ALL(n).HdStoreName = rs("活动范围")
-                HD_DPZK_Read_ALL(n).HDYQ = rs("活动要求")
+                ReDim Preserve Ret(n)
+                Ret(n).mc = rs("活动名称")
+                Ret(n).bz = rs("活动详情")
+                Ret(n).StartTime = rs("起始时间")
+                Ret(n).EndTime = rs("终止时间")
+                Ret(n).HdStoreName = rs("活动范围")
+                Ret(n).HDYQ = rs("活动要求")
                 ' HDspzl is kept in the header's 活动数量.
-                HD_DPZK_Read_ALL(n).HDspzl = rs("活动数量")
+                Ret(n).HDspzl = rs("活动数量")
 
                 Strsql = "select * from 零售活动_捆绑销售 where 活动名称='" & Sql_Str(rs("活动名称").ToString) & "' "
 
@@ -1426,29 +1433,29 @@ up_done:
                 If rs_kbxs.HasRows = False Then
 
 
-                    HD_DPZK_Read_ALL(n).HDspbh = Nothing
-                    HD_DPZK_Read_ALL(n).HDspys = Nothing
-                    HD_DPZK_Read_ALL(n).HDspcm = Nothing
-                    HD_DPZK_Read_ALL(n).HDspzk = Nothing
+                    Ret(n).HDspbh = Nothing
+                    Ret(n).HDspys = Nothing
+                    Ret(n).HDspcm = Nothing
+                    Ret(n).HDspzk = Nothing
 
                 Else
                     Dim s As Integer = -1
                     Do While rs_kbxs.Read
                         s += 1
 
-                        ReDim Preserve HD_DPZK_Read_ALL(n).HDspbh(s)
-                        ReDim Preserve HD_DPZK_Read_ALL(n).HDspys(s)
-                        ReDim Preserve HD_DPZK_Read_ALL(n).HDspcm(s)
-                        ReDim Preserve HD_DPZK_Read_ALL(n).HDspdj(s)
-                        ReDim Preserve HD_DPZK_Read_ALL(n).HDspzk(s)
+                        ReDim Preserve Ret(n).HDspbh(s)
+                        ReDim Preserve Ret(n).HDspys(s)
+                        ReDim Preserve Ret(n).HDspcm(s)
+                        ReDim Preserve Ret(n).HDspdj(s)
+                        ReDim Preserve Ret(n).HDspzk(s)
 
 
-                        HD_DPZK_Read_ALL(n).HDspbh(s) = rs_kbxs("活动商品编号")
-                        HD_DPZK_Read_ALL(n).HDspys(s) = rs_kbxs("活动颜色")
-                        HD_DPZK_Read_ALL(n).HDspcm(s) = rs_kbxs("活动尺码")
+                        Ret(n).HDspbh(s) = rs_kbxs("活动商品编号")
+                        Ret(n).HDspys(s) = rs_kbxs("活动颜色")
+                        Ret(n).HDspcm(s) = rs_kbxs("活动尺码")
 
-                        HD_DPZK_Read_ALL(n).HDspdj(s) = rs_kbxs("活动单价")
-                        HD_DPZK_Read_ALL(n).HDspzk(s) = rs_kbxs("活动折扣")
+                        Ret(n).HDspdj(s) = rs_kbxs("活动单价")
+                        Ret(n).HDspzk(s) = rs_kbxs("活动折扣")
 
                     Loop
 
@@ -1457,7 +1464,7 @@ up_done:
             Loop
 
 
-            Return HD_DPZK_Read_ALL
+            Return Ret
 
         Catch ex As Exception
             Return Nothing

@@ -289,7 +289,7 @@ errhand:
 #End Region
 
 #Region "填充临时窗体uc_find_windows_gys"
-        Public Sub Fill_Uc_Find_windows_gys(ByRef UC_find_windows_gys1 As UC_find_windows_gys, lbf1_disp_Flag As Boolean)
+        Public Sub Fill_Uc_Find_windows_gys(ByRef UC_find_windows_gys1 As UC_find_windows_gys, Optional lbf1_disp_Flag As Boolean = True)
             Fill_Gyslb(UC_find_windows_gys1.CmbLb)
             Fill_StoreName(UC_find_windows_gys1.cmbstorename, True, True, True)
             If Check_CMB_samp_strval(UC_find_windows_gys1.cmbstorename, "所有门店") Then UC_find_windows_gys1.cmbstorename.Text = "所有门店"
@@ -353,8 +353,8 @@ errhand:
 #End Region
 
 #Region "选择dgv行到数组输出"
-        Public Function Select_Dgv_Rows(ByRef Dgv As DataGridView, Select_Colname As String, ByRef Ret_Val() As String, Allow_Repeat_Flag As Boolean, Allow_Null_Flag As Boolean, _
-                                          NoSelctRow_Get_CurRow_Flag As Boolean, Optional Select_ALL_Rows_Flag As Boolean = False) As Boolean
+        Public Function Select_Dgv_Rows(ByRef Dgv As DataGridView, Select_Colname As String, ByRef Ret_Val() As String, Optional Allow_Repeat_Flag As Boolean = False, Optional Allow_Null_Flag As Boolean = False, _
+                                          Optional NoSelctRow_Get_CurRow_Flag As Boolean = True, Optional Select_ALL_Rows_Flag As Boolean = False) As Boolean
             Dim Ret_lean As Boolean = False
             ReDim Ret_Val(0)
             Dim jj As Integer = -1

@@ -214,7 +214,7 @@ Partial Module Mdl_公共子程序
 
     End Function
 
-    Public Sub proc_dgv_mouse_right(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs, ByVal mouseposition As System.Drawing.Point, ByVal ywlx As String)
+    Public Sub proc_dgv_mouse_right(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs, ByVal mouseposition As System.Drawing.Point, Optional ByVal ywlx As String = "")
         Dim my選擇右鍵 As Windows.Forms.DataGridView.HitTestInfo = CType(sender, DataGridView).HitTest(e.X, e.Y)
         ' Header cells report index -1, so right-clicks on column or row headers are ignored.
         If my選擇右鍵.ColumnIndex > -1 And my選擇右鍵.RowIndex > -1 Then

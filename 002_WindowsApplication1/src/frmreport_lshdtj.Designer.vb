@@ -1,0 +1,23 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmreport_lshdtj
+    Inherits WindowsApplication1.frmreport_base
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+
+        Me.Pan_find.SuspendLayout()
+        Me.SuspendLayout()
+
+
+        '
+        'frmreport_lshdtj
+        '
+        Me.Name = "frmreport_lshdtj"
+        Me.Pan_find.ResumeLayout(False)
+        Me.Pan_find.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+End Class

@@ -1,0 +1,71 @@
+Option Compare Text
+Imports WindowsApplication1.MyProg
+
+''' <summary>业务员业绩明细表（继承 frmreport_base：日期、门店、仓库条件，表格、合计、打印、图表）。</summary>
+Public Class frmreport_ywymxb
+    Public Sub New()
+        MyBase.New()
+        Me.InitializeComponent()
+        If Not Check_Report_Qx("报表_业务员业绩汇总表\明细表") Then Exit Sub
+    End Sub
+
+    Protected Overrides ReadOnly Property Report_Title As String
+        Get
+            Return "业务员业绩明细表"
+        End Get
+    End Property
+    Protected Overrides ReadOnly Property Sum_Text As String
+        Get
+            Return "业务员"
+        End Get
+    End Property
+    Protected Overrides ReadOnly Property Sum_Cols As String()
+        Get
+            Return New String() {"销售数量", "销售金额", "销售成本", "销售毛利", "返点金额"}
+        End Get
+    End Property
+    Protected Overrides ReadOnly Property Chart_X As String
+        Get
+            Return "商品名称"
+        End Get
+    End Property
+    Protected Overrides ReadOnly Property Chart_Y As String()
+        Get
+            Return New String() {"销售数量", "销售金额", "返点金额"}
+        End Get
+    End Property
+
+    Dim Find_SP_Window_FLag As Boolean = False
+    ' 商品筛选条件面板：显示时它的条件参加统计
+    Public Property Find_SP_Window_FLag_SetAndRet() As Boolean
+        Get
+            Return Find_SP_Window_FLag
+        End Get
+        Set(value As Boolean)
+            Find_SP_Window_FLag = value
+            UC_find_windows_sp1.Visible = value
+        End Set
+    End Property
+    Private Function Sp_Where() As String
+        Dim s As String = ""
+        If Find_SP_Window_FLag Then
+            Dim w As String = UC_find_windows_sp1.Get_SQLstr(cmbStoreName.Text, cmbck.Text)
+            If w <> "" Then s &= " and " & w
+        End If
+        If UC_find_windows_sp1.Cmbys.Text <> "" Then s &= " and kc.颜色='" & Q(UC_find_windows_sp1.Cmbys.Text) & "'"
+        If UC_find_windows_sp1.cmbcm.Text <> "" Then s &= " and kc.尺码='" & Q(UC_find_windows_sp1.cmbcm.Text) & "'"
+        Return s
+    End Function
+    Protected Overrides Sub Init_Filter()
+        Call Fill_Uc_Find_windows_Sp(UC_find_windows_sp1)
+        Fill_Yggh(cmbywy)
+    End Sub
+    Protected Overrides Function Make_Sql() As String
+        Dim w As String = Sp_Where()
+        If cmbywy.Text <> "" Then w &= " and kc.业务员='" & Q(cmbywy.Text) & "'"
+        ' 不勾选时返点率为 0 的商品不统计
+        If Not chkInFdlZero.Checked Then w &= " and kc.返点率<>0"
+        Return Kc_Sql("kc.业务员,kc.日期,kc.业务,kc.单据编号,kc.单位名称 as 客户名称,kc.商品编号,新商品信息.条形码,新商品信息.商品名称,kc.颜色,kc.尺码,新商品信息.类别,新商品信息.单位,kc.数量*-1 as 销售数量,kc.单价,kc.金额*-1 as 销售金额,kc.成本金额*-1 as 销售成本,(kc.成本金额-kc.金额) as 销售毛利,kc.仓库,kc.门店名称,kc.工号,kc.返点率,kc.返点金额*-1 as 返点金额", New String() {YwDj_Type.Lsd, YwDj_Type.Pf_zsd, YwDj_Type.pf_cjtzd}, w, "order by kc.业务员,kc.日期,kc.单据编号")
+    End Function
+
+End Class

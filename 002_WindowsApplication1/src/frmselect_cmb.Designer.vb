@@ -1,0 +1,93 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmselect_cmb
+    Inherits System.Windows.Forms.Form
+
+    'Form 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    '注意: 以下过程是 Windows 窗体设计器所必需的
+    '可以使用 Windows 窗体设计器修改它。
+    '不要使用代码编辑器修改它。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+
+        Me.lbmc = New System.Windows.Forms.Label()
+        Me.cmbmc = New System.Windows.Forms.ComboBox()
+        Me.btnok = New System.Windows.Forms.Button()
+        Me.btncancel = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        '
+        'lbmc
+        '
+        Me.lbmc.AutoSize = True
+        Me.lbmc.Location = New System.Drawing.Point(24, 28)
+        Me.lbmc.Text = "请选择:"
+        Me.lbmc.Name = "lbmc"
+        Me.lbmc.TabIndex = 0
+        '
+        'cmbmc
+        '
+        Me.cmbmc.FormattingEnabled = True
+        Me.cmbmc.Location = New System.Drawing.Point(90, 24)
+        Me.cmbmc.Size = New System.Drawing.Size(210, 20)
+        Me.cmbmc.Name = "cmbmc"
+        Me.cmbmc.TabIndex = 1
+        '
+        'btnok
+        '
+        Me.btnok.Location = New System.Drawing.Point(118, 66)
+        Me.btnok.Size = New System.Drawing.Size(88, 30)
+        Me.btnok.Text = "确定(&Y)"
+        Me.btnok.UseVisualStyleBackColor = True
+        Me.btnok.Name = "btnok"
+        Me.btnok.TabIndex = 2
+        '
+        'btncancel
+        '
+        Me.btncancel.Location = New System.Drawing.Point(212, 66)
+        Me.btncancel.Size = New System.Drawing.Size(88, 30)
+        Me.btncancel.Text = "取消(&C)"
+        Me.btncancel.UseVisualStyleBackColor = True
+        Me.btncancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btncancel.Name = "btncancel"
+        Me.btncancel.TabIndex = 3
+        '
+        'frmselect_cmb
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.ShowInTaskbar = False
+        Me.AcceptButton = Me.btnok
+        Me.CancelButton = Me.btncancel
+        Me.ClientSize = New System.Drawing.Size(330, 112)
+        Me.Text = "选择"
+        Me.Controls.Add(Me.btncancel)
+        Me.Controls.Add(Me.btnok)
+        Me.Controls.Add(Me.cmbmc)
+        Me.Controls.Add(Me.lbmc)
+        Me.Name = "frmselect_cmb"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents lbmc As System.Windows.Forms.Label
+    Friend WithEvents cmbmc As System.Windows.Forms.ComboBox
+    Friend WithEvents btnok As System.Windows.Forms.Button
+    Friend WithEvents btncancel As System.Windows.Forms.Button
+End Class
