@@ -93,3 +93,25 @@ Public Module Fz
         Next
     End Sub
 End Module
+
+''' <summary>The main window as the program shows it after login, and the windows its items open.</summary>
+Public Module FzMain
+    Public Function Main() As frmmain
+        Dim F As New frmmain
+        F.Show() : Fz.Pump(100)
+        Return F
+    End Function
+
+    ''' <summary>Clicks an item or button and returns the newly opened form of type T (Nothing if none).</summary>
+    Public Function Click_Open(Of T As Form)(ByVal Item As Object) As T
+        Dim Before = Application.OpenForms.Cast(Of Form).ToList
+        If TypeOf Item Is ToolStripItem Then
+            CType(Item, ToolStripItem).PerformClick()
+        Else
+            Dim M = Item.GetType.GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+            M.Invoke(Item, New Object() {EventArgs.Empty})
+        End If
+        Fz.Pump(100)
+        Return Application.OpenForms.Cast(Of Form).Where(Function(x) Not Before.Contains(x)).OfType(Of T).FirstOrDefault
+    End Function
+End Module

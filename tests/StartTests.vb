@@ -22,3 +22,23 @@ Public Class StartTests
         Assert.That(OC_Curr_Gh, [Is].EqualTo("001"))
     End Sub
 End Class
+
+''' <summary>A1: the left bar switches the middle panels, and joined items open their windows.</summary>
+<TestFixture, Apartment(Threading.ApartmentState.STA)>
+Public Class MainWindowTests
+    <SetUp> Public Sub SetUp()
+        Fz.Start()
+    End Sub
+    <TearDown> Public Sub TearDown()
+        Fz.Stop()
+    End Sub
+
+    <Test> Public Sub A1_LeftBar_Switches_Panels_And_Items_Open_Windows()
+        Dim M = FzMain.Main()
+        Assert.That(M.PanMid_base.Visible, [Is].True)
+        FzMain.Click_Open(Of Form)(M.UcLeft_Sale)
+        Assert.That(M.PanMid_sale.Visible And Not M.PanMid_base.Visible, [Is].True)
+        Dim F = FzMain.Click_Open(Of frmDoc_Find)(M.商品查询ToolStripMenuItem)
+        Assert.That(F, [Is].Not.Null)
+    End Sub
+End Class
