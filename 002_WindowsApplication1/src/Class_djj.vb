@@ -115,10 +115,9 @@ Public Class Class_djj
         End Try
     End Function
 
-    ''' <summary>删除代金券（权限 代金券_管理）。</summary>
+    ''' <summary>删除代金券。</summary>
     Public Shared Sub Djj_Del(ByVal jhm() As String)
         If jhm Is Nothing OrElse jhm.Length = 0 Then Exit Sub
-        If Not OC_Check_Ygqx("代金券_管理", True, "") Then Exit Sub
         CNmain.BeginTransaction()
         Try
             For Each s As String In jhm
@@ -132,14 +131,12 @@ Public Class Class_djj
     End Sub
 
     Public Shared Sub OPEN_window_djj_Add()
-        If Not OC_Check_Ygqx("代金券_管理", True, "") Then Exit Sub
         Dim f As New frmdjj_input("")
         f.ShowDialog()
         f.Dispose()
     End Sub
 
     Public Shared Sub OPEN_window_djj_LOOK(ByVal jhm As String)
-        If Not OC_Check_Ygqx("代金券_查看", True, "") Then Exit Sub
         Dim f As New frmdjj_input(jhm)
         f.ShowDialog()
         f.Dispose()

@@ -22,7 +22,6 @@ Public Class frmDjj_Mult_chg
 
     Private Sub btnok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnok.Click
         If Jhms.Length = 0 Then MessageBox.Show("没有选中的代金券！", "提示") : Exit Sub
-        If Not OC_Check_Ygqx("代金券_管理", True, "") Then Exit Sub
         Dim SetStr As String = ""
         If chkzt.Checked Then SetStr &= ",状态='" & cmbzt.Text.Replace("'", "''") & "'"
         If chkstart.Checked Then SetStr &= ",起始日期='" & DTPstart.Value.ToString(OC_format_DateTime) & "'"

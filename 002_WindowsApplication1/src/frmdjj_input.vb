@@ -19,14 +19,13 @@ Public Class frmdjj_input
         cmbzt.Items.Clear() : cmbzt.Items.AddRange(New String() {"正常", "停用", "已使用"})
         Fill_StoreName(cmbstorename, True, False, False)
         If Not Check_CMB_samp_strval(cmbstorename, "所有门店") Then cmbstorename.Items.Insert(0, "所有门店")
-        Dim Manage As Boolean = OC_Check_Ygqx("代金券_管理", False, "")
         If Sou_Jhm = "" Then
             Me.Text = "手工新增代金券"
-            BtnAdd.Visible = Manage : BtnChg.Visible = False
+            BtnAdd.Visible = True : BtnChg.Visible = False
             Clear_Val()
         Else
             Me.Text = "代金券"
-            BtnAdd.Visible = False : BtnChg.Visible = Manage
+            BtnAdd.Visible = False : BtnChg.Visible = True
             Load_Djj(Sou_Jhm)
         End If
     End Sub

@@ -341,9 +341,29 @@ Public Class frmhyxx_find
     End Sub
 
     Private Sub 批量充值ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 批量充值ToolStripMenuItem.Click
+        Dim L As New List(Of String)
+        For Each r As DataGridViewRow In Me.DGV.Rows
+            If Row_Hykh(r) <> "" AndAlso (Me.DGV.SelectedRows.Count <= 1 OrElse r.Selected) Then L.Add(Row_Hykh(r))
+        Next
+        If L.Count = 0 Then
+            MessageBox.Show("没有符合条件的会员需要充值！请先查询出会员。", "提示")
+            Exit Sub
+        End If
         Dim f As New frmhyxx_mult_cz(True)
         If f Is Nothing OrElse f.IsDisposed Then Exit Sub
-        f.ShowDialog()
+        If f.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+        If MessageBox.Show("您确认要给这 " & L.Count & " 个会员充值吗？", "提示", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then Exit Sub
+        Dim HY As New Class_hy
+        CNmain.BeginTransaction()
+        For Each k As String In L
+            HY.HYCZD = New Class_hy._DJStruct_HYCZD With {.rq = f.DTPrq.Value, .hykh = k, .Czje = CDec(f.txtczje.Text), .Zsje = CDec(f.txtzsje.Text), .jsr = f.cmbjsr.Text, .zdr = OC_Curr_Gh, .bz = f.cmbdjbz.Text, .StoreName = OC_Curr_StoreName, .Jqbh = OC_Curr_jqbh, .Jsfs = "现金"}
+            If HY.Hy_CZ(HY.HYCZD, True, True) = "" Then
+                CNmain.Rollback()
+                Exit Sub
+            End If
+        Next
+        CNmain.Commit()
+        MessageBox.Show("批量充值完成！", "提示")
         Call Find_hy(Cur_Find_Type, "")
     End Sub
 

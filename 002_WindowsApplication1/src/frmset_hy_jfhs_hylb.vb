@@ -30,7 +30,7 @@ Public Class frmset_hy_jfhs_hylb
             Do While rd.Read
                 Dim lb As String = Convert.ToString(rd(0))
                 If lb = "" Then Continue Do
-                Dt.Rows.Add(lb, IIf(Bl.ContainsKey(lb), Bl(lb), 0D))
+                Dt.Rows.Add(lb, If(Bl.ContainsKey(lb), Bl(lb), 0D))
             Loop
         Catch ex As Exception
             MessageBox.Show("读取积分换算比率失败！" & vbCrLf & ex.Message)

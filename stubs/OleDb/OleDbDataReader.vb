@@ -272,7 +272,7 @@ Namespace Global.System.Data.OleDb
             st.Columns.Add("BaseColumnName", GetType(String))
             For i As Integer = 0 To m_Names.Length - 1
                 Dim t As Type = m_Types(i)
-                st.Rows.Add(m_Names(i), i, If(t Is GetType(String), 255, -1), DBNull.Value, DBNull.Value, t, 0,
+                st.Rows.Add(m_Names(i), i, -1, DBNull.Value, DBNull.Value, t, 0,
                             t Is GetType(Byte()), True, False, False, False, False, False,
                             DBNull.Value, DBNull.Value, DBNull.Value, m_Names(i))
             Next
