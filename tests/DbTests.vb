@@ -209,19 +209,24 @@ Public Class DbTests
                                   C.Response.Close()
                               End Sub, Nothing)
             WindowsApplication1.Mdl_读系统表.write_gsxx_simp_para("Access引擎下载地址", Url)
-            Dim F As New FrmDown_Excel
-            F.Show() : Fz.Pump(50)
-            Assert.That(F.TxtUrl.Text, [Is].EqualTo(Url))
             Fz.Answers.Enqueue(DialogResult.No)
-            F.btndown.PerformClick()
-            Dim T0 = Now
-            Do While Fz.Msgs.Count = 0 AndAlso (Now - T0).TotalSeconds < 10
-                Fz.Pump(50)
-            Loop
+            Dim T0 = Now, Seen As String = ""
+            Fz.OnDialog = Sub(F As Form)
+                              Dim D = TryCast(F, FrmDown_Excel)
+                              If D Is Nothing Then Exit Sub
+                              If Seen = "" Then
+                                  Seen = D.TxtUrl.Text : D.btndown.PerformClick()
+                              ElseIf Fz.Msgs.Count > 0 OrElse (Now - T0).TotalSeconds > 10 Then
+                                  D.Close()
+                              End If
+                          End Sub
+            Install_AccessDatabaseEngine()
+            Assert.That(Seen, [Is].EqualTo(Url))
         End Using
         Dim Saved = Path.Combine(Application.StartupPath, "update", "AccessDatabaseEngine.exe")
         Assert.That(File.ReadAllBytes(Saved), [Is].EqualTo(Body))
         File.Delete(Saved)
+        If Not Directory.EnumerateFileSystemEntries(Path.GetDirectoryName(Saved)).Any Then Directory.Delete(Path.GetDirectoryName(Saved))
     End Sub
 
     ' ---------------------------------------------------------------- jobs that end the program (End):
@@ -301,6 +306,121 @@ Public Class DbTests
         M.Dispose()
     End Sub
 
+    ''' <summary>An old-version database (wjjxc.mdb) with one of each thing the import reads.</summary>
+    Private Shared Sub Make_Old_Db(ByVal Fn As String)
+        File.WriteAllBytes(Fn, New Byte() {})
+        Dim O As New MyDB
+        O.OpenDb("access", Fn, "admin", "", "")
+        For Each S In {
+            "create table 类别 (id integer, 项目 text, 类别 text, 类别编号 text, 类别层次 integer)",
+            "create table 单位信息 (单位 text)", "create table 产地信息 (产地 text)",
+            "create table 货架号信息 (货架号 text)", "create table 备注信息 (备注 text)",
+            "create table 银行帐户 (名称 text, 金额 money)", "create table 仓库信息 (id integer, 仓库 text)",
+            "create table 商品信息 (商品编号 text, 商品名称 text, 条形码 text, 类别 text, 季节 text, 产地 text, 品牌 text, 货架号 text, 停用 integer, 返点商品 integer, 加权平均价 money, 最后进货价 money, 图片路径 text, 商品简介 text)",
+            "create table 商品数量 (商品编号 text, 单位1 text, 零售价1 money, 批发价3 money, 商品批发价 money, 进货价1 money, 零售折扣 money, 批发价2 money, 返点率 money, 积分 integer, 最低库存1 money, 最高库存1 money)",
+            "create table fz仓库 (商品编号 text, 仓库 text, 颜色 text, 尺码 text, 数量 money)",
+            "create table 客户信息 (客户编号 text, 客户 text, 类别 text, 客户联系人 text, 客户电话 text, 客户手机 text, 客户传真 text, 客户email text, 客户http text, 客户邮编 text, 客户地址 text, 客户开户行1 text, 客户开户行2 text, 客户开户行3 text, 客户开户行4 text, 客户帐号1 text, 客户帐号2 text, 客户帐号3 text, 客户帐号4 text, 客户税号 text, 货款结算方式 text, 发货方式 text, 经营范围 text, 信用等级 text, 总金额 money, 总收款 money, 总预收 money, 总去零 money, 欠款期限 integer, 欠款上限 money)",
+            "create table 客户定价方式 (客户编号 text, 单价取值 text, 优先记忆 integer)",
+            "create table 供应商信息 (供应商编号 text, 供应商 text, 类别 text, 供应商联系人 text, 供应商电话 text, 供应商手机 text, 供应商传真 text, 供应商email text, 供应商http text, 供应商邮编 text, 供应商地址 text, 供应商开户行1 text, 供应商开户行2 text, 供应商开户行3 text, 供应商开户行4 text, 供应商帐号1 text, 供应商帐号2 text, 供应商帐号3 text, 供应商帐号4 text, 供应商税号 text, 货款结算方式 text, 发货方式 text, 经营范围 text, 信用等级 text, 总金额 money, 总付款 money, 总预付 money, 总去零 money, 付款期限 integer)",
+            "create table 会员信息 (会员卡号 text, 姓名 text, 折扣 money, 证件号 text, 出生日期 datetime, 联系电话 text, 手机 text, 联系地址 text, 会员类别 text, 卡密码 text, 停用 integer, 不享受优惠 integer, 卡内余额 money, 允许透支消费 integer, 透支金额 money, 备注 text, 建卡日期 datetime, 消费次数 integer, 最新消费日期 datetime, 消费累计金额 money, 最高消费金额 money, 返点商品返点累计金额 money, 返点商品消费累计金额 money, 积分点数 money, 已用积分点数 money, 设有消费次数 integer, 允许消费次数 integer, 设有消费时间 integer, 起始消费时间 datetime, 终止消费时间 datetime)",
+            "create table 会员类别 (类别名称 text, 折扣 money)",
+            "insert into 类别 (id,项目,类别,类别编号,类别层次) values (1,'商品','上衣','01',1)",
+            "insert into 单位信息 values ('件')", "insert into 产地信息 values ('广州')",
+            "insert into 货架号信息 values ('A1')", "insert into 备注信息 values ('加急')",
+            "insert into 银行帐户 values ('现金',100)", "insert into 银行帐户 values ('工行',2500.5)",
+            "insert into 仓库信息 values (1,'老仓')",
+            "insert into 商品信息 (商品编号,商品名称,条形码,类别,停用,返点商品,加权平均价,最后进货价) values ('K100','旧衬衫','690001','01',0,0,40,42)",
+            "insert into 商品数量 (商品编号,单位1,零售价1,批发价3,商品批发价,进货价1,零售折扣,批发价2,返点率,积分,最低库存1,最高库存1) values ('K100','件',99,90,70,42,1,1,0,0,0,0)",
+            "insert into fz仓库 values ('K100','老仓','红色','XL',7)",
+            "insert into 客户信息 (客户编号,客户,总金额,总收款,总预收,总去零,欠款期限,欠款上限) values ('C01','老客户',500,120,0,0,30,0)",
+            "insert into 供应商信息 (供应商编号,供应商,总金额,总付款,总预付,总去零,付款期限) values ('G01','老厂家',800,300,0,0,0)",
+            "insert into 会员信息 (会员卡号,姓名,折扣,出生日期,停用,不享受优惠,卡内余额,允许透支消费,透支金额,建卡日期,消费次数,最新消费日期,积分点数,已用积分点数,设有消费次数,允许消费次数,设有消费时间,起始消费时间,终止消费时间) values ('V001','老会员',0.9,###1990-05-06###,0,0,66,0,0,###2010-01-01###,0,###2012-01-01###,150,50,0,0,0,###2010-01-01###,###2030-01-01###)",
+            "insert into 会员类别 values ('金卡',0.85)"}
+            O.RunSql(S)
+        Next
+        O.Close()
+    End Sub
+
+    <Test> Public Sub M8_Import_Old_Version_Data_Then_Quick_Setup()
+        Make_Old_Db(Path.Combine(Fz.DbDir, "wjjxc.mdb"))
+        Assert.That(Run_Child("M8"), [Is].Empty)
+        Open_Dir(Fz.DbDir)
+        Assert.That(N("select count(*) from 新商品信息 where 商品编号='K100红色XL' and 零售价=99 and 商品名称='旧衬衫'"), [Is].EqualTo(1))
+        Assert.That(Fz.Q("select sum(数量) from wj仓库 where 仓库='老仓'"), [Is].EqualTo(7D))
+        Assert.That(Fz.Q("select 总金额 from 客户信息 where 客户编号='C01'"), [Is].EqualTo(380D))
+        Assert.That(Fz.Q("select 卡内余额 from 会员信息 where 会员卡号='V001'"), [Is].EqualTo(66D))
+        Assert.That(Fz.Q("select 积分点数 from 会员信息 where 会员卡号='V001'"), [Is].EqualTo(100D))
+        Assert.That(Fz.Q("select 金额 from 结算方式 where 名称='工行'"), [Is].EqualTo(2500.5D))
+        Assert.That(N("select count(*) from 类别 where 项目='商品单位' and 类别='件'"), [Is].EqualTo(1))
+        Assert.That(N("select count(*) from 会员类别 where 类别名称='金卡'"), [Is].EqualTo(1))
+        ' FrmFirstRun, the last step: the till's store and warehouses as set there
+        Assert.That(CStr(Fz.Q("select 零售仓库 from 默认机器信息 where 机器编号='01'")), [Is].EqualTo("老仓"))
+        Assert.That(CStr(Fz.Q("select 门店名称 from 仓库信息 where 名称='老仓'")), [Is].EqualTo(OC_Curr_StoreName))
+    End Sub
+
+    <Test> Public Sub Sql_Server_Syntax_Upgrade_Dialect_And_Backup()
+        Dim SqlDir = Path.Combine(Fz.DbDir, "sql")
+        Directory.CreateDirectory(SqlDir)
+        Environment.SetEnvironmentVariable("FZSALE_SQLDIR", SqlDir)
+        File.Copy(Path.Combine(Fz.ExeDir, "fzdb.mdb"), Path.Combine(SqlDir, "fzsql.db"))
+        Try
+            LOC_Str_DbType = "sqlserveroledb" : LOC_Str_SQLServerName = "." : LOC_Str_SQLDBname = "fzsql" : LOC_Str_SQLUsername = "sa"
+            DbMain_open()
+            CNmain.DB_Table_del("spyscmzjm")
+            CNmain.DB_field_del("员工信息", "门店仓库权限")
+            CNmain.DB_field_del("赠券活动", "折扣商品不能赠送")
+            DbUpdate_Main(LOC_Str_DbType)
+            Assert.That(Fz.Msgs, [Is].Empty)
+            Assert.That(CBool(CNmain.DB_Table_Check_exist("spyscmzjm")), [Is].True)
+            Assert.That(CStr(Fz.Q("select 门店仓库权限 from 员工信息 where 工号='001'")), [Is].EqualTo(":所有仓库::所有门店:"))
+            CNmain.RunSql("insert into 赠券活动 (活动门店名称,折扣商品不能赠送) values ('Q',true)")
+            Assert.That(Fz.Q("select 折扣商品不能赠送 from 赠券活动 where 活动门店名称='Q'"), [Is].True)
+            CNmain.RunSql("insert into 出入金记录 (金额,日期) values (3.5,###2024-03-05 08:00:00###)")
+            Assert.That(Fz.Q("select 日期 from 出入金记录 where 日期>###2024-03-05###"), [Is].EqualTo(#3/5/2024 8:00:00 AM#))
+            Assert.That(Mdb_Bak.mdb_bak.Bak_Db(Path.Combine(Fz.DbDir, "bak")), [Is].True)
+            Dim B As New MyDB
+            B.OpenDb("access", Path.Combine(Fz.DbDir, "bak", "fzsql_bak.bak"), "admin", "", "")
+            Assert.That(B.GetOneData("select 金额 from 出入金记录"), [Is].EqualTo(3.5D))
+            B.Close()
+            CNmain.RunSql("delete * from 出入金记录")
+            Assert.That(N("select count(*) from 出入金记录"), [Is].EqualTo(0))
+        Finally
+            Environment.SetEnvironmentVariable("FZSALE_SQLDIR", Nothing)
+        End Try
+    End Sub
+
+    <Test> Public Sub K27_Move_Back_From_Wrong_File_Rolls_Back_All()
+        Dim Fn = Path.Combine(Fz.DbDir, "bad.mdb")
+        File.Copy(Path.Combine(Fz.ExeDir, "fzdb_emp.mdb"), Fn)
+        Dim O As New MyDB
+        O.OpenDb("access", Fn, "admin", "", "")
+        O.RunSql("insert into 零售总表 (单据编号,日期) values ('LS-X',###2024-03-05###)")
+        O.DB_Table_del("进货明细表")
+        O.Close()
+        Answer_Login_And_File(Fn)
+        Assert.That(移回单据(), [Is].False)
+        Assert.That(N("select count(*) from 零售总表"), [Is].EqualTo(0))
+        Assert.That(Fz.Msgs.Count, [Is].EqualTo(1))
+    End Sub
+
+    <Test> Public Sub Tools_Refuse_Without_Choice_Or_With_Data()
+        Dim Mv As New frmMoveORDel_DJ
+        Mv.Show()
+        For Each C In {Mv.chklsd, Mv.chkcrj, Mv.chkqtsr, Mv.chkfyzc, Mv.chkkcpd, Mv.chkkczc, Mv.chkkcbs, Mv.chkkcby, Mv.chkpfd, Mv.chkdb, Mv.chkjhd}
+            C.Checked = False
+        Next
+        Mv.btnmove.PerformClick() : Mv.btndel.PerformClick()
+        Assert.That(Fz.Msgs, [Is].EqualTo({"请选择项目！", "请选择项目！"}))
+        ' the import refuses a database that has goods, and leaves it as it is
+        CNmain.RunSql("insert into 新商品信息 (商品编号) values ('SP1')")
+        CNmain.RunSql("insert into 客户信息 (客户编号) values ('C1')")
+        Dim Im As New FrmSet_In_old_mdb
+        Im.Show() : Fz.Pump(50)
+        Im.btnStartIn.PerformClick()
+        Assert.That(Fz.Msgs.Last, Does.StartWith("当前数据库里已经有数据了"))
+        Assert.That(N("select count(*) from 客户信息"), [Is].EqualTo(1))
+    End Sub
+
     ' ---------------------------------------------------------------- rules through MyDB/CNmain
 
     <Test> Public Sub Date_Marker_Money_And_Dates_Read_Back_Typed()
@@ -365,6 +485,7 @@ Public Class DbEndChild
     Private Done As New HashSet(Of Form)
 
     <SetUp> Public Sub SetUp()
+        If Environment.GetEnvironmentVariable("FZT_CHILD_DIR") Is Nothing Then Assert.Ignore("run by DbTests")
         Fz.Start()
         DbTests.Open_Dir(Environment.GetEnvironmentVariable("FZT_CHILD_DIR"))
     End Sub
@@ -390,6 +511,7 @@ Public Class DbEndChild
         Fz.Answers.Enqueue(DialogResult.Yes)
         M.清空所有数据ToolStripMenuItem.PerformClick()
         Fz.Pump(500)
+        Assert.Fail("did not end: " & String.Join("|", Fz.Msgs))
     End Sub
 
     <Test> Public Sub K6_To_Sql()
@@ -406,6 +528,7 @@ Public Class DbEndChild
                              End Sub)
         M.公司信息ToolStripMenuItem.PerformClick()
         Fz.Pump(500)
+        Assert.Fail("did not end: " & String.Join("|", Fz.Msgs))
     End Sub
 
     <Test> Public Sub K6_To_Access()
@@ -421,5 +544,20 @@ Public Class DbEndChild
                              End Sub)
         M.公司信息ToolStripMenuItem.PerformClick()
         Fz.Pump(500)
+        Assert.Fail("did not end: " & String.Join("|", Fz.Msgs))
+    End Sub
+
+    <Test> Public Sub M8()
+        Dim F As New FrmSet_In_old_mdb
+        F.Show() : Fz.Pump(50)
+        F.TxtDbPath.Text = Path.Combine(Environment.GetEnvironmentVariable("FZT_CHILD_DIR"), "wjjxc.mdb")
+        F.chkKcsl.Checked = True : F.chkkhje.Checked = True : F.chkgysje.Checked = True : F.chkhyjfje.Checked = True
+        [On](Of FrmFirstRun)(Sub(R)
+                                 R.btnsave.PerformClick()
+                             End Sub)
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        F.btnStartIn.PerformClick()
+        Fz.Pump(500)
+        Assert.Fail("did not end: " & String.Join("|", Fz.Msgs))
     End Sub
 End Class

@@ -9,11 +9,10 @@ Namespace My
     Partial Friend Class MyApplication
 
         ''' <summary>
-        ''' 软件启动：/S 软件升级；打开系统库读公司信息；断网检测；打开主库；/U 或升级标志时升级数据库；
-        ''' 读系统设置；登录（进入系统）。登录取消时不打开主窗口。
+        ''' 软件启动：打开系统库读公司信息；断网检测；打开主库；/U 或升级标志时升级数据库；
+        ''' 读系统设置；/S 软件升级(用设置中的升级地址和FTP登录)；登录（进入系统）。登录取消时不打开主窗口。
         ''' </summary>
         Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
-            Check_SoftUpdate_Flag()
             Try
                 DbSys_open()
                 read_gsxx()
@@ -31,6 +30,7 @@ Namespace My
             Read_sysinfo()
             System_Init_Val()
             Read_Jqbh_Default_Info()
+            Check_SoftUpdate_Flag()
             Dim Dlg As New frmenter("进入系统")
             If Dlg.ShowDialog() <> DialogResult.OK Then
                 e.Cancel = True : Exit Sub
