@@ -645,7 +645,7 @@ Public Class Class_Kh
                 Next
                 If Used = "" Then
                     For Each T As String In New String() {"收款单", "其它收入", "费用支出"}
-                        CNmain.RunSql("select top 1 [单据编号] from [" & T & "] where [单位类型]='客户' and [单位类型_单位编号]='" & S & "' and [单据类型_单据编号]<>'QCJZ_" & S & "'", dc)
+                        CNmain.RunSql("select top 1 [单据编号] from [" & T & "] where [单位类型]='客户' and [单位类型_单位编号]='" & S & "'" & IIf(T = "收款单", " and [单据类型_单据编号]<>'QCJZ_" & S & "'", ""), dc)
                         If dc.HasRows Then Used = T
                         dc.Close() : dc = Nothing
                         If Used <> "" Then Exit For

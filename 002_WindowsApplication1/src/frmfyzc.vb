@@ -118,6 +118,9 @@ Public Class frmfyzc
     ''' </summary>
     Private Sub cmbLB_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbLB.TextChanged
         DGV.CurrentCell.Value = cmbLB.Text
+        ' With EditOnEnter the cell's own editor is still open under the combo; leaving the cell commits
+        ' the editor's text, so it must hold the same text.
+        If DGV.EditingControl IsNot Nothing Then DGV.EditingControl.Text = cmbLB.Text
 
     End Sub
     ''' <summary>

@@ -436,7 +436,7 @@ Exit_Proc:
                 ' the totals while the row still exists.
                 For j = j_Add To s_rec Step -1
                     JE_Row_Chg(2, DGV.Rows(j), DGV.Rows(j).Cells("数量").Value, DGV.Rows(j).Cells("金额").Value) '删除行时候，重新计算本单的所有税额
-                    DGV.Rows.RemoveAt(j)
+                    Dt.Rows.RemoveAt(j)
                 Next
                 Return False
             End If

@@ -181,7 +181,7 @@ Partial Public Class frmqt
         For Each r1 As DataGridViewRow In DGV.Rows
             ' With Row_Proc 2 the current row is left out of every recounted total, not just the
             ' amount.
-            If Row_Proc = 2 And (r1.Index = dr.Index) Then
+            If Row_Proc = 2 AndAlso (r1.Index = dr.Index) Then
                 '正在处理的行，不再累加数据（因为在修改值之前已经作了处理）
             Else
                 '无论更改的什么，所有临时值需要重新计算

@@ -328,7 +328,7 @@ Partial Public Class frmqt
                 Sysrec_Add(Now, OC_Curr_Gh, "前台零售-删除商品-商品编号:" & DGV.Rows(I).Cells("商品编号").Value.ToString & ",数量:" & DGV.Rows(I).Cells("数量").Value.ToString & ",单价:" & DGV.Rows(I).Cells("单价").Value.ToString & ",折扣:" & DGV.Rows(I).Cells("折扣").Value.ToString & ",金额:" & DGV.Rows(I).Cells("金额").Value.ToString)
                 ' Totals are adjusted while the row is still in the grid, before it is removed.
                 Call JE_Row_Chg(2, DGV.Rows(I), DGV.Rows(I).Cells("数量").Value, DGV.Rows(I).Cells("金额").Value)
-                DGV.Rows.RemoveAt(I)
+                Dt.Rows.RemoveAt(I)
                 Del_Row_Flag = True
             End If
         Next
@@ -340,7 +340,7 @@ Partial Public Class frmqt
                 Del_Row_Hdmc(Del_Row_Hdbs) = DGV.CurrentRow.Cells("活动名称").Value.ToString
                 Sysrec_Add(Now, OC_Curr_Gh, "前台零售-删除商品-商品编号:" & DGV.CurrentRow.Cells("商品编号").Value.ToString & ",数量:" & DGV.CurrentRow.Cells("数量").Value.ToString & ",单价:" & DGV.CurrentRow.Cells("单价").Value.ToString & ",折扣:" & DGV.CurrentRow.Cells("折扣").Value.ToString & ",金额:" & DGV.CurrentRow.Cells("金额").Value.ToString)
                 Call JE_Row_Chg(2, DGV.CurrentRow, DGV.CurrentRow.Cells("数量").Value, DGV.CurrentRow.Cells("金额").Value)
-                DGV.Rows.Remove(DGV.CurrentRow)
+                Dt.Rows.RemoveAt(DGV.CurrentRow.Index)
                 Del_Row_Flag = True
             End If
         End If
@@ -369,7 +369,7 @@ Partial Public Class frmqt
 
                 If DGV.Rows(Y).Cells("活动名称").Value.ToString = Del_Row_Hdmc(I) Then
                     Call JE_Row_Chg(2, DGV.Rows(Y), DGV.Rows(Y).Cells("数量").Value, DGV.Rows(Y).Cells("金额").Value)
-                    DGV.Rows.RemoveAt(Y)
+                    Dt.Rows.RemoveAt(Y)
                     Y = Y - 1 '重新定位
                 End If
             Next

@@ -27,16 +27,16 @@ Partial Public Class frmqt
 
 #Region "变量定义"
     '--DGV列定义(定义时候用，顺序不能变动)
-    Private DGVCOL_name() As String
+    Private DGVCOL_name(100) As String
     ''' <summary>
     ''' Plain array fields start as Nothing, so reading Length or an element before they are filled
     ''' throws NullReferenceException.
     ''' </summary>
-    Private DGVCOL_Type() As Type
-    Private DGVCOL_DispFlag() As Boolean
-    Private DGVCOL_Sort() As String
-    Private Class_Dgv As Class_SQLRD_DT_DGV
-    Private SP As Class_SP
+    Private DGVCOL_Type(100) As Type
+    Private DGVCOL_DispFlag(100) As Boolean
+    Private DGVCOL_Sort(100) As String
+    Private Class_Dgv As New Class_SQLRD_DT_DGV
+    Private SP As New Class_SP
     Private SqlStr As String
     Private Dt As DataTable
     Private _Th_Flag As Boolean
@@ -55,8 +55,8 @@ Partial Public Class frmqt
     ''' </summary>
     Private Check_Kcsl_SL() As Decimal
 
-    Private hy As Class_hy
-    Private CLdjj As Class_djj
+    Private hy As New Class_hy
+    Private CLdjj As New Class_djj
     Private LS_ShortCutKeys() As String      '暂时存储转换前的Shortcutkys，用于菜单文字的处理
     Private LS_ShortCutKeys_Name() As String      '暂时存储转换前的Shortcutkys，用于菜单文字的处理
 

@@ -140,6 +140,9 @@ Public Class frmqtsr
         ' Every change of the combo text is written straight into the current cell, including the
         ' assignment at 1028 and the clears during validation.
         DGV.CurrentCell.Value = cmbLB.Text
+        ' With EditOnEnter the cell's own editor is still open under the combo; leaving the cell commits
+        ' the editor's text, so it must hold the same text.
+        If DGV.EditingControl IsNot Nothing Then DGV.EditingControl.Text = cmbLB.Text
     End Sub
 
     Public Function Set_Window_Work_State(ByVal _Work_State_str As String) As Boolean

@@ -1152,6 +1152,7 @@ CREATE INDEX [ix_调拨单_单据编号] ON [调拨单] ([单据编号]);
 -- ---------------------------------------------------------------- seed rows
 -- The till 01 (新系统信息.机器编号 of fzsys.mdb) of the store 总店, selling from and buying into 总仓;
 -- 分仓 is a second warehouse of the same store (transfers need two).
+INSERT INTO [新系统设置] ([参数名],[值]) VALUES ('期初建帐','1');
 INSERT INTO [门店信息] ([名称],[编号],[顺序]) VALUES ('总店','01',1);
 INSERT INTO [仓库信息] ([名称],[门店名称],[顺序]) VALUES ('总仓','总店',1);
 INSERT INTO [仓库信息] ([名称],[门店名称],[顺序]) VALUES ('分仓','总店',2);

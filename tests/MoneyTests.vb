@@ -1,0 +1,254 @@
+Imports System.Windows.Forms
+Imports NUnit.Framework
+Imports WindowsApplication1
+Imports WindowsApplication1.MyProg
+
+''' <summary>C4, C5, C7, D4, D5, D7, I1-I9: receipts, payments, other income, expenses, transfers, settlement methods, closing.</summary>
+<TestFixture, Apartment(Threading.ApartmentState.STA)>
+Public Class MoneyTests
+    <SetUp> Public Sub SetUp()
+        Fz.Start() : T4.Reset()
+    End Sub
+    <TearDown> Public Sub TearDown()
+        Fz.Stop() : T4.Reset()
+    End Sub
+
+    ''' <summary>A customer owing Je on its opening bill QCJZ_Bh (the program starts in the opening period).</summary>
+    Private Sub Kh(ByVal Bh As String, ByVal Je As Decimal)
+        Dim K As New Class_Kh
+        K.Khxx.Khbh = Bh : K.Khxx.Khmc = "客户" & Bh : K.Khxx.Zje = Je
+        Assert.That(K.KH_Add("增加客户"), [Is].True, String.Join("|", Fz.Msgs))
+    End Sub
+    Private Sub Gys(ByVal Bh As String, ByVal Je As Decimal)
+        Dim G As New Class_GYS
+        G.Gysxx.Gysbh = Bh : G.Gysxx.Gysmc = "供应商" & Bh : G.Gysxx.Zje = Je
+        Assert.That(G.Gys_Add("增加供应商"), [Is].True, String.Join("|", Fz.Msgs))
+    End Sub
+    Private Function Jsfs(ByVal Mc As String) As Decimal
+        Return T4.Num("select 金额 from 结算方式 where 名称='" & Mc & "'")
+    End Function
+    Private Function Crj(ByVal Mc As String) As Decimal
+        Return T4.Num("select sum(金额) from 出入金记录 where 结算方式='" & Mc & "'")
+    End Function
+
+    <Test> Public Sub C4_Receive_Customer_Payment_Against_Bill()
+        Kh("K1", 1000)
+        Dim M = FzMain.Main()
+        Dim F = FzMain.Click_Open(Of frmsk)(M.销售收款ToolStripMenuItem)
+        F.Uc_kh1.SetBh("K1") : F.btndisp.PerformClick()
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(2), String.Join("|", Fz.Msgs))
+        T4.SetCell(F.DGV, 0, "本次收款", "300")
+        T4.SetCell(F.DGV, 0, "本次去零", "10")
+        F.cmbjsfs.Text = "现金"
+        F.BtnSave.PerformClick()
+        Assert.That(T4.Num("select 已收款 from 批发总表 where 单据编号='QCJZ_K1'"), [Is].EqualTo(300), String.Join("|", Fz.Msgs))
+        Assert.That(T4.Num("select 应收款 from 批发总表 where 单据编号='QCJZ_K1'"), [Is].EqualTo(690))
+        Assert.That(T4.Num("select 收款金额 from 收款单 where 单位类型_单位编号='K1' and 单据类型<>单据类型_单据编号 and 收款金额<>0"), [Is].EqualTo(300))
+        Assert.That(T4.Num("select 已收款 from 客户信息 where 客户编号='K1'"), [Is].EqualTo(300))
+        Assert.That(T4.Num("select 总去零 from 客户信息 where 客户编号='K1'"), [Is].EqualTo(10))
+        Assert.That(Jsfs("现金"), [Is].EqualTo(300))
+        Assert.That(Crj("现金"), [Is].EqualTo(300))
+    End Sub
+
+    <Test> Public Sub C5_C7_Customer_Advance_Then_Listed()
+        Kh("K1", 0)
+        Dim M = FzMain.Main()
+        Dim F = FzMain.Click_Open(Of Frmsk_Ys)(M.销售预收ToolStripMenuItem)
+        F.Uc_kh1.SetBh("K1") : F.txtje.Text = "200" : F.cmbjsfs.Text = "微信"
+        F.BtnSave.PerformClick()
+        Assert.That(T4.Num("select 已预收 from 客户信息 where 客户编号='K1'"), [Is].EqualTo(200), String.Join("|", Fz.Msgs))
+        Assert.That(T4.Num("select sum(收款金额) from 收款单 where 单位类型_单位编号='K1'"), [Is].EqualTo(200))
+        Assert.That(Jsfs("微信"), [Is].EqualTo(200))
+        Assert.That(Crj("微信"), [Is].EqualTo(200))
+        Dim L = FzMain.Click_Open(Of frmsk_find)(M.zhcx_收款单ToolStripMenuItem)
+        L.BtnFind.PerformClick()
+        Assert.That(L.DGV.Rows.Count, [Is].EqualTo(2), String.Join("|", Fz.Msgs))
+        Assert.That(L.DGV.Rows(0).Cells("单位编号").Value.ToString, [Is].EqualTo("K1"))
+    End Sub
+
+    <Test> Public Sub C4_Advance_Is_Used_Before_Cash()
+        Kh("K1", 1000)
+        Dim M = FzMain.Main()
+        Dim Y = FzMain.Click_Open(Of Frmsk_Ys)(M.销售预收ToolStripMenuItem)
+        Y.Uc_kh1.SetBh("K1") : Y.txtje.Text = "500" : Y.cmbjsfs.Text = "现金" : Y.BtnSave.PerformClick()
+        Dim F = FzMain.Click_Open(Of frmsk)(M.销售收款ToolStripMenuItem)
+        F.Uc_kh1.SetBh("K1") : F.btndisp.PerformClick()
+        T4.SetCell(F.DGV, 0, "本次收款", "800")
+        F.cmbjsfs.Text = "现金"
+        F.BtnSave.PerformClick()
+        ' 500 of the 800 comes from the advance: only 300 new cash, advance used up, 200 still owed.
+        Assert.That(Jsfs("现金"), [Is].EqualTo(800), String.Join("|", Fz.Msgs))
+        Assert.That(T4.Num("select 已预收 from 客户信息 where 客户编号='K1'"), [Is].EqualTo(0))
+        Assert.That(T4.Num("select 总金额-已收款-已预收-总去零 from 客户信息 where 客户编号='K1'"), [Is].EqualTo(200))
+        Assert.That(T4.Num("select 应收款 from 批发总表 where 单据编号='QCJZ_K1'"), [Is].EqualTo(200))
+    End Sub
+
+    <Test> Public Sub D4_Pay_Supplier_Against_Bill()
+        Gys("G1", 800)
+        Dim M = FzMain.Main()
+        Dim F = FzMain.Click_Open(Of frmfk)(M.采购付款ToolStripMenuItem)
+        F.Uc_Gys1.SetBh("G1") : F.btndisp.PerformClick()
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(2), String.Join("|", Fz.Msgs))
+        T4.SetCell(F.DGV, 0, "本次付款", "250")
+        F.cmbjsfs.Text = "现金"
+        F.BtnSave.PerformClick()
+        Assert.That(T4.Num("select 应付款 from 进货总表 where 单据编号='QCJZ_G1'"), [Is].EqualTo(550), String.Join("|", Fz.Msgs))
+        Assert.That(T4.Num("select 已付款 from 供应商信息 where 供应商编号='G1'"), [Is].EqualTo(250))
+        Assert.That(T4.Num("select sum(付款金额) from 付款单 where 单位类型_单位编号='G1'"), [Is].EqualTo(250))
+        Assert.That(Jsfs("现金"), [Is].EqualTo(-250))
+        Assert.That(Crj("现金"), [Is].EqualTo(-250))
+    End Sub
+
+    <Test> Public Sub D5_D7_Prepay_Supplier_Then_Listed()
+        Gys("G1", 0)
+        Dim M = FzMain.Main()
+        Dim F = FzMain.Click_Open(Of Frmfk_yf)(M.采购预付ToolStripMenuItem)
+        F.Uc_Gys1.SetBh("G1") : F.txtje.Text = "120" : F.cmbjsfs.Text = "现金"
+        F.BtnSave.PerformClick()
+        Assert.That(T4.Num("select 已预付 from 供应商信息 where 供应商编号='G1'"), [Is].EqualTo(120), String.Join("|", Fz.Msgs))
+        Assert.That(Jsfs("现金"), [Is].EqualTo(-120))
+        Assert.That(Crj("现金"), [Is].EqualTo(-120))
+        Dim L = FzMain.Click_Open(Of Frmfk_find)(M.zhcx_付款单ToolStripMenuItem)
+        L.BtnFind.PerformClick()
+        Assert.That(L.DGV.Rows.Count, [Is].EqualTo(2), String.Join("|", Fz.Msgs))
+    End Sub
+
+    <Test> Public Sub I1_I3_Other_Income_Of_Company_Then_Deleted_Restores_Balance()
+        Fz.Q("insert into 类别 (顺序,类别,类别层次,项目) values (1,'租金',1,'收入')") : SysVal_read("收入")
+        Dim M = FzMain.Main()
+        Dim F = FzMain.Click_Open(Of frmqtsr)(M.其它收入ToolStripMenuItem)
+        F.Optdwtype_gs.Checked = True
+        T4.SetLb(F.DGV, F, 0, "收入类别", "租金")
+        T4.SetCell(F.DGV, 0, "金额", "66")
+        F.cmbjsfs.Text = "现金"
+        Fz.Answers.Enqueue(DialogResult.Yes) : Fz.Answers.Enqueue(DialogResult.OK) : Fz.Answers.Enqueue(DialogResult.No)
+        F.BtnSave.PerformClick()
+        Assert.That(T4.Num("select 金额 from 其它收入 where 收入类别='租金'"), [Is].EqualTo(66), String.Join("|", Fz.Msgs))
+        Assert.That(Jsfs("现金"), [Is].EqualTo(66))
+        Dim L = FzMain.Click_Open(Of frmqtsr_find)(M.zhcx_其它收入ToolStripMenuItem)
+        L.BtnFind.PerformClick()
+        L.DGV.CurrentCell = L.DGV.Rows(0).Cells("单据编号")
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        L.BtnDel.PerformClick()
+        Assert.That(T4.Num("select count(*) from 其它收入"), [Is].EqualTo(0), String.Join("|", Fz.Msgs))
+        Assert.That(Jsfs("现金"), [Is].EqualTo(0))
+        Assert.That(T4.Num("select count(*) from 出入金记录"), [Is].EqualTo(0))
+    End Sub
+
+    <Test> Public Sub I2_I4_Expense_With_Customer_Then_Deleted()
+        Kh("K1", 0)
+        Fz.Q("insert into 类别 (顺序,类别,类别层次,项目) values (1,'运费',1,'费用')") : SysVal_read("费用")
+        Dim M = FzMain.Main()
+        Dim F = FzMain.Click_Open(Of frmfyzc)(M.费用支出ToolStripMenuItem)
+        F.Optdwtype_kh.Checked = True
+        F.Uc_kh1.SetBh("K1")
+        T4.SetLb(F.DGV, F, 0, "费用类别", "运费")
+        T4.SetCell(F.DGV, 0, "金额", "40")
+        F.txtyfje.Text = "40"
+        F.cmbjsfs.Text = "现金"
+        Fz.Answers.Enqueue(DialogResult.Yes) : Fz.Answers.Enqueue(DialogResult.OK) : Fz.Answers.Enqueue(DialogResult.No)
+        F.BtnSave.PerformClick()
+        Assert.That(T4.Num("select 金额 from 费用支出 where 单位类型_单位编号='K1'"), [Is].EqualTo(40), String.Join("|", Fz.Msgs))
+        ' An expense charged to a customer raises what the customer owes, and the amount paid at
+        ' once comes back from the customer as a receipt into the settlement method.
+        Assert.That(T4.Num("select 总金额 from 客户信息 where 客户编号='K1'"), [Is].EqualTo(40))
+        Assert.That(T4.Num("select 已收款 from 客户信息 where 客户编号='K1'"), [Is].EqualTo(40))
+        Assert.That(T4.Num("select count(*) from 收款单 where 单位类型_单位编号='K1'"), [Is].EqualTo(1))
+        Assert.That(Jsfs("现金"), [Is].EqualTo(40))
+        Dim L = FzMain.Click_Open(Of frmfyzc_find)(M.zhcx_费用支出ToolStripMenuItem)
+        L.BtnFind.PerformClick()
+        L.DGV.CurrentCell = L.DGV.Rows(0).Cells("单据编号")
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        L.BtnDel.PerformClick()
+        Assert.That(T4.Num("select count(*) from 费用支出"), [Is].EqualTo(0), String.Join("|", Fz.Msgs))
+        Assert.That(T4.Num("select count(*) from 收款单"), [Is].EqualTo(0))
+        Assert.That(Jsfs("现金"), [Is].EqualTo(0))
+        Assert.That(T4.Num("select 总金额 from 客户信息 where 客户编号='K1'"), [Is].EqualTo(0))
+    End Sub
+
+    <Test> Public Sub I5_Transfer_Between_Accounts()
+        Dim M = FzMain.Main()
+        Dim Z = FzMain.Click_Open(Of frmzz)(M.转帐ToolStripMenuItem)
+        Z.cmbjsfs_sou.Text = "现金" : Z.cmbjsfs_dsg.Text = "微信" : Z.txtzzje.Text = "50"
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        Z.btnok.PerformClick()
+        Assert.That(Jsfs("现金"), [Is].EqualTo(-50), String.Join("|", Fz.Msgs))
+        Assert.That(Jsfs("微信"), [Is].EqualTo(50))
+        Assert.That(T4.Num("select count(*) from 出入金记录"), [Is].EqualTo(2))
+    End Sub
+
+    <Test> Public Sub I6_Settlement_Methods_Opening_Balance_And_Default()
+        ' The opening period as the program reads it at start (期初建帐 missing counts as 1).
+        Fz.Q("insert into 新系统设置 (参数名,值) values ('期初建帐','1')")
+        Dim M = FzMain.Main()
+        Dim F = FzMain.Click_Open(Of frmjsfs)(M.结算方式ToolStripMenuItem)
+        Dim R = F.DGV.Rows.Cast(Of DataGridViewRow).First(Function(x) "" & x.Cells("名称").Value = "现金").Index
+        T4.SetCell(F.DGV, R, "金额", "1000")
+        Dim N = F.DGV.Rows.Cast(Of DataGridViewRow).First(Function(x) "" & x.Cells("名称").Value = "").Index
+        T4.SetCell(F.DGV, N, "名称", "银行")
+        F.BtnSave.PerformClick()
+        Assert.That(Jsfs("现金"), [Is].EqualTo(1000), String.Join("|", Fz.Msgs))
+        Assert.That(Crj("现金"), [Is].EqualTo(1000))
+        Assert.That(T4.Num("select count(*) from 结算方式 where 名称='银行'"), [Is].EqualTo(1))
+        T4.Dlg(Of Frmlb_jsfs_set_default)(Sub(d)
+                                           d.cmbjsfs_pf.Text = "银行"
+                                           d.BtnSave.PerformClick()
+                                       End Sub)
+        F.BtnSet_Default_jsfs.PerformClick()
+        Assert.That(CNsys.GetOneData("select 值 from 新系统信息 where 参数名='默认的批发结算方式'"), [Is].EqualTo("银行"), String.Join("|", Fz.Msgs))
+        Dim S = FzMain.Click_Open(Of frmpf)(M.批发销售ToolStripMenuItem1)
+        Assert.That(S.cmbjsfs.Text, [Is].EqualTo("银行"))
+    End Sub
+
+    <Test> Public Sub I7_Income_Category_Added()
+        Dim M = FzMain.Main()
+        T4.Dlg(Of frmlb)(Sub(f)
+                          T4.Dlg(Of frmlb_mc)(Sub(n)
+                                               n.TxtMc.Text = "利息"
+                                               n.btnok.PerformClick()
+                                           End Sub)
+                          f.BtnAdd_Same.PerformClick()
+                          f.Close()
+                      End Sub)
+        M.收入类别ToolStripMenuItem.PerformClick()
+        Assert.That(T4.Num("select count(*) from 类别 where 项目='收入' and 类别='利息'"), [Is].EqualTo(1), String.Join("|", Fz.Msgs))
+    End Sub
+
+    <Test> Public Sub I8_Document_Note_Saved()
+        Dim M = FzMain.Main()
+        T4.Dlg(Of Frminfo)(Sub(f)
+                            T4.SetCell(f.DGV, 0, "名称", "月结")
+                            f.BtnSave.PerformClick()
+                        End Sub)
+        M.业务单据的备注ToolStripMenuItem.PerformClick()
+        Assert.That(T4.Num("select count(*) from 类别 where 项目='业务单据的备注' and 类别='月结'"), [Is].EqualTo(1), String.Join("|", Fz.Msgs))
+    End Sub
+
+    <Test> Public Sub I9_Month_End_Closing_Refuses_Older_Documents_And_Is_Undone()
+        Kh("K1", 0)
+        Dim M = FzMain.Main()
+        M.结束期初ToolStripMenuItem.PerformClick()
+        Dim F = FzMain.Click_Open(Of frmjz)(M.结帐ToolStripMenuItem)
+        F.NudYear.Value = Today.Year : F.NudMonth.Value = Today.Month
+        F.BtnJz.PerformClick()
+        Assert.That(T4.Num("select count(*) from 结帐表_日期"), [Is].EqualTo(1), String.Join("|", Fz.Msgs))
+        Dim Y = FzMain.Click_Open(Of Frmsk_Ys)(M.销售预收ToolStripMenuItem)
+        Y.Uc_kh1.SetBh("K1") : Y.txtje.Text = "10" : Y.cmbjsfs.Text = "现金"
+        Y.BtnSave.PerformClick()
+        Assert.That(T4.Num("select count(*) from 收款单"), [Is].EqualTo(0))
+        Assert.That(Fz.Msgs, Has.Some.Contains("已经结帐"))
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        F.BtnDel.PerformClick()
+        Assert.That(T4.Num("select count(*) from 结帐表_日期"), [Is].EqualTo(0), String.Join("|", Fz.Msgs))
+        Y.BtnSave.PerformClick()
+        Assert.That(T4.Num("select count(*) from 收款单"), [Is].EqualTo(1), String.Join("|", Fz.Msgs))
+    End Sub
+
+    <Test> Public Sub I9_Closing_Refused_In_Opening_Period()
+        Dim M = FzMain.Main()
+        Dim F = FzMain.Click_Open(Of frmjz)(M.结帐ToolStripMenuItem)
+        F.BtnJz.PerformClick()
+        Assert.That(T4.Num("select count(*) from 结帐表_日期"), [Is].EqualTo(0))
+        Assert.That(Fz.Msgs, Has.Some.Contains("期初建帐状态"))
+    End Sub
+End Class

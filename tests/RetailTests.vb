@@ -1,0 +1,278 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports NUnit.Framework
+Imports WindowsApplication1
+Imports WindowsApplication1.MyVal
+
+''' <summary>B1-B23: front-desk retail (frmqt) opened from frmmain.</summary>
+<TestFixture, Apartment(Threading.ApartmentState.STA)>
+Public Class RetailTests
+    <SetUp> Public Sub SetUp()
+        Fz.Start()
+    End Sub
+    <TearDown> Public Sub TearDown()
+        Fz.Stop()
+    End Sub
+
+#Region "helpers"
+    ''' <summary>A one-colour one-size product with a barcode (助记码) and stock in 总仓.</summary>
+    Private Sub Mk_Sp(ByVal Spbh As String, ByVal Lsj As Decimal, ByVal Kc As Decimal, Optional ByVal Cbdj As Decimal = 0)
+        CNmain.RunSql("insert into 新商品信息 (商品编号,商品名称,颜色组,尺码组,颜色,尺码,零售价,零售折扣,成本单价,单位,使用) values ('" & Spbh & "','品" & Spbh & "','均色','均码','均色','均码'," & Lsj & ",1," & Cbdj & ",'件',1)")
+        CNmain.RunSql("insert into spyscmb (仓库,商品编号,颜色,尺码,数量) values ('总仓','" & Spbh & "','均色','均码'," & Kc & ")")
+        CNmain.RunSql("insert into spyscmzjm (助记码,商品编号,颜色,尺码) values ('69" & Spbh & "','" & Spbh & "','均色','均码')")
+    End Sub
+
+    Private Function Open_Qt() As frmqt
+        Dim M = FzMain.Main()
+        Dim F = FzMain.Click_Open(Of frmqt)(M.前台零售ToolStripMenuItem1)
+        Assert.That(F, [Is].Not.Null, "frmqt not opened")
+        Return F
+    End Function
+
+    Private Shared Sub Call_Private(ByVal O As Object, ByVal Name As String, ParamArray Args() As Object)
+        Dim M = O.GetType.GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public)
+        M.Invoke(O, Args)
+    End Sub
+
+    Private Shared Sub Click(ByVal C As Object)
+        If TypeOf C Is ToolStripItem Then CType(C, ToolStripItem).PerformClick() : Fz.Pump(50) : Return
+        Call_Private(C, "OnClick", EventArgs.Empty)
+        Fz.Pump(50)
+    End Sub
+
+    ''' <summary>Types a code into the barcode box and presses Enter.</summary>
+    Private Shared Sub Ring(ByVal F As frmqt, ByVal Code As String)
+        F.txtbhtm.Text = Code
+        Call_Private(F, "txtbhtm_KeyDown", F.txtbhtm, New KeyEventArgs(Keys.Return))
+        Fz.Pump(50)
+    End Sub
+
+    ''' <summary>Answers the checkout dialog with the given methods and amounts, and closes the change window.</summary>
+    Private Shared Sub Pay_With(ParamArray Pairs() As Object)
+        On_Dialogs(Sub(D As Form)
+                          If TypeOf D Is frmqt_jywc Then
+                              Dim J = CType(D, frmqt_jywc)
+                              Dim Cmbs = {J.cmbjsfs1, J.cmbjsfs2, J.cmbjsfs3}
+                              Dim Txts = {J.txtje1, J.txtje2, J.txtje3}
+                              Dim Khs = {J.txtkh1, J.txtkh2, J.txtkh3}
+                              For i = 0 To Pairs.Length \ 2 - 1
+                                  Cmbs(i).SelectedItem = Pairs(2 * i)
+                                  Txts(i).Text = CStr(Pairs(2 * i + 1))
+                                  If Khs(i).Enabled AndAlso Khs(i).Text = "" AndAlso Pairs(2 * i) = "会员卡" Then Khs(i).Text = ""
+                              Next
+                              J.btnok.PerformClick()
+                          ElseIf TypeOf D Is frmqt_zl Then
+                              D.Close()
+                          End If
+                      End Sub)
+    End Sub
+#End Region
+
+    ''' <summary>Runs A once for each new modal form, after the answering timer's tick returns (so A may open message boxes).</summary>
+    Private Shared Sub On_Dialogs(ByVal A As Action(Of Form))
+        Dim Seen As New HashSet(Of Form)
+        Fz.OnDialog = Sub(D As Form)
+                          If Seen.Add(D) Then D.BeginInvoke(New MethodInvoker(Sub() A(D)))
+                      End Sub
+    End Sub
+
+    ''' <summary>A template beside fzsale.exe, named relative to the test runner's StartupPath (the code prefixes it).</summary>
+    Private Shared Function Frx(ByVal Name As String) As String
+        Dim Rel = New Uri(Application.StartupPath.TrimEnd("/"c) & "/").MakeRelativeUri(New Uri(Fz.ExeDir & "/")).ToString
+        Return Uri.UnescapeDataString(Rel) & Name
+    End Function
+
+    ''' <summary>Writes settings (新系统信息) as the settings windows do; frmqt reads them when it loads.</summary>
+    Private Shared Sub Set_Para(ParamArray Nv() As String)
+        For i = 0 To Nv.Length - 1 Step 2
+            WindowsApplication1.Mdl_读系统表.write_gsxx_simp_para(Nv(i), Nv(i + 1))
+        Next
+        read_gsxx()
+    End Sub
+
+    Private Function Dir_Env(ByVal Name As String) As String
+        Dim D = IO.Path.Combine(Fz.DbDir, Name)
+        Environment.SetEnvironmentVariable(Name, D)
+        Return D
+    End Function
+
+    <Test> Public Sub B4_Sale_Cash_With_Change_Saved_Printed_Drawer()
+        Mk_Sp("A1", 100, 10, 60)
+        Dim Prn = Dir_Env("FZSALE_PRINT_DIR"), Dev = Dir_Env("FZSALE_DEVICE_DIR")
+        Set_Para("钱箱", "1", "开箱端口", "COM1", "使用客显", "1", "客显端口", "COM2")
+        Dim F = Open_Qt()
+        F.chkprn.Checked = True
+        LOC_Str_PrnFile_ls = Frx("打印格式_零售单_48mm.frx")
+        Ring(F, "69A1")
+        Ring(F, "69A1")
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(1))
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(200D))
+        Pay_With("现金", 250)
+        Click(F.BtnJs_Cash)
+        Assert.That(Fz.Msgs, [Is].Empty)
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(0))
+        Assert.That(CDec(Fz.Q("select sum(数量) from spyscmb where 商品编号='A1'")), [Is].EqualTo(8D))
+        Assert.That(CStr(Fz.Q("select 合计金额||'/'||客户给付||'/'||找零金额||'/'||合计成本金额||'/'||退货 from 零售总表")), [Is].EqualTo("200/250/50/120/销售"))
+        Assert.That(CStr(Fz.Q("select 数量||'/'||金额 from 零售明细表")), [Is].EqualTo("2/200"))
+        Assert.That(CStr(Fz.Q("select 结算方式||'/'||金额 from 出入金记录")), [Is].EqualTo("现金/200"))
+        Assert.That(CDec(Fz.Q("select sum(数量) from 库存动态表 where 商品编号='A1'")), [Is].EqualTo(-2D))
+        Assert.That(IO.Directory.GetFiles(Prn).Length, [Is].GreaterThan(0), "receipt not printed")
+        Assert.That(IO.File.Exists(IO.Path.Combine(Dev, "COM1")), [Is].True, "drawer not opened")
+        Assert.That(IO.File.Exists(IO.Path.Combine(Dev, "COM2")), [Is].True, "customer display not written")
+    End Sub
+
+    <Test> Public Sub B4_Two_Methods_Split()
+        Mk_Sp("A1", 100, 10)
+        Dim F = Open_Qt()
+        Ring(F, "69A1")
+        Pay_With("现金", 30, "微信", 70)
+        Click(F.BtnJs_Cash)
+        Assert.That(Fz.Msgs, [Is].Empty)
+        Assert.That(CStr(Fz.Q("select group_concat(结算方式||':'||金额) from (select * from 出入金记录 order by 结算方式)")), [Is].EqualTo("微信:70,现金:30"))
+        Assert.That(CStr(Fz.Q("select 结算方式 from 零售总表")), [Is].EqualTo("现金,微信"))
+    End Sub
+
+    <Test> Public Sub B4_Short_Payment_Refused()
+        Mk_Sp("A1", 100, 10)
+        Dim F = Open_Qt()
+        Ring(F, "69A1")
+        On_Dialogs(Sub(D)
+                       If TypeOf D Is frmqt_jywc Then
+                           Dim J = CType(D, frmqt_jywc)
+                           J.txtje1.Text = "80" : J.btnok.PerformClick()
+                           J.btncancel.PerformClick()
+                       End If
+                   End Sub)
+        Click(F.BtnJs_Cash)
+        Assert.That(Fz.Msgs.Any(Function(m) m.Contains("收款金额不足")), [Is].True)
+        Assert.That(CInt(Fz.Q("select count(*) from 零售总表")), [Is].EqualTo(0))
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(1))
+    End Sub
+
+    <Test> Public Sub B2_Return_Mode_Raises_Stock()
+        Mk_Sp("A1", 100, 10)
+        Dim F = Open_Qt()
+        Click(F.optth)
+        Ring(F, "69A1")
+        Pay_With("现金", 100)
+        Click(F.BtnJs_Cash)
+        Assert.That(Fz.Msgs, [Is].Empty)
+        Assert.That(CDec(Fz.Q("select sum(数量) from spyscmb where 商品编号='A1'")), [Is].EqualTo(11D))
+        Assert.That(CStr(Fz.Q("select 合计金额||'/'||退货 from 零售总表")), [Is].EqualTo("-100/退货"))
+        Assert.That(CDec(Fz.Q("select 金额 from 出入金记录")), [Is].EqualTo(-100D))
+    End Sub
+
+    <Test> Public Sub B2_Not_Enough_Stock_Refused()
+        Mk_Sp("A1", 100, 0)
+        LOA_Int_xskcbztx = 3
+        Dim F = Open_Qt()
+        Ring(F, "69A1")
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(0))
+        Assert.That(Fz.Msgs.Any(Function(m) m.Contains("库存不足")), [Is].True)
+    End Sub
+
+    <Test> Public Sub B3_Edit_Quantity_Delete_Discounts_Round_Cancel()
+        Mk_Sp("A1", 100, 10) : Mk_Sp("B1", 33.3D, 10)
+        Dim F = Open_Qt()
+        Ring(F, "69A1") : Ring(F, "69B1")
+        ' quantity of the current line (B1) to 3
+        On_Dialogs(Sub(D)
+                       If TypeOf D Is frmqt_chg_sl Then CType(D, frmqt_chg_sl).txtsl.Text = "3" : CType(D, frmqt_chg_sl).btnok.PerformClick()
+                       If TypeOf D Is frmqt_chg_zdzk Then CType(D, frmqt_chg_zdzk).txtzk.Text = "0.9" : CType(D, frmqt_chg_zdzk).btnok.PerformClick()
+                   End Sub)
+        Click(F.btnchgSL)
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(199.9D))
+        ' delete A1
+        F.DGV.CurrentCell = F.DGV.Rows(0).Cells("商品编号") : F.DGV.ClearSelection() : F.DGV.Rows(0).Selected = True
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        Click(F.btndel)
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(1))
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(99.9D))
+        ' bill discount 0.9
+        Click(F.btnjyzk)
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(89.9D), "total rounded to one decimal by default")
+        ' round off
+        LOA_Sng_QTLS_ssje_ss = 1
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        Click(F.btnhjje_del_xsd)
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(89D))
+        ' cancel
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        Click(F.btnqxjy)
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(0))
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(0D))
+    End Sub
+
+    <Test> Public Sub B3_Round_Off_Over_Limit_Refused()
+        Mk_Sp("B1", 33.3D, 10)
+        Dim F = Open_Qt()
+        Ring(F, "69B1")
+        LOA_Sng_QTLS_ssje_ss = 0.2
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        Click(F.btnhjje_del_xsd)
+        Assert.That(Fz.Msgs.Any(Function(m) m.Contains("最多可以少收")), [Is].True)
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(33.3D))
+    End Sub
+
+    <Test> Public Sub B8_Hold_And_Recall()
+        MyQTLS.Mdl_QTLS.JYGQ_TotalNum = 0
+        Mk_Sp("A1", 100, 10)
+        Dim F = Open_Qt()
+        Ring(F, "69A1")
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        Click(F.btnjygq)
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(0))
+        Assert.That(MyQTLS.Mdl_QTLS.JYGQ_TotalNum, [Is].EqualTo(1))
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        On_Dialogs(Sub(D)
+                       If TypeOf D Is frmqt_jytc Then
+                           Dim J = CType(D, frmqt_jytc)
+                           If J.DGV.Rows.Count > 0 Then J.DGV.CurrentCell = J.DGV.Rows(0).Cells(0)
+                           J.btnok.PerformClick()
+                           If J.Visible Then J.Close()
+                       End If
+                   End Sub)
+        Click(F.btnjytc)
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(1))
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(100D))
+        Assert.That(MyQTLS.Mdl_QTLS.JYGQ_TotalNum, [Is].EqualTo(0))
+    End Sub
+
+    <Test> Public Sub B12_Cash_In_And_Out()
+        Dim F = Open_Qt()
+        On_Dialogs(Sub(D)
+                       If TypeOf D Is frmqt_crj Then
+                           Dim C = CType(D, frmqt_crj)
+                           C.cmbjsfs.Text = "现金" : C.txtje.Text = "50" : C.btnok.PerformClick()
+                       End If
+                   End Sub)
+        Click(F.BtnRj)
+        Click(F.BtnCj)
+        Assert.That(CStr(Fz.Q("select group_concat(金额) from (select 金额 from 出入金记录 order by id)")), [Is].EqualTo("50,-50"))
+    End Sub
+
+    <Test> Public Sub B18_Lock_And_Unlock()
+        Dim F = Open_Qt()
+        On_Dialogs(Sub(D)
+                       If TypeOf D Is frmqt_LockScreen Then
+                           Dim L = CType(D, frmqt_LockScreen)
+                           L.txtpass.Text = "bad" : L.btnunlock.PerformClick()
+                           L.Close()
+                           Assert.That(L.Visible, [Is].True, "closed while locked")
+                           L.txtpass.Text = "" : L.btnunlock.PerformClick()
+                       End If
+                   End Sub)
+        Click(F.btnLock_Screen)
+        Assert.That(Fz.Msgs.Any(Function(m) m.Contains("密码错误")), [Is].True)
+        Assert.That(Application.OpenForms.OfType(Of frmqt_LockScreen).Any, [Is].False)
+        Assert.That(CInt(Fz.Q("select count(*) from 系统日志 where 内容 like '%解锁屏幕%'")), [Is].EqualTo(1))
+    End Sub
+
+    <Test> Public Sub B23_Leave_Retail()
+        Dim F = Open_Qt()
+        On_Dialogs(Sub(D) If TypeOf D Is Frmqt_close Then CType(D, Frmqt_close).btnclose_ls.PerformClick())
+        Click(F.btnexit)
+        Assert.That(F.IsDisposed OrElse Not F.Visible, [Is].True)
+        Assert.That(CInt(Fz.Q("select count(*) from 系统日志 where 内容 like '%关闭零售%'")), [Is].EqualTo(1))
+    End Sub
+End Class
