@@ -17,7 +17,7 @@ Public Class RetailTests
 #Region "helpers"
     ''' <summary>A one-colour one-size product with a barcode (助记码) and stock in 总仓.</summary>
     Private Sub Mk_Sp(ByVal Spbh As String, ByVal Lsj As Decimal, ByVal Kc As Decimal, Optional ByVal Cbdj As Decimal = 0)
-        CNmain.RunSql("insert into 新商品信息 (商品编号,商品名称,颜色组,尺码组,颜色,尺码,零售价,零售折扣,成本单价,单位,使用) values ('" & Spbh & "','品" & Spbh & "','均色','均码','均色','均码'," & Lsj & ",1," & Cbdj & ",'件',1)")
+        CNmain.RunSql("insert into 新商品信息 (商品编号,商品名称,颜色组,尺码组,颜色,尺码,零售价,会员价,零售折扣,成本单价,单位,使用) values ('" & Spbh & "','品" & Spbh & "','均色','均码','均色','均码'," & Lsj & "," & Lsj * 0.9D & ",1," & Cbdj & ",'件',1)")
         CNmain.RunSql("insert into spyscmb (仓库,商品编号,颜色,尺码,数量) values ('总仓','" & Spbh & "','均色','均码'," & Kc & ")")
         CNmain.RunSql("insert into spyscmzjm (助记码,商品编号,颜色,尺码) values ('69" & Spbh & "','" & Spbh & "','均色','均码')")
     End Sub
@@ -61,6 +61,7 @@ Public Class RetailTests
                                   If Khs(i).Enabled AndAlso Khs(i).Text = "" AndAlso Pairs(2 * i) = "会员卡" Then Khs(i).Text = ""
                               Next
                               J.btnok.PerformClick()
+                              If J.DialogResult = DialogResult.None Then J.btncancel.PerformClick()
                           ElseIf TypeOf D Is frmqt_zl Then
                               D.Close()
                           End If
@@ -90,6 +91,11 @@ Public Class RetailTests
         read_gsxx()
     End Sub
 
+    ''' <summary>Message box texts other than the one-time question that ends the opening period (期初建帐) on the first save.</summary>
+    Private Shared Function Errs() As List(Of String)
+        Return Fz.Msgs.Where(Function(m) Not m.StartsWith("系统将结束期初建帐状态")).ToList
+    End Function
+
     Private Function Dir_Env(ByVal Name As String) As String
         Dim D = IO.Path.Combine(Fz.DbDir, Name)
         Environment.SetEnvironmentVariable(Name, D)
@@ -109,13 +115,13 @@ Public Class RetailTests
         Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(200D))
         Pay_With("现金", 250)
         Click(F.BtnJs_Cash)
-        Assert.That(Fz.Msgs, [Is].Empty)
+        Assert.That(Errs, [Is].Empty)
         Assert.That(F.DGV.Rows.Count, [Is].EqualTo(0))
         Assert.That(CDec(Fz.Q("select sum(数量) from spyscmb where 商品编号='A1'")), [Is].EqualTo(8D))
         Assert.That(CStr(Fz.Q("select 合计金额||'/'||客户给付||'/'||找零金额||'/'||合计成本金额||'/'||退货 from 零售总表")), [Is].EqualTo("200/250/50/120/销售"))
         Assert.That(CStr(Fz.Q("select 数量||'/'||金额 from 零售明细表")), [Is].EqualTo("2/200"))
         Assert.That(CStr(Fz.Q("select 结算方式||'/'||金额 from 出入金记录")), [Is].EqualTo("现金/200"))
-        Assert.That(CDec(Fz.Q("select sum(数量) from 库存动态表 where 商品编号='A1'")), [Is].EqualTo(-2D))
+        Assert.That(CDec(Fz.Q("select sum(数量) from 库存动态表 where 单据编号=(select 单据编号 from 零售总表)")), [Is].EqualTo(-2D))
         Assert.That(IO.Directory.GetFiles(Prn).Length, [Is].GreaterThan(0), "receipt not printed")
         Assert.That(IO.File.Exists(IO.Path.Combine(Dev, "COM1")), [Is].True, "drawer not opened")
         Assert.That(IO.File.Exists(IO.Path.Combine(Dev, "COM2")), [Is].True, "customer display not written")
@@ -127,7 +133,7 @@ Public Class RetailTests
         Ring(F, "69A1")
         Pay_With("现金", 30, "微信", 70)
         Click(F.BtnJs_Cash)
-        Assert.That(Fz.Msgs, [Is].Empty)
+        Assert.That(Errs, [Is].Empty)
         Assert.That(CStr(Fz.Q("select group_concat(结算方式||':'||金额) from (select * from 出入金记录 order by 结算方式)")), [Is].EqualTo("微信:70,现金:30"))
         Assert.That(CStr(Fz.Q("select 结算方式 from 零售总表")), [Is].EqualTo("现金,微信"))
     End Sub
@@ -156,7 +162,7 @@ Public Class RetailTests
         Ring(F, "69A1")
         Pay_With("现金", 100)
         Click(F.BtnJs_Cash)
-        Assert.That(Fz.Msgs, [Is].Empty)
+        Assert.That(Errs, [Is].Empty)
         Assert.That(CDec(Fz.Q("select sum(数量) from spyscmb where 商品编号='A1'")), [Is].EqualTo(11D))
         Assert.That(CStr(Fz.Q("select 合计金额||'/'||退货 from 零售总表")), [Is].EqualTo("-100/退货"))
         Assert.That(CDec(Fz.Q("select 金额 from 出入金记录")), [Is].EqualTo(-100D))
@@ -229,7 +235,7 @@ Public Class RetailTests
                            Dim J = CType(D, frmqt_jytc)
                            If J.DGV.Rows.Count > 0 Then J.DGV.CurrentCell = J.DGV.Rows(0).Cells(0)
                            J.btnok.PerformClick()
-                           If J.Visible Then J.Close()
+                           If J.DialogResult = DialogResult.None Then J.Close()
                        End If
                    End Sub)
         Click(F.btnjytc)
@@ -274,5 +280,143 @@ Public Class RetailTests
         Click(F.btnexit)
         Assert.That(F.IsDisposed OrElse Not F.Visible, [Is].True)
         Assert.That(CInt(Fz.Q("select count(*) from 系统日志 where 内容 like '%关闭零售%'")), [Is].EqualTo(1))
+    End Sub
+    Private Shared Sub Attach_Member(ByVal F As frmqt, ByVal Kh As String)
+        On_Dialogs(Sub(D)
+                       If TypeOf D Is frmhyxx_GetHykh Then
+                           Dim H = CType(D, frmhyxx_GetHykh)
+                           H.txthykh.Text = Kh : H.btnok.PerformClick()
+                       End If
+                   End Sub)
+        Click(F.btnhyk)
+        Assert.That(F.lbhykh.Text, [Is].EqualTo(Kh))
+    End Sub
+
+    <Test> Public Sub B6_B7_Member_Card_Pay_Then_Debt_And_Settle()
+        Mk_Sp("A1", 100, 10)
+        CNmain.RunSql("insert into 会员信息 (会员卡号,姓名,卡内余额,出生日期,建卡日期,最后变更日期,最新消费日期,起始消费时间,终止消费时间) values ('V1','张三',500,'2000-01-01','2020-01-01','2020-01-01','2020-01-01','2020-01-01','2099-01-01')")
+        LOA_Int_HY_QK = 1
+        Dim F = Open_Qt()
+        Attach_Member(F, "V1")
+        Ring(F, "69A1")
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(90D), "member price")
+        Pay_With("会员卡", 90)
+        Click(F.BtnJs_Cash)
+        Assert.That(Errs, [Is].Empty)
+        Assert.That(CDec(Fz.Q("select 卡内余额 from 会员信息 where 会员卡号='V1'")), [Is].EqualTo(410D))
+        Assert.That(CStr(Fz.Q("select 会员卡号||'/'||结算方式 from 出入金记录")), [Is].EqualTo("V1/会员卡"))
+        ' second sale on credit
+        Attach_Member(F, "V1")
+        Ring(F, "69A1")
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        On_Dialogs(Sub(D) If TypeOf D Is frmqt_jywc Then CType(D, frmqt_jywc).btnqk.PerformClick())
+        Click(F.BtnJs_Cash)
+        Assert.That(CDec(Fz.Q("select 零售未付欠款 from 会员信息 where 会员卡号='V1'")), [Is].EqualTo(90D))
+        Assert.That(CInt(Fz.Q("select count(*) from 零售总表 where 欠款=1")), [Is].EqualTo(1))
+        ' settle the debt (declining the offer made when the card is entered)
+        Fz.Answers.Enqueue(DialogResult.No)
+        Attach_Member(F, "V1")
+        On_Dialogs(Sub(D)
+                       If TypeOf D Is Frmqt_Hy_Lsqk_Js Then
+                           CType(D, Frmqt_Hy_Lsqk_Js).btnjs.PerformClick() : D.Close()
+                       ElseIf TypeOf D Is frmqt_jywc Then
+                           CType(D, frmqt_jywc).txtje1.Text = "90" : CType(D, frmqt_jywc).btnok.PerformClick()
+                       End If
+                   End Sub)
+        Click(F.BtnHy_Lsqk_Js)
+        Assert.That(CDec(Fz.Q("select 零售未付欠款 from 会员信息 where 会员卡号='V1'")), [Is].EqualTo(0D))
+        Assert.That(CInt(Fz.Q("select count(*) from 零售总表 where 欠款=1")), [Is].EqualTo(0))
+        Assert.That(CDec(Fz.Q("select 金额 from 出入金记录 where 备注='结清欠款'")), [Is].EqualTo(90D))
+    End Sub
+    Private Sub Sell_Cash(ByVal F As frmqt, ByVal Code As String, ByVal Je As Decimal)
+        Ring(F, Code)
+        Pay_With("现金", Je)
+        Click(F.BtnJs_Cash)
+    End Sub
+
+    <Test> Public Sub B13_B14_Drawer_Button_And_Reprint()
+        Mk_Sp("A1", 100, 10)
+        Dim Prn = Dir_Env("FZSALE_PRINT_DIR"), Dev = Dir_Env("FZSALE_DEVICE_DIR")
+        Set_Para("开箱端口", "COM3", "开箱指令", "指令1_适用接POS小票打印机")
+        Dim F = Open_Qt()
+        F.chkprn.Checked = False
+        Sell_Cash(F, "69A1", 100)
+        Assert.That(IO.Directory.Exists(Prn), [Is].False, "printed with 打印 off")
+        On_Dialogs(Sub(D)
+                       If TypeOf D Is frmenter Then
+                           Dim E = CType(D, frmenter)
+                           E.Cmbgh.Text = "001" : E.TxtPass.Text = "" : E.Btnenter.PerformClick()
+                       End If
+                   End Sub)
+        Click(F.btnOpenCash)
+        Assert.That(IO.File.ReadAllBytes(IO.Path.Combine(Dev, "COM3")), [Is].EqualTo(New Byte() {27, 112, 0, 25, 250}))
+        LOC_Str_PrnFile_ls = Frx("打印格式_零售单_48mm.frx")
+        Dim Djbh = CStr(Fz.Q("select 单据编号 from 零售总表"))
+        On_Dialogs(Sub(D) If TypeOf D Is frmqt_RePrn Then CType(D, frmqt_RePrn).btnok.PerformClick())
+        Click(F.BtnRe_Prn)
+        Dim Txt = String.Join("", IO.Directory.GetFiles(Prn).Select(Function(x) IO.File.ReadAllText(x)))
+        Assert.That(Txt, Does.Contain(Djbh))
+    End Sub
+
+    <Test> Public Sub B16_B17_Cash_Records_Find_And_Shift_Report()
+        MyProg.Mdl_公共子程序.Sysrec_Add(Now.AddHours(-1), "001", "进入系统") ' the login record (Fz.Start logs in without the login window)
+        Mk_Sp("A1", 100, 10)
+        Dim F = Open_Qt()
+        Sell_Cash(F, "69A1", 100)
+        On_Dialogs(Sub(D)
+                       If TypeOf D Is frmqt_crj Then
+                           Dim C = CType(D, frmqt_crj)
+                           C.cmbjsfs.Text = "现金" : C.txtje.Text = "30" : C.btnok.PerformClick()
+                       End If
+                   End Sub)
+        Click(F.BtnRj)
+        Dim Fd = FzMain.Click_Open(Of frmqt_crj_find)(F.BtnCrjjr_Find)
+        If Fd Is Nothing Then Fd = Application.OpenForms.OfType(Of frmqt_crj_find).FirstOrDefault
+        Assert.That(Fd, [Is].Not.Null)
+        Click(Fd.BtnFind)
+        Assert.That(Fd.DGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow AndAlso r.Cells("金额").Value IsNot DBNull.Value), [Is].GreaterThanOrEqualTo(2))
+        Dim Rb = FzMain.Click_Open(Of frmreport_jbbb)(F.BtnJbbb)
+        Assert.That(Rb, [Is].Not.Null)
+        Click(Rb.BtnFind)
+        Assert.That(Rb.txtreport.Text, Does.Contain("100.00"))
+        Assert.That(Rb.txtreport.Text, Does.Contain("30.00"))
+    End Sub
+    <Test> Public Sub B9_Return_Against_Original_Receipt()
+        Mk_Sp("A1", 100, 10)
+        Dim F = Open_Qt()
+        Ring(F, "69A1") : Ring(F, "69A1")
+        Pay_With("现金", 200)
+        Click(F.BtnJs_Cash)
+        Dim Djbh = CStr(Fz.Q("select 单据编号 from 零售总表"))
+        On_Dialogs(Sub(D)
+                       If TypeOf D Is frmselect_djbh Then
+                           CType(D, frmselect_djbh).Txtdjbh.Text = Djbh : CType(D, frmselect_djbh).BtnOk.PerformClick()
+                       ElseIf TypeOf D Is Frmqt_dj_info Then
+                           CType(D, Frmqt_dj_info).btnth_all.PerformClick()
+                       ElseIf TypeOf D Is frmqt_jywc Then
+                           CType(D, frmqt_jywc).btnok.PerformClick()
+                       ElseIf TypeOf D Is frmqt_zl Then
+                           D.Close()
+                       End If
+                   End Sub)
+        Click(F.BtnTh_SOu_Djbh)
+        Assert.That(Fz.Msgs.Any(Function(m) m.Contains("退货完成")), [Is].True, String.Join("|", Fz.Msgs))
+        Assert.That(CDec(Fz.Q("select sum(数量) from spyscmb where 商品编号='A1'")), [Is].EqualTo(10D))
+        Assert.That(CDec(Fz.Q("select 已退货数 from 零售明细表 where 单据编号='" & Djbh & "'")), [Is].EqualTo(2D))
+        Assert.That(CDec(Fz.Q("select 合计金额 from 零售总表 where 退货='退货'")), [Is].EqualTo(-200D))
+        Assert.That(CDec(Fz.Q("select sum(金额) from 出入金记录")), [Is].EqualTo(0D))
+    End Sub
+    <Test> Public Sub B10_Give_Item_Free()
+        Mk_Sp("A1", 100, 10) : Mk_Sp("B1", 50, 10)
+        Dim F = Open_Qt()
+        Ring(F, "69A1") : Ring(F, "69B1")
+        F.DGV.CurrentCell = F.DGV.Rows(1).Cells("商品编号") : F.DGV.ClearSelection() : F.DGV.Rows(1).Selected = True
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        Click(F.BtnZsSp)
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(100D))
+        Pay_With("现金", 100)
+        Click(F.BtnJs_Cash)
+        Assert.That(CStr(Fz.Q("select 金额||'/'||活动名称 from 零售明细表 where 商品编号='B1'")), [Is].EqualTo("0/赠送商品"))
+        Assert.That(CDec(Fz.Q("select sum(数量) from spyscmb where 商品编号='B1'")), [Is].EqualTo(9D))
     End Sub
 End Class

@@ -27,6 +27,7 @@ Partial Public Class FrmDOC
                 SqlStr.Append("where [jg].[商品编号]='").Append(Spbh.Replace("'", "''")).Append("'  ")
                 SqlStr.Append("order by [jg].[客户编号] ")
                 CNmain.RunSql(SqlStr.ToString, Rdr)
+                Dt = New DataTable
                 Dim obj As New Class_SQLRD_DT_DGV
                 obj.T_SQLreader = Rdr
                 obj.T_Dt = Dt
@@ -158,6 +159,7 @@ Partial Public Class FrmDOC
                 SqlStr.Append("where [jg].[商品编号]='").Append(Spbh.Replace("'", "''")).Append("'  ")
                 SqlStr.Append("order by [jg].[供应商编号] ")
                 CNmain.RunSql(SqlStr.ToString, Rdr)
+                Dt = New DataTable
                 obj = New Class_SQLRD_DT_DGV
                 obj.T_SQLreader = Rdr
                 obj.T_Dt = Dt

@@ -26,6 +26,7 @@ Partial Public Class FrmDOC
                                   & "' order by [日期] desc ")
                 Call CNmain.RunSql(SqlStr.ToString, dr)
 
+                Dt = New DataTable
                 Dim Cls_SQLRD_DGV As New Class_SQLRD_DT_DGV
                 Cls_SQLRD_DGV.T_SQLreader = dr
                 Cls_SQLRD_DGV.T_Dt = Dt
@@ -92,6 +93,7 @@ Partial Public Class FrmDOC
                                   & "' and 业务='" & YwDj_Type.Pf_zsd _
                                   & "' order by [日期] desc ")
                 Call CNmain.RunSql(SqlStr.ToString, dr)
+                Dt = New DataTable
                 Dim Cls_SQLRD_DGV As New Class_SQLRD_DT_DGV
                 Cls_SQLRD_DGV.T_SQLreader = dr
                 Cls_SQLRD_DGV.T_Dt = Dt
@@ -278,7 +280,7 @@ Partial Public Class FrmDOC
             Exit Sub
         End If
 
-        frm.Set_Item_Type = "其它属性1"
+        frm.Set_Item_Type = "其它属性"
         frm.Allow_Edit = False
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
             Fill_Qtsx(Me.cmbqtsx)

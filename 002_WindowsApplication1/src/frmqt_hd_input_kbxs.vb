@@ -1022,7 +1022,7 @@ Public Class frmqt_hd_input_kbxs
         For I = DGV.Rows.Count - 1 To 0 Step -1
             If DGV.Rows(I).Selected = True Then
                 Call JE_Row_Chg(2, DGV.Rows(I), DGV.Rows(I).Cells("数量").Value, DGV.Rows(I).Cells("金额").Value)
-                DGV.Rows.RemoveAt(I)
+                Dt.Rows.RemoveAt(I)
                 Del_Flag = True
             End If
         Next
@@ -1031,7 +1031,7 @@ Public Class frmqt_hd_input_kbxs
         If Del_Flag = False Then
             If DGV.CurrentRow Is Nothing = False Then
                 Call JE_Row_Chg(2, DGV.CurrentRow, DGV.CurrentRow.Cells("数量").Value, DGV.CurrentRow.Cells("金额").Value)
-                DGV.Rows.Remove(DGV.CurrentRow)
+                Dt.Rows.RemoveAt(DGV.CurrentRow.Index)
                 Del_Flag = True
             End If
         End If

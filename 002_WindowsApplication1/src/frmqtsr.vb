@@ -443,7 +443,7 @@ Public Class frmqtsr
             ' stops at the first filled line and always keeps row 0.
             For i = DGV.Rows.Count - 1 To 1 Step -1
                 If DGV.Rows(i).Cells("收入类别").Value.ToString = "" Then
-                    DGV.Rows.RemoveAt(i)
+                    Dt.Rows.RemoveAt(i)
                 Else
                     Exit For
                 End If
