@@ -627,6 +627,8 @@ Public Class Class_SQLRD_DT_DGV
     Public Const Con_Layout_Table As String = "表格列设置"
     Private Shared Layout_Cache As New Dictionary(Of String, List(Of Struct_Col_Layout))(StringComparer.OrdinalIgnoreCase)
     Private Shared Layout_Table_Checked As Boolean = False
+    ' 设置库换了（如改了数据库路径）时，表的检查与缓存作废
+    Private Shared Layout_Db As String = Nothing
 
     Public Shared Function Dgv_Layout_Name(Dgv As DataGridView, Tab_Name As String) As String
         If Tab_Name <> "" Then Return Tab_Name
@@ -637,6 +639,11 @@ Public Class Class_SQLRD_DT_DGV
     End Function
 
     Private Shared Function Layout_Table_Ready() As Boolean
+        If Layout_Db <> Sys_Mdb_PathFilename Then
+            Layout_Db = Sys_Mdb_PathFilename
+            Layout_Table_Checked = False
+            Layout_Cache.Clear()
+        End If
         If Layout_Table_Checked Then Return True
         Try
             CNsys.GetOneData("select count(*) from [" & Con_Layout_Table & "]")
@@ -655,8 +662,8 @@ Public Class Class_SQLRD_DT_DGV
     Public Shared Function Read_Layout(Tab_Name As String) As List(Of Struct_Col_Layout)
         Dim L As New List(Of Struct_Col_Layout)
         If Tab_Name = "" Then Return L
-        If Layout_Cache.ContainsKey(Tab_Name) Then Return Layout_Cache(Tab_Name)
         If Not Layout_Table_Ready() Then Return L
+        If Layout_Cache.ContainsKey(Tab_Name) Then Return Layout_Cache(Tab_Name)
         Dim rd As OleDbDataReader = Nothing
         Try
             CNsys.RunSql("select [列名称],[顺序],[显示],[列宽] from [" & Con_Layout_Table & "] where [表格名称]='" & Replace(Tab_Name, "'", "''") & "' order by [顺序]", rd)

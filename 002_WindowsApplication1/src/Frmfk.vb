@@ -490,7 +490,7 @@ Save_rollback:
             Txtdjbh.Text = CType(cmd("单据编号"), String)
             cmbdjbz.Text = CType(cmd("单据备注"), String)
             cmbjsfs.Text = CType(cmd("结算方式"), String)
-            DTPrq.Text = CType(cmd("日期"), String)
+            DTPrq.Value = CType(cmd("日期"), String)
             txtgh.Text = CType(cmd("经手人"), String)
             txtStoreName.Text = CType(cmd("门店名称"), String)
             Sjzfje = CType(cmd("付款金额"), Decimal)

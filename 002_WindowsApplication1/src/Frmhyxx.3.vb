@@ -86,7 +86,7 @@ Partial Public Class frmhyxx
 
 
             txtbz.Text = Hyxx.Bz
-            DTPcreat_rq.Text = Hyxx.Creat_Rq
+            DTPcreat_rq.Value = Hyxx.Creat_Rq
             txtXfcs_AlreadyUse1.Text = Hyxx.Xfcs_AlreadyUse
             txtnewsale_rq.Text = Hyxx.NewSale_Rq
             txtsaletotalje.Text = Hyxx.SaleTotalJe.ToString(Mdl_全局变量.LOA_Str_dj_xsd)

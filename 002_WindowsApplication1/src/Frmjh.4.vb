@@ -62,11 +62,11 @@ Partial Public Class Frmjh
                 Case YwDj_Type.Jh_ydd
                     ' Pending orders take today's date. The due date adds the supplier's payment
                     ' term in days, so 30 days from today gives a date 30 days later.
-                    DTPrq.Text = Now()
-                    dtpfkqx.Text = DTPrq.Value.AddDays(GYS.Gys_Read_Fkqx(Uc_Gys1.GetBh))
+                    DTPrq.Value = Now()
+                    dtpfkqx.Value = DTPrq.Value.AddDays(GYS.Gys_Read_Fkqx(Uc_Gys1.GetBh))
                 Case Else
-                    DTPrq.Text = drd("日期")
-                    dtpfkqx.Text = drd("付款期限")
+                    DTPrq.Value = drd("日期")
+                    dtpfkqx.Value = drd("付款期限")
             End Select
             '保存单据类型，次单据类型也用
             Cur_Dj_Type = drd("业务类型")

@@ -8,14 +8,14 @@ Partial Public Class Frmjh
     Public Sou_djbh As String
     Public Sou_Dj_Type As String '上个窗体的单据类型
 
-    Dim DGVCOL_name() As String
-    Dim DGVCOL_Type() As System.Type
-    Dim DGVCOL_DispFlag() As Boolean
-    Dim DGVCOL_Sort() As String
-    Private GYS As Class_GYS
-    Dim Class_Dgv As Class_SQLRD_DT_DGV, SqlStr As System.Text.StringBuilder, Dt As DataTable
-    Dim Sp As Class_SP
-    Dim Item_Type As String
+    Dim DGVCOL_name(100) As String
+    Dim DGVCOL_Type(100) As System.Type
+    Dim DGVCOL_DispFlag(100) As Boolean
+    Dim DGVCOL_Sort(100) As String
+    Private GYS As New Class_GYS
+    Dim Class_Dgv As New Class_SQLRD_DT_DGV, SqlStr As New System.Text.StringBuilder, Dt As New DataTable
+    Dim Sp As New Class_SP
+    Dim Item_Type As String = "商品"
 
 
     Private _Th_Flag As Boolean

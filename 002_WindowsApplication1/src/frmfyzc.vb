@@ -337,7 +337,7 @@ Public Class frmfyzc
                     Me.txtjqbh.Text = Drret("机器编号")
                     Me.txtStoreName.Text = Drret("门店名称")
                     Me.cmbdjbz.Text = Drret("单据备注")
-                    Me.DTPrq.Text = Drret("日期")
+                    Me.DTPrq.Value = Drret("日期")
                     Me.cmbjsfs.Text = Drret("结算方式")
                     Me.txtfpdh.Text = Drret("发票单号")
                     Me.txthjje.Text = CDec(Drret("合计金额")).ToString(LOA_Str_dj_xsd)

@@ -867,9 +867,9 @@ Public Class frmkcbs
                     Select Case Dj_Type
                         Case YwDj_Type.Bs_ydd
                             ''当前日期
-                            Me.DTPrq.Text = Now()
+                            Me.DTPrq.Value = Now()
                         Case Else
-                            Me.DTPrq.Text = Reader("日期")
+                            Me.DTPrq.Value = Reader("日期")
                     End Select
                    
                     ''------------------------------------------------

@@ -515,9 +515,9 @@ Public Class frmkcby
                         Case YwDj_Type.By_ydd
                             ' A pending document reopened for editing is dated now, while a final
                             ' document keeps its stored date.
-                            Me.DTPrq.Text = Now()
+                            Me.DTPrq.Value = Now()
                         Case Else
-                            Me.DTPrq.Text = reader("日期")
+                            Me.DTPrq.Value = reader("日期")
                     End Select
                     ckx = True
                 End If

@@ -110,9 +110,9 @@ Partial Public Class frmkcdb
                         Case YwDj_Type.Db_ydd
                             ' A pending transfer opens with today's date, while a saved transfer
                             ' keeps its stored date.
-                            DTPrq.Text = Now
+                            DTPrq.Value = Now
                         Case Else
-                            DTPrq.Text = CN_T.Item("日期")
+                            DTPrq.Value = CN_T.Item("日期")
                     End Select
 
                     FLAG_First = True

@@ -227,9 +227,9 @@ Partial Public Class frmkcpd
                         Case YwDj_Type.Pd_ydd
                             ' Pending sheets take today's date, and finished sheets keep their
                             ' stored date.
-                            DTPrq.Text = Now()
+                            DTPrq.Value = Now()
                         Case Else
-                            DTPrq.Text = dr.Item("日期")
+                            DTPrq.Value = dr.Item("日期")
                     End Select
                     ' Any 作废 value other than "有效" marks the sheet as void.
                     ZF_Flag = IIf(dr("作废") = "有效", False, True)

@@ -174,9 +174,9 @@ Partial Public Class frmkczc
                     Select Case Dj_Type
                         ' A pending slip takes the current date. A saved slip keeps its own date.
                         Case YwDj_Type.Zc_ydd
-                            DTPrq.Text = Now()
+                            DTPrq.Value = Now()
                         Case Else
-                            DTPrq.Text = dr1("日期")
+                            DTPrq.Value = dr1("日期")
                     End Select
                     ' Any value other than "有效" marks the slip as void.
                     ZF_Flag = IIf(dr1("作废") = "有效", False, True)

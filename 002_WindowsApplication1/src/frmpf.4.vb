@@ -73,13 +73,13 @@ Partial Public Class frmpf
             Select Case Dj_Type
                 Case YwDj_Type.Pf_ydd
                     REM 订单处理
-                    DTPrq.Text = Now()
+                    DTPrq.Value = Now()
                     ' The customer is set above because its payment term is read here. Example: a
                     ' term of 30 days from the 1st gives a due date of the 31st.
-                    dtpskqx.Text = DTPrq.Value.AddDays(KH.Kh_Read_Fkqx(Uc_kh1.GetBh()))
+                    dtpskqx.Value = DTPrq.Value.AddDays(KH.Kh_Read_Fkqx(Uc_kh1.GetBh()))
                 Case Else
-                    DTPrq.Text = CMDMain("日期")
-                    dtpskqx.Text = CMDMain("收款期限")
+                    DTPrq.Value = CMDMain("日期")
+                    dtpskqx.Value = CMDMain("收款期限")
             End Select
 
             Cur_Dj_Type = CMDMain("业务类型")

@@ -350,7 +350,7 @@ Public Class frmqtsr
                     txtStoreName.Text = rd("门店名称")
                     txtjqbh.Text = rd("机器编号")
                     cmbdjbz.Text = rd("单据备注")
-                    DTPrq.Text = rd("日期")
+                    DTPrq.Value = rd("日期")
                     cmbjsfs.Text = rd("结算方式")
                     txtfpdh.Text = rd("发票单号")
                     txthjje.Text = OC_DbFiledVal_Ret_DecimalVal(rd("合计金额")).ToString(LOA_Str_dj_xsd)

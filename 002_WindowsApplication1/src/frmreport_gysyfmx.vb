@@ -39,7 +39,7 @@ Public Class frmreport_gysyfmx
         cmbck.Visible = False : Label15.Visible = False
     End Sub
     Protected Overrides Function Make_Sql() As String
-        Dim s As String = "select zb.日期,zb.单据编号,zb.业务类型,zb.供应商编号,gys.供应商名称,zb.合计金额,zb.已付款,zb.应付款,zb.付款期限,zb.退货,zb.单据备注 from 进货总表 zb left join 供应商信息 gys on zb.供应商编号=gys.供应商编号"
+        Dim s As String = "select zb.日期,zb.单据编号,zb.业务类型,zb.供应商编号,gys.供应商 as 供应商名称,zb.合计金额,zb.已付款,zb.应付款,zb.付款期限,zb.退货,zb.单据备注 from 进货总表 zb left join 供应商信息 gys on zb.供应商编号=gys.供应商编号"
         s &= " where " & Date_Where("zb.日期") & " and zb.作废<>'" & Q(YwDj_Zt.ZFDJ) & "'" & Store_Where("zb.门店名称")
         If Uc_Gys1.GetBh <> "" Then s &= " and zb.供应商编号='" & Q(Uc_Gys1.GetBh) & "'"
         Return s & " order by zb.供应商编号,zb.日期,zb.单据编号"

@@ -614,9 +614,9 @@ check_samp_sp_END:
             dbReader.Read()
 
             cmbdjbz.Text = dbReader("单据备注")
-            DTPrq.Text = dbReader("日期")
-            dtprq_start.Text = dbReader("起始时间")
-            dtprq_end.Text = dbReader("终止时间")
+            DTPrq.Value = dbReader("日期")
+            dtprq_start.Value = dbReader("起始时间")
+            dtprq_end.Value = dbReader("终止时间")
             chkUse.Checked = dbReader("有效")
             ChkOnly_Hy_Use.Checked = dbReader("只限会员参加")
             ' A copy gets a new number and the current operator and store. Sou_djbh is left

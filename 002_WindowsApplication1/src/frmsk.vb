@@ -636,7 +636,7 @@ Save_Err:
             Txtdjbh.Text = SQLjjrd_tmp("单据编号")
             cmbdjbz.Text = SQLjjrd_tmp("单据备注")
             cmbjsfs.Text = SQLjjrd_tmp("结算方式")
-            DTPrq.Text = SQLjjrd_tmp("日期")
+            DTPrq.Value = SQLjjrd_tmp("日期")
             txtgh.Text = SQLjjrd_tmp("经手人")
             txtStoreName.Text = SQLjjrd_tmp("门店名称")
             txtjqbh.Text = SQLjjrd_tmp("机器编号")

@@ -1,0 +1,247 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports NUnit.Framework
+Imports WindowsApplication1
+Imports WindowsApplication1.MyProg
+Imports WindowsApplication1.MyVal
+
+''' <summary>J1-J48, K16: report windows opened from frmmain, run on a wholesale bill (and a purchase
+''' receipt) saved through the program's own document windows.</summary>
+<TestFixture, Apartment(Threading.ApartmentState.STA)>
+Public Class ReportTests
+    Private M As frmmain
+
+    <SetUp> Public Sub SetUp()
+        Fz.Start()
+        Fz.Answers.Enqueue(DialogResult.Yes) '结束期初
+        M = FzMain.Main()
+        X("insert into 客户信息(客户编号,客户) values('K1','客户一')")
+        X("insert into 供应商信息(供应商编号,供应商) values('G1','供应商一')")
+        X("insert into 新商品信息(商品编号,商品名称,颜色,尺码,进货价,批发价,零售价,成本单价,使用,数量) values('S1','商品S1','红','M',10,20,20,10,1,5)")
+        X("insert into spyscmzjm(助记码,商品编号,颜色,尺码) values('S1','S1','红','M')")
+        X("insert into spyscmb(仓库,商品编号,颜色,尺码,数量) values('总仓','S1','红','M',5)")
+        Fz.OnDialog = AddressOf Dlg
+        '批发销售 1 件 S1，单价 20，成本 10
+        Dim P = FzMain.Click_Open(Of frmpf)(M.批发销售ToolStripMenuItem1)
+        P.Uc_kh1.SetBh("K1")
+        Input(P, "S1")
+        Click(P, "BtnSave")
+        Assert.That(Fz.Q("select 合计金额 from 批发总表"), [Is].EqualTo(20), String.Join("|", Fz.Msgs))
+        P.Close()
+        Fz.Msgs.Clear()
+    End Sub
+    <TearDown> Public Sub TearDown()
+        Fz.OnDialog = Sub(D As Form) D.Close()
+        Fz.Stop()
+    End Sub
+
+#Region "helpers"
+    Private Sub Dlg(ByVal F As Form)
+        If TypeOf F Is Frmdjsavetype_select Then CType(F, Frmdjsavetype_select).BtnZsd.PerformClick() Else F.Close()
+    End Sub
+    Private Shared Sub X(ByVal Sql As String)
+        CNmain.RunSql(Sql)
+    End Sub
+    Private Shared Sub Key(ByVal C As Control, ByVal K As Keys)
+        C.GetType.GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, New Object() {New KeyEventArgs(K)})
+        Fz.Pump(30)
+    End Sub
+    Private Shared Sub Input(ByVal F As Form, ByVal ParamArray Codes() As String)
+        Dim T = CType(F.Controls.Find("TxtSpbh", True)(0), TextBox)
+        For Each C In Codes
+            T.Text = C : Key(T, Keys.Enter)
+        Next
+    End Sub
+    Private Shared Sub Click(ByVal F As Control, ByVal Name As String)
+        CType(F.Controls.Find(Name, True)(0), Button).PerformClick()
+        Fz.Pump(50)
+    End Sub
+    Private Function Item(ByVal Name As String) As Object
+        Return GetType(frmmain).GetProperty(Name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(M)
+    End Function
+    Private Shared Function Grid(ByVal F As Control) As DataGridView
+        Return CType(F.Controls.Find("DGV", True)(0), DataGridView)
+    End Function
+    ''' <summary>Values of a column over all rows of the report's grid (sum row included).</summary>
+    Private Shared Function Col(ByVal F As Control, ByVal Name As String) As List(Of String)
+        Dim G = Grid(F)
+        Assert.That(G.Columns.Contains(Name), Name & " not in " & F.Name)
+        Return G.Rows.Cast(Of DataGridViewRow).Select(Function(r) If(r.Cells(Name).Value Is Nothing, "", r.Cells(Name).Value.ToString)).ToList
+    End Function
+    ''' <summary>Opens a report from its frmmain item, sets the customer/supplier picker when given, and runs 统计.</summary>
+    Private Function Run(ByVal ItemName As String, Optional ByVal Kh As String = "", Optional ByVal Gys As String = "") As Form
+        Dim F = FzMain.Click_Open(Of Form)(Item(ItemName))
+        Assert.That(F, [Is].Not.Null, ItemName)
+        If Kh <> "" Then CallByName(F.Controls.Find("Uc_kh1", True)(0), "SetBh", CallType.Method, Kh)
+        If Gys <> "" Then CallByName(F.Controls.Find("Uc_Gys1", True)(0), "SetBh", CallType.Method, Gys)
+        Click(F, "BtnFind")
+        Return F
+    End Function
+#End Region
+
+    ''' <summary>Each report lists the saved wholesale bill (1 x S1 at 20, cost 10) with these figures.</summary>
+    <TestCase("zhxs_销售汇总ToolStripMenuItem", "", "销售金额", "20", TestName:="J12_Sales_Summary")>
+    <TestCase("zhxs_销售明细ToolStripMenuItem", "", "销售数量", "1", TestName:="J13_Sales_Detail")>
+    <TestCase("zhxs_年报ToolStripMenuItem", "", "销售毛利", "10", TestName:="J14_Sales_Year")>
+    <TestCase("zhxs_月报ToolStripMenuItem", "", "销售金额", "20", TestName:="J14_Sales_Month")>
+    <TestCase("zhxs_日报ToolStripMenuItem", "", "销售成本", "10", TestName:="J14_Sales_Day")>
+    <TestCase("zhxs_分时段ToolStripMenuItem", "", "单据数", "1", TestName:="J14_Sales_Hour")>
+    <TestCase("zhxs_销售排行ToolStripMenuItem", "", "销售金额", "20", TestName:="J15_Sales_Ranking")>
+    <TestCase("zhxs_销售比较ToolStripMenuItem", "", "金额增减", "20", TestName:="J16_Sales_Comparison")>
+    <TestCase("zhkc_库存查询ToolStripMenuItem", "", "库存数量", "4", TestName:="J5_Stock_On_Hand")>
+    <TestCase("zhkc_库存汇总ToolStripMenuItem", "", "本期出库数量", "1", TestName:="J6_Stock_Summary")>
+    <TestCase("zhkc_库存明细ToolStripMenuItem", "", "变动数量", "-1", TestName:="J7_Stock_Detail")>
+    <TestCase("zhkc_综合业务表ToolStripMenuItem", "", "销售金额", "20", TestName:="J11_Business_Summary")>
+    <TestCase("zhcx_经营报表ToolStripMenuItem", "", "金额", "20", TestName:="J20_Business_Report")>
+    <TestCase("zhkh_客户应收帐簿ToolStripMenuItem", "K1", "应收金额", "20", TestName:="J21_Customer_Ledger")>
+    <TestCase("zhkh_销售汇总ToolStripMenuItem", "K1", "销售金额", "20", TestName:="J23_Customer_Sales_Summary")>
+    <TestCase("zhkh_客户销售商品查询ToolStripMenuItem", "K1", "销售数量", "1", TestName:="J24_Customer_Products")>
+    <TestCase("zhywy_业务员业绩明细ToolStripMenuItem", "", "销售金额", "20", TestName:="J36_Salesperson_Detail")>
+    <TestCase("zhcw_店铺运营情况ToolStripMenuItem", "", "销售毛利", "10", TestName:="J39_Store_Operations")>
+    Public Sub J_Report_Shows_Wholesale_Bill(ByVal ItemName As String, ByVal Kh As String, ByVal ColName As String, ByVal Expected As String)
+        Dim F = Run(ItemName, Kh)
+        Assert.That(Col(F, ColName), Does.Contain(Expected), String.Join("|", Fz.Msgs))
+    End Sub
+
+    <Test> Public Sub J8_Low_Stock_Alert_Lists_Shortage()
+        X("update 新商品信息 set 库存下限=10 where 商品编号='S1'")
+        Dim F = Run("zhkc_库存报警ToolStripMenuItem")
+        Assert.That(Col(F, "欠缺数量"), Does.Contain("6"))
+    End Sub
+
+    <Test> Public Sub J17_Return_Statistics_Count_Wholesale_Return()
+        Dim P = FzMain.Click_Open(Of frmpf)(M.批发退货ToolStripMenuItem1)
+        P.Uc_kh1.SetBh("K1")
+        Input(P, "S1")
+        Click(P, "BtnSave")
+        Dim F = Run("zhxs_退货统计ToolStripMenuItem")
+        Assert.That(Col(F, "退货数量"), Does.Contain("1"), String.Join("|", Fz.Msgs))
+    End Sub
+
+    <Test> Public Sub J18_Sales_By_Store_Needs_Store_Then_Lists()
+        Dim F = Run("zhxs_按门店统计商品ToolStripMenuItem")
+        Assert.That(Fz.Msgs, Does.Contain("请先选择统计的门店！"))
+        Dim C = CType(F.Controls.Find("ChkStoreName", True)(0), CheckedListBox)
+        C.SetItemChecked(C.Items.IndexOf("总店"), True)
+        Click(F, "BtnFind")
+        Assert.That(Col(F, "商品编号"), Does.Contain("S1"))
+    End Sub
+
+    ''' <summary>J27-J34: supplier and purchase reports on a purchase receipt of 1 x S1 at 10.</summary>
+    <TestCase("zhgys_供应商应付帐簿ToolStripMenuItem", "G1", "应付金额", "10", TestName:="J27_Supplier_Ledger")>
+    <TestCase("zhgys_往来明细ToolStripMenuItem", "", "合计金额", "10", TestName:="J28_Supplier_Account_Detail")>
+    <TestCase("zhgys_采购汇总ToolStripMenuItem", "", "采购金额", "10", TestName:="J29_Supplier_Purchase_Summary")>
+    <TestCase("zhgys_采购明细ToolStripMenuItem", "", "采购数量", "1", TestName:="J29_Supplier_Purchase_Detail")>
+    <TestCase("zhgys_供应商采购商品查询ToolStripMenuItem", "", "采购数量", "1", TestName:="J30_Supplier_Products")>
+    <TestCase("zhgys_商品采购价差异ToolStripMenuItem", "", "进货次数", "1", TestName:="J31_Purchase_Price_Difference")>
+    <TestCase("zhcg_商品采购汇总ToolStripMenuItem", "", "采购金额", "10", TestName:="J32_Purchase_Summary")>
+    <TestCase("zhcg_商品采购明细ToolStripMenuItem", "", "采购金额", "10", TestName:="J33_Purchase_Detail")>
+    <TestCase("zhcg_采购排行ToolStripMenuItem", "", "采购数量", "1", TestName:="J34_Purchase_Ranking")>
+    Public Sub J_Report_Shows_Purchase(ByVal ItemName As String, ByVal Gys As String, ByVal ColName As String, ByVal Expected As String)
+        Dim J = FzMain.Click_Open(Of Frmjh)(M.采购进货ToolStripMenuItem1)
+        J.Uc_Gys1.SetBh("G1")
+        Input(J, "S1")
+        Click(J, "BtnSave")
+        Dim F = Run(ItemName, "", Gys)
+        Assert.That(Col(F, ColName), Does.Contain(Expected), String.Join("|", Fz.Msgs))
+    End Sub
+
+    <Test> Public Sub J1_J2_J3_Hubs_Open_Every_Tab()
+        Dim L As New frmenter("进入系统") '登录写下 进入系统 的时间（零售交班报表从它起算）
+        L.Show() : Fz.Pump(50)
+        L.Cmbgh.Text = "001" : L.TxtPass.Text = ""
+        L.Btnenter.PerformClick()
+        For Each Btn In {M.UC_Btn_Down_report_zhcx1, M.UC_Btn_Down_report_zhxs1, M.UC_Btn_Down_report_zhgys1}
+            Dim F = FzMain.Click_Open(Of Form)(Btn)
+            Dim Tc = CType(F.Controls.Find("TabControl1", True)(0), TabControl)
+            For i = 0 To Tc.TabPages.Count - 1
+                Tc.SelectedIndex = i : Fz.Pump(20)
+                Assert.That(Tc.TabPages(i).Controls.OfType(Of Form).Count, [Is].EqualTo(1), F.Name & ":" & Tc.TabPages(i).Text)
+            Next
+            F.Close()
+        Next
+        Assert.That(Fz.Msgs, [Is].Empty)
+    End Sub
+
+    <Test> Public Sub J21_J18_J40_Reports_Ask_For_Their_Key_Filter()
+        Run("zhkh_客户应收帐簿ToolStripMenuItem")
+        Run("zhgys_供应商应付帐簿ToolStripMenuItem")
+        Run("zhcw_分店价格比较ToolStripMenuItem")
+        Assert.That(Fz.Msgs, [Is].EqualTo({"请先选择客户！", "请先选择供应商！", "请先选择分店名称！"}))
+    End Sub
+
+    <Test> Public Sub J13_Sales_Detail_Needs_A_Business_Type()
+        Dim F = FzMain.Click_Open(Of Form)(Item("zhxs_销售明细ToolStripMenuItem"))
+        CType(F.Controls.Find("chkyw_ls", True)(0), CheckBox).Checked = False
+        CType(F.Controls.Find("chkyw_pf", True)(0), CheckBox).Checked = False
+        Click(F, "BtnFind")
+        Assert.That(Fz.Msgs, Does.Contain("至少需要选择一种业务!"))
+        CType(F.Controls.Find("chkyw_ls", True)(0), CheckBox).Checked = True
+        Click(F, "BtnFind")
+        Assert.That(Col(F, "销售数量"), [Is].EqualTo({"0"}), "retail only: the wholesale bill is left out")
+    End Sub
+
+    <Test> Public Sub J46_Preview_A_Report_Grid()
+        Dim Dir = Path.Combine(Fz.DbDir, "prn")
+        Environment.SetEnvironmentVariable("FZSALE_PRINT_DIR", Dir)
+        Try
+            Dim F = Run("zhxs_销售汇总ToolStripMenuItem")
+            Fz.OnDialog = Sub(D As Form)
+                              If TypeOf D Is frmprndgv Then
+                                  Dim P = CType(D, frmprndgv)
+                                  Assert.That(P.btnprn.Enabled, [Is].False, "no printer installed: 打印 is off")
+                                  P.btnpre.PerformClick()
+                                  P.Close()
+                              End If
+                          End Sub
+            Click(F, "BtnPrn")
+            Fz.Pump(200)
+            Assert.That(Directory.Exists(Dir), String.Join("|", Fz.Msgs))
+            Dim Txt = String.Join("", Directory.GetFiles(Dir, "*.txt").Select(Function(p) File.ReadAllText(p)))
+            Assert.That(Txt, Does.Contain("==== 预览 ====").And.Contain("商品S1"), String.Join("|", Fz.Msgs))
+            Assert.That(Txt, Does.Match("行\d+: .*S1.*20"))
+        Finally
+            Environment.SetEnvironmentVariable("FZSALE_PRINT_DIR", Nothing)
+        End Try
+    End Sub
+
+    <Test> Public Sub J48_Chart_Of_A_Report()
+        Dim F = Run("zhxs_销售汇总ToolStripMenuItem")
+        Dim Ch As frmchart = Nothing
+        Fz.OnDialog = Sub(D As Form)
+                          If TypeOf D Is frmselect_chart_colname Then
+                              Dim S = CType(D, frmselect_chart_colname)
+                              S.cmblb.Text = "销售金额" : S.BtnOK.PerformClick()
+                          ElseIf TypeOf D Is frmchart Then
+                              Ch = CType(D, frmchart) : D.Close()
+                          End If
+                      End Sub
+        Click(F, "btnchart")
+        Fz.Pump(200)
+        Assert.That(Ch, [Is].Not.Null)
+        Assert.That(Ch.X_Vals, [Is].EqualTo({"商品S1"}))
+        Assert.That(Ch.Y_Vals, [Is].EqualTo({20D}))
+    End Sub
+
+    <Test> Public Sub K16_Grid_Column_Settings_Saved_And_Read_Back()
+        Dim F = Run("zhxs_销售汇总ToolStripMenuItem")
+        Fz.OnDialog = Sub(D As Form)
+                          If TypeOf D Is frmDgvMenu AndAlso D.Tag Is Nothing Then
+                              D.Tag = "done"
+                              Dim S = CType(D, frmDgvMenu)
+                              Dim I = S.clbcol.Items.IndexOf("销售成本")
+                              S.clbcol.SetItemChecked(I, False)
+                              S.BeginInvoke(New Action(AddressOf S.btnsave.PerformClick)) '保存后的提示框在计时器之外弹出
+                          End If
+                      End Sub
+        Click(F, "BtnDgvSet")
+        Fz.Pump(200)
+        Assert.That(Grid(F).Columns("销售成本").Visible, [Is].False)
+        F.Close()
+        Fz.OnDialog = Nothing
+        Dim F2 = Run("zhxs_销售汇总ToolStripMenuItem")
+        Assert.That(Grid(F2).Columns("销售成本").Visible, [Is].False, "layout read back on a new window")
+        Assert.That(Grid(F2).Columns("销售金额").Visible, [Is].True)
+    End Sub
+End Class
