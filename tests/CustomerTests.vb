@@ -274,4 +274,78 @@ Public Class CustomerTests
         Assert.That(T4.Num("select 应付款 from 进货总表 where 单据编号='QCJZ_G7'"), [Is].EqualTo(90))
         Assert.That(T4.Num("select count(*) from 类别 where 项目='供应商' and 类别='辅料'"), [Is].EqualTo(1))
     End Sub
+    <Test> Public Sub H3_Supplier_Record_Purchase_And_Report_Links()
+        Dim Gy As New Class_GYS
+        Gy.Gysxx.Gysbh = "G5" : Gy.Gysxx.Gysmc = "布厂"
+        Assert.That(Gy.Gys_Add("增加供应商"), [Is].True)
+        Dim M = FzMain.Main()
+        Dim F = FzMain.Click_Open(Of frmgys_Find)(M.供应商信息ToolStripMenuItem)
+        F.BtnFind.PerformClick()
+        Dim Jh As Frmjh = Nothing, Th As Frmjh = Nothing, Fk As frmfk = Nothing, Rep As frmreport_gyssp = Nothing, Dt As frmreport_spzhywbb = Nothing
+        T4.Dlg(Of frmgys)(Sub(g)
+                           Jh = FzMain.Click_Open(Of Frmjh)(g.采购进货ToolStripMenuItem)
+                           Th = FzMain.Click_Open(Of Frmjh)(g.退货ToolStripMenuItem)
+                           Fk = FzMain.Click_Open(Of frmfk)(g.付款结算ToolStripMenuItem)
+                           Rep = FzMain.Click_Open(Of frmreport_gyssp)(g.MnuReport_ghspqd)
+                           Dt = FzMain.Click_Open(Of frmreport_spzhywbb)(g.MnuReport_SPDT)
+                           g.Close()
+                       End Sub)
+        F.BtnLook.PerformClick()
+        Assert.That(Jh.Uc_Gys1.GetBh, [Is].EqualTo("G5"), String.Join("|", Fz.Msgs))
+        Assert.That(Th.Uc_Gys1.GetBh, [Is].EqualTo("G5"))
+        Assert.That(Th.TH_Flag, [Is].True, "退货 opens a return")
+        Assert.That(Fk.Uc_Gys1.GetBh, [Is].EqualTo("G5"))
+        Assert.That(Rep.Uc_Gys1.GetBh, [Is].EqualTo("G5"))
+        Assert.That(Dt.Uc_Gys1.GetBh, [Is].EqualTo("G5"))
+    End Sub
+    <Test> Public Sub H2_Customer_Labels_Printed_For_Found_Customers()
+        Kh("K1", 0, 0) : Kh("K2", 0, 0)
+        Dim Dir = IO.Path.Combine(Fz.DbDir, "prn")
+        Environment.SetEnvironmentVariable("FZSALE_PRINT_DIR", Dir)
+        Dim M = FzMain.Main()
+        Dim F = FzMain.Click_Open(Of frmkh_Find)(M.客户信息ToolStripMenuItem)
+        F.BtnFind.PerformClick()
+        T4.Dlg(Of Frmselect_window)(Sub(w) w.btnall.PerformClick())
+        T4.Dlg(Of frmprndj)(Sub(P)
+                                ' The template beside fzsale.exe, named relative to the runner's folder as the code prefixes it.
+                                Dim Rel = New Uri(Application.StartupPath.TrimEnd("/"c) & "/").MakeRelativeUri(New Uri(Fz.ExeDir & "/")).ToString
+                                P.cmbprnfilename.Text = Uri.UnescapeDataString(Rel) & P.cmbprnfilename.Text
+                                P.btnpre.GetType.GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(P.btnpre, {EventArgs.Empty})
+                            End Sub)
+        F.BtnPrnbq.PerformClick() : Fz.Pump(50)
+        Environment.SetEnvironmentVariable("FZSALE_PRINT_DIR", Nothing)
+        Assert.That(IO.Directory.Exists(Dir), [Is].True, String.Join("|", Fz.Msgs))
+        Dim Txt = String.Join(vbLf, IO.Directory.GetFiles(Dir).Select(Function(x) IO.File.ReadAllText(x)))
+        Assert.That(Txt, Does.Contain("行数: 2"), Txt)
+        Assert.That(Txt, Does.Contain("客户K2"))
+    End Sub
+    <Test> Public Sub M5_M3_Suppliers_Exported_To_Mdb_And_Imported_Back()
+        For Each B In {"G1", "G2"}
+            Dim Gy As New Class_GYS
+            Gy.Gysxx.Gysbh = B : Gy.Gysxx.Gysmc = "厂" & B : Gy.Gysxx.Zje = 40
+            Assert.That(Gy.Gys_Add("增加供应商"), [Is].True)
+        Next
+        Dim Emp = IO.Path.Combine(Application.StartupPath, "fzdb_emp.mdb")
+        IO.File.Copy(IO.Path.Combine(Fz.ExeDir, "fzdb_emp.mdb"), Emp, True)
+        Dim M = FzMain.Main()
+        Dim F = FzMain.Click_Open(Of frmgys_Find)(M.供应商信息ToolStripMenuItem)
+        F.BtnFind.PerformClick()
+        T4.Dlg(Of Frmselect_window)(Sub(w) w.btnall.PerformClick())
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        F.导出为mdb文件ToolStripMenuItem.PerformClick()
+        IO.File.Delete(Emp)
+        Dim Out = IO.Directory.GetFiles(Get_Output_Path(), "导出供应商信息_*.mdb").OrderBy(Function(x) IO.File.GetLastWriteTime(x)).LastOrDefault
+        Assert.That(Out, [Is].Not.Null, String.Join("|", Fz.Msgs))
+        Fz.Q("delete from 付款单") : Fz.Q("delete from 进货总表") : Fz.Q("delete from 供应商信息")
+        T4.Dlg(Of FrmFrom_Select_file)(Sub(s)
+                                        s.TxtPath_Filename.Text = Out
+                                        s.btnok.PerformClick()
+                                    End Sub)
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        F.从mdb文件导入ToolStripMenuItem.PerformClick()
+        IO.File.Delete(Out)
+        Assert.That(T4.Num("select count(*) from 供应商信息"), [Is].EqualTo(2), String.Join("|", Fz.Msgs))
+        Assert.That(Fz.Q("select 供应商 from 供应商信息 where 供应商编号='G2'"), [Is].EqualTo("厂G2"))
+        Assert.That(T4.Num("select 应付款 from 进货总表 where 单据编号='QCJZ_G2'"), [Is].EqualTo(40))
+    End Sub
 End Class

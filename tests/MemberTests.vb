@@ -331,4 +331,64 @@ Public Class MemberTests
         Assert.That(N("select 卡内余额 from 会员信息 where 会员卡号='X1'"), [Is].EqualTo(60))
         Assert.That(N("select count(*) from 会员类别 where 类别名称='银卡'"), [Is].EqualTo(1))
     End Sub
+    <Test> Public Sub G2_Change_Member_Password_From_Retail()
+        Hy("P1")
+        CNmain.RunSql("update 会员信息 set 卡密码='111' where 会员卡号='P1'")
+        Dim M = FzMain.Main()
+        Dim Q = FzMain.Click_Open(Of frmqt)(M.前台零售ToolStripMenuItem1)
+        Dlg(Of frmhyxx_GetHykh)(Sub(D)
+                                    D.txthykh.Text = "P1" : D.btnok.PerformClick()
+                                End Sub)
+        Dlg(Of frmhyxx_Input_New_Pass)(Sub(D)
+                                           D.txtpass1.Text = "222" : D.txtpass2.Text = "333" : D.btnok.PerformClick()
+                                           D.txtpass1.Text = "abc" : D.txtpass2.Text = "abc" : D.btnok.PerformClick()
+                                       End Sub)
+        Q.BtnHy_Chg_pass.PerformClick() : Fz.Pump(50)
+        Assert.That(Fz.Msgs, Has.Some.Contains("两次录入的密码不同"), String.Join("|", Fz.Msgs))
+        Assert.That(Fz.Q("select 卡密码 from 会员信息 where 会员卡号='P1'"), [Is].EqualTo("abc"), String.Join("|", Fz.Msgs))
+        Dim C As New frmhyxx_CheckPass("P1")
+        Dim Res As DialogResult
+        Mt.Dlg(Of frmhyxx_CheckPass)(Sub(D)
+                                         D.txtpass.Text = "xyz" : D.btnok.PerformClick()
+                                         D.txtpass.Text = "ABC" : D.btnok.PerformClick()
+                                     End Sub)
+        Res = C.ShowDialog()
+        Assert.That(Res, [Is].EqualTo(DialogResult.OK), "password check ignores case")
+        Assert.That(Fz.Msgs, Has.Some.Contains("会员密码不正确"))
+    End Sub
+
+    ''' <summary>Clicks a button on a tab page the window has removed.</summary>
+    Private Sub Clk(ByVal B As Control)
+        B.GetType.GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(B, {EventArgs.Empty})
+        Fz.Pump(50)
+    End Sub
+
+    <Test> Public Sub G12_IC_Card_Reader_Connect_Read_And_Write()
+        Environment.SetEnvironmentVariable("FZSALE_IC_DIR", Fz.DbDir)
+        Dim M = FzMain.Main()
+        Dim S = FzMain.Click_Open(Of frmset)(M.系统设置ToolStripMenuItem1)
+        S.Set_CurFrm(S.btnhy)
+        Dim H = S.panset.Controls.OfType(Of frmset_hy).First
+        Clk(H.btnConnect)
+        Assert.That(Fz.Msgs.Last, Does.Contain("打开串口失败"), "no reader without the card file")
+        Dim Card(259) As Byte
+        For i = 0 To 255 : Card(i) = CByte(i) : Next
+        Card(256) = &HA1 : Card(257) = &HB2 : Card(258) = &HC3 : Card(259) = 3
+        Dim Fn = IO.Path.Combine(Fz.DbDir, "COM1.card")
+        IO.File.WriteAllBytes(Fn, Card)
+        Clk(H.btnConnect)
+        Assert.That(Fz.Msgs.Last, Does.Contain("连接测试成功"), String.Join("|", Fz.Msgs))
+        Dim Fd As Integer, Err As String = "", Txt As String = ""
+        Assert.That(WindowsApplication1.IC.IC_Link(Fd, Err), [Is].True, Err)
+        Assert.That(WindowsApplication1.IC.IC_Read(Fd, Txt), [Is].True)
+        Assert.That(Txt, Does.StartWith("000102030405060708090A0B0C0D0E0F"))
+        Dim Data = "00112233445566778899AABBCCDDEEFF"
+        Assert.That(WindowsApplication1.IC.IC_Write(Fd, Data, Err), [Is].False, "write refused before the card password")
+        Assert.That(WindowsApplication1.IC.IC_Check_Pass(Fd, "FFFFFF", Err), [Is].False)
+        Assert.That(WindowsApplication1.IC.IC_Check_Pass(Fd, "A1B2C3", Err), [Is].True, Err)
+        Assert.That(WindowsApplication1.IC.IC_Write(Fd, Data, Err), [Is].True, Err)
+        Dim Back = IO.File.ReadAllBytes(Fn)
+        Assert.That(BitConverter.ToString(Back, &H40, 16).Replace("-", ""), [Is].EqualTo(Data))
+        Assert.That(WindowsApplication1.IC.IC_close(Fd), [Is].True)
+    End Sub
 End Class

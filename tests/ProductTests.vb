@@ -384,4 +384,90 @@ Public Class ProductTests
         Assert.That(Vals, Does.Contain("统色"))
         Assert.That(Vals.Any(Function(v) v.Trim = "5" OrElse v.Trim.StartsWith("5.")), [Is].True, String.Join(",", Vals))
     End Sub
+    <Test> Public Sub M1_M7_Sheet_Written_By_Export_Reads_Back()
+        Dim Dt As New DataTable
+        Dt.Columns.Add("商品编号") : Dt.Columns.Add("商品名称") : Dt.Columns.Add("零售价")
+        Dt.Rows.Add("A001", "衬衫", "99")
+        Dim Fn = IO.Path.Combine(Fz.DbDir, "rt.xls")
+        Assert.That(WindowsApplication1.ExcelProc.ReadDataTableToExcel(Dt, "", Fn), [Is].EqualTo(Fn))
+        Dim Back = WindowsApplication1.ExcelProc.ReadExcelToDatatable(Fn)
+        Assert.That(Back, [Is].Not.Null, String.Join("|", Fz.Msgs))
+        Assert.That(Back.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName), [Is].EqualTo({"商品编号", "商品名称", "零售价"}))
+        Assert.That(Back.Rows(0).ItemArray, [Is].EqualTo({"A001", "衬衫", "99"}))
+    End Sub
+    <Test> Public Sub F12_Search_Conditions_Saved_And_Used_By_Product_Search()
+        Category("上衣")
+        Dim M = FzMain.Main()
+        AddSp(M, "A001", "衬衫")
+        Dim S = FzMain.Click_Open(Of frmset)(M.系统设置ToolStripMenuItem1)
+        S.Set_CurFrm(S.btnSet_Sp_Find)
+        Dim F = S.panset.Controls.OfType(Of FrmSet_sp_find).First
+        F.Chkspbh.Checked = False : F.Chktxm.Checked = False : F.chkpy.Checked = False : F.chkname.Checked = False
+        F.BtnOk.PerformClick()
+        Assert.That(Fz.Msgs.Last, Does.Contain("至少需要选中一个筛选条件"))
+        F.chkname.Checked = True : F.optname_0.Checked = True : F.chkjg_lsj.Checked = True
+        F.BtnOk.PerformClick()
+        Assert.That(Fz.Msgs.Last, Does.Contain("保存成功"), String.Join("|", Fz.Msgs))
+        LOC_Int_find_name_mode = 1 : LOC_Int_find_spbh = 1
+        read_gsxx()
+        Dim Hits = Function(T As String) N("select count(*) from 新商品信息 where " & OC_Get_find_sqlstr(T))
+        Assert.That(Hits("衬衫"), [Is].EqualTo(1D))
+        Assert.That(Hits("衬"), [Is].EqualTo(0D), "exact name match")
+        Assert.That(Hits("A001"), [Is].EqualTo(0D), "code not searched")
+        Assert.That(Hits("99"), [Is].EqualTo(1D), "retail price searched")
+    End Sub
+    Private Sub Mk_Sp(ByVal Spbh As String)
+        CNmain.RunSql("insert into 新商品信息 (商品编号,商品名称,颜色组,尺码组,颜色,尺码,零售价,会员价,零售折扣,成本单价,单位,使用) values ('" & Spbh & "','品" & Spbh & "','均色','均码','均色','均码',10,9,1,5,'件',1)")
+        CNmain.RunSql("insert into spyscmb (仓库,商品编号,颜色,尺码,数量) values ('总仓','" & Spbh & "','均色','均码',5)")
+    End Sub
+
+    <Test> Public Sub F2_Single_Select_Loads_Record_And_Multi_Select_Rings_Up()
+        Mk_Sp("A001") : Mk_Sp("A002")
+        Dim M = FzMain.Main()
+        Dim D = FzMain.Click_Open(Of FrmDOC)(M.商品档案ToolStripMenuItem)
+        D.TxtSpbh.Text = "A00"
+        Modal(Sub(W)
+                  Dim F = CType(W, frmDoc_Find)
+                  F.DGV.CurrentCell = F.DGV.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("商品编号").Value) = "A002").Cells("商品编号")
+                  Clk(F.BtnSelect_Sp_1)
+              End Sub)
+        Clk(D.BtnSelect_spbh) : Fz.Pump(50)
+        Assert.That(D.Txtspmc.Text, [Is].EqualTo("品A002"), String.Join("|", Fz.Msgs))
+        Dim Q = FzMain.Click_Open(Of frmqt)(M.前台零售ToolStripMenuItem1)
+        Modal(Sub(W)
+                  Dim F = CType(W, frmDoc_Find)
+                  F.BtnFind.PerformClick()
+                  Clk(F.BtnSelect_Sp_2)
+                  For Each R As DataGridViewRow In F.DGV.Rows : R.Cells("选取").Value = True : Next
+                  Clk(F.BtnSelect_Sp_2)
+              End Sub)
+        Clk(Q.btndoc_find) : Fz.Pump(50)
+        Assert.That(Fz.Msgs, Has.Some.Contains("请先选择表格中的商品"))
+        Assert.That(Q.DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("商品编号").Value)), [Is].EquivalentTo({"A001", "A002"}), String.Join("|", Fz.Msgs))
+    End Sub
+    <Test> Public Sub F1_Picture_And_Branch_Price_Saved_With_Product()
+        Category("上衣")
+        CNmain.RunSql("insert into 门店信息 (名称,编号,顺序) values ('东店','02',2)")
+        LOA_Int_FDJG_Use = 1
+        Dim Png = IO.Path.Combine(Fz.DbDir, "p.png")
+        Using B As New Drawing.Bitmap(4, 4) : B.Save(Png, Drawing.Imaging.ImageFormat.Png) : End Using
+        Dim M = FzMain.Main()
+        Dim F = FzMain.Click_Open(Of FrmDOC)(M.商品档案ToolStripMenuItem)
+        Modal(Sub(D) File_Dialog(D, Png))
+        Clk(F.btnpic_select) : Fz.Pump(50)
+        Assert.That(F.picsp.Image, [Is].Not.Null, String.Join("|", Fz.Msgs))
+        Dim R = F.DGVStoreNamejg.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells("门店名称").Value) = "东店")
+        R.Cells("有效").Value = True : R.Cells("零售价").Value = 80D
+        F.TxtSpbh.Text = "A001" : F.Txtspmc.Text = "衬衫" : F.CmbLb.Text = "上衣" : F.Txtlsj.Text = "99" : F.Txtjhj.Text = "50"
+        F.BtnAdd.PerformClick() : Fz.Pump(50)
+        Assert.That(N("select count(*) from 新商品图片 where 商品编号='A001'"), [Is].EqualTo(1D), String.Join("|", Fz.Msgs))
+        Assert.That(N("select 零售价 from 分店价格表 where 商品编号='A001' and 门店名称='东店' and 有效=true"), [Is].EqualTo(80D))
+        Dim Png2 = IO.Path.Combine(Fz.DbDir, "p2.png")
+        Using B As New Drawing.Bitmap(40, 40) : B.SetPixel(1, 1, Drawing.Color.Red) : B.Save(Png2, Drawing.Imaging.ImageFormat.Png) : End Using
+        F.Load_Spxx("A001", True)
+        Modal(Sub(D) File_Dialog(D, Png2))
+        Clk(F.btnpic_select) : Fz.Pump(50)
+        F.BtnChg.PerformClick() : Fz.Pump(50)
+        Assert.That(N("select length(图片) from 新商品图片 where 商品编号='A001'"), [Is].EqualTo(CDec(New IO.FileInfo(Png2).Length)), String.Join("|", Fz.Msgs))
+    End Sub
 End Class

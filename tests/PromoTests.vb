@@ -101,4 +101,155 @@ Public Class PromoTests
         O.Btnsave.PerformClick()
         Assert.That(OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Use, [Is].EqualTo(0))
     End Sub
+
+#Region "till"
+    Private Sub Mk_Sp(ByVal Spbh As String, ByVal Lsj As Decimal)
+        CNmain.RunSql("insert into 新商品信息 (商品编号,商品名称,颜色组,尺码组,颜色,尺码,零售价,会员价,零售折扣,成本单价,单位,使用) values ('" & Spbh & "','品" & Spbh & "','均色','均码','均色','均码'," & Lsj & "," & Lsj & ",1,0,'件',1)")
+        CNmain.RunSql("insert into spyscmb (仓库,商品编号,颜色,尺码,数量) values ('总仓','" & Spbh & "','均色','均码',10)")
+    End Sub
+
+    Private Function Till(ParamArray Spbh() As String) As frmqt
+        Dim F = FzMain.Click_Open(Of frmqt)(FzMain.Main().前台零售ToolStripMenuItem1)
+        For Each B In Spbh
+            F.txtbhtm.Text = B
+            F.GetType.GetMethod("txtbhtm_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F.txtbhtm, New KeyEventArgs(Keys.Return)})
+            Fz.Pump(50)
+        Next
+        Return F
+    End Function
+
+    ''' <summary>Checks out paying with one method (the barcode window gets Fkm); the dialog is cancelled when refused.</summary>
+    Private Sub Checkout(ByVal F As frmqt, ByVal Jsfs As String, ByVal Je As Decimal, Optional ByVal Kh As String = "", Optional ByVal Fkm As String = "")
+        Dim Seen As New HashSet(Of Form)
+        Fz.OnDialog = Sub(D As Form)
+                          If Not Seen.Add(D) Then Exit Sub
+                          D.BeginInvoke(New MethodInvoker(Sub()
+                                                              If TypeOf D Is frmqt_jywc Then
+                                                                  Dim J = CType(D, frmqt_jywc)
+                                                                  J.cmbjsfs1.SelectedItem = Jsfs : J.txtje1.Text = CStr(Je) : J.txtkh1.Text = Kh
+                                                                  J.btnok.PerformClick()
+                                                                  If J.DialogResult = DialogResult.None Then J.btncancel.PerformClick()
+                                                              ElseIf TypeOf D Is frmpay_input_fkm Then
+                                                                  CType(D, frmpay_input_fkm).txtfkm.Text = Fkm : CType(D, frmpay_input_fkm).btnok.PerformClick()
+                                                              ElseIf TypeOf D Is frmqt_zl Then
+                                                                  D.Close()
+                                                              End If
+                                                          End Sub))
+                      End Sub
+        F.GetType.GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.BtnJs_Cash, {EventArgs.Empty})
+        Fz.Pump(100)
+    End Sub
+
+    ''' <summary>A 满减 activity defined in its editor, as 零售活动定义 > 新增 opens it.</summary>
+    Private Sub Def_Mj(ByVal Mc As String, ByVal Mz As Decimal, ByVal Je As Decimal, Optional ByVal OnlyHy As Boolean = False, Optional ByVal Days As Integer = 0)
+        Dim F = FzMain.Click_Open(Of frmqt_hd)(FzMain.Main().零售活动定义ToolStripMenuItem)
+        Dlg(Of frmqt_hd_input)(Sub(H)
+                                   H.txthdmc.Text = Mc : H.txtmzje.Text = CStr(Mz) : H.txthdje.Text = CStr(Je) : H.chkonlyhy.Checked = OnlyHy
+                                   If Days <> 0 Then H.DTPrq1.Value = Now.AddDays(Days - 1) : H.DTPrq2.Value = Now.AddDays(Days)
+                                   H.btnsave.PerformClick()
+                               End Sub)
+        F.ContextMenuStrip_add.Items.Cast(Of ToolStripItem).First(Function(x) x.Text = Mdl_全局变量.LSHD.MJJE).PerformClick()
+        F.Close()
+    End Sub
+#End Region
+
+    <Test> Public Sub B11_Spend_Reduction_Applied_At_Checkout_And_Saved()
+        Mk_Sp("A1", 90) : Mk_Sp("B1", 60)
+        Def_Mj("满100减20", 100, 20)
+        Dim F = Till("A1", "B1")
+        Checkout(F, "现金", 130)
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(0), String.Join("|", Fz.Msgs))
+        Assert.That(N("select 合计金额 from 零售总表"), [Is].EqualTo(130))
+        Assert.That(N("select sum(金额) from 零售明细表"), [Is].EqualTo(130))
+        Assert.That(N("select 金额 from 零售明细表 where 商品编号='A1' and 活动名称='满100减20'"), [Is].EqualTo(78))
+        Assert.That(N("select sum(金额) from 出入金记录"), [Is].EqualTo(130))
+    End Sub
+
+    <Test> Public Sub B11_Spend_Reduction_Limits_And_Precedence()
+        Mk_Sp("A1", 250)
+        Def_Mj("满100减20", 100, 20)
+        Def_Mj("满200减50", 200, 50)
+        Def_Mj("会员满200减80", 200, 80, OnlyHy:=True)
+        Def_Mj("过期满100减90", 100, 90, Days:=-3)
+        Def_Mj("分店满100减95", 100, 95)
+        CNmain.RunSql("update 零售活动 set 活动范围='::分店X::' where 活动名称='分店满100减95'")
+        Dim F = Till("A1")
+        Dim Mc As String = "", Je As Decimal
+        ' the largest reduction whose threshold, time, store and member limits are met; only one applies
+        Assert.That(MyHD.Mdl_零售活动.Check_MjHD(F, Mc, Je), [Is].True)
+        Assert.That(Mc & "/" & Je, [Is].EqualTo("满200减50/50"))
+        F.lbhykh.Text = "V1"
+        MyHD.Mdl_零售活动.Check_MjHD(F, Mc, Je)
+        Assert.That(Mc & "/" & Je, [Is].EqualTo("会员满200减80/80"))
+        F.lbhykh.Text = "" : F.TH_Flag = True
+        Assert.That(MyHD.Mdl_零售活动.Check_MjHD(F, Mc, Je), [Is].False, "no reduction on a return")
+    End Sub
+
+    <Test> Public Sub B5_Barcode_Payment_At_Checkout_Refused_Sale_Stays_Open()
+        Mk_Sp("A1", 100)
+        Try
+            ZFB_config.Config.sj_Zfbzh = "shop@alipay" : ZFB_config.Config.appId = "app"
+            Dim F = Till("A1")
+            Checkout(F, "支付宝", 100, Fkm:="2812345678901234")
+            Assert.That(ZFB_F2FPay.ZFB_BarcodePay.Last_Fkm, [Is].EqualTo("2812345678901234"))
+            Assert.That(Fz.Msgs.Any(Function(m) m.StartsWith("支付失败")), [Is].True, String.Join("|", Fz.Msgs))
+            Assert.That(N("select count(*) from 零售总表"), [Is].EqualTo(0))
+            Assert.That(F.DGV.Rows.Count, [Is].EqualTo(1))
+        Finally
+            ZFB_config.Config.sj_Zfbzh = "" : ZFB_config.Config.appId = ""
+        End Try
+    End Sub
+
+    <Test> Public Sub B26_Voucher_Used_At_Checkout()
+        Mk_Sp("A1", 100)
+        Class_djj.Djj_Add(New Class_djj._Djj With {.Mc = "券", .Jhm = "Q9", .Je = 120, .Syfs = "累计扣款", .Start_Rq = Now.AddDays(-1), .End_Rq = Now.AddDays(1), .Min_Xfje = 0})
+        Dim F = Till("A1")
+        Checkout(F, "代金券", 100, Kh:="Q9")
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(0), String.Join("|", Fz.Msgs))
+        Assert.That(N("select 金额 from 代金券 where 券号码='Q9' and 状态='正常'"), [Is].EqualTo(20))
+        Assert.That(CStr(Fz.Q("select 结算方式||'/'||金额 from 出入金记录")), [Is].EqualTo("代金券/100"))
+    End Sub
+
+    <Test> Public Sub B25_Promotion_Document_Price_At_Till_Within_Its_Quantity()
+        Mk_Sp("A1", 100)
+        CNmain.RunSql("insert into spyscmzjm (助记码,商品编号,颜色,尺码) values ('69A1','A1','均色','均码')")
+        Dim Fd = FzMain.Click_Open(Of frmset_spcx_find)(FzMain.Main().商品促销管理ToolStripMenuItem)
+        Dlg(Of frmset_spcx_dj)(Sub(D)
+                                   D.TxtSpbh.Text = "69A1"
+                                   D.TxtSpbh.GetType.GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(D.TxtSpbh, {New KeyEventArgs(Keys.Enter)})
+                                   D.DGV.Rows(0).Cells("单价").Value = 80
+                                   Fz.Answers.Enqueue(DialogResult.Yes)
+                                   D.BtnSave.PerformClick()
+                                   D.Close()
+                               End Sub)
+        Fd.btnadd.PerformClick()
+        Fz.Pump(100)
+        Assert.That(N("select 单价*数量 from 商品促销单明细表 where 商品编号='A1'"), [Is].EqualTo(80), String.Join("|", Fz.Msgs))
+        Dim F = Till("A1")
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(80D))
+        Checkout(F, "现金", 80)
+        Assert.That(N("select 金额 from 零售明细表"), [Is].EqualTo(80))
+        Assert.That(N("select 已销售数量 from 商品促销单明细表"), [Is].EqualTo(1))
+        Till("A1")
+        Assert.That(CDec(Application.OpenForms.OfType(Of frmqt).Last.txthjje.Text), [Is].EqualTo(100D), "promotion quantity used up")
+    End Sub
+
+    <Test> Public Sub B11_Item_Discount_Activity_Applied_When_Rung_Up()
+        Mk_Sp("A1", 100)
+        CNmain.RunSql("insert into spyscmzjm (助记码,商品编号,颜色,尺码) values ('69A1','A1','均色','均码')")
+        Dim Fh = FzMain.Click_Open(Of frmqt_hd)(FzMain.Main().零售活动定义ToolStripMenuItem)
+        Dlg(Of frmqt_hd_input_kbxs)(Sub(H)
+                                        H.txthdmc.Text = "八折"
+                                        H.TxtSpbh.Text = "69A1"
+                                        H.TxtSpbh.GetType.GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(H.TxtSpbh, {New KeyEventArgs(Keys.Enter)})
+                                        H.DGV.Rows(0).Cells("单价").Value = 100 : H.DGV.Rows(0).Cells("折扣").Value = 0.8D
+                                        H.BtnSave.PerformClick()
+                                    End Sub)
+        Fh.ContextMenuStrip_add.Items.Cast(Of ToolStripItem).First(Function(x) x.Text = Mdl_全局变量.LSHD.DPZK).PerformClick()
+        Fz.Pump(100)
+        Dim F = Till("A1")
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(80D), String.Join("|", Fz.Msgs))
+        Checkout(F, "现金", 80)
+        Assert.That(CStr(Fz.Q("select 金额||'/'||活动名称 from 零售明细表")), [Is].EqualTo("80/八折"))
+    End Sub
 End Class

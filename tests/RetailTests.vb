@@ -419,4 +419,187 @@ Public Class RetailTests
         Assert.That(CStr(Fz.Q("select 金额||'/'||活动名称 from 零售明细表 where 商品编号='B1'")), [Is].EqualTo("0/赠送商品"))
         Assert.That(CDec(Fz.Q("select sum(数量) from spyscmb where 商品编号='B1'")), [Is].EqualTo(9D))
     End Sub
+#Region "round 2"
+    Private Shared Sub Args(ByVal ParamArray A() As String)
+        Dim App = WindowsApplication1.My.MyProject.Application
+        GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(App, New List(Of String)(A).AsReadOnly)
+    End Sub
+
+    Private Shared Function All_Of(Of T As Control)(ByVal C As Control) As List(Of T)
+        Dim L As New List(Of T)
+        For Each X As Control In C.Controls
+            If TypeOf X Is T Then L.Add(CType(X, T))
+            L.AddRange(All_Of(Of T)(X))
+        Next
+        Return L
+    End Function
+
+    <Test> Public Sub B1_TouchScreenLS_Sells_From_Category_Buttons_And_LS_Hides_Close_Retail()
+        Mk_Sp("A1", 100, 10)
+        CNmain.RunSql("insert into 类别 (类别,项目,类别层次,顺序) values ('鞋类','商品',1,99)")
+        CNmain.RunSql("update 新商品信息 set 类别='鞋类' where 商品编号='A1'")
+        Try
+            Args("/TouchScreenLS")
+            FzMain.Main()
+            Dim F = Application.OpenForms.OfType(Of frmqt).FirstOrDefault
+            Assert.That(F, [Is].Not.Null, "/TouchScreenLS opens retail")
+            Assert.That(F.chkTouchScreen.Checked AndAlso Not F.SplitContainer_Sp.Panel2Collapsed, [Is].True)
+            Dim Max = All_Of(Of uc_lb_max)(F).FirstOrDefault(Function(x) x.Btn.Text = "鞋类")
+            Assert.That(Max, [Is].Not.Null, "category bar")
+            Max.Btn.PerformClick() : Fz.Pump(50)
+            Dim Doc = All_Of(Of uc_doc)(F).FirstOrDefault(Function(x) x.DocBh = "A1")
+            Assert.That(Doc, [Is].Not.Null, "item button")
+            Doc.btn.PerformClick() : Fz.Pump(50)
+            Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(100D))
+            Pay_With("现金", 100)
+            Click(F.BtnJs_Cash)
+            Assert.That(CStr(Fz.Q("select 合计金额 from 零售总表")), [Is].EqualTo("100"))
+            ' /LS: retail is the only window, so leaving offers no "close retail"
+            Args("/LS")
+            Dim Vis As Boolean = True
+            On_Dialogs(Sub(D)
+                           If TypeOf D Is Frmqt_close Then Vis = CType(D, Frmqt_close).btnclose_ls.Visible : CType(D, Frmqt_close).btncancel.PerformClick()
+                       End Sub)
+            Click(F.btnexit)
+            Assert.That(Vis, [Is].False)
+            Assert.That(F.IsDisposed, [Is].False)
+        Finally
+            Args()
+        End Try
+    End Sub
+
+    <Test> Public Sub B15_Find_Bills_And_Settle_Unpaid()
+        Mk_Sp("A1", 100, 10)
+        CNmain.RunSql("insert into 会员信息 (会员卡号,姓名,卡内余额,出生日期,建卡日期,最后变更日期,最新消费日期,起始消费时间,终止消费时间) values ('V1','张三',0,'2000-01-01','2020-01-01','2020-01-01','2020-01-01','2020-01-01','2099-01-01')")
+        LOA_Int_HY_QK = 1
+        Dim F = Open_Qt()
+        Attach_Member(F, "V1")
+        Ring(F, "69A1")
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        On_Dialogs(Sub(D)
+                       If TypeOf D Is frmqt_jywc Then CType(D, frmqt_jywc).btnqk.PerformClick()
+                   End Sub)
+        Click(F.BtnJs_Cash)
+        Assert.That(CInt(Fz.Q("select count(*) from 零售总表 where 欠款=1")), [Is].EqualTo(1))
+        Dim Fd = FzMain.Click_Open(Of frmqt_find)(F.MnuLsjr_Find)
+        Assert.That(Fd, [Is].Not.Null)
+        Fd.Optdispmode_dj.Checked = True
+        Click(Fd.BtnFind)
+        Assert.That(Fd.DGV.Rows.Count, [Is].EqualTo(2), "the bill and the totals row")
+        Fd.DGV.CurrentCell = Fd.DGV.Rows(0).Cells("单据编号") : Fd.DGV.Rows(0).Selected = True
+        On_Dialogs(Sub(D)
+                       If TypeOf D Is frmqt_jywc Then CType(D, frmqt_jywc).txtje1.Text = "90" : CType(D, frmqt_jywc).btnok.PerformClick()
+                   End Sub)
+        Click(Fd.btnjsqkd)
+        Assert.That(Fz.Msgs.Where(Function(m) m.Contains("失败")), [Is].Empty)
+        Assert.That(CDec(Fz.Q("select 零售未付欠款 from 会员信息 where 会员卡号='V1'")), [Is].EqualTo(0D))
+        Assert.That(CStr(Fz.Q("select 欠款||'/'||客户给付 from 零售总表")), [Is].EqualTo("0/90"))
+        Assert.That(CDec(Fz.Q("select 金额 from 出入金记录 where 备注='结清欠款'")), [Is].EqualTo(90D))
+    End Sub
+
+    <Test> Public Sub B20_New_Product_From_POS_Then_Sold()
+        Dim F = Open_Qt()
+        Dim D = FzMain.Click_Open(Of FrmDOC)(F.Btnaddsp)
+        Assert.That(D, [Is].Not.Null)
+        D.TxtSpbh.Text = "N1" : D.Txtspmc.Text = "新品" : D.CmbLb.Text = "上衣" : D.Txtlsj.Text = "80" : D.Txtjhj.Text = "50"
+        D.BtnAdd.PerformClick() : Fz.Pump(50)
+        Assert.That(CStr(Fz.Q("select 商品名称||'/'||零售价 from 新商品信息 where 商品编号='N1'")), [Is].EqualTo("新品/80"))
+        LOA_Int_xskcbztx = 0
+        Ring(F, "N1")
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(80D))
+    End Sub
+
+    <Test> Public Sub B21_Function_Menu_Opens_Windows()
+        Dim F = Open_Qt()
+        Assert.That(FzMain.Click_Open(Of frmqt_find)(F.MnuLsjr_Find), [Is].Not.Null, "零售单查询")
+        Assert.That(FzMain.Click_Open(Of frmqt_crj_find)(F.MnuCrjjr_Find), [Is].Not.Null, "出入金查询")
+        Assert.That(FzMain.Click_Open(Of frmreport_jbbb)(F.MnuJbbb), [Is].Not.Null, "交班报表")
+        Assert.That(FzMain.Click_Open(Of frmset)(F.MnuSet_Para), [Is].Not.Null, "零售设置")
+        Assert.That(FzMain.Click_Open(Of FrmDOC)(F.MnuAddsp), [Is].Not.Null, "新增商品")
+        Dim Seen As New List(Of String)
+        On_Dialogs(Sub(D)
+                       Seen.Add(D.GetType.Name)
+                       If TypeOf D Is frmqt_LockScreen Then CType(D, frmqt_LockScreen).btnunlock.PerformClick() Else D.Close()
+                   End Sub)
+        For Each M In {F.MnuRe_Prn, F.MnuRj, F.MnuLock_Screen}
+            M.PerformClick() : Fz.Pump(100)
+        Next
+        Assert.That(Seen, [Is].EqualTo({"frmqt_RePrn", "frmqt_crj", "frmqt_LockScreen"}))
+    End Sub
+
+    <Test> Public Sub B22_Second_Screen_Mirrors_The_Basket()
+        Mk_Sp("A1", 100, 10)
+        Set_Para("双屏启用", "1")
+        Dim F = Open_Qt()
+        If Screen.AllScreens.Length < 2 Then
+            Assert.That(Screen2.MdlScreen2.Fscreen2 Is Nothing OrElse Screen2.MdlScreen2.Fscreen2.IsDisposed, [Is].True, "one monitor: no second screen")
+            Screen2.MdlScreen2.Fscreen2 = New Screen2.frmscreen2 : Screen2.MdlScreen2.Fscreen2.Show()
+        End If
+        Ring(F, "69A1")
+        Assert.That(Screen2.MdlScreen2.Fscreen2.lbhjje.Text, [Is].EqualTo("￥" & F.txthjje.Text))
+        Assert.That(Screen2.MdlScreen2.Fscreen2.DGV.Rows.Count, [Is].EqualTo(1))
+        On_Dialogs(Sub(D)
+                       If TypeOf D Is Frmqt_close Then CType(D, Frmqt_close).btnclose_ls.PerformClick()
+                   End Sub)
+        Click(F.btnexit)
+        Assert.That(Screen2.MdlScreen2.Fscreen2, [Is].Null, "closed with retail")
+    End Sub
+
+    ''' <summary>Answers Mono's file dialog with a path.</summary>
+    Private Shared Sub Pick_File(ByVal D As Form, ByVal Fn As String)
+        Dim Cb = All_Of(Of ComboBox)(D).First(Function(c) c.GetType Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
+        Cb.Text = Fn
+        All_Of(Of Button)(D).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+    End Sub
+
+    <Test> Public Sub M10_Import_Lines_From_Txt_And_Excel()
+        Mk_Sp("A1", 100, 10) : Mk_Sp("B1", 50, 10)
+        Dim Txt = IO.Path.Combine(Fz.DbDir, "in.txt")
+        IO.File.WriteAllText(Txt, "69A1,2" & vbCrLf & "B1 1 40" & vbCrLf & "ZZ,1" & vbCrLf)
+        Dim Xls = IO.Path.Combine(Fz.DbDir, "in.xlsx")
+        Dim Wb As New NPOI.XSSF.UserModel.XSSFWorkbook
+        Dim Sh = Wb.CreateSheet("s")
+        Dim H = Sh.CreateRow(0) : H.CreateCell(0).SetCellValue("条码") : H.CreateCell(1).SetCellValue("数量")
+        Dim R = Sh.CreateRow(1) : R.CreateCell(0).SetCellValue("69B1") : R.CreateCell(1).SetCellValue(3)
+        Using Fs = IO.File.Create(Xls) : Wb.Write(Fs) : End Using
+        Dim F = Open_Qt()
+        Dim Fn = Txt
+        On_Dialogs(Sub(D)
+                       If All_Of(Of ComboBox)(D).Count > 0 Then Pick_File(D, Fn)
+                   End Sub)
+        F.从txt文件导入ToolStripMenuItem.PerformClick() : Fz.Pump(300)
+        Assert.That(Fz.Msgs.Any(Function(m) m.Contains("ZZ")), [Is].True, "bad line reported: " & String.Join("|", Fz.Msgs))
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(2))
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(240D))
+        Fn = Xls
+        F.从Excel文件导入ToolStripMenuItem.PerformClick() : Fz.Pump(300)
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(390D))
+        Pay_With("现金", 390)
+        Click(F.BtnJs_Cash)
+        Assert.That(CDec(Fz.Q("select sum(数量) from 零售明细表")), [Is].EqualTo(6D))
+    End Sub
+
+    <Test> Public Sub Spoken_Prompt_Reaches_The_Speech_Stand_In()
+        Dim Bin = IO.Path.Combine(Fz.DbDir, "bin"), Said = IO.Path.Combine(Fz.DbDir, "said.txt")
+        IO.Directory.CreateDirectory(Bin)
+        IO.File.WriteAllText(IO.Path.Combine(Bin, "espeak-ng"), "#!/bin/sh" & vbLf & "cat > '" & Said & "'" & vbLf)
+        Process.Start("chmod", "+x " & IO.Path.Combine(Bin, "espeak-ng")).WaitForExit()
+        Dim OldPath = Environment.GetEnvironmentVariable("PATH")
+        Try
+            Environment.SetEnvironmentVariable("PATH", Bin & ":" & OldPath)
+            Dim F = Open_Qt()
+            Loc_Int_Sound_Use = 1
+            On_Dialogs(Sub(D) D.Close())
+            Click(F.btnhyk)
+            For i = 1 To 50
+                If IO.File.Exists(Said) AndAlso IO.File.ReadAllText(Said) <> "" Then Exit For
+                Fz.Pump(100)
+            Next
+            Assert.That(IO.File.ReadAllText(Said), [Is].EqualTo(Loc_Str_Soundext_Hy_input_hykh))
+        Finally
+            Environment.SetEnvironmentVariable("PATH", OldPath)
+            Loc_Int_Sound_Use = 0
+        End Try
+    End Sub
+#End Region
 End Class

@@ -37,6 +37,8 @@ Public Class frmDoc_Find
         cmbdisp_mode.Items.Add("简洁模式")
 
         cmbdisp_mode.Text = "简洁模式"
+        ' Listed here as well, since callers may search (Set_Window_Findsql) before the window loads.
+        UC_Select_Ck1.Init_Val("", True)
     End Sub
     Private Sub frmadd_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 

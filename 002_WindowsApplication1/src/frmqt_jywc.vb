@@ -1,4 +1,4 @@
-Option Compare Text
+﻿Option Compare Text
 Imports WindowsApplication1.MyProg.Mdl_公共子程序
 
 ''' <summary>
@@ -26,6 +26,8 @@ Public Class frmqt_jywc
     Private _Jsfs_Str As String = ""
     Private SouDjbh As String = ""
     Private Loading_Flag As Boolean = True
+    Private Mj_Hdmc As String = ""      '满就减金额活动
+    Private Mj_Je As Decimal = 0
 
     Public Sub New(ByVal _fqt As frmqt, ByVal _Hjje As Decimal, ByVal _Hykh As String)
         ' 此调用是设计器所必需的。
@@ -36,6 +38,8 @@ Public Class frmqt_jywc
         Fqt = _fqt
         Hjje = _Hjje
         Hykh = IIf(IsNothing(_Hykh), "", _Hykh)
+        '满就减金额:应收金额先减去，结算完成后分摊到零售明细
+        If Not IsNothing(Fqt) AndAlso MyHD.Mdl_零售活动.Check_MjHD(Fqt, Mj_Hdmc, Mj_Je) Then Hjje -= Mj_Je
         Init_Val()
     End Sub
 
@@ -367,6 +371,13 @@ Public Class frmqt_jywc
 
     Private Sub btnok_Click(sender As Object, e As EventArgs) Handles btnok.Click
         If Check_And_Make_Qtjs() = False Then Exit Sub
+        '支付宝/微信已设置商户收款帐号时扫顾客付款码收款，未支付则不结算
+        For Each Q As QtJs_struc In Qtjs
+            If Not _TH_Flag AndAlso Q.je > 0 AndAlso ((Q.name = "支付宝" AndAlso ZFB_config.Config.sj_Zfbzh <> "") OrElse (Q.name = "微信" AndAlso WxPayAPI.WxPayConfig.SUB_MCHID <> "")) Then
+                If Pay(Q.je) = "" Then Exit Sub
+            End If
+        Next
+        Apply_MjHD()
         Me.DialogResult = DialogResult.OK
     End Sub
 
@@ -379,7 +390,30 @@ Public Class frmqt_jywc
         _Khgf = 0
         _Jsfs_Str = "欠款"
         Lbzlje_HJ.Text = "0" : Lbzlje_Xj.Text = "0" : Lbzlje_HYK.Text = "0" : lbhykh_ZL.Text = ""
+        Apply_MjHD()
         Me.DialogResult = DialogResult.No
+    End Sub
+
+    ''' <summary>
+    ''' 满就减金额按金额比例分摊到参加活动的商品行(最后一行取余数)，零售单保存的明细与合计即为减后金额
+    ''' </summary>
+    Private Sub Apply_MjHD()
+        If Mj_Je = 0 Then Exit Sub
+        Dim Splb As String = MyHD.Mdl_零售活动.HD_MJJE_Read_ALL(Mj_Hdmc)(0).Salesplb
+        Dim Je As Decimal = MyHD.Mdl_零售活动.Get_Qt_Dgv_Allow_Mj_je(Fqt, Splb)
+        Dim Rows As New List(Of DataGridViewRow)
+        For Each r As DataGridViewRow In Fqt.DGV.Rows
+            If MyHD.Mdl_零售活动.Check_Splb(Splb, r.Cells("类别").Value.ToString) AndAlso r.Cells("金额").Value > 0 Then Rows.Add(r)
+        Next
+        Dim Left As Decimal = Mj_Je
+        For i As Integer = 0 To Rows.Count - 1
+            Dim d As Decimal = IIf(i = Rows.Count - 1, Left, Math.Round(CDec(Rows(i).Cells("金额").Value) * Mj_Je / Je, 2))
+            Left -= d
+            Rows(i).Cells("金额").Value = CDec(Rows(i).Cells("金额").Value) - d
+            If Rows(i).Cells("活动名称").Value.ToString = "" Then Rows(i).Cells("活动名称").Value = Mj_Hdmc : Rows(i).Cells("活动类型").Value = LSHD.MJJE
+            Fqt.JE_Row_Chg(3, Rows(i), Rows(i).Cells("数量").Value, Rows(i).Cells("金额").Value)
+        Next
+        Mj_Je = 0
     End Sub
 
     Private Sub btncancel_Click(sender As Object, e As EventArgs) Handles btncancel.Click

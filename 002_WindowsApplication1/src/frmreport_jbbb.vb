@@ -132,7 +132,9 @@ Public Class frmreport_jbbb
         cmbgh.Text = OC_Curr_Gh
 
         '获取当前工号的登录时间
-        DTPrq1.Value = Get_Gh_Enter_Sys_DateTime(cmbgh.Text)
+        Dim Rq1 As Date = Get_Gh_Enter_Sys_DateTime(cmbgh.Text)
+        '没有登录记录(日志已清除)时从今天0点起
+        DTPrq1.Value = IIf(Rq1 < DTPrq1.MinDate, Get_CurToday_DateAndTime000000(), Rq1)
 
         DTPrq2.Value = Now
 

@@ -84,7 +84,7 @@ Public Class Class_IC
         If Card_File(icdev) = "" Then Return -1
         Dim v() As Byte = System.Text.Encoding.ASCII.GetBytes("FILE-READER 1.0")
         For i As Integer = 0 To Math.Min(len, data.Length) - 1
-            data(i) = IIf(i < v.Length, v(i), CByte(0))
+            data(i) = If(i < v.Length, v(i), CByte(0))
         Next
         Return 0
     End Function

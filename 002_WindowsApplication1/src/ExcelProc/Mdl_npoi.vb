@@ -146,9 +146,8 @@ Module Mdl_npoi
                     For d As Integer = HeadRow.FirstCellNum To headcellCount - 1
                         If IsNothing(SourceRow.GetCell(d)) = False Then
 
-                            ' Cell index d is used as the column index, so the header is expected
-                            ' to start in column A.
-                            DestinationRow(d) = SourceRow.GetCell(d).ToString
+                            ' Cell index d counts from the first header cell, as the columns do.
+                            DestinationRow(d - HeadRow.FirstCellNum) = SourceRow.GetCell(d).ToString
                         End If
                     Next
                 End If
