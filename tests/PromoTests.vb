@@ -252,4 +252,22 @@ Public Class PromoTests
         Checkout(F, "现金", 80)
         Assert.That(CStr(Fz.Q("select 金额||'/'||活动名称 from 零售明细表")), [Is].EqualTo("80/八折"))
     End Sub
+
+    <Test> Public Sub L2_Offline_Start_Decision()
+        Dim Qc = LOA_Int_qcjz_flag
+        Try
+            WindowsApplication1.Mdl_读系统表.write_gsxx_simp_para("DbType", "access")
+            LOA_Int_qcjz_flag = 0 : OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Use = 1
+            OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Must = 1
+            Assert.That(OffLineSale.Mdl_断网销售.CHeck_Use_OfflineSale_Flag(), [Is].True, "forced offline")
+            OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Must = 0
+            Assert.That(OffLineSale.Mdl_断网销售.CHeck_Use_OfflineSale_Flag(), [Is].False, "server reachable: online")
+            WindowsApplication1.Mdl_读系统表.write_gsxx_simp_para("数据库路径", IO.Path.Combine(Fz.DbDir, "gone"))
+            Assert.That(OffLineSale.Mdl_断网销售.CHeck_Use_OfflineSale_Flag(), [Is].True, "server unreachable: offline")
+            OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Use = 0
+            Assert.That(OffLineSale.Mdl_断网销售.CHeck_Use_OfflineSale_Flag(), [Is].False, "offline not allowed")
+        Finally
+            LOA_Int_qcjz_flag = Qc : OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Use = 0 : OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Must = 1
+        End Try
+    End Sub
 End Class
