@@ -63,6 +63,24 @@ Public Class DocumentTests
         ElseIf TypeOf F Is FrmLook_dj_operation_history Then
             HistRows = CType(F, FrmLook_dj_operation_history).DGV.Rows.Count
             A = Sub() F.Close()
+        ElseIf TypeOf F Is frmselect_sp Then
+            A = Sub()
+                    CType(F, frmselect_sp).txtsl.Text = "2"
+                    CType(F, frmselect_sp).cmbpdstate.Text = "未盘点过的商品" '"所有商品" lists only counted ones
+                    Fz.Answers.Enqueue(DialogResult.Yes)
+                    CType(F, frmselect_sp).BtnFind.PerformClick()
+                    If Not F.IsDisposed AndAlso F.Visible Then F.Close()
+                End Sub
+        ElseIf TypeOf F Is Frmprndj_mult Then
+            A = Sub()
+                    Dim P = CType(F, Frmprndj_mult)
+                    P.cmbdjlx.SelectedItem = YwDj_Type.Pf_zsd
+                    P.chkall.Checked = True
+                    P.CmbPrinter.Text = "柜台打印机"
+                    Fz.Answers.Enqueue(DialogResult.Yes)
+                    P.btnprn.PerformClick()
+                    F.Close()
+                End Sub
         ElseIf TypeOf F Is frmprndj Then
             A = Sub()
                     CType(F, frmprndj).btnpre.PerformClick()
@@ -377,5 +395,89 @@ Public Class DocumentTests
         Y.Btnsave.PerformClick() : Fz.Pump()
         Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
         Assert.That(CStr(Fz.Q("select 单据编号 from 批发总表")), [Is].EqualTo("XS" & Now.ToString("yyyyMMdd") & "007"), Msg())
+    End Sub
+
+    <Test> Public Sub M9_Stock_Count_Imports_Products_By_Filter()
+        Stock("S1", 5, 10)
+        Dim F = FzMain.Click_Open(Of frmkcpd)(M.库存盘点ToolStripMenuItem)
+        F.cmbck.Text = "总仓"
+        F.批量导入商品ToolStripMenuItem.PerformClick() : Fz.Pump()
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(1), Msg())
+        Click(F, "BtnSave")
+        Assert.That(Kcsl("S1"), [Is].EqualTo(2), Msg())
+    End Sub
+
+    <Test> Public Sub C6_Batch_Print_Reaches_Typed_Printer()
+        Stock("S1", 5, 10)
+        Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
+        Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
+        Dim Dir = IO.Path.Combine(Fz.DbDir, "prn")
+        Environment.SetEnvironmentVariable("FZSALE_PRINT_DIR", Dir)
+        LOC_Str_PrnFile_pf = Frx("打印格式_批发单_A4_210x297.frx")
+        Dim F = FzMain.Click_Open(Of frmpf_find)(M.zhcx_批发单ToolStripMenuItem)
+        F.btnprn_mult.PerformClick() : Fz.Pump()
+        Environment.SetEnvironmentVariable("FZSALE_PRINT_DIR", Nothing)
+        Dim Fn = IO.Path.Combine(Dir, "柜台打印机.txt")
+        Assert.That(IO.File.Exists(Fn), [Is].True, Msg())
+        Dim Txt = IO.File.ReadAllText(Fn)
+        Assert.That(Txt, Does.Contain(CStr(Fz.Q("select min(单据编号) from 批发总表"))).And.Contains(CStr(Fz.Q("select max(单据编号) from 批发总表"))))
+        Assert.That(Msg(), Does.Contain("已打印 2 张单据"))
+    End Sub
+
+    ''' <summary>Presses a key on a bill window and returns the bill window it opens.</summary>
+    Private Shared Function KeyOpen(ByVal F As frmpf, ByVal K As Keys) As frmpf
+        Dim Before = Application.OpenForms.Cast(Of Form).ToList
+        Key(F, K) : Fz.Pump(100)
+        Return Application.OpenForms.Cast(Of Form).Where(Function(x) Not Before.Contains(x)).OfType(Of frmpf).FirstOrDefault
+    End Function
+
+    <Test> Public Sub C1_Previous_And_Next_Bill_With_F10_F11()
+        Stock("S1", 5, 10)
+        Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
+        Dim F = Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1", "S1")
+        Dim D = "PF" & Now.ToString("yyyyMMdd")
+        Dim P2 = KeyOpen(F, Keys.F10)
+        Assert.That(P2, [Is].Not.Null, Msg())
+        Assert.That(P2.Txtdjbh.Text, [Is].EqualTo(D & "0002"))
+        Dim P1 = KeyOpen(P2, Keys.F10)
+        Assert.That(P1.Txtdjbh.Text, [Is].EqualTo(D & "0001"), Msg())
+        Assert.That(P1.DGV.Rows.Count, [Is].EqualTo(1))
+        Assert.That(KeyOpen(P1, Keys.F11).Txtdjbh.Text, [Is].EqualTo(D & "0002"), Msg())
+        Fz.Msgs.Clear()
+        Assert.That(KeyOpen(P1, Keys.F10), [Is].Null)
+        Assert.That(Msg(), Does.Contain("没能找到上一张单据"))
+    End Sub
+
+    <Test> Public Sub C1_Numbering_Per_Machine()
+        X("delete from 单据编号定义 where 单据类型='批发单'")
+        X("insert into 单据编号定义(单据类型,前缀,中间,流水号位数,当前流水号) values('批发单','PF','机器编号',3,1)")
+        OC_Curr_jqbh = "07"
+        Stock("S1", 5, 10)
+        Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
+        OC_Curr_jqbh = "08"
+        Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
+        Assert.That(CStr(Fz.Q("select min(单据编号) from 批发总表")), [Is].EqualTo("PF07001"), Msg())
+        Assert.That(CStr(Fz.Q("select max(单据编号) from 批发总表")), [Is].EqualTo("PF08002"))
+        Assert.That(CStr(Fz.Q("select 机器编号 from 批发总表 where 单据编号='PF08002'")), [Is].EqualTo("08"))
+    End Sub
+
+    <Test> Public Sub C8_Remembered_Customer_Price_Used_In_Next_Bill()
+        Stock("S1", 5, 10)
+        LOA_Str_JgType_Pf = "记忆价格"
+        Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
+        Assert.That(N("select 单价 from wj批发单价 where 客户编号='K1' and 商品编号='S1'"), [Is].EqualTo(20), Msg())
+        X("update wj批发单价 set 单价=15 where 客户编号='K1'")
+        Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
+        Assert.That(N("select 合计金额 from 批发总表 where 单据编号=(select max(单据编号) from 批发总表)"), [Is].EqualTo(15), Msg())
+        Assert.That(N("select 总金额 from 客户信息 where 客户编号='K1'"), [Is].EqualTo(35))
+    End Sub
+
+    <Test> Public Sub D10_Remembered_Supplier_Price_Used_In_Next_Receipt()
+        LOA_Str_JgType_Jh = "记忆价格"
+        Bill(Of Frmjh)(M.采购进货ToolStripMenuItem1, "G1", "S1")
+        Assert.That(N("select 单价 from wj进货单价 where 供应商编号='G1' and 商品编号='S1'"), [Is].EqualTo(10), Msg())
+        X("update wj进货单价 set 单价=8 where 供应商编号='G1'")
+        Bill(Of Frmjh)(M.采购进货ToolStripMenuItem1, "G1", "S1")
+        Assert.That(N("select 总金额 from 供应商信息 where 供应商编号='G1'"), [Is].EqualTo(18), Msg())
     End Sub
 End Class

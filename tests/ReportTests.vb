@@ -244,4 +244,151 @@ Public Class ReportTests
         Assert.That(Grid(F2).Columns("销售成本").Visible, [Is].False, "layout read back on a new window")
         Assert.That(Grid(F2).Columns("销售金额").Visible, [Is].True)
     End Sub
+#Region "J19 J41-J44: member and retail reports"
+    ''' <summary>Member V1: 100 recharged at 会员充值, 50 points at 增加积分, then a retail sale at 前台零售 of
+    ''' S1 (20) with A1 given free (赠送商品).</summary>
+    Private Sub Member_Sale()
+        X("insert into 会员信息 (会员卡号,姓名,会员类别,卡内余额,积分点数,折扣,出生日期,出生日期年,出生日期月,出生日期日,停用,起始消费时间,终止消费时间,建卡日期,最后变更日期,最新消费日期,门店名称) values ('V1','张三','',0,0,1,'1990-01-01',1990,1,1,false,'2020-01-01','2099-01-01','2020-01-01','2020-01-01','2020-01-01','总店')")
+        X("update 新商品信息 set 会员价=20,零售折扣=1 where 商品编号='S1'")
+        X("insert into 新商品信息(商品编号,商品名称,颜色,尺码,零售价,会员价,零售折扣,成本单价,使用) values('A1','商品A1','红','M',5,5,1,2,1)")
+        X("insert into spyscmzjm(助记码,商品编号,颜色,尺码) values('A1','A1','红','M')")
+        X("insert into spyscmb(仓库,商品编号,颜色,尺码,数量) values('总仓','A1','红','M',5)")
+        Dim C = FzMain.Click_Open(Of frmhyxx_hycz)(M.会员充值ToolStripMenuItem)
+        C.txthykh.Text = "V1" : C.txtczje.Focus() : Fz.Pump(50)
+        C.txtczje.Text = "100"
+        Fz.Answers.Enqueue(DialogResult.No)
+        C.btnok.PerformClick() : C.Close()
+        Dim J = FzMain.Click_Open(Of frmhyxx_jf_add)(M.增加积分ToolStripMenuItem)
+        J.txthykh.Text = "V1" : J.txtjf.Text = "50"
+        J.btnok.PerformClick() : J.Close()
+        Dim Q = FzMain.Click_Open(Of frmqt)(M.前台零售ToolStripMenuItem1)
+        Dim Seen As New HashSet(Of Form)
+        Fz.OnDialog = Sub(D As Form)
+                          If Not Seen.Add(D) Then Return
+                          D.BeginInvoke(New MethodInvoker(Sub()
+                                                              If TypeOf D Is frmhyxx_GetHykh Then
+                                                                  CType(D, frmhyxx_GetHykh).txthykh.Text = "V1" : CType(D, frmhyxx_GetHykh).btnok.PerformClick()
+                                                              ElseIf TypeOf D Is frmqt_jywc Then
+                                                                  Dim W = CType(D, frmqt_jywc)
+                                                                  W.cmbjsfs1.SelectedItem = "现金" : W.txtje1.Text = "20" : W.btnok.PerformClick()
+                                                              Else
+                                                                  D.Close()
+                                                              End If
+                                                          End Sub))
+                      End Sub
+        Call_Private(Q.btnhyk, "OnClick", EventArgs.Empty) : Fz.Pump(100)
+        For Each Code In {"S1", "A1"}
+            Q.txtbhtm.Text = Code
+            Call_Private(Q, "txtbhtm_KeyDown", Q.txtbhtm, New KeyEventArgs(Keys.Return)) : Fz.Pump(50)
+        Next
+        Q.DGV.CurrentCell = Q.DGV.Rows(1).Cells("商品编号") : Q.DGV.ClearSelection() : Q.DGV.Rows(1).Selected = True
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        Call_Private(Q.BtnZsSp, "OnClick", EventArgs.Empty) : Fz.Pump(50)
+        Call_Private(Q.BtnJs_Cash, "OnClick", EventArgs.Empty) : Fz.Pump(300)
+        Assert.That(CStr(Fz.Q("select 会员卡号 & '/' & 合计金额 from 零售总表")), [Is].EqualTo("V1/20"), String.Join("|", Fz.Msgs))
+        Q.Close()
+        Fz.OnDialog = AddressOf Dlg
+    End Sub
+    Private Shared Sub Call_Private(ByVal O As Object, ByVal Name As String, ParamArray Args() As Object)
+        O.GetType.GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).Invoke(O, Args)
+    End Sub
+
+    <TestCase("zhxs_零售活动统计ToolStripMenuItem", "活动名称", "赠送商品", TestName:="J19_Retail_Activity_Statistics")>
+    <TestCase("zhhy_余额统计ToolStripMenuItem", "卡内余额", "100", TestName:="J41_Member_Balance")>
+    <TestCase("zhhy_余额统计ToolStripMenuItem", "期间充值", "100", TestName:="J41_Member_Balance_Recharged")>
+    <TestCase("zhhy_购物汇总会员ToolStripMenuItem", "购物金额", "20", TestName:="J42_Member_Shopping_By_Member")>
+    <TestCase("zhhy_购物汇总商品ToolStripMenuItem", "购物数量", "1", TestName:="J42_Member_Shopping_By_Product")>
+    <TestCase("zhhy_购物明细ToolStripMenuItem", "商品编号", "A1", TestName:="J42_Member_Shopping_Detail")>
+    <TestCase("zhhy_积分汇总ToolStripMenuItem", "期间积分变化", "50", TestName:="J43_Member_Points_Summary")>
+    <TestCase("zhhy_积分明细ToolStripMenuItem", "积分变化", "50", TestName:="J43_Member_Points_Detail")>
+    Public Sub J_Report_Shows_Member_Sale(ByVal ItemName As String, ByVal ColName As String, ByVal Expected As String)
+        Member_Sale()
+        Dim F = Run(ItemName)
+        Assert.That(Col(F, ColName), Does.Contain(Expected), String.Join("|", Fz.Msgs))
+    End Sub
+
+    <Test> Public Sub J44_Birthday_Members_Lists_Today_Only()
+        Dim D = Today
+        X("insert into 会员信息 (会员卡号,姓名,出生日期,出生日期年,出生日期月,出生日期日,停用) values ('B1','今天','1990-" & D.ToString("MM-dd") & "',1990," & D.Month & "," & D.Day & ",false)")
+        D = D.AddDays(40)
+        X("insert into 会员信息 (会员卡号,姓名,出生日期,出生日期年,出生日期月,出生日期日,停用) values ('B2','以后','1990-" & D.ToString("MM-dd") & "',1990," & D.Month & "," & D.Day & ",false)")
+        Dim F = FzMain.Click_Open(Of frmhyxx_find)(Item("zhhy_生日会员ToolStripMenuItem"))
+        Assert.That(Col(F, "会员卡号").Where(Function(v) v <> ""), [Is].EqualTo({"B1"}), String.Join("|", Fz.Msgs))
+    End Sub
+#End Region
+
+    <Test> Public Sub J35_Salesperson_Summary_Includes_Zero_Rebate_When_Ticked()
+        Dim F = Run("zhywy_业务员业绩汇总ToolStripMenuItem")
+        Assert.That(Col(F, "销售金额"), [Is].EqualTo({"0"}), "rows with rebate rate 0 are left out by default")
+        CType(F.Controls.Find("chkInFdlZero", True)(0), CheckBox).Checked = True
+        Click(F, "BtnFind")
+        Assert.That(Col(F, "销售金额"), Does.Contain("20"), String.Join("|", Fz.Msgs))
+    End Sub
+
+    <Test> Public Sub J26_Customers_Over_Credit_Limit_And_Overdue_Bills()
+        X("update 客户信息 set 欠款上限=10 where 客户编号='K1'")
+        X("insert into 客户信息(客户编号,客户,欠款上限) values('K2','客户二',10)")
+        Dim K = FzMain.Click_Open(Of frmkh_Find)(Item("zhkh_欠款超上限的客户ToolStripMenuItem"))
+        K.BtnFind.PerformClick() : Fz.Pump(50)
+        Assert.That(Col(K, "客户编号").Where(Function(v) v <> ""), [Is].EqualTo({"K1"}), String.Join("|", Fz.Msgs))
+        Dim P = FzMain.Click_Open(Of frmpf_find)(Item("zhkh_超期未结清的单据ToolStripMenuItem"))
+        P.BtnFind.PerformClick() : Fz.Pump(50)
+        Assert.That(Col(P, "单据编号").Where(Function(v) v <> ""), [Is].Empty, "not yet overdue")
+        X("update 批发总表 set 收款期限=#2020-01-01#")
+        P.BtnFind.PerformClick() : Fz.Pump(50)
+        Assert.That(Col(P, "单据编号").Where(Function(v) v <> "").Count, [Is].EqualTo(1), String.Join("|", Fz.Msgs))
+    End Sub
+
+    <Test> Public Sub J40_Branch_Price_Comparison()
+        X("insert into 门店信息(名称,顺序) values('分店一',9)")
+        X("insert into 分店价格表(商品编号,门店名称,有效,零售价,零售折扣,会员价) values('S1','总店',true,20,1,20)")
+        X("insert into 分店价格表(商品编号,门店名称,有效,零售价,零售折扣,会员价) values('S1','分店一',true,18,1,17)")
+        Mdl_填充.SysVal_read("门店名称")
+        Dim F = FzMain.Click_Open(Of Form)(Item("zhcw_分店价格比较ToolStripMenuItem"))
+        Dim C = CType(F.Controls.Find("ChkStoreName", True)(0), CheckedListBox)
+        C.SetItemChecked(C.Items.IndexOf("总店"), True)
+        C.SetItemChecked(C.Items.IndexOf("分店一"), True)
+        Click(F, "BtnFind")
+        Assert.That(Col(F, "分店一" & vbCrLf & "零售价"), [Is].EqualTo({"18"}), String.Join("|", Fz.Msgs))
+        Assert.That(Col(F, "总店" & vbCrLf & "库存数"), [Is].EqualTo({"4"}))
+    End Sub
+
+    <Test> Public Sub J46_Export_A_Report_Grid_To_Excel()
+        Dim Fn = Path.Combine(Fz.DbDir, "out.xls")
+        Dim F = Run("zhxs_销售汇总ToolStripMenuItem")
+        Dim Seen As New HashSet(Of Form)
+        Fz.OnDialog = Sub(D As Form)
+                          If Not Seen.Add(D) Then Return
+                          If TypeOf D Is frmprndgv Then
+                              D.BeginInvoke(New MethodInvoker(Sub()
+                                                              CType(D, frmprndgv).Excel快速导出.PerformClick()
+                                                              D.Close()
+                                                          End Sub))
+                          Else
+                              D.BeginInvoke(New MethodInvoker(Sub() Answer_Save(D, Fn)))
+                          End If
+                      End Sub
+        Fz.Answers.Enqueue(DialogResult.No) '不打开
+        Click(F, "BtnPrn")
+        Fz.Pump(500)
+        Assert.That(File.Exists(Fn), String.Join("|", Fz.Msgs))
+        Using S = File.OpenRead(Fn)
+            Dim Sh = New NPOI.HSSF.UserModel.HSSFWorkbook(S).GetSheetAt(0)
+            Dim Cells = Enumerable.Range(0, Sh.LastRowNum + 1).Select(Function(r) Sh.GetRow(r)).Where(Function(r) r IsNot Nothing).SelectMany(Function(r) r.Cells).Select(Function(c) c.ToString).ToList
+            Assert.That(Cells, Does.Contain("销售金额").And.Contain("商品S1").And.Contain("20"))
+        End Using
+    End Sub
+    ''' <summary>Types a file name into Mono's save-file dialog and presses its save button.</summary>
+    Private Shared Sub Answer_Save(ByVal D As Form, ByVal Fn As String)
+        Dim All = Controls_Of(D).ToList
+        Dim Cb = All.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType Is GetType(ComboBox))
+        Cb.Text = Fn
+        All.OfType(Of Button).First(Function(b) b.DialogResult = DialogResult.None AndAlso b.Visible AndAlso b.Text <> "" AndAlso Not b.Text.Contains("Cancel") AndAlso Not b.Text.Contains("取消") AndAlso Not b.Text.Contains("Help")).PerformClick()
+    End Sub
+    Private Shared Iterator Function Controls_Of(ByVal C As Control) As IEnumerable(Of Control)
+        For Each X As Control In C.Controls
+            Yield X
+            For Each Y In Controls_Of(X) : Yield Y : Next
+        Next
+    End Function
 End Class

@@ -17,6 +17,8 @@ Public Class SettingsTests
         Fz.Start()
     End Sub
     <TearDown> Public Sub TearDown()
+        Environment.SetEnvironmentVariable("FZSALE_DEVICE_DIR", Nothing)
+        Environment.SetEnvironmentVariable("FZSALE_PRINT_DIR", Nothing)
         Fz.OnDialog = Sub(D As Form) D.Close()
         Fz.Stop()
     End Sub
@@ -36,6 +38,31 @@ Public Class SettingsTests
     End Sub
     Private Shared Function Sys(ByVal Name As String) As String
         Return CStr(CNsys.GetOneData("select 值 from 新系统信息 where 参数名='" & Name & "'"))
+    End Function
+    ''' <summary>The program restarted on the same database files: connections closed, settings read again as at start.</summary>
+    Private Shared Sub Restart()
+        Fz.Stop()
+        DbSys_open()
+        read_gsxx()
+        LOC_Str_DbType = "access" : LOC_Str_dbpath = Fz.DbDir
+        DbMain_open()
+        Read_sysinfo()
+        System_Init_Val()
+        Read_Jqbh_Default_Info()
+        OC_Curr_Gh = "001"
+        OC_Curr_Gh_Qx = MyYgxx.Mdl_相关函数_员工.OC_Read_Ygqx("")
+    End Sub
+    ''' <summary>A settings page of the hub (frmset), opened from frmmain and one of the hub's buttons.</summary>
+    Private Function Hub(Of T As Form)(ByVal Btn As String) As T
+        Dim S = FzMain.Click_Open(Of frmset)(M.系统设置ToolStripMenuItem1)
+        CType(S.panitem.Controls(Btn), Button).PerformClick() : Fz.Pump(50)
+        Return CType(S.panset.Controls(0), T)
+    End Function
+    ''' <summary>Points an environment variable at a folder inside this test's database folder.</summary>
+    Private Shared Function Dir_Env(ByVal Name As String) As String
+        Dim D = Path.Combine(Fz.DbDir, Name)
+        Environment.SetEnvironmentVariable(Name, D)
+        Return D
     End Function
 
     <Test> Public Sub K1_Settings_Hub_Opens_Every_Window()
@@ -152,6 +179,96 @@ Public Class SettingsTests
         LOC_Str_PrnFile_report = ""
         read_gsxx()
         Assert.That(LOC_Str_PrnFile_report, [Is].EqualTo("打印格式_批发单_A4_210x297.frx"), String.Join("|", Fz.Msgs))
+    End Sub
+
+    <Test> Public Sub K2_Retail_Button_Text_And_Option_Saved_Then_Shown_By_The_Till()
+        Open_Main()
+        Dim L = Hub(Of frmset_LS)("btnls")
+        Dim R = L.dgv.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells("功能名称").Value) = "计算器")
+        R.Cells("显示文字").Value = "算盘 F12"
+        Dim Keys As New HashSet(Of String) '同一快捷键只留给第一项(保存时不许重复)
+        For Each X As DataGridViewRow In L.dgv.Rows
+            If CStr(X.Cells("快捷键").Value) <> "" AndAlso Not Keys.Add(CStr(X.Cells("快捷键").Value)) Then X.Cells("快捷键").Value = ""
+        Next
+        L.chkqtls_chgdj.Checked = Not L.chkqtls_chgdj.Checked
+        Dim Want = If(L.chkqtls_chgdj.Checked, 1, 0)
+        L.Btnsave.PerformClick() : Fz.Pump(50)
+        Assert.That(Fz.Msgs, Does.Contain("保存完成！"))
+        Assert.That(CNsys.GetOneData("select 显示文字 from 零售功能设置 where 功能名称='计算器'"), [Is].EqualTo("算盘 F12"))
+        LOC_Int_QTLS_chgdj = 1 - Want
+        read_gsxx()
+        Assert.That(LOC_Int_QTLS_chgdj, [Is].EqualTo(Want))
+        Dim Q = FzMain.Click_Open(Of frmqt)(M.前台零售ToolStripMenuItem1)
+        Assert.That(Q.BtnComputer.Text, [Is].EqualTo("算盘 F12"))
+        Assert.That(Q.MnuComputer.Text, [Is].EqualTo("算盘 F12"))
+    End Sub
+
+    <Test> Public Sub K3_Drawer_And_Display_Saved_And_Test_Buttons_Write_To_Their_Ports()
+        Dim Dev = Dir_Env("FZSALE_DEVICE_DIR")
+        Open_Main()
+        Dim W = Hub(Of frmset_wjsb)("btnwjsb")
+        W.chkprn.Checked = False
+        W.chkqx.Checked = True : W.cmbqx_port.Text = "Com3" : W.cmbqx_open_command.Text = "指令4_串口钱箱"
+        W.chkkx.Checked = True : W.cmbkx_port.Text = "Com4" : W.cmbkx_type.Text = "单行8位"
+        W.Btnok.PerformClick() : Fz.Pump(20)
+        Assert.That(Fz.Msgs, Does.Contain("保存完成！"))
+        Assert.That({Sys("钱箱"), Sys("开箱端口"), Sys("开箱指令"), Sys("使用客显"), Sys("客显端口"), Sys("客显类型")},
+                    [Is].EqualTo({"1", "Com3", "指令4_串口钱箱", "1", "Com4", "单行8位"}))
+        W.btntest_Open_Cash.PerformClick()
+        Assert.That(File.ReadAllBytes(Path.Combine(Dev, "Com3")), [Is].EqualTo(New Byte() {27, 112, 0, 48, 255}))
+        W.btntest_disp_kx.PerformClick()
+        Dim Kx = Text.Encoding.ASCII.GetString(File.ReadAllBytes(Path.Combine(Dev, "Com4")))
+        Assert.That(Kx, Does.EndWith(Chr(27) & "QA8.80" & vbCr), "price 8.8 shown")
+    End Sub
+
+    ''' <summary>K4, and the settings store rule: a saved setting is read back after a restart and changes what the code does.</summary>
+    <Test> Public Sub K4_Second_Screen_Saved_Kept_After_Restart_And_Used_By_The_Screen()
+        Open_Main()
+        Dim S2 = Hub(Of frmset_screen2)("btnscreen2")
+        S2.chkscreen2_disp.Checked = True
+        S2.NUDScreen2_GGPicDispSPEED.Value = 7
+        S2.optgzdisp.Checked = True
+        S2.Btnsave.PerformClick() : Fz.Pump(20)
+        Assert.That(Fz.Msgs, Does.Contain("保存成功！"))
+        LOC_Int_Screen2_GGPicDispSPEED = 3 : LOC_Str_Screen2_Pic_Disp_Mode = ""
+        Restart()
+        Assert.That(LOC_Str_Screen2_Pic_Disp_Mode, [Is].EqualTo("固定"))
+        Dim F As New Screen2.frmscreen2
+        F.Show() : Fz.Pump(20)
+        Assert.That(F.Timer1.Interval, [Is].EqualTo(7000))
+    End Sub
+
+    <Test> Public Sub K14_Modify_Format_Asks_The_Designer_For_The_Template()
+        Dim Prn = Dir_Env("FZSALE_PRINT_DIR")
+        Open_Main()
+        Dim P = FzMain.Click_Open(Of frmset_prn)(M.打印设置ToolStripMenuItem)
+        Const Name = "打印格式_报表_A4_210x297.frx"
+        ' 修改格式 checks the file beside the running program (here the test runner's folder), then opens the saved template
+        Dim Rel = New Uri(Application.StartupPath.TrimEnd("/"c) & "/").MakeRelativeUri(New Uri(Fz.ExeDir & "/")).ToString
+        P.txtreport.Text = Uri.UnescapeDataString(Rel) & Name
+        LOC_Str_PrnFile_report = Path.Combine(Fz.ExeDir, Name)
+        P.btnsetreport.PerformClick() : Fz.Pump(50)
+        Assert.That(Fz.Msgs, [Is].Empty)
+        Dim T = File.ReadAllText(Path.Combine(Prn, "设计器.txt"))
+        Assert.That(T, Does.Contain("==== 设计 ====").And.Contain("模板: " & Name))
+        Assert.That(T, Does.Contain("行1: 1" & vbTab & "001" & vbTab & "张三"))
+    End Sub
+
+    <Test> Public Sub K21_Unsaved_Document_Listed_And_Reopened_From_Temp_Rows()
+        Open_Main()
+        WindowsApplication1.Mdl_读系统表.write_gsxx_simp_para("批发进货创建临时文件", "1") : read_gsxx() '单据临时保存开着(临时单据由它写入)
+        CNmain.RunSql("insert into 新商品信息(商品编号,商品名称,颜色,尺码,成本单价,使用) values('T1','商品T1','红','M',10,1)")
+        CNsys.RunSql("insert into 临时单据(生成日期,单位名称,业务类型,仓库,序号,商品编号,颜色,尺码,数量,单价,折扣,退货) values('2026-01-02 10:00:00','','" & YwDj_Type.By_zsd & "','总仓',1,'T1','红','M',4,0,0,0)")
+        Dim L = FzMain.Click_Open(Of FrmTempSave_List)(M.非正常退出的单据ToolStripMenuItem)
+        Assert.That(L.DGV.Rows.Count, [Is].EqualTo(1))
+        Assert.That(L.DGV.Rows(0).Cells("业务类型").Value, [Is].EqualTo(YwDj_Type.By_zsd))
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        Dim B = FzMain.Click_Open(Of frmkcby)(L.btnopen)
+        Assert.That(B, [Is].Not.Null, String.Join("|", Fz.Msgs))
+        Dim R = B.DGV.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells("商品编号").Value) = "T1")
+        Assert.That(R.Cells("报溢数量").Value, [Is].EqualTo(4))
+        Assert.That(CNsys.GetOneData("select count(*) from 临时单据 where 生成日期='2026-01-02 10:00:00'"), [Is].EqualTo(0), "deleted when the user says yes")
+        Assert.That(L.DGV.Rows.Cast(Of DataGridViewRow).Where(Function(x) CStr(x.Cells("生成日期").Value) = "2026-01-02 10:00:00"), [Is].Empty)
     End Sub
 
     <Test> Public Sub K15_Store_With_Warehouse_Added()

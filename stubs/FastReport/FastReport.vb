@@ -4,7 +4,8 @@
 ' does); RegisterData keeps the data tables; Print, Show (preview) and Export write what would be
 ' printed, data rows included, as plain text to a file named after the printer in the folder given
 ' by the environment variable FZSALE_PRINT_DIR (default: <temp>/fzsale_print). Each job is appended.
-' Design opens nothing. Excel2007Export hands the data on to NPOI and writes a real .xlsx file.
+' Design shows no designer: it records the request (the loaded template) in 设计器.txt in the same
+' folder. Excel2007Export hands the data on to NPOI and writes a real .xlsx file.
 Option Strict Off
 Imports System.IO
 Imports System.Text
@@ -149,8 +150,9 @@ Namespace Global.FastReport
             Write_Job("预览")
         End Sub
 
-        ''' <summary>The designer is not available: opens nothing.</summary>
+        ''' <summary>The designer is not available: records that it was asked for the loaded template.</summary>
         Public Function Design() As Boolean
+            File.AppendAllText(Printer_File("设计器"), Job_Text("设计"), Encoding.UTF8)
             Return False
         End Function
 
