@@ -325,6 +325,13 @@ Public Class ReportTests
         Assert.That(Col(F, "销售金额"), Does.Contain("20"), String.Join("|", Fz.Msgs))
     End Sub
 
+    <Test> Public Sub B17_Shift_Report_Without_Login_Record_Starts_Today()
+        X("delete from 系统日志 where 内容='进入系统'")
+        Dim F = FzMain.Click_Open(Of frmreport_jbbb)(Item("zhcx_零售交班报表ToolStripMenuItem"))
+        Assert.That(F, [Is].Not.Null, String.Join("|", Fz.Msgs))
+        Assert.That(F.DTPrq1.Value, [Is].EqualTo(Today))
+    End Sub
+
     <Test> Public Sub J26_Customers_Over_Credit_Limit_And_Overdue_Bills()
         X("update 客户信息 set 欠款上限=10 where 客户编号='K1'")
         X("insert into 客户信息(客户编号,客户,欠款上限) values('K2','客户二',10)")
