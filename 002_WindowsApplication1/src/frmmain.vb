@@ -522,6 +522,10 @@ Partial Class frmmain
         F.Show()
     End Sub
 
+    Private Sub 非正常退出的单据_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 非正常退出的单据ToolStripMenuItem.Click, 非正常退出的单据ToolStripMenuItem1.Click
+        Show_Form(New FrmTempSave_List)
+    End Sub
+
 #Region "主窗口"
     Private Sub frmmain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = "大洋服装鞋帽销售系统      Ver:" & MyRunTimes.Mdl_加密.Get_CurSoft_Ver_Text()
