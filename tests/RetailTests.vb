@@ -274,6 +274,27 @@ Public Class RetailTests
         Assert.That(CInt(Fz.Q("select count(*) from 系统日志 where 内容 like '%解锁屏幕%'")), [Is].EqualTo(1))
     End Sub
 
+    <Test> Public Sub B19_Calculator_Starts()
+        Dim Xcalc As Func(Of List(Of String)) = Function() IO.Directory.GetDirectories("/proc").Where(Function(d) IO.File.Exists(d & "/comm") AndAlso IO.File.ReadAllText(d & "/comm").Trim = "xcalc").ToList
+        Dim Before = Xcalc()
+        Dim F = Open_Qt()
+        Dim Cur = Environment.CurrentDirectory
+        Environment.CurrentDirectory = IO.Path.GetDirectoryName(GetType(frmqt).Assembly.Location)
+        Try
+            Click(F.BtnComputer)
+        Finally
+            Environment.CurrentDirectory = Cur
+        End Try
+        Dim Started As String = Nothing
+        For i = 1 To 50
+            Started = Xcalc().FirstOrDefault(Function(d) Not Before.Contains(d))
+            If Started IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.That(Started, [Is].Not.Null, "calculator not started")
+        Diagnostics.Process.GetProcessById(CInt(IO.Path.GetFileName(Started))).Kill()
+    End Sub
+
     <Test> Public Sub B23_Leave_Retail()
         Dim F = Open_Qt()
         On_Dialogs(Sub(D) If TypeOf D Is Frmqt_close Then CType(D, Frmqt_close).btnclose_ls.PerformClick())
