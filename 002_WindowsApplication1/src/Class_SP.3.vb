@@ -143,6 +143,7 @@ Partial Public Class Class_SP
                             ")"
 
             CNmain.RunSql(SqlStr.ToString)
+            SP_Write_Pic(Spxx.Spbh, Spxx.Pic_Path_Filename)
             '写入数据库
             If Add_Type <> "旧版导入" Then
                 If Add_Type <> "导入商品" Then
@@ -220,9 +221,6 @@ Partial Public Class Class_SP
             If Add_Type <> "表格式录入增加商品" And Add_Type <> "旧版导入" Then
                 CNmain.Commit()
             End If
-            ' The picture is written on a connection of its own, so only after the commit: an open
-            ' transaction locks the database file for other connections.
-            SP_Write_Pic(Spxx.Spbh, Spxx.Pic_Path_Filename)
 
             ' The success message shows only for interactive entry when Prompt_Flag is set.
             If Prompt_Flag Then

@@ -39,6 +39,13 @@ Partial Public Class Class_SP
 
         Dim SqlDtr As OleDb.OleDbDataReader = Nothing
 
+        ' In table-entry mode no transaction is begun here, so Commit and Rollback are skipped
+        ' throughout and the caller owns the transaction.
+        If Chg_Type = "表格式录入更改商品" Then
+        Else
+            CNmain.BeginTransaction()
+        End If
+
         Try
             Dim file_name As String
 
@@ -54,14 +61,6 @@ Partial Public Class Class_SP
                 Else
                     SP_Write_Pic(Spxx.Spbh, Spxx.Pic_Path_Filename)
                 End If
-            End If
-
-            ' In table-entry mode no transaction is begun here, so Commit and Rollback are skipped
-            ' throughout and the caller owns the transaction. It begins after the picture, which is
-            ' written on a connection of its own that an open transaction would lock out.
-            If Chg_Type = "表格式录入更改商品" Then
-            Else
-                CNmain.BeginTransaction()
             End If
 
             ' Set before the statement is built so that the stored last-change time is the moment

@@ -217,12 +217,12 @@ Public Class FrmReport_cgxqfx
 
                 ' This wraps the stock query and adds the pending quantity before the per-day and
                 ' required-stock columns.
-                sql = "select dtb.*,ydd.待审核数量 ,dtb.销售数量/" & Ts_tj & " as 每天销量," & NUDSale_Days.Value & " as 保证销售天数,dtb.销售数量*" & NUDSale_Days.Value / Ts_tj & " as 保证库存量  from (" & sql & ") as dtb left join (" & YSH_Sql & ") as ydd on dtb.商品编号=ydd.商品编号"
+                Dim Ydd_Sl As String = IIf(LOC_Str_DbType = "access", "iif(isnull(ydd.待审核数量),0,ydd.待审核数量)", "isnull(ydd.待审核数量,0)")
+                sql = "select dtb.*," & Ydd_Sl & " as 待审核数量 ,dtb.销售数量/" & Ts_tj & " as 每天销量," & NUDSale_Days.Value & " as 保证销售天数,dtb.销售数量*" & NUDSale_Days.Value / Ts_tj & " as 保证库存量  from (" & sql & ") as dtb left join (" & YSH_Sql & ") as ydd on dtb.商品编号=ydd.商品编号"
 
                 ' Pending receipts reduce the requirement. With 保证库存量 6, pending 2 and stock 3, 6
-                ' - 2 = 4 > 3, so the item is listed. An item with no pending rows gets a null
-                ' 待审核数量 from the left join and is dropped.
-                sql = sql & " where dtb.销售数量*" & NUDSale_Days.Value / Ts_tj & " - ydd.待审核数量 > dtb.库存数量"
+                ' - 2 = 4 > 3, so the item is listed. An item with no pending rows counts 0 pending.
+                sql = sql & " where dtb.销售数量*" & NUDSale_Days.Value / Ts_tj & " - " & Ydd_Sl & " > dtb.库存数量"
             End If
 
             ' 需采购量 = 保证库存量 - 库存数量 - 待审核数量. For the example above that is 6 - 3 - 2 = 1.

@@ -318,8 +318,9 @@ Public Class Frmjh_Creat_Select
             ' Option Compare Text makes this name match ignore case.
             If gysmc = DGV.Rows(ij).Cells("供应商").Value Then
                 IN_Rec_num += 1
-                ReDim Preserve IN_spbh(IN_Rec_num), IN_SL(IN_Rec_num), IN_DJ(IN_Rec_num), IN_ZK(IN_Rec_num)
+                ReDim Preserve IN_spbh(IN_Rec_num), IN_ys(IN_Rec_num), IN_cm(IN_Rec_num), IN_SL(IN_Rec_num), IN_DJ(IN_Rec_num), IN_ZK(IN_Rec_num)
                 IN_spbh(IN_Rec_num) = DGV.Rows(ij).Cells("商品编号").Value
+                IN_ys(IN_Rec_num) = OC_DbFiledVal_Ret_StrVal(DGV.Rows(ij).Cells("颜色").Value) : IN_cm(IN_Rec_num) = OC_DbFiledVal_Ret_StrVal(DGV.Rows(ij).Cells("尺码").Value)
                 IN_SL(IN_Rec_num) = DGV.Rows(ij).Cells("进货数").Value
                 IN_DJ(IN_Rec_num) = DGV.Rows(ij).Cells("进货单价").Value
                 IN_ZK(IN_Rec_num) = DGV.Rows(ij).Cells("折扣").Value

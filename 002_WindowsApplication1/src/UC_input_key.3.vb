@@ -440,7 +440,7 @@ Partial Public Class UC_input_key
                     Ret_Input_Val(i).Dj = Get_Dj()
                 End If
                 If Have_zk_Flag Then
-                    Ret_Input_Val(i).Zk = Ret_Input_Val_TempSave.Zk
+                    Ret_Input_Val(i).Zk = IIf(Ret_zk(i) = Con_NotVal, Ret_Input_Val_TempSave.Zk, Ret_zk(i))
                 Else
                     If ChkDefault_zk.Checked And PanZk.Visible Then
                         If IsNumeric(txtzk.Text) Then

@@ -74,6 +74,7 @@ Public Class frmselect_sp
             Lastsqlstr = "select 商品编号,颜色,尺码 from 盘点过商品清单 where  仓库='" & LbPdCkName.Text.Replace("'", "''") & "'"
 
             Lastsqlstr = Lastsqlstr & " and 商品编号 in (" & Sqlstr2 & ")"
+            If DjType <> YwDj_Type.Pd_zsd AndAlso DjType <> YwDj_Type.Pd_ydd Then Lastsqlstr = "select 商品编号,颜色,尺码 from 新商品信息 where 商品编号 in (" & Sqlstr2 & ")"
             If IsNothing(DRin) = False Then DRin.Close()
             CNmain.RunSql(Lastsqlstr, DRin)
             If DRin.HasRows = False Then

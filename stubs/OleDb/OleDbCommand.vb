@@ -1,6 +1,7 @@
 ' Stand-in for System.Data.OleDb.OleDbCommand, OleDbParameter(Collection), OleDbType and OleDbDataAdapter.
 ' The command text (Jet or SQL Server dialect) is translated to SQLite (OleDbSqliteBridge.Translate) and run
-' on the connection's SQLite database, inside the connection's open transaction if there is one.
+' on the connection's SQLite database, inside the open transaction if there is one (the connection's own or,
+' as Jet allows, that of another connection to the same file: OleDbConnection.RunTx).
 Imports System.Collections.Generic
 Imports Mono.Data.Sqlite
 
@@ -58,9 +59,10 @@ Namespace Global.System.Data.OleDb
                 sql = OleDbSqliteBridge.Translate(sql)
                 If m_Parameters.Count > 0 Then sql = OleDbSqliteBridge.NamedToPositional(sql)
             End If
-            Dim c As SqliteCommand = Connection.Sqlite.CreateCommand()
+            Dim tx = Connection.RunTx
+            Dim c As SqliteCommand = If(tx IsNot Nothing, tx.Connection.Sqlite, Connection.Sqlite).CreateCommand()
             c.CommandText = sql
-            If Connection.CurrentTransaction IsNot Nothing Then c.Transaction = Connection.CurrentTransaction.Sqlite
+            If tx IsNot Nothing Then c.Transaction = tx.Sqlite
             For Each p As OleDbParameter In m_Parameters.Items
                 Dim sp As New SqliteParameter()
                 Dim v As Object = p.Value

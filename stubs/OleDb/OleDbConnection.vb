@@ -1,5 +1,7 @@
 ' Stand-in for System.Data.OleDb.OleDbConnection (Jet / SQL Server OLE DB). It opens the SQLite database
-' the connection string names (see OleDbSqliteBridge) through Mono.Data.Sqlite.
+' the connection string names (see OleDbSqliteBridge) through Mono.Data.Sqlite. Jet lets other connections
+' to the same file work while one holds an open transaction, where SQLite would lock them out: so while a
+' transaction is open, the commands of every connection to that file run inside it (RunTx).
 Imports System.Collections.Generic
 Imports Mono.Data.Sqlite
 
@@ -12,6 +14,18 @@ Namespace Global.System.Data.OleDb
         Friend Sqlite As SqliteConnection
         Friend CurrentTransaction As OleDbTransaction
         Friend Info As OleDbSqliteBridge.ConnInfo
+        ''' <summary>The open transaction of each database file, by full path.</summary>
+        Friend Shared ReadOnly FileTx As New Dictionary(Of String, OleDbTransaction)(StringComparer.OrdinalIgnoreCase)
+
+        ''' <summary>The transaction a command runs in: this connection's own, else the one open on its file.</summary>
+        Friend ReadOnly Property RunTx As OleDbTransaction
+            Get
+                If CurrentTransaction IsNot Nothing OrElse Info Is Nothing Then Return CurrentTransaction
+                Dim tx As OleDbTransaction = Nothing
+                FileTx.TryGetValue(Info.FilePath, tx)
+                Return tx
+            End Get
+        End Property
 
         Public Sub New()
         End Sub
@@ -40,6 +54,7 @@ Namespace Global.System.Data.OleDb
         Public Sub Open()
             If State = ConnectionState.Open Then Throw New InvalidOperationException("连接已经打开。")
             Dim ci = OleDbSqliteBridge.GetConnInfo(m_ConnectionString)
+            ci.FilePath = IO.Path.GetFullPath(ci.FilePath)
             If Not IO.File.Exists(ci.FilePath) Then
                 If ci.IsSqlServer Then
                     Throw New InvalidOperationException("无法打开登录所请求的数据库 """ & ci.Catalog & """。登录失败。(" & ci.FilePath & ")")
@@ -53,11 +68,13 @@ Namespace Global.System.Data.OleDb
             Dim c As New SqliteConnection(b.ConnectionString)
             c.Open()
             Try
-                ' fails here when the file is not a database
-                Using cmd As SqliteCommand = c.CreateCommand()
-                    cmd.CommandText = "select count(*) from sqlite_master"
-                    cmd.ExecuteScalar()
-                End Using
+                ' fails here when the file is not a database (one with an open transaction is)
+                If Not FileTx.ContainsKey(ci.FilePath) Then
+                    Using cmd As SqliteCommand = c.CreateCommand()
+                        cmd.CommandText = "select count(*) from sqlite_master"
+                        cmd.ExecuteScalar()
+                    End Using
+                End If
             Catch
                 c.Close()
                 c.Dispose()
@@ -89,6 +106,7 @@ Namespace Global.System.Data.OleDb
             If State <> ConnectionState.Open Then Throw New InvalidOperationException("连接没有打开。")
             If CurrentTransaction IsNot Nothing Then Throw New InvalidOperationException("OleDbConnection 不支持并行事务。")
             CurrentTransaction = New OleDbTransaction(Me, Sqlite.BeginTransaction())
+            If Not FileTx.ContainsKey(Info.FilePath) Then FileTx(Info.FilePath) = CurrentTransaction
             Return CurrentTransaction
         End Function
 
@@ -111,8 +129,9 @@ Namespace Global.System.Data.OleDb
                 If restrictionValues.Length > 2 Then wantName = restrictionValues(2)
                 If restrictionValues.Length > 3 Then wantType = restrictionValues(3)
             End If
-            Using cmd As SqliteCommand = Sqlite.CreateCommand()
-                If CurrentTransaction IsNot Nothing Then cmd.Transaction = CurrentTransaction.Sqlite
+            Dim tx = RunTx
+            Using cmd As SqliteCommand = If(tx IsNot Nothing, tx.Connection.Sqlite, Sqlite).CreateCommand()
+                If tx IsNot Nothing Then cmd.Transaction = tx.Sqlite
                 cmd.CommandText = "select name, type from sqlite_master where type in ('table','view') and name not like 'sqlite\_%' escape '\' order by name"
                 Using r = cmd.ExecuteReader()
                     While r.Read()
@@ -168,6 +187,10 @@ Namespace Global.System.Data.OleDb
             End Try
             Sqlite = Nothing
             If m_Connection IsNot Nothing AndAlso m_Connection.CurrentTransaction Is Me Then m_Connection.CurrentTransaction = Nothing
+            If m_Connection IsNot Nothing AndAlso m_Connection.Info IsNot Nothing Then
+                Dim tx As OleDbTransaction = Nothing
+                If OleDbConnection.FileTx.TryGetValue(m_Connection.Info.FilePath, tx) AndAlso tx Is Me Then OleDbConnection.FileTx.Remove(m_Connection.Info.FilePath)
+            End If
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose

@@ -17,6 +17,7 @@ Namespace My
                 DbSys_open()
                 read_gsxx()
                 If Mdl_断网销售.CHeck_Use_OfflineSale_Flag() Then Mdl_断网销售.Set_OffLine_Info(True)
+                System_Default_init()
                 Mdl_断网销售.Soft_Start()
                 DbMain_open()
             Catch ex As Exception

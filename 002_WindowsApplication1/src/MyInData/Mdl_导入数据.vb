@@ -146,6 +146,7 @@ Namespace MyInData
                 If F.Length > 3 AndAlso IsNumeric(F(3)) Then Zk = CDec(F(3))
                 InData_Add(F(0).Trim, "", "", Sl, Dj, Zk)
             Next
+            If Err_Num >= 0 Then InData_Err_Disp_Report(Lines.GetUpperBound(0), "导入")
             If IN_Rec_num = -1 Then
                 MessageBox.Show("文件中没有可以导入的记录！", "提示")
                 Return False
@@ -190,6 +191,7 @@ Namespace MyInData
                 If Col_Zk <> "" AndAlso IsNumeric(R(Col_Zk).ToString) Then Zk = CDec(R(Col_Zk).ToString)
                 InData_Add(Bh, If(Col_Ys = "", "", R(Col_Ys).ToString.Trim), If(Col_Cm = "", "", R(Col_Cm).ToString.Trim), Sl, Dj, Zk)
             Next
+            If Err_Num >= 0 Then InData_Err_Disp_Report(Dt.Rows.Count - 1, "导入")
             If IN_Rec_num = -1 Then
                 MessageBox.Show("Excel文件中没有可以导入的记录！", "提示")
                 Return False

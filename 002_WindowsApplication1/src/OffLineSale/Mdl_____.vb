@@ -565,7 +565,7 @@ EndLine:
                                 '备注数据类型是空，会引起程序类型判断出错
                                 Create_Table_Sql &= "'" & Sql_Str(LocalDR(I)) & "',"
                             Case "DateTime".ToUpper
-                                Create_Table_Sql += "'" + CDate(LocalDR(I)).ToString(OC_format_DateTime) + "',"
+                                Create_Table_Sql += If(IsDBNull(LocalDR(I)), "null,", "'" + CDate(LocalDR(I)).ToString(OC_format_DateTime) + "',")
                             Case Else
                                 ' Numbers and booleans are written as they convert to text,
                                 ' without quotes.
