@@ -88,6 +88,7 @@ Partial Public Class Class_SP
             Spxx.Qtsx = OC_DbFiledVal_Ret_StrVal(Reader.Item("其它属性"))     '其它属性
             Spxx.Cmz = OC_DbFiledVal_Ret_StrVal(Reader.Item("尺码组"))    '尺码组
             Spxx.Ysz = OC_DbFiledVal_Ret_StrVal(Reader.Item("颜色组"))    '颜色组
+            Spxx.Khao = OC_DbFiledVal_Ret_StrVal(Reader.Item("款号")) : Spxx.Ys = OC_DbFiledVal_Ret_StrVal(Reader.Item("颜色")) : Spxx.Cm = OC_DbFiledVal_Ret_StrVal(Reader.Item("尺码"))
 
             If ExTab_flag = True Then
 

@@ -116,6 +116,7 @@ Partial Public Class Class_SP
             SqlStr = SqlStr & " , 停用=" & Spxx.Stop_Flag
             SqlStr = SqlStr & " , 特价商品=" & Spxx.Tjsp_Flag
             SqlStr = SqlStr & " , 其它属性='" & SqlTxt(Spxx.Qtsx) & "'"
+            If Chg_Type <> "导入商品" Then SqlStr = SqlStr & " , 款号='" & SqlTxt(Spxx.Khao) & "' , 颜色='" & SqlTxt(Spxx.Ys) & "' , 尺码='" & SqlTxt(Spxx.Cm) & "'"
             SqlStr = SqlStr & " , 尺码组='" & SqlTxt(Spxx.Cmz) & "'"
             SqlStr = SqlStr & " , 颜色组='" & SqlTxt(Spxx.Ysz) & "'"
             ' The row is found by the old code, so the same statement also renames the item.

@@ -188,6 +188,7 @@ Partial Public Class FrmDOC
 
     Public Sub Clear_Val(ByVal Load_Defautl_Val_Flag As Boolean)
         LbSou_Spbh.Text = ""
+        txtKhao.Text = "" : cmbys.Text = "" : cmbcm.Text = ""
         Load_Spdefault(Load_Defautl_Val_Flag)
         Disp_DGVFZB("", "1=0")
         ' The menu tick follows the setting each time the form is cleared.
@@ -334,6 +335,7 @@ Partial Public Class FrmDOC
             LbSou_Spbh.Text = SP.Spxx.Spbh
             TxtSpbh.Text = SP.Spxx.Spbh
             Txtspmc.Text = SP.Spxx.Spmc
+            txtKhao.Text = SP.Spxx.Khao : cmbys.Text = SP.Spxx.Ys : cmbcm.Text = SP.Spxx.Cm
             TxtTxm.Text = SP.Spxx.Txm
             CmbLb.Text = SP.Spxx.Lb
             CmbDw.Text = SP.Spxx.Dw

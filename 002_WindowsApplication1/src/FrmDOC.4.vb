@@ -38,6 +38,7 @@ Partial Public Class FrmDOC
             ' in spcmz and spysz under 名称 = product code.
             .Cmz = TxtSpbh.Text
             .Ysz = TxtSpbh.Text
+            .Khao = OC_Str_Rules(txtKhao.Text) : .Ys = cmbys.Text : .Cm = cmbcm.Text
             If IsNumeric(Txtkcxx.Text) Then .KcXx = CDec(Txtkcxx.Text) Else .KcXx = 0
             If IsNumeric(Txtkcsx.Text) Then .KcSx = CDec(Txtkcsx.Text) Else .KcSx = 0
             If IsNumeric(Txtcbj.Text) Then .Cbj = CDec(Txtcbj.Text) Else .Cbj = 0
@@ -228,6 +229,8 @@ Partial Public Class FrmDOC
         Dim cmstr As String = ""
         Dim cmarr() As String = Nothing
         get_yscm_from_dgv(ys_num, ysstr, ysarr, cm_num, cmstr, cmarr)
+        ' A product added by style number (frmdoc_khao, frmdoc_yw_add) has its own colour and size.
+        If ysstr = "" And cmbys.Text <> "" Then ysstr = cmbys.Text : cmstr = cmbcm.Text
         ' A product cannot be saved without at least one colour and one size.
         If ysstr = "" Then
             MessageBox.Show("请先定义商品的颜色!")

@@ -36,7 +36,7 @@ Public Class FrmSet_Doc_Spbh_Auto
 
     End Sub
 
-    Private Sub cmbbh1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbbh1.TextChanged
+    Private Sub cmbbh1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbbh1.TextChanged, cmbbh1.SelectedIndexChanged
         ' Any other text, a blank choice included, shows the fixed-text box.
         If cmbbh1.Text = "类别编号" Then
             pantext.Visible = False

@@ -26,6 +26,7 @@ Partial Class Frm_Input_Key_Fzb
         Me.Btndgvset = New System.Windows.Forms.Button()
         Me.Btnok = New System.Windows.Forms.Button()
         Me.Btnclose = New System.Windows.Forms.Button()
+        Me.DGV = New System.Windows.Forms.DataGridView()
         Me.Pan_btn.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -82,11 +83,20 @@ Partial Class Frm_Input_Key_Fzb
         Me.Btnclose.Text = "&X 取消"
         Me.Btnclose.UseVisualStyleBackColor = True
         '
+        'DGV
+        '
+        Me.DGV.AllowUserToAddRows = False
+        Me.DGV.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DGV.Name = "DGV"
+        Me.DGV.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.DGV.TabIndex = 1
+        '
         'Frm_Input_Key_Fzb
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(850, 393)
+        Me.Controls.Add(Me.DGV)
         Me.Controls.Add(Me.Pan_btn)
         Me.Name = "Frm_Input_Key_Fzb"
         Me.Text = "辅助查询表-选择商品"

@@ -43,6 +43,7 @@ Public Class Frm_Input_Key_Fzb
         DGVCOL_name(i) = "商品编号" : DGVCOL_Type(i) = GetType(String) : DGVCOL_DispFlag(i) = True : i = i + 1
         DGVCOL_name(i) = "款号" : DGVCOL_Type(i) = GetType(String) : DGVCOL_DispFlag(i) = True : i = i + 1
         DGVCOL_name(i) = "条形码" : DGVCOL_Type(i) = GetType(String) : DGVCOL_DispFlag(i) = True : i = i + 1
+        DGVCOL_name(i) = "款式编码" : DGVCOL_Type(i) = GetType(String) : DGVCOL_DispFlag(i) = True : i = i + 1
         DGVCOL_name(i) = "商品名称" : DGVCOL_Type(i) = GetType(String) : DGVCOL_DispFlag(i) = True : i = i + 1
         DGVCOL_name(i) = "颜色" : DGVCOL_Type(i) = GetType(String) : DGVCOL_DispFlag(i) = True : i = i + 1
         DGVCOL_name(i) = "尺码" : DGVCOL_Type(i) = GetType(String) : DGVCOL_DispFlag(i) = True : i = i + 1
@@ -74,11 +75,11 @@ Public Class Frm_Input_Key_Fzb
         DGVCOL_name(i) = "最后变更时间" : DGVCOL_Type(i) = GetType(String) : DGVCOL_DispFlag(i) = False : i = i + 1
         DGVCOL_name(i) = "最后进货时间" : DGVCOL_Type(i) = GetType(String) : DGVCOL_DispFlag(i) = False : i = i + 1
         DGVCOL_name(i) = "商品简介" : DGVCOL_Type(i) = GetType(String) : DGVCOL_DispFlag(i) = False : i = i + 1
-        ' No increment on the last column, so i holds its index for the ReDim below: 35 columns
-        ' leave i = 34, so each array keeps entries 0 to 34.
+        ' No increment on the last column, so i holds its index for the ReDim below: 36 columns
+        ' leave i = 35, so each array keeps entries 0 to 35.
         DGVCOL_name(i) = "图片路径" : DGVCOL_Type(i) = GetType(String) : DGVCOL_DispFlag(i) = False
 
-        ' A later Dgv_init call only refills the same 35 entries, so adding a column here needs no
+        ' A later Dgv_init call only refills the same 36 entries, so adding a column here needs no
         ' other resize.
         ReDim Preserve DGVCOL_name(i)
         ReDim Preserve DGVCOL_Type(i)
@@ -128,7 +129,7 @@ Public Class Frm_Input_Key_Fzb
         Dim Sp As New Class_SP
         Dim sdr_Spinfo As OleDb.OleDbDataReader = Nothing  '读取商品的信息
         Try
-            Call CNmain.RunSql(filed_SP_Get_SQLSTR("", Find_str, "like", Ckname, "商品编号"), sdr_Spinfo)
+            Call CNmain.RunSql(filed_SP_Get_SQLSTR("", Find_str, "", "", "like", Ckname, "商品编号"), sdr_Spinfo)
             If Not sdr_Spinfo.HasRows Then
                 If Not IsNothing(sdr_Spinfo) Then sdr_Spinfo.Close()
                 Me.Cursor = Cursors.Default
@@ -203,6 +204,7 @@ Public Class Frm_Input_Key_Fzb
         Call Class_Dgv.OC_Dgv_XH_rewrite()
     End Sub
     Private Sub Frm_Input_Key_Fzb_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        Call Dgv_LoadSp(Find_Spbh_Str, Ckname) '按录入的编号装载商品
         ' Focus goes to the grid so Enter or Space can confirm the selection at once.
         DGV.Focus()
     End Sub

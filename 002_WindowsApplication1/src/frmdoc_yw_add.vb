@@ -508,6 +508,7 @@ Public Class frmdoc_Yw_add     '---调用方法: 创建 frmdoc_Yw_add 的实例 
                     ' The code returned here becomes the new product's code when is_Exist_Spbh
                     ' reports that it does not exist.
                     Spbh = SP.Get_Spbh_From_Khao_Ysmc_Cmmc(txtKhao.Text, Ys, cm)
+                    If Spbh = "" Then Spbh = txtKhao.Text & Ys_Val & Cm_val
                     Check = SP.is_Exist_Spbh(Spbh)
                     ' Stops the whole confirmation and leaves the dialog open, because
                     ' DialogResult is not set.

@@ -32,7 +32,9 @@ Partial Module Mdl_公共子程序
     ''' </summary>
     Public Function CmpGs(ByVal Gs As String) As Object
         Try
-            Return New DataTable().Compute(Gs, "")
+            Dim R As Object = New DataTable().Compute(Gs, "")
+            If IsDBNull(R) Then Return Gs
+            Return R
         Catch ex As Exception
             Return Gs
         End Try
