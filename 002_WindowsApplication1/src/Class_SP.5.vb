@@ -117,8 +117,12 @@ Partial Public Class Class_SP
             SqlStr = SqlStr & " , 特价商品=" & Spxx.Tjsp_Flag
             SqlStr = SqlStr & " , 其它属性='" & SqlTxt(Spxx.Qtsx) & "'"
             If Chg_Type <> "导入商品" Then SqlStr = SqlStr & " , 款号='" & SqlTxt(Spxx.Khao) & "' , 颜色='" & SqlTxt(Spxx.Ys) & "' , 尺码='" & SqlTxt(Spxx.Cm) & "'"
+            ' The grid entry (frmdoc_table_input) does not show the colour and size groups, so a product
+            ' changed there keeps its stored ones.
+            If Chg_Type <> "表格式录入更改商品" Then
             SqlStr = SqlStr & " , 尺码组='" & SqlTxt(Spxx.Cmz) & "'"
             SqlStr = SqlStr & " , 颜色组='" & SqlTxt(Spxx.Ysz) & "'"
+            End If
             ' The row is found by the old code, so the same statement also renames the item.
             SqlStr = SqlStr & " where [商品编号]='" & SqlTxt(Sou_Spbh) & "'"
             CNmain.RunSql(SqlStr.ToString)

@@ -590,9 +590,6 @@ Public Class frmdoc_table_input
         End If
 
         SP.Spxx.SPjj = dr.Cells("商品简介").Value.ToString
-        ' The grid does not show the colour and size groups, so a changed product keeps its stored ones.
-        SP.Spxx.Ysz = "" : SP.Spxx.Cmz = ""
-        If dr.Cells("原商品编号").Value.ToString <> "" Then SP.Spxx.Ysz = "" & SP.SP_Read_Val(dr.Cells("原商品编号").Value.ToString, "颜色组") : SP.Spxx.Cmz = "" & SP.SP_Read_Val(dr.Cells("原商品编号").Value.ToString, "尺码组")
         ' Sales and stock totals are not edited in this grid and are passed on as empty or zero.
         SP.Spxx.Zhjhsj = ""
         SP.Spxx.Zhsalesj = ""
