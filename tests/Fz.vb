@@ -72,6 +72,23 @@ Public Module Fz
         Loop
     End Sub
 
+    ''' <summary>Every control inside C, of type T.</summary>
+    Public Function All_Of(Of T As Control)(ByVal C As Control) As List(Of T)
+        Dim L As New List(Of T)
+        For Each X As Control In C.Controls
+            If TypeOf X Is T Then L.Add(CType(X, T))
+            L.AddRange(All_Of(Of T)(X))
+        Next
+        Return L
+    End Function
+
+    ''' <summary>Answers Mono's open or save file dialog with a path.</summary>
+    Public Sub Pick_File(ByVal D As Form, ByVal Fn As String)
+        Dim Cb = All_Of(Of ComboBox)(D).First(Function(c) c.GetType Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
+        Cb.Text = Fn
+        All_Of(Of Button)(D).First(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Save").PerformClick()
+    End Sub
+
     Private Sub Tm_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Tm.Tick
         For Each F As Form In Application.OpenForms.Cast(Of Form).ToList
             If F.GetType.Name = "MessageBoxForm" Then

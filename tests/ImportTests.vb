@@ -199,20 +199,6 @@ Public Class ImportTests
         F.Show() : Fz.Pump(50)
         Return U
     End Function
-    Private Shared Function All_Of(Of T As Control)(ByVal C As Control) As List(Of T)
-        Dim L As New List(Of T)
-        For Each X As Control In C.Controls
-            If TypeOf X Is T Then L.Add(CType(X, T))
-            L.AddRange(All_Of(Of T)(X))
-        Next
-        Return L
-    End Function
-    ''' <summary>Answers Mono's OpenFileDialog with a path.</summary>
-    Private Shared Sub Pick_File(ByVal D As Form, ByVal Fn As String)
-        Dim Cb = All_Of(Of ComboBox)(D).First(Function(c) c.GetType Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
-        Cb.Text = Fn
-        All_Of(Of Button)(D).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
-    End Sub
     ''' <summary>Clicks an import item, answering the file dialog with a path or the bill picker with a number.</summary>
     Private Sub Import(ByVal Item As ToolStripItem, ByVal Arg As String)
         Act = Sub(D)

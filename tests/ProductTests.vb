@@ -304,20 +304,6 @@ Public Class ProductTests
         Assert.That(N("select count(*) from 新商品信息"), [Is].EqualTo(1D))
     End Sub
 
-    ''' <summary>Types a full path into the toolkit's open/save dialog and presses its Open/Save button.</summary>
-    Private Sub File_Dialog(ByVal D As Form, ByVal Fn As String)
-        Dim All As New List(Of Control)
-        Dim Walk As Action(Of Control) = Nothing
-        Walk = Sub(C)
-                   All.Add(C)
-                   For Each X As Control In C.Controls : Walk(X) : Next
-               End Sub
-        Walk(D)
-        Dim Cmb = All.OfType(Of ComboBox).First(Function(c) c.GetType Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
-        Cmb.Text = Fn
-        Clk(All.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open"))
-    End Sub
-
     <Test> Public Sub M7_Export_Product_List_To_Excel()
         Category("上衣")
         Dim M = FzMain.Main()
@@ -329,7 +315,7 @@ Public Class ProductTests
                   If TypeOf D Is frmprndgv Then
                       CType(D, frmprndgv).Excel快速导出.PerformClick() : D.Close()
                   Else
-                      File_Dialog(D, Fn)
+                      Pick_File(D, Fn)
                   End If
               End Sub)
         Fz.Answers.Enqueue(DialogResult.No)
@@ -453,7 +439,7 @@ Public Class ProductTests
         Using B As New Drawing.Bitmap(4, 4) : B.Save(Png, Drawing.Imaging.ImageFormat.Png) : End Using
         Dim M = FzMain.Main()
         Dim F = FzMain.Click_Open(Of FrmDOC)(M.商品档案ToolStripMenuItem)
-        Modal(Sub(D) File_Dialog(D, Png))
+        Modal(Sub(D) Pick_File(D, Png))
         Clk(F.btnpic_select) : Fz.Pump(50)
         Assert.That(F.picsp.Image, [Is].Not.Null, String.Join("|", Fz.Msgs))
         Dim R = F.DGVStoreNamejg.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells("门店名称").Value) = "东店")
@@ -465,7 +451,7 @@ Public Class ProductTests
         Dim Png2 = IO.Path.Combine(Fz.DbDir, "p2.png")
         Using B As New Drawing.Bitmap(40, 40) : B.SetPixel(1, 1, Drawing.Color.Red) : B.Save(Png2, Drawing.Imaging.ImageFormat.Png) : End Using
         F.Load_Spxx("A001", True)
-        Modal(Sub(D) File_Dialog(D, Png2))
+        Modal(Sub(D) Pick_File(D, Png2))
         Clk(F.btnpic_select) : Fz.Pump(50)
         F.BtnChg.PerformClick() : Fz.Pump(50)
         Assert.That(N("select length(图片) from 新商品图片 where 商品编号='A001'"), [Is].EqualTo(CDec(New IO.FileInfo(Png2).Length)), String.Join("|", Fz.Msgs))

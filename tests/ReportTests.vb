@@ -372,7 +372,7 @@ Public Class ReportTests
                                                               D.Close()
                                                           End Sub))
                           Else
-                              D.BeginInvoke(New MethodInvoker(Sub() Answer_Save(D, Fn)))
+                              D.BeginInvoke(New MethodInvoker(Sub() Pick_File(D, Fn)))
                           End If
                       End Sub
         Fz.Answers.Enqueue(DialogResult.No) '不打开
@@ -385,17 +385,4 @@ Public Class ReportTests
             Assert.That(Cells, Does.Contain("销售金额").And.Contain("商品S1").And.Contain("20"))
         End Using
     End Sub
-    ''' <summary>Types a file name into Mono's save-file dialog and presses its save button.</summary>
-    Private Shared Sub Answer_Save(ByVal D As Form, ByVal Fn As String)
-        Dim All = Controls_Of(D).ToList
-        Dim Cb = All.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType Is GetType(ComboBox))
-        Cb.Text = Fn
-        All.OfType(Of Button).First(Function(b) b.DialogResult = DialogResult.None AndAlso b.Visible AndAlso b.Text <> "" AndAlso Not b.Text.Contains("Cancel") AndAlso Not b.Text.Contains("取消") AndAlso Not b.Text.Contains("Help")).PerformClick()
-    End Sub
-    Private Shared Iterator Function Controls_Of(ByVal C As Control) As IEnumerable(Of Control)
-        For Each X As Control In C.Controls
-            Yield X
-            For Each Y In Controls_Of(X) : Yield Y : Next
-        Next
-    End Function
 End Class

@@ -313,6 +313,21 @@ Public Class RetailTests
         Assert.That(F.lbhykh.Text, [Is].EqualTo(Kh))
     End Sub
 
+    <Test> Public Sub B6_Member_With_Empty_Dates_Taken_And_Sale_Saved()
+        Mk_Sp("A1", 100, 10)
+        ' no birthday, no card dates, no validity period: as an imported or hand-added member
+        CNmain.RunSql("insert into 会员信息 (会员卡号,姓名,卡内余额,出生日期,起始消费时间,终止消费时间) values ('V1','张三',0,'','','')")
+        Dim F = Open_Qt()
+        Attach_Member(F, "V1")
+        Assert.That(F.lbhy_info.Text, Does.Contain("张三"), String.Join("|", Fz.Msgs))
+        Ring(F, "69A1")
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(90D), "member price")
+        Pay_With("现金", 90)
+        Click(F.BtnJs_Cash)
+        Assert.That(Errs, [Is].Empty)
+        Assert.That(CStr(Fz.Q("select 会员卡号||'/'||合计金额 from 零售总表")), [Is].EqualTo("V1/90"))
+    End Sub
+
     <Test> Public Sub B6_B7_Member_Card_Pay_Then_Debt_And_Settle()
         Mk_Sp("A1", 100, 10)
         CNmain.RunSql("insert into 会员信息 (会员卡号,姓名,卡内余额,出生日期,建卡日期,最后变更日期,最新消费日期,起始消费时间,终止消费时间) values ('V1','张三',500,'2000-01-01','2020-01-01','2020-01-01','2020-01-01','2020-01-01','2099-01-01')")
@@ -446,14 +461,6 @@ Public Class RetailTests
         GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(App, New List(Of String)(A).AsReadOnly)
     End Sub
 
-    Private Shared Function All_Of(Of T As Control)(ByVal C As Control) As List(Of T)
-        Dim L As New List(Of T)
-        For Each X As Control In C.Controls
-            If TypeOf X Is T Then L.Add(CType(X, T))
-            L.AddRange(All_Of(Of T)(X))
-        Next
-        Return L
-    End Function
 
     <Test> Public Sub B1_TouchScreenLS_Sells_From_Category_Buttons_And_LS_Hides_Close_Retail()
         Mk_Sp("A1", 100, 10)
@@ -566,12 +573,6 @@ Public Class RetailTests
         Assert.That(Screen2.MdlScreen2.Fscreen2, [Is].Null, "closed with retail")
     End Sub
 
-    ''' <summary>Answers Mono's file dialog with a path.</summary>
-    Private Shared Sub Pick_File(ByVal D As Form, ByVal Fn As String)
-        Dim Cb = All_Of(Of ComboBox)(D).First(Function(c) c.GetType Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
-        Cb.Text = Fn
-        All_Of(Of Button)(D).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
-    End Sub
 
     <Test> Public Sub M10_Import_Lines_From_Txt_And_Excel()
         Mk_Sp("A1", 100, 10) : Mk_Sp("B1", 50, 10)
