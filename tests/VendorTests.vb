@@ -8,8 +8,10 @@ Imports WindowsApplication1.MyVal
 
 ''' <summary>
 ''' The vendor's cloud calls of Class_ocean against stubs/VendorServer on loopback. The built-in host
-''' names resolve to this machine through the hosts file (.ci/run); the test points the built-in
-''' addresses at the stand-in's port over plain HTTP, as the address settings would.
+''' names resolve to this machine through the hosts file (.ci/run); the test points the built-in http
+''' address at the stand-in's port, as the address setting would. The exit's built-in https addresses
+''' stay as they are and reach the stand-in on port 443, whose certificate stubs/VendorServer/tls_setup.sh
+''' (run by .ci/run, as root) makes and has Mono trust.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class VendorTests
@@ -20,11 +22,8 @@ Public Class VendorTests
         Fz.Start()
         Dir = Path.Combine(Fz.DbDir, "vendor")
         Directory.CreateDirectory(Dir)
-        Dim Script = Path.GetFullPath(Path.Combine(Fz.ExeDir, "..", "..", "..", "..", "stubs", "VendorServer", "vendor_server.py"))
-        Srv = Process.Start(New ProcessStartInfo("python3", """" & Script & """ """ & Path.Combine(Dir, "log.txt") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Srv = Start_Server("")
         Dim Port = Srv.StandardOutput.ReadLine().Split(" "c)(1)
-        ASHX.mdl_ashx.LOA_Str_splib = To_Port(ASHX.mdl_ashx.LOA_Str_splib, Port)
-        ASHX.mdl_ashx.LOA_Str_userlist = To_Port(ASHX.mdl_ashx.LOA_Str_userlist, Port)
         Mdl_全局常量.OCEAN_http_url &= ":" & Port
     End Sub
 
@@ -34,9 +33,9 @@ Public Class VendorTests
         Fz.Stop()
     End Sub
 
-    Private Shared Function To_Port(ByVal Url As String, ByVal Port As String) As String
-        Dim U As New Uri(Url)
-        Return "http://" & U.Host & ":" & Port & U.PathAndQuery
+    Private Function Start_Server(ByVal Args As String) As Process
+        Dim Script = Path.GetFullPath(Path.Combine(Fz.ExeDir, "..", "..", "..", "..", "stubs", "VendorServer", "vendor_server.py"))
+        Return Process.Start(New ProcessStartInfo("python3", """" & Script & """ """ & Path.Combine(Dir, "log.txt") & """ " & Args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
     End Function
 
     ''' <summary>Lines the server received for a page: method, path, decoded fields.</summary>
@@ -47,6 +46,12 @@ Public Class VendorTests
     End Function
 
     <Test> Public Sub A11_Exit_Uploads_And_Downloads()
+        ' the built-in https addresses, unchanged: the stand-in answers them on 443 too
+        Assert.That({ASHX.mdl_ashx.LOA_Str_splib, ASHX.mdl_ashx.LOA_Str_userlist},
+                    [Is].EqualTo({"https://www.salehost.example/xcx/splib.ashx", "https://www.salehost.example/xcx/userlist.ashx"}))
+        Srv.Kill() : Srv.WaitForExit() : Srv.Dispose()
+        Srv = Start_Server("0 --https 443")
+        Assert.That(Srv.StandardOutput.ReadLine(), Does.StartWith("port "), "stand-in on 443 (its certificate: stubs/VendorServer/tls_setup.sh)")
         CNmain.RunSql("insert into [新商品信息] ([商品编号],[商品名称]) values ('K1','衬衫')")
         Dim Btn As String = "cancel"
         StartHelp.OnDlg(Of frmexitsystem)(Sub(D) If Btn = "cancel" Then D.btncancel.PerformClick() Else D.btnexit.PerformClick())
@@ -59,9 +64,10 @@ Public Class VendorTests
         StartHelp.OnDlg(Of frmexitsystem)(Sub(D) D.btnexit.PerformClick())
         M.退出系统ToolStripMenuItem.PerformClick() : Fz.Pump(100)
         Dim Up = Got("splib.ashx")
-        Assert.That(Up.Length, [Is].EqualTo(1))
+        Assert.That(Up.Length, [Is].EqualTo(1), "the upload to https://www.salehost.example on 443")
         Assert.That(Up(0), Does.StartWith("POST" & vbTab))
-        Assert.That(Up(0), Does.Contain("softid=" & Class_ocean.SOFTID).And.Contain("spnum=1").And.Contain("jqbh=" & OC_Curr_jqbh))
+        Assert.That(Up(0), Does.Contain("softid=" & Class_ocean.SOFTID).And.Contain("spnum=1").And.Contain("jqbh=" & OC_Curr_jqbh) _
+                    .And.Contain("storename=" & OC_Curr_StoreName).And.Contain("gsmc=" & LOC_Str_gsmc))
         Dim Down = Got("userlist.ashx")
         Assert.That(Down.Length, [Is].EqualTo(1))
         Assert.That(Down(0), Does.StartWith("GET" & vbTab).And.Contain("softid=" & Class_ocean.SOFTID))
