@@ -337,19 +337,6 @@ End Class
 ''' <summary>K30: the software update against an FTP server on this machine at the built-in address.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class StartUpdateTests
-    ' pyftpdlib (Debian python3-pyftpdlib) answering SIZE in ASCII mode too, as vsftpd and IIS do: the
-    ' update reads the file size (GetFileSize) on a fresh connection, which is in ASCII mode.
-    Private Const Server_Py As String = "import sys" & vbLf &
-        "from pyftpdlib.authorizers import DummyAuthorizer" & vbLf &
-        "from pyftpdlib.handlers import FTPHandler" & vbLf &
-        "from pyftpdlib.servers import FTPServer" & vbLf &
-        "class H(FTPHandler):" & vbLf &
-        "    def ftp_SIZE(self, path):" & vbLf &
-        "        t, self._current_type = self._current_type, 'i'" & vbLf &
-        "        try: return FTPHandler.ftp_SIZE(self, path)" & vbLf &
-        "        finally: self._current_type = t" & vbLf &
-        "a = DummyAuthorizer(); a.add_user(sys.argv[2], sys.argv[3], sys.argv[1], perm='elr'); H.authorizer = a" & vbLf &
-        "FTPServer(('127.0.0.1', 21), H).serve_forever()" & vbLf
     Private Ftp As Process
     Private Root As String
     Private Old_Start As String
@@ -376,10 +363,10 @@ Public Class StartUpdateTests
         Dim Dir = Path.Combine(Root, "httpdocs", "progam")
         File.WriteAllText(Path.Combine(Dir, "update_fx.txt"), "新版本=" & NewVer & vbCrLf & "升级包=fzsale_setup.exe" & vbCrLf)
         File.WriteAllText(Path.Combine(Dir, "fzsale_setup.exe"), "PACKAGE " & NewVer)
-        File.WriteAllText(Path.Combine(Root, "s.py"), Server_Py)
         Dim U = New Uri(OCEAN_ftp_ftppath)
         Assert.That(U.Host & U.AbsolutePath, [Is].EqualTo("updatehost.example/httpdocs/progam/"), "built-in address")
-        Ftp = Process.Start(New ProcessStartInfo("/usr/bin/python3", String.Format("""{0}"" ""{1}"" ""{2}"" ""{3}""", Path.Combine(Root, "s.py"), Root, OCEAN_ftp_userid, OCEAN_ftp_ftppw)) With {.UseShellExecute = False})
+        Dim Script = Path.GetFullPath(Path.Combine(Fz.ExeDir, "..", "..", "..", "..", "stubs", "VendorServer", "update_ftp.py"))
+        Ftp = Process.Start(New ProcessStartInfo("/usr/bin/python3", String.Format("""{0}"" ""{1}"" ""{2}"" ""{3}""", Script, Root, OCEAN_ftp_userid, OCEAN_ftp_ftppw)) With {.UseShellExecute = False})
         For i = 1 To 50
             Try
                 Using C As New Net.Sockets.TcpClient(U.Host, 21)
