@@ -11,6 +11,9 @@ CRT=/usr/local/share/ca-certificates/fzsale-vendor-standin.crt
 KEY=/etc/ssl/private/fzsale-vendor-standin.key
 NAMES="www.salehost.example www.updatehost.example updatehost.example www.softvendor.example update.softvendor.example"
 if ! [ -s "$KEY" ] || ! openssl x509 -in "$CRT" -noout -checkend 86400 >/dev/null 2>&1; then
+  # An old certificate leaves the stores first: Mono's cert-sync, removing it after adding the new one of
+  # the same subject, would remove the new one too.
+  rm -f "$CRT" && update-ca-certificates >/dev/null
   mkdir -p "$(dirname "$CRT")" "$(dirname "$KEY")"
   SAN=$(for n in $NAMES; do printf 'DNS:%s,' "$n"; done)
   (umask 077 && openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -keyout "$KEY" -out "$CRT" \
