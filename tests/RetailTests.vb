@@ -47,7 +47,7 @@ Public Class RetailTests
         Fz.Pump(50)
     End Sub
 
-    ''' <summary>Answers the checkout dialog with the given methods and amounts, and closes the change window.</summary>
+    ''' <summary>Answers the checkout dialog with the given methods and amounts, scans a WeChat code when a payment code is asked, and closes the change window.</summary>
     Private Shared Sub Pay_With(ParamArray Pairs() As Object)
         On_Dialogs(Sub(D As Form)
                           If TypeOf D Is frmqt_jywc Then
@@ -62,6 +62,8 @@ Public Class RetailTests
                               Next
                               J.btnok.PerformClick()
                               If J.DialogResult = DialogResult.None Then J.btncancel.PerformClick()
+                          ElseIf TypeOf D Is frmpay_input_fkm Then
+                              CType(D, frmpay_input_fkm).txtfkm.Text = "1312345678901234" : CType(D, frmpay_input_fkm).btnok.PerformClick()
                           ElseIf TypeOf D Is frmqt_zl Then
                               D.Close()
                           End If
@@ -131,9 +133,16 @@ Public Class RetailTests
         Mk_Sp("A1", 100, 10)
         Dim F = Open_Qt()
         Ring(F, "69A1")
-        Pay_With("现金", 30, "微信", 70)
-        Click(F.BtnJs_Cash)
+        WxPayAPI.WxPayConfig.APPID = "a" : WxPayAPI.WxPayConfig.MCHID = "m" : WxPayAPI.WxPayConfig.KEY = "k" : WxPayAPI.WxPayConfig.BODY = "b"
+        WxPayAPI.MicroPay.Test_Set_Answer_Paid(True) ' the WeChat amount is scanned and paid
+        Try
+            Pay_With("现金", 30, "微信", 70)
+            Click(F.BtnJs_Cash)
+        Finally
+            WxPayAPI.MicroPay.Test_Set_Answer_Paid(False) : WxPayAPI.WxPayConfig.APPID = "" : WxPayAPI.WxPayConfig.BODY = ""
+        End Try
         Assert.That(Errs, [Is].Empty)
+        Assert.That(WxPayAPI.MicroPay.Last_Je, [Is].EqualTo(70D))
         Assert.That(CStr(Fz.Q("select group_concat(结算方式||':'||金额) from (select * from 出入金记录 order by 结算方式)")), [Is].EqualTo("微信:70,现金:30"))
         Assert.That(CStr(Fz.Q("select 结算方式 from 零售总表")), [Is].EqualTo("现金,微信"))
     End Sub
@@ -152,6 +161,18 @@ Public Class RetailTests
         Click(F.BtnJs_Cash)
         Assert.That(Fz.Msgs.Any(Function(m) m.Contains("收款金额不足")), [Is].True)
         Assert.That(CInt(Fz.Q("select count(*) from 零售总表")), [Is].EqualTo(0))
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(1))
+    End Sub
+
+    ''' <summary>With the shipped settings (no shop account) 支付宝 and 微信 amounts still ask for the payment code, and nothing is saved unpaid.</summary>
+    <Test> Public Sub B5_Alipay_And_WeChat_Amounts_Not_Saved_Unpaid()
+        Mk_Sp("A1", 150, 10)
+        Dim F = Open_Qt()
+        Ring(F, "69A1")
+        Pay_With("支付宝", 90, "微信", 60)
+        Click(F.BtnJs_Cash)
+        Assert.That(Fz.Msgs, Has.Some.StartsWith("微信支付的支付参数没有设置"))
+        Assert.That(CInt(Fz.Q("select count(*) from 零售总表")) + CInt(Fz.Q("select count(*) from 出入金记录")), [Is].EqualTo(0))
         Assert.That(F.DGV.Rows.Count, [Is].EqualTo(1))
     End Sub
 

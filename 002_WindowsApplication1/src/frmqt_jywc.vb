@@ -371,9 +371,9 @@ Public Class frmqt_jywc
 
     Private Sub btnok_Click(sender As Object, e As EventArgs) Handles btnok.Click
         If Check_And_Make_Qtjs() = False Then Exit Sub
-        '支付宝/微信已设置商户收款帐号时扫顾客付款码收款，未支付则不结算
+        '支付宝/微信扫顾客付款码收款，未支付则不结算
         For Each Q As QtJs_struc In Qtjs
-            If Not _TH_Flag AndAlso Q.je > 0 AndAlso ((Q.name = "支付宝" AndAlso ZFB_config.Config.sj_Zfbzh <> "") OrElse (Q.name = "微信" AndAlso WxPayAPI.WxPayConfig.SUB_MCHID <> "")) Then
+            If Not _TH_Flag AndAlso Q.je > 0 AndAlso (Q.name = "支付宝" OrElse Q.name = "微信") Then
                 If Pay(Q.je) = "" Then Exit Sub
             End If
         Next
