@@ -176,6 +176,33 @@ Public Class RetailTests
         Assert.That(F.DGV.Rows.Count, [Is].EqualTo(1))
     End Sub
 
+    ''' <summary>With the vendor's WeChat parameters read at start (stubs/VendorServer on its own port), a WeChat code reaches micropay, which answers unpaid.</summary>
+    <Test> Public Sub B5_WeChat_Code_Reaches_Micropay_With_Vendor_Parameters()
+        Dim Dir = IO.Path.Combine(Fz.DbDir, "vendor") : IO.Directory.CreateDirectory(Dir)
+        IO.File.WriteAllText(IO.Path.Combine(Dir, "pay_para.ashx.wx.txt"), "APPID=WXAPP1" & vbLf & "MCHID=WXMCH1" & vbLf & "KEY=WXKEY1" & vbLf)
+        Dim Script = IO.Path.GetFullPath(IO.Path.Combine(Fz.ExeDir, "..", "..", "..", "..", "stubs", "VendorServer", "vendor_server.py"))
+        Dim Srv = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("python3", """" & Script & """ """ & IO.Path.Combine(Dir, "log.txt") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Url = Mdl_全局常量.OCEAN_http_url
+        Try
+            Mdl_全局常量.OCEAN_http_url &= ":" & Srv.StandardOutput.ReadLine().Split(" "c)(1)
+            CNmain.RunSql("insert into [新系统设置] ([参数名],[值]) values ('WXSUBMCHID','1900001')")
+            WxPayAPI.WxPayConfig.BODY = "" ' as the program starts: BODY comes only from reading the parameters
+            Read_sysinfo()
+            Mk_Sp("A1", 150, 10)
+            Dim F = Open_Qt()
+            Ring(F, "69A1")
+            WxPayAPI.MicroPay.Last_Fkm = ""
+            Pay_With("微信", 150)
+            Click(F.BtnJs_Cash)
+            Assert.That(WxPayAPI.MicroPay.Last_Fkm, [Is].EqualTo("1312345678901234"), String.Join("|", Fz.Msgs))
+            Assert.That(Fz.Msgs, Has.Some.StartsWith("支付失败"))
+            Assert.That(CInt(Fz.Q("select count(*) from 零售总表")), [Is].EqualTo(0))
+        Finally
+            Mdl_全局常量.OCEAN_http_url = Url : WxPayAPI.WxPayConfig.APPID = "" : WxPayAPI.WxPayConfig.SUB_MCHID = ""
+            Srv.Kill() : Srv.WaitForExit() : Srv.Dispose()
+        End Try
+    End Sub
+
     <Test> Public Sub B2_Return_Mode_Raises_Stock()
         Mk_Sp("A1", 100, 10)
         Dim F = Open_Qt()

@@ -157,5 +157,6 @@ Public Class Class_ocean
         V = Get_Ret_Val(RetText, "APPID") : If V IsNot Nothing Then WxPayAPI.WxPayConfig.APPID = V
         V = Get_Ret_Val(RetText, "MCHID") : If V IsNot Nothing Then WxPayAPI.WxPayConfig.MCHID = V
         V = Get_Ret_Val(RetText, "KEY") : If V IsNot Nothing Then WxPayAPI.WxPayConfig.KEY = V
+        WxPayAPI.WxPayConfig.BODY = LOC_Str_gsmc '商品描述：顾客微信支付记录上显示的公司名称
     End Sub
 End Class
