@@ -108,6 +108,19 @@ Public Class OfflineTests
         Assert.That(S("select 金额 from 结算方式 where 名称='现金'"), [Is].EqualTo(100))
     End Sub
 
+    ''' <summary>The colour/size barcodes that 商品档案 writes (spyscmzjm) come down too, so the offline till finds a barcode the main till finds.</summary>
+    <Test> Public Sub L4_Barcodes_Downloaded_For_The_Offline_Till()
+        Srv.RunSql("insert into spyscmzjm (助记码,商品编号,颜色,尺码) values ('69A1','A1','均色','均码')")
+        Dim F = Sell()
+        F.MnuOfflineSale_Down.PerformClick() : Fz.Pump(100)
+        Fz.OnDialog = Sub(D) D.Close() ' 查不到该商品
+        F.txtbhtm.Text = "69A1"
+        F.GetType.GetMethod("txtbhtm_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F.txtbhtm, New KeyEventArgs(Keys.Return)})
+        Fz.Pump(50)
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(1), String.Join("|", Fz.Msgs))
+        Assert.That(F.DGV.Rows(0).Cells("商品编号").Value, [Is].EqualTo("A1"))
+    End Sub
+
     ''' <summary>Nothing moves when the server can't be reached or already holds the bill number: all tables roll back together.</summary>
     <Test> Public Sub L3_Upload_Refused_Keeps_Local_Bills()
         Dim F = Sell()

@@ -332,6 +332,7 @@ Module Mdl_断网销售
             ReDim Preserve TableName(table_Num)
             TableName(table_Num) = "sp会员折扣" : ReDim Preserve TableName_Status(table_Num) : TableName_Status(table_Num) = True
             table_Num += 1 : ReDim Preserve TableName(table_Num) : TableName(table_Num) = "spyscmb" : ReDim Preserve TableName_Status(table_Num) : TableName_Status(table_Num) = True
+            table_Num += 1 : ReDim Preserve TableName(table_Num) : TableName(table_Num) = "spyscmzjm" : ReDim Preserve TableName_Status(table_Num) : TableName_Status(table_Num) = True
             table_Num += 1 : ReDim Preserve TableName(table_Num) : TableName(table_Num) = "仓库信息" : ReDim Preserve TableName_Status(table_Num) : TableName_Status(table_Num) = True
             table_Num += 1 : ReDim Preserve TableName(table_Num) : TableName(table_Num) = "分店价格表" : ReDim Preserve TableName_Status(table_Num) : TableName_Status(table_Num) = True
             ' Listed with the dictionary tables but only cleared, because cash records are
