@@ -671,5 +671,15 @@ Public Class RetailTests
             Loc_Int_Sound_Use = 0
         End Try
     End Sub
+
+    <Test> Public Sub B3_Delete_Removes_Only_The_Selected_Line()
+        Mk_Sp("A1", 100, 10) : Mk_Sp("B1", 33.3D, 10)
+        Dim F = Open_Qt()
+        Ring(F, "69A1") : Ring(F, "69B1")
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        Click(F.btndel)
+        Assert.That(F.DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("商品编号").Value)), [Is].EqualTo({"A1"}))
+        Assert.That(CInt(Fz.Q("select count(*) from 系统日志 where 内容 like '%删除商品%'")), [Is].EqualTo(1))
+    End Sub
 #End Region
 End Class

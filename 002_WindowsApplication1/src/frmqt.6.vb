@@ -319,9 +319,11 @@ Partial Public Class frmqt
         Dim Del_Row_Hdmc() As String = {""}
         Dim Del_Row_Hdbs As Integer = -1
 
+        ' Mono selects the row above a removed current row, so the rows selected now are noted first.
+        Dim Sel As List(Of Integer) = DGV.SelectedRows.Cast(Of DataGridViewRow).Select(Function(R) R.Index).ToList
         ' Walks backwards so RemoveAt does not shift the indexes of rows not yet visited.
         For I As Integer = DGV.Rows.Count - 1 To 0 Step -1
-            If DGV.Rows(I).Selected = True Then '若行被选中,则删除
+            If Sel.Contains(I) Then '若行被选中,则删除
                 Del_Row_Hdbs = Del_Row_Hdbs + 1
                 ReDim Preserve Del_Row_Hdmc(Del_Row_Hdbs)
                 Del_Row_Hdmc(Del_Row_Hdbs) = DGV.Rows(I).Cells("活动名称").Value.ToString
