@@ -681,5 +681,23 @@ Public Class RetailTests
         Assert.That(F.DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("商品编号").Value)), [Is].EqualTo({"A1"}))
         Assert.That(CInt(Fz.Q("select count(*) from 系统日志 where 内容 like '%删除商品%'")), [Is].EqualTo(1))
     End Sub
+
+    <Test> Public Sub B2_Bill_Line_Text_Is_Drawn()
+        Mk_Sp("A1", 100, 10)
+        Dim F = Open_Qt()
+        Ring(F, "69A1")
+        Dim R = F.DGV.GetCellDisplayRectangle(F.DGV.Columns("商品编号").Index, 0, False)
+        Dim Bmp As New Drawing.Bitmap(F.DGV.Width, F.DGV.Height)
+        Using G = Drawing.Graphics.FromImage(Bmp)
+            Call_Private(F.DGV, "OnPaint", New PaintEventArgs(G, F.DGV.ClientRectangle))
+        End Using
+        Dim Bg = Bmp.GetPixel(R.Left + 1, R.Top + 1), Ink = 0
+        For X = R.Left + 1 To R.Right - 2
+            For Y = R.Top + 1 To R.Bottom - 2
+                If Bmp.GetPixel(X, Y) <> Bg Then Ink += 1
+            Next
+        Next
+        Assert.That(Ink, [Is].GreaterThan(0), "no text in the line's 商品编号 cell")
+    End Sub
 #End Region
 End Class

@@ -1426,7 +1426,7 @@ Partial Class frmqt
         DataGridViewCellStyle7.Font = New System.Drawing.Font("宋体", 10.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         DataGridViewCellStyle7.Padding = New System.Windows.Forms.Padding(0, 5, 0, 2)
         Me.DGV.RowsDefaultCellStyle = DataGridViewCellStyle7
-        Me.DGV.RowTemplate.Height = 23
+        Me.DGV.RowTemplate.Height = 30
         Me.DGV.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGV.Size = New System.Drawing.Size(508, 382)
         Me.DGV.StandardTab = True
