@@ -699,5 +699,25 @@ Public Class RetailTests
         Next
         Assert.That(Ink, [Is].GreaterThan(0), "no text in the line's 商品编号 cell")
     End Sub
+
+    <Test> Public Sub B4_Change_Window_Close_Button_Closes_It()
+        Mk_Sp("A1", 100, 10)
+        Dim F = Open_Qt()
+        Ring(F, "69A1")
+        Dim Err As Exception = Nothing
+        On_Dialogs(Sub(D)
+                       If TypeOf D Is frmqt_jywc Then CType(D, frmqt_jywc).txtje1.Text = "150" : CType(D, frmqt_jywc).btnok.PerformClick()
+                       If TypeOf D Is frmqt_zl Then
+                           Try
+                               CType(D, frmqt_zl).btnclose.PerformClick()
+                           Catch ex As Exception
+                               Err = ex : D.Close()
+                           End Try
+                       End If
+                   End Sub)
+        Click(F.BtnJs_Cash)
+        Assert.That(Err, [Is].Null)
+        Assert.That(Application.OpenForms.OfType(Of frmqt_zl).Any, [Is].False)
+    End Sub
 #End Region
 End Class

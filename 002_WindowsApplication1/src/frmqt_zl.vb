@@ -95,7 +95,7 @@ Public Class frmqt_zl
     ''' <summary>
     ''' Clicks on the labels are not handled, so they do not close the form.
     ''' </summary>
-    Private Sub frmqt_zl_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseClick, Pan4.MouseClick, Pan3.MouseClick, Pan2.MouseClick, Pan5.MouseClick, txtssje.MouseClick, txtzlje.MouseClick, txtjelj.MouseClick, btnclose.Click
+    Private Sub frmqt_zl_MouseClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.MouseClick, Pan4.MouseClick, Pan3.MouseClick, Pan2.MouseClick, Pan5.MouseClick, txtssje.MouseClick, txtzlje.MouseClick, txtjelj.MouseClick, btnclose.Click
         If Allow_Close = False Then Exit Sub
         Me.Close()
 
