@@ -719,5 +719,30 @@ Public Class RetailTests
         Assert.That(Err, [Is].Null)
         Assert.That(Application.OpenForms.OfType(Of frmqt_zl).Any, [Is].False)
     End Sub
+
+    <Test> Public Sub B17_Exit_System_Signs_Off_In_Shift_Report()
+        Mk_Sp("A1", 100, 10)
+        Dim F = Open_Qt()
+        Sell_Cash(F, "69A1", 100)
+        Dim Seen As New List(Of String), Report = "", Sign_Off = False
+        On_Dialogs(Sub(D)
+                       Seen.Add(D.GetType.Name)
+                       If TypeOf D Is Frmqt_close Then CType(D, Frmqt_close).btnexit.PerformClick()
+                       If TypeOf D Is frmexitsystem Then D.Close()
+                       If TypeOf D Is frmreport_jbbb Then
+                           Dim J = CType(D, frmreport_jbbb)
+                           Report = J.txtreport.Text
+                           If Sign_Off Then J.btndz.PerformClick() Else J.Btnclose2.PerformClick()
+                       End If
+                   End Sub)
+        Click(F.btnexit)
+        Assert.That(Seen, [Is].EqualTo({"Frmqt_close", "frmreport_jbbb"}), "cancelled at the report")
+        Assert.That(Report, Does.Contain("100.00"))
+        Assert.That(F.IsDisposed, [Is].False)
+        Sign_Off = True
+        Click(F.btnexit)
+        Assert.That(Seen.Skip(2), [Is].EqualTo({"Frmqt_close", "frmreport_jbbb", "frmexitsystem"}))
+        Assert.That(CInt(Fz.Q("select count(*) from 系统日志 where 内容='对帐退出系统'")), [Is].EqualTo(1))
+    End Sub
 #End Region
 End Class

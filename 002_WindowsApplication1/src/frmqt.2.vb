@@ -104,6 +104,10 @@ Partial Public Class frmqt
                 Soft_Exit()
                 Sysrec_Add(Now, OC_Curr_Gh, "前台零售-关闭零售")
             Case Windows.Forms.DialogResult.Abort
+                ' The clerk sees the shift totals and signs off first; closing the report without it keeps retail open.
+                Dim Jbbb_Frm As New frmreport_jbbb(False)
+                Jbbb_Frm.Set_ExitLS_DZ()
+                If Jbbb_Frm.ShowDialog() <> Windows.Forms.DialogResult.OK Then e.Cancel = True : Exit Sub
                 ' If Exit_Soft_Proc refuses, the close is cancelled and nothing is logged.
                 If Not Exit_Soft_Proc() Then
                     e.Cancel = True
