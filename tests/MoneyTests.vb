@@ -99,6 +99,59 @@ Public Class MoneyTests
         Assert.That(Crj("现金"), [Is].EqualTo(-250))
     End Sub
 
+    ''' <summary>The 费用支出 row of the list has '' as 收款期限, a date column in 批发总表's rows.</summary>
+    <Test> Public Sub C4_Receipt_Takes_Opening_Bill_And_Unpaid_Expense()
+        Kh("K1", 1000)
+        Fz.Q("insert into 类别 (顺序,类别,类别层次,项目) values (1,'运费',1,'费用')") : SysVal_read("费用")
+        Dim M = FzMain.Main()
+        Dim E = FzMain.Click_Open(Of frmfyzc)(M.费用支出ToolStripMenuItem)
+        E.Optdwtype_kh.Checked = True : E.Uc_kh1.SetBh("K1")
+        T4.SetLb(E.DGV, E, 0, "费用类别", "运费")
+        T4.SetCell(E.DGV, 0, "金额", "45")
+        E.cmbjsfs.Text = "现金"
+        Fz.Answers.Enqueue(DialogResult.Yes) : Fz.Answers.Enqueue(DialogResult.OK) : Fz.Answers.Enqueue(DialogResult.No)
+        E.BtnSave.PerformClick()
+        Assert.That(T4.Num("select 应付款 from 费用支出 where 单位类型_单位编号='K1'"), [Is].EqualTo(45), String.Join("|", Fz.Msgs))
+        Dim F = FzMain.Click_Open(Of frmsk)(M.销售收款ToolStripMenuItem)
+        F.Uc_kh1.SetBh("K1") : F.btndisp.PerformClick()
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(3), String.Join("|", Fz.Msgs))
+        Dim R = F.DGV.Rows.Cast(Of DataGridViewRow).First(Function(x) "" & x.Cells("单据编号").Value = "QCJZ_K1").Index
+        T4.SetCell(F.DGV, R, "本次收款", "300")
+        T4.SetCell(F.DGV, R, "本次去零", "10")
+        T4.SetCell(F.DGV, 1 - R, "本次收款", "45")
+        F.cmbjsfs.Text = "现金"
+        F.BtnSave.PerformClick()
+        Assert.That(T4.Num("select 应收款 from 批发总表 where 单据编号='QCJZ_K1'"), [Is].EqualTo(690), String.Join("|", Fz.Msgs))
+        Assert.That(T4.Num("select 应付款 from 费用支出 where 单位类型_单位编号='K1'"), [Is].EqualTo(0))
+        Assert.That(T4.Num("select count(*) from 收款单明细 where 业务类型='费用支出' and 本次收款=45 and 收款期限=''"), [Is].EqualTo(1))
+    End Sub
+
+    ''' <summary>The 其它收入 row of the list has '' as 收款期限, a date column (付款期限) in 进货总表's rows.</summary>
+    <Test> Public Sub D4_Payment_Takes_Opening_Bill_And_Unpaid_Other_Income()
+        Gys("G1", 800)
+        Fz.Q("insert into 类别 (顺序,类别,类别层次,项目) values (1,'租金',1,'收入')") : SysVal_read("收入")
+        Dim M = FzMain.Main()
+        Dim E = FzMain.Click_Open(Of frmqtsr)(M.其它收入ToolStripMenuItem)
+        E.Optdwtype_gys.Checked = True : E.Uc_Gys1.SetBh("G1")
+        T4.SetLb(E.DGV, E, 0, "收入类别", "租金")
+        T4.SetCell(E.DGV, 0, "金额", "70")
+        E.cmbjsfs.Text = "现金"
+        Fz.Answers.Enqueue(DialogResult.Yes) : Fz.Answers.Enqueue(DialogResult.OK) : Fz.Answers.Enqueue(DialogResult.No)
+        E.BtnSave.PerformClick()
+        Assert.That(T4.Num("select 应收款 from 其它收入 where 单位类型_单位编号='G1'"), [Is].EqualTo(70), String.Join("|", Fz.Msgs))
+        Dim F = FzMain.Click_Open(Of frmfk)(M.采购付款ToolStripMenuItem)
+        F.Uc_Gys1.SetBh("G1") : F.btndisp.PerformClick()
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(3), String.Join("|", Fz.Msgs))
+        Dim R = F.DGV.Rows.Cast(Of DataGridViewRow).First(Function(x) "" & x.Cells("单据编号").Value = "QCJZ_G1").Index
+        T4.SetCell(F.DGV, R, "本次付款", "250")
+        T4.SetCell(F.DGV, 1 - R, "本次付款", "70")
+        F.cmbjsfs.Text = "现金"
+        F.BtnSave.PerformClick()
+        Assert.That(T4.Num("select 应付款 from 进货总表 where 单据编号='QCJZ_G1'"), [Is].EqualTo(550), String.Join("|", Fz.Msgs))
+        Assert.That(T4.Num("select 应收款 from 其它收入 where 单位类型_单位编号='G1'"), [Is].EqualTo(0))
+        Assert.That(T4.Num("select count(*) from 付款单明细 where 业务类型='其它收入' and 本次付款=70 and 付款期限=''"), [Is].EqualTo(1))
+    End Sub
+
     <Test> Public Sub D5_D7_Prepay_Supplier_Then_Listed()
         Gys("G1", 0)
         Dim M = FzMain.Main()

@@ -84,7 +84,7 @@ Namespace Global.System.Data.OleDb
         Public Function ExecuteReader() As OleDbDataReader
             Using c = Build()
                 Using r = c.ExecuteReader()
-                    Return OleDbDataReader.FromSqlite(r)
+                    Return OleDbDataReader.FromSqlite(r, OleDbSqliteBridge.UnionTextColumns(m_CommandText))
                 End Using
             End Using
         End Function

@@ -1,7 +1,8 @@
 ' Stand-in for System.Data.OleDb.OleDbDataReader. The rows come from SQLite (Mono.Data.Sqlite) and are read
 ' in full when the command runs, each value converted to the type Jet returns for the column's declared
 ' type: Decimal for money/decimal/numeric, Date for date/time, Boolean for bit/yes-no, Integer for int and
-' counters, String for text, Byte() for images, DBNull for null.
+' counters, String for text, Byte() for images, DBNull for null. A union column that a member gives as a text
+' literal is text, as in Jet.
 Imports System.Collections
 Imports System.Collections.Generic
 Imports System.Data.Common
@@ -23,7 +24,8 @@ Namespace Global.System.Data.OleDb
         Private Sub New()
         End Sub
 
-        Friend Shared Function FromSqlite(ByVal r As SqliteDataReader) As OleDbDataReader
+        ''' <param name="textCols">columns to return as String whatever their declared type (OleDbSqliteBridge.UnionTextColumns)</param>
+        Friend Shared Function FromSqlite(ByVal r As SqliteDataReader, Optional ByVal textCols As HashSet(Of Integer) = Nothing) As OleDbDataReader
             Dim d As New OleDbDataReader
             Dim n As Integer = r.FieldCount
             ReDim d.m_Names(n - 1) : ReDim d.m_Types(n - 1) : ReDim d.m_Decl(n - 1)
@@ -35,6 +37,7 @@ Namespace Global.System.Data.OleDb
                     decl = r.GetDataTypeName(i)
                 Catch
                 End Try
+                If textCols IsNot Nothing AndAlso textCols.Contains(i) Then decl = "TEXT"
                 d.m_Decl(i) = If(decl, "")
                 mapped(i) = OleDbSqliteBridge.MapDeclType(decl)
             Next

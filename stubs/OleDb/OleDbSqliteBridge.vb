@@ -608,6 +608,74 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ''' <summary>
+        ''' The result columns of a compound select ("a union all b ...", members in parentheses or not) that some
+        ''' member gives as a text literal ('' as 收款期限). Jet types such a column as text whatever the other
+        ''' members give, while SQLite reports the declared type of the first member's column; the reader
+        ''' returns these columns as String, '' staying ''.
+        ''' </summary>
+        Friend Shared Function UnionTextColumns(ByVal sql As String) As HashSet(Of Integer)
+            Dim cols As New HashSet(Of Integer)
+            If String.IsNullOrEmpty(sql) Then Return cols
+            Dim members As New List(Of List(Of Tok))
+            SplitMembers(Trimmed(Tokenize(sql)), members)
+            If members.Count < 2 Then Return cols
+            For Each m In members
+                If m.Count = 0 OrElse Not m(0).Word("select") Then Continue For
+                Dim j As Integer = NextNonWs(m, 0)
+                If TokAt(m, j).Word("distinct") OrElse TokAt(m, j).Word("distinctrow") OrElse TokAt(m, j).Word("all") Then j = NextNonWs(m, j)
+                If TokAt(m, j).Word("top") Then j = NextNonWs(m, NextNonWs(m, j))
+                ' the select list, item by item up to "from" at its own level
+                Dim col As Integer = 0, depth As Integer = 0
+                Dim item As New List(Of Tok)
+                For k As Integer = j To m.Count
+                    Dim t As Tok = TokAt(m, k)
+                    If t.IsP("(") Then depth += 1
+                    If t.IsP(")") Then depth -= 1
+                    If k < m.Count AndAlso Not (depth = 0 AndAlso (t.IsP(",") OrElse t.Word("from"))) Then
+                        If t.Kind <> TK.Ws AndAlso t.Text <> "" Then item.Add(t)
+                        Continue For
+                    End If
+                    ' 'text' | 'text' alias | 'text' as alias
+                    If item.Count > 0 AndAlso item(0).Kind = TK.Str AndAlso (item.Count = 1 _
+                       OrElse (item.Count = 2 AndAlso (item(1).Kind = TK.Ident OrElse item(1).Kind = TK.Bracket)) _
+                       OrElse (item.Count = 3 AndAlso item(1).Word("as"))) Then cols.Add(col)
+                    If k = m.Count OrElse t.Word("from") Then Exit For
+                    col += 1 : item = New List(Of Tok)
+                Next
+            Next
+            Return cols
+        End Function
+
+        ' the members of a compound select at this level; parentheses around a member (or a compound) are left out
+        Private Shared Sub SplitMembers(ByVal L As List(Of Tok), ByVal members As List(Of List(Of Tok)))
+            Dim parts As New List(Of List(Of Tok))
+            Dim cur As New List(Of Tok)
+            Dim depth As Integer = 0
+            For Each t As Tok In L
+                If t.IsP("(") Then depth += 1
+                If t.IsP(")") Then depth -= 1
+                If depth = 0 AndAlso (t.Word("union") OrElse t.Word("except") OrElse t.Word("intersect")) Then
+                    parts.Add(cur) : cur = New List(Of Tok)
+                    Continue For
+                End If
+                cur.Add(t)
+            Next
+            parts.Add(cur)
+            For Each p In parts
+                Dim m = Trimmed(p)
+                If m.Count > 0 AndAlso m(0).Word("all") Then m = Trimmed(m.GetRange(1, m.Count - 1))
+                If m.Count >= 2 AndAlso m(0).IsP("(") Then
+                    Dim close As Integer = MatchParen(m, 0, Nothing)
+                    If close > 0 Then
+                        SplitMembers(Trimmed(m.GetRange(1, close - 1)), members)
+                        Continue For
+                    End If
+                End If
+                members.Add(m)
+            Next
+        End Sub
+
+        ''' <summary>
         ''' CREATE TABLE / ALTER TABLE .. ADD: Access "autoincrement(1,1) primary key"/"counter" and SQL Server
         ''' "int PRIMARY KEY IDENTITY" become "INTEGER PRIMARY KEY AUTOINCREMENT"; text columns compare
         ''' without case like Jet (COLLATE NOCASE); memo becomes TEXT.
