@@ -244,6 +244,31 @@ Public Class ReportTests
         Assert.That(Grid(F2).Columns("销售成本").Visible, [Is].False, "layout read back on a new window")
         Assert.That(Grid(F2).Columns("销售金额").Visible, [Is].True)
     End Sub
+
+    ''' <summary>商品查询's grid has more columns than Mono's DataGridView sorts in a stable way.</summary>
+    <Test> Public Sub K16_Column_Moved_Up_Is_Shown_And_Saved_In_That_Order()
+        Dim F = FzMain.Click_Open(Of frmDoc_Find)(M.商品查询ToolStripMenuItem)
+        Click(F, "BtnFind")
+        Fz.OnDialog = Sub(D As Form)
+                          If TypeOf D Is frmDgvMenu AndAlso D.Tag Is Nothing Then
+                              D.Tag = "done"
+                              Dim S = CType(D, frmDgvMenu)
+                              S.clbcol.SelectedIndex = S.clbcol.Items.IndexOf("类别")
+                              S.btnup.PerformClick()
+                              S.BeginInvoke(New Action(AddressOf S.btnsave.PerformClick))
+                          End If
+                      End Sub
+        Click(F, "BtnDgvSet")
+        Fz.Pump(200)
+        Assert.That(Grid(F).Columns("类别").DisplayIndex, [Is].EqualTo(Grid(F).Columns("商品名称").DisplayIndex - 1), String.Join("|", Fz.Msgs))
+        Dim Sql = "select 顺序 from 表格列设置 where 表格名称 like 'frmDoc_Find.DGV.%' and 列名称="
+        Assert.That(CNsys.GetOneData(Sql & "'类别'"), [Is].EqualTo(CNsys.GetOneData(Sql & "'商品名称'") - 1))
+        F.Close()
+        Fz.OnDialog = Nothing
+        Dim F2 = FzMain.Click_Open(Of frmDoc_Find)(M.商品查询ToolStripMenuItem)
+        Click(F2, "BtnFind")
+        Assert.That(Grid(F2).Columns("类别").DisplayIndex, [Is].EqualTo(Grid(F2).Columns("商品名称").DisplayIndex - 1), "layout read back on a new window")
+    End Sub
 #Region "J19 J41-J44: member and retail reports"
     ''' <summary>Member V1: 100 recharged at 会员充值, 50 points at 增加积分, then a retail sale at 前台零售 of
     ''' S1 (20) with A1 given free (赠送商品).</summary>

@@ -743,8 +743,22 @@ Public Class Class_SQLRD_DT_DGV
         Next
         Rest.Sort(Function(a, b) a.DisplayIndex.CompareTo(b.DisplayIndex))
         Order.AddRange(Rest)
+        Set_Display_Order(Order)
+    End Sub
+
+    ''' <summary>
+    ''' 各列按 Order 的顺序显示（Order 含表格的所有列）。.NET 设一列的 DisplayIndex 时其余的列随之挪动，依次设成 0、1、2…
+    ''' 即得此顺序；Mono 的 DataGridView 只按 DisplayIndex 给各列重新编号，与别的列同号时谁在前不由新设的这列决定，依次设成
+    ''' 0、1、2… 常常还是原来的顺序。Mono 收下比列数大的 DisplayIndex 并把这列排到最后，所以在 Mono 下依次把每列排到最后。
+    ''' </summary>
+    Public Shared Sub Set_Display_Order(Order As List(Of DataGridViewColumn))
+        Dim On_Mono As Boolean = System.Type.GetType("Mono.Runtime") IsNot Nothing
         For i As Integer = 0 To Order.Count - 1
-            Order(i).DisplayIndex = i
+            If On_Mono Then
+                Order(i).DisplayIndex = Order.Count
+            Else
+                Order(i).DisplayIndex = i
+            End If
         Next
     End Sub
 #End Region

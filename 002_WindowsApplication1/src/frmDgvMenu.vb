@@ -151,9 +151,7 @@ Public Class frmDgvMenu
         Dim c = Cols(i)
         Cols.RemoveAt(i)
         Cols.Insert(j, c)
-        For k As Integer = 0 To Cols.Count - 1
-            Cols(k).DisplayIndex = k
-        Next
+        Class_SQLRD_DT_DGV.Set_Display_Order(Cols)
         Loading = True
         Dim chk As Boolean = clbcol.GetItemChecked(i)
         Dim txt As Object = clbcol.Items(i)
