@@ -131,4 +131,11 @@ Public Module FzMain
         Fz.Pump(100)
         Return Application.OpenForms.Cast(Of Form).Where(Function(x) Not Before.Contains(x)).OfType(Of T).FirstOrDefault
     End Function
+
+    ''' <summary>Types a code into the till's barcode box and presses Enter.</summary>
+    Public Sub Ring(ByVal F As frmqt, ByVal Code As String)
+        F.txtbhtm.Text = Code
+        F.GetType.GetMethod("txtbhtm_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F, {F.txtbhtm, New KeyEventArgs(Keys.Return)})
+        Fz.Pump(50)
+    End Sub
 End Module

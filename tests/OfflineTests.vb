@@ -55,8 +55,7 @@ Public Class OfflineTests
     ''' <summary>The till from the main window: sells A1 once for cash (100).</summary>
     Private Function Sell() As frmqt
         Dim F = FzMain.Click_Open(Of frmqt)(FzMain.Main().前台零售ToolStripMenuItem1)
-        F.txtbhtm.Text = "A1"
-        F.GetType.GetMethod("txtbhtm_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F.txtbhtm, New KeyEventArgs(Keys.Return)})
+        FzMain.Ring(F, "A1")
         Dim Seen As New HashSet(Of Form)
         Fz.OnDialog = Sub(D As Form)
                           If Not Seen.Add(D) Then Exit Sub
@@ -114,9 +113,7 @@ Public Class OfflineTests
         Dim F = Sell()
         F.MnuOfflineSale_Down.PerformClick() : Fz.Pump(100)
         Fz.OnDialog = Sub(D) D.Close() ' 查不到该商品
-        F.txtbhtm.Text = "69A1"
-        F.GetType.GetMethod("txtbhtm_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F.txtbhtm, New KeyEventArgs(Keys.Return)})
-        Fz.Pump(50)
+        FzMain.Ring(F, "69A1")
         Assert.That(F.DGV.Rows.Count, [Is].EqualTo(1), String.Join("|", Fz.Msgs))
         Assert.That(F.DGV.Rows(0).Cells("商品编号").Value, [Is].EqualTo("A1"))
     End Sub

@@ -111,9 +111,7 @@ Public Class PromoTests
     Private Function Till(ParamArray Spbh() As String) As frmqt
         Dim F = FzMain.Click_Open(Of frmqt)(FzMain.Main().前台零售ToolStripMenuItem1)
         For Each B In Spbh
-            F.txtbhtm.Text = B
-            F.GetType.GetMethod("txtbhtm_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F.txtbhtm, New KeyEventArgs(Keys.Return)})
-            Fz.Pump(50)
+            FzMain.Ring(F, B)
         Next
         Return F
     End Function

@@ -303,8 +303,7 @@ Public Class ReportTests
                       End Sub
         Call_Private(Q.btnhyk, "OnClick", EventArgs.Empty) : Fz.Pump(100)
         For Each Code In {"S1", "A1"}
-            Q.txtbhtm.Text = Code
-            Call_Private(Q, "txtbhtm_KeyDown", Q.txtbhtm, New KeyEventArgs(Keys.Return)) : Fz.Pump(50)
+            FzMain.Ring(Q, Code)
         Next
         Q.DGV.CurrentCell = Q.DGV.Rows(1).Cells("商品编号") : Q.DGV.ClearSelection() : Q.DGV.Rows(1).Selected = True
         Fz.Answers.Enqueue(DialogResult.Yes)

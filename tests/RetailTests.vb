@@ -40,13 +40,6 @@ Public Class RetailTests
         Fz.Pump(50)
     End Sub
 
-    ''' <summary>Types a code into the barcode box and presses Enter.</summary>
-    Private Shared Sub Ring(ByVal F As frmqt, ByVal Code As String)
-        F.txtbhtm.Text = Code
-        Call_Private(F, "txtbhtm_KeyDown", F.txtbhtm, New KeyEventArgs(Keys.Return))
-        Fz.Pump(50)
-    End Sub
-
     ''' <summary>Answers the checkout dialog with the given methods and amounts, scans a WeChat code when a payment code is asked, and closes the change window.</summary>
     Private Shared Sub Pay_With(ParamArray Pairs() As Object)
         On_Dialogs(Sub(D As Form)
