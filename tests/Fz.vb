@@ -63,6 +63,12 @@ Public Module Fz
         Return R
     End Function
 
+    ''' <summary>stubs/VendorServer's web stand-in, logging to Dir/log.txt and answering from Dir; it prints "port N" first.</summary>
+    Public Function Start_Vendor(ByVal Dir As String, ByVal Args As String) As Diagnostics.Process
+        Dim Script = Path.GetFullPath(Path.Combine(ExeDir, "..", "..", "..", "..", "stubs", "VendorServer", "vendor_server.py"))
+        Return Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("python3", """" & Script & """ """ & Path.Combine(Dir, "log.txt") & """ " & Args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+    End Function
+
     ''' <summary>Lets the message loop run (timers, shown events) for a while.</summary>
     Public Sub Pump(Optional ByVal Ms As Integer = 200)
         Dim T0 = Now

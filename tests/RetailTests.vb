@@ -173,8 +173,7 @@ Public Class RetailTests
     <Test> Public Sub B5_WeChat_Code_Reaches_Micropay_With_Vendor_Parameters()
         Dim Dir = IO.Path.Combine(Fz.DbDir, "vendor") : IO.Directory.CreateDirectory(Dir)
         IO.File.WriteAllText(IO.Path.Combine(Dir, "pay_para.ashx.wx.txt"), "APPID=WXAPP1" & vbLf & "MCHID=WXMCH1" & vbLf & "KEY=WXKEY1" & vbLf)
-        Dim Script = IO.Path.GetFullPath(IO.Path.Combine(Fz.ExeDir, "..", "..", "..", "..", "stubs", "VendorServer", "vendor_server.py"))
-        Dim Srv = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("python3", """" & Script & """ """ & IO.Path.Combine(Dir, "log.txt") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Srv = Fz.Start_Vendor(Dir, "")
         Dim Url = Mdl_全局常量.OCEAN_http_url
         Try
             Mdl_全局常量.OCEAN_http_url &= ":" & Srv.StandardOutput.ReadLine().Split(" "c)(1)

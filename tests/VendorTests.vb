@@ -22,7 +22,7 @@ Public Class VendorTests
         Fz.Start()
         Dir = Path.Combine(Fz.DbDir, "vendor")
         Directory.CreateDirectory(Dir)
-        Srv = Start_Server("")
+        Srv = Fz.Start_Vendor(Dir, "")
         Dim Port = Srv.StandardOutput.ReadLine().Split(" "c)(1)
         Mdl_全局常量.OCEAN_http_url &= ":" & Port
     End Sub
@@ -32,11 +32,6 @@ Public Class VendorTests
         Srv.WaitForExit() : Srv.Dispose()
         Fz.Stop()
     End Sub
-
-    Private Function Start_Server(ByVal Args As String) As Process
-        Dim Script = Path.GetFullPath(Path.Combine(Fz.ExeDir, "..", "..", "..", "..", "stubs", "VendorServer", "vendor_server.py"))
-        Return Process.Start(New ProcessStartInfo("python3", """" & Script & """ """ & Path.Combine(Dir, "log.txt") & """ " & Args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-    End Function
 
     ''' <summary>Lines the server received for a page: method, path, decoded fields.</summary>
     Private Function Got(ByVal Page As String) As String()
@@ -50,7 +45,7 @@ Public Class VendorTests
         Assert.That({ASHX.mdl_ashx.LOA_Str_splib, ASHX.mdl_ashx.LOA_Str_userlist},
                     [Is].EqualTo({"https://www.salehost.example/xcx/splib.ashx", "https://www.salehost.example/xcx/userlist.ashx"}))
         Srv.Kill() : Srv.WaitForExit() : Srv.Dispose()
-        Srv = Start_Server("0 --https 443")
+        Srv = Fz.Start_Vendor(Dir, "0 --https 443")
         Assert.That(Srv.StandardOutput.ReadLine(), Does.StartWith("port "), "stand-in on 443 (its certificate: stubs/VendorServer/tls_setup.sh)")
         CNmain.RunSql("insert into [新商品信息] ([商品编号],[商品名称]) values ('K1','衬衫')")
         Dim Btn As String = "cancel"
