@@ -616,6 +616,8 @@ Namespace Global.System.Data.OleDb
         Friend Shared Function UnionTextColumns(ByVal sql As String) As HashSet(Of Integer)
             Dim cols As New HashSet(Of Integer)
             If String.IsNullOrEmpty(sql) Then Return cols
+            ' most queries are not compound: they are not tokenized again
+            If Not {"union", "except", "intersect"}.Any(Function(w) sql.IndexOf(w, StringComparison.OrdinalIgnoreCase) >= 0) Then Return cols
             Dim members As New List(Of List(Of Tok))
             SplitMembers(Trimmed(Tokenize(sql)), members)
             If members.Count < 2 Then Return cols
