@@ -121,7 +121,7 @@ Partial Public Class Class_SP
 
                 '读取商品进货单价
                 SqlStr = "select * from [wj进货单价] where [商品编号]='" & Replace(Spbh, "'", "''") & "' order by [id]"
-                If Reader.HasRows = False Then Return False
+                If IsNothing(Reader) = False Then Reader.Close()
                 CNmain.RunSql(SqlStr.ToString, TReader)
                 Reader = TReader
                 If Reader.HasRows = False Then
@@ -135,13 +135,13 @@ Partial Public Class Class_SP
                         Jhdj(N).Gysbh = Reader.Item("供应商编号")                   '供应商编号
                         Jhdj(N).Dj = OC_DbFiledVal_Ret_DecimalVal(Reader.Item("单价"))                               '单价
                         Jhdj(N).Sl = OC_DbFiledVal_Ret_DecimalVal(Reader.Item("数量"))                              '数量
-                        Pfdj(N).Rq_Str = OC_DbFiledVal_Ret_StrVal(Reader.Item("日期"))
+                        Jhdj(N).Rq_Str = OC_DbFiledVal_Ret_StrVal(Reader.Item("日期"))
                         N = N + 1
                     End While
                 End If
                 '读取商品颜色码表
                 SqlStr = "select * from [spyscmb] where [商品编号]='" & Replace(Spbh, "'", "''") & "'"
-                If Reader.HasRows = False Then Return False
+                If IsNothing(Reader) = False Then Reader.Close()
                 CNmain.RunSql(SqlStr.ToString, TReader)
                 Reader = TReader
                 If Reader.HasRows = False Then
@@ -165,7 +165,7 @@ Partial Public Class Class_SP
 
                 '读取商品在各个分店的货架号 和 零售价 和 零售折扣
                 SqlStr = "select * from [分店价格表] where [商品编号]='" & Replace(Spbh, "'", "''") & "'"
-                If Reader.HasRows = False Then Return False
+                If IsNothing(Reader) = False Then Reader.Close()
                 CNmain.RunSql(SqlStr.ToString, TReader)
                 Reader = TReader
                 If Reader.HasRows = False Then
@@ -193,7 +193,7 @@ Partial Public Class Class_SP
 
                 '读取商品为各个会员类别的折扣
                 SqlStr = "select * from [sp会员折扣] where [商品编号]='" & Replace(Spbh, "'", "''") & "'"
-                If Reader.HasRows = False Then Return False
+                If IsNothing(Reader) = False Then Reader.Close()
                 CNmain.RunSql(SqlStr.ToString, TReader)
                 Reader = TReader
                 If Reader.HasRows = False Then
