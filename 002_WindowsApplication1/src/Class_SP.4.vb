@@ -179,6 +179,7 @@ Partial Public Class Class_SP
         Dim SPLB As String() '商品类别的数组，用于入库到类别表
         ReDim SPLB(0)
         Dim FGSP_flag As Boolean = False
+        Dim frp As frmproc_in = Nothing
         Try
             If 导入excel_读取商品信息与类别(SPLB, FGSP_flag) <= 0 Then
                 MessageBox.Show("没能读取到商品，导入失败！")
@@ -194,7 +195,7 @@ Partial Public Class Class_SP
             If MessageBox.Show(temp_sql, "提示", MessageBoxButtons.YesNo) = DialogResult.No Then
                 Return -1
             End If
-            Dim frp As New frmproc_in(1, Spxx_From_In_Struct.GetUpperBound(0) + 1)
+            frp = New frmproc_in(1, Spxx_From_In_Struct.GetUpperBound(0) + 1)
             frp.Show()
             ' Get_End_Flag lets the progress form stop the loop early. DoEvents keeps that form
             ' responsive.
@@ -263,6 +264,9 @@ Partial Public Class Class_SP
             MessageBox.Show("导入商品信息有误！" & vbCrLf & ex.Message)
             Return -1
         Finally
+            If IsNothing(frp) = False Then
+                frp.Dispose()
+            End If
             If IsNothing(Rd_1) = False Then
                 Rd_1.Close()
             End If
