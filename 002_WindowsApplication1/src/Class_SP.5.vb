@@ -52,7 +52,7 @@ Partial Public Class Class_SP
             ' An empty picture path removes the stored picture. Otherwise the picture is rewritten
             ' only when the path differs from the stored one, ignoring case and spaces.
             If Spxx.Pic_Path_Filename.ToUpper.Trim = "" Then
-                CNmain.RunSql("delete * from [新商品图片] where [商品编号]='" & SqlTxt(Spxx.Spbh) & "'")
+                CNmain.RunSql("delete * from [新商品图片] where [商品编号]='" & SqlTxt(Sou_Spbh) & "'")
             Else
                 '比较图片是否一样相同
                 file_name = SP_Read_Val(Spxx.Spbh, "图片路径")
@@ -445,7 +445,9 @@ Partial Public Class Class_SP
 
             ' After the delete, the update in Khdj_Save finds no row and falls through to the
             ' insert, which writes the carried-over quantity and date.
-            Khdj_Save(NewAdd_Pfjg)
+            If Khdj_Save(NewAdd_Pfjg) = False Then
+                Return False
+            End If
 
             Return True
         Catch ex As Exception
