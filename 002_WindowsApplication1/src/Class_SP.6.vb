@@ -65,8 +65,7 @@ Partial Public Class Class_SP
             ' whose supplier had no row keep their own quantity.
             SqlStr = "delete * from [wj进货单价] where [商品编号]='" & Replace(Sou_Spbh, "'", "''") & "'"
             CNmain.RunSql(SqlStr.ToString())
-            Gysdj_Save(NewAdd_jhjg)
-            Return True
+            Return Gysdj_Save(NewAdd_jhjg)
         Catch ex As Exception
             MsgBox("更新供应商价格表失败！" & vbNewLine & vbNewLine & ex.Message(), MsgBoxStyle.Critical)
             Return False
@@ -203,6 +202,7 @@ Partial Public Class Class_SP
                     MsgBox("商品在仓库里还有库存，不能删除！" & vbNewLine & vbNewLine & "注:如果只是不想显示出来，可以双击此商品，并将【停用商品】打上勾")
                     Return False
                 End If
+                _sqlDataReader.Close()
 
                 ' Tables are stored from index 1 and N counts them; a further related table is
                 ' added by appending a line here.
@@ -240,6 +240,7 @@ Partial Public Class Class_SP
             ' Nothing is returned when the product does not exist.
             If Not _sqlDataReader.HasRows Then Return Nothing
             _sqlDataReader.Read()
+            If IsDBNull(_sqlDataReader("颜色")) Then Return New String() {}
             _Str = _sqlDataReader("颜色")
             ' The group's colours are held in one '|'-separated field; a limit of -1 keeps every
             ' piece.
@@ -260,6 +261,7 @@ Partial Public Class Class_SP
             CNmain.RunSql(SqlStr.ToString(), _sqlDataReader)
             If Not _sqlDataReader.HasRows Then Return Nothing
             _sqlDataReader.Read()
+            If IsDBNull(_sqlDataReader("尺码")) Then Return New String() {}
             _Str = _sqlDataReader("尺码")
             ' Sizes are held the same way as colours, '|'-separated in one field.
             _array = Split(_Str, "|", -1, CompareMethod.Text)
