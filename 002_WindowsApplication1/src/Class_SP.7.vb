@@ -196,7 +196,7 @@ Partial Public Class Class_SP
             Return False
         End Try
     End Function
-    Public Function Get_SP_KCSL(ByVal spbh As String, ByVal Ys As String, ByVal Cm As String, ByVal Ck As String) As Decimal
+    Public Function Get_SP_KCSL(ByVal spbh As String, ByVal Ys As String, ByVal Cm As String, ByVal Ck As String, Optional ByVal Throw_Err As Boolean = False) As Decimal
         Dim rs As OleDb.OleDbDataReader = Nothing
         Try
             SqlStr = "select sum(数量) as [hjsl] from [spyscmb] where [商品编号]='" + Replace(spbh, "'", "''") + "'"
@@ -221,6 +221,7 @@ Partial Public Class Class_SP
             End If
         Catch ex As Exception
             MsgBox("读取库存数量失败！" + vbCrLf + vbCrLf + ex.Message, MsgBoxStyle.Critical)
+            If Throw_Err Then Throw
             Return 0
         Finally
             If IsNothing(rs) = False Then rs.Close()
@@ -232,7 +233,7 @@ Partial Public Class Class_SP
             ' that difference. For example, 8 on hand with a target of 5 adds -3. Any other value
             ' creates a stock-count document through a minimized frmkcpd instead.
             If LOA_Int_qcjz_flag = 1 Then
-                Dim oldsl As Decimal = Get_SP_KCSL(Spbh, Ys, Cm, CK)
+                Dim oldsl As Decimal = Get_SP_KCSL(Spbh, Ys, Cm, CK, True)
                 NewSL = NewSL - oldsl
                 SPKC_Add(Spbh, Ys, Cm, CK, NewSL)
                 Return True
@@ -244,6 +245,7 @@ Partial Public Class Class_SP
                 ' An empty result from Cread_New_dj_ToChgSL means the count document was not
                 ' created, and False is returned.
                 If newfrm.Cread_New_dj_ToChgSL(CK, Spbh, Ys, Cm, NewSL) = "" Then
+                    newfrm.Dispose()
                     Return False
                 Else
                     newfrm.Dispose()
