@@ -104,7 +104,7 @@ Partial Public Class Class_SP
             Return Txt_Ret
         Catch ex As Exception
             MsgBox("读取商品的供应商名称时出错！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
-            Return 0
+            Return ""
         Finally
             If Not IsNothing(DRin) Then DRin.Close()
         End Try
@@ -124,11 +124,11 @@ Partial Public Class Class_SP
                     OC_DbFiledVal_Ret_DecimalVal(DRin("单价")).ToString(LOA_Str_dj_xsd) & " , " &
                     OC_DbFiledVal_Ret_DecimalVal(DRin("数量")).ToString(OC_format_Num) & vbCrLf
             Loop
-            Txt_Ret = Txt_Ret.Trim(vbCr)
+            Txt_Ret = Txt_Ret.Trim(vbCrLf.ToCharArray())
             Return Txt_Ret
         Catch ex As Exception
             MsgBox("读取商品的供应商名称时出错！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
-            Return 0
+            Return ""
         Finally
             If Not IsNothing(DRin) Then DRin.Close()
         End Try
@@ -153,7 +153,7 @@ Partial Public Class Class_SP
             Return Txt_Ret
         Catch ex As Exception
             MsgBox("读取商品的供应商名称时出错！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
-            Return 0
+            Return ""
         Finally
             If Not IsNothing(DRin) Then DRin.Close()
         End Try
