@@ -29,7 +29,7 @@ Partial Public Class Class_SP
             ' codes differing only in letter case count as duplicates.
             For i As Integer = 0 To Zjm.GetUpperBound(0) - 1
                 For p As Integer = i + 1 To Zjm.GetUpperBound(0)
-                    If Zjm(i).Zjm = Zjm(p).Zjm Then
+                    If Zjm(i).Zjm <> "" AndAlso Zjm(i).Zjm = Zjm(p).Zjm Then
                         MessageBox.Show("款式编码:" & Zjm(i).Zjm & " 有多个重复,操作失败!")
                         Return False
                     End If
