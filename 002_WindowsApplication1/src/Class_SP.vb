@@ -182,7 +182,9 @@ Partial Public Class Class_SP
             Rs.Read()
             Dim ImageBytes() As Byte = Rs("图片") '以byte[]类型从数据库中获取图片
             Dim ms As New System.IO.MemoryStream(ImageBytes)
-            Pic.Image = New System.Drawing.Bitmap(ms)
+            Using TmpBmp As New System.Drawing.Bitmap(ms)
+                Pic.Image = New System.Drawing.Bitmap(TmpBmp)
+            End Using
             ms.Dispose()
             Return True
         Catch ex As Exception
@@ -274,6 +276,8 @@ Partial Public Class Class_SP
         Dim Cmd As New OleDb.OleDbCommand
         Dim Cn As New OleDb.OleDbConnection(CNmain.ConnString)
         Dim Rs As OleDb.OleDbDataReader = Nothing
+        Dim fs As IO.FileStream = Nothing
+        Dim sr As IO.StreamReader = Nothing
         Try
             ' The old picture is deleted before the file check. A missing file still removes the
             ' stored picture and returns False.
@@ -281,8 +285,8 @@ Partial Public Class Class_SP
             If Not IO.File.Exists(Pic_Path_FileName) Then
                 Return False
             End If
-            Dim fs As New IO.FileStream(Pic_Path_FileName, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
-            Dim sr As New IO.StreamReader(fs)
+            fs = New IO.FileStream(Pic_Path_FileName, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+            sr = New IO.StreamReader(fs)
             Dim ImageByte(fs.Length - 1) As Byte '图片的字节数组  
             fs.Read(ImageByte, 0, CType(fs.Length, Integer))
 
@@ -311,6 +315,8 @@ Partial Public Class Class_SP
         Finally
             If Not IsNothing(Rs) Then Rs.Close()
             If Cn.State = ConnectionState.Open Then Cn.Close()
+            If Not IsNothing(sr) Then sr.Close()
+            If Not IsNothing(fs) Then fs.Close()
         End Try
     End Function
 #End Region
