@@ -120,50 +120,50 @@ Public Class Class_hy
     End Sub
 
     Public Sub HY_Init(ByRef Khxx As _HY)
-        Hyxx.Hykh = ""
-        Hyxx.Xm = ""
-        Hyxx.Xm_Py = ""
-        Hyxx.Zjh = ""
-        Hyxx.Dh = ""
-        Hyxx.Sj = ""
-        Hyxx.Email = ""
-        Hyxx.wxhy = "否"
-        Hyxx.wxopenid = ""
-        Hyxx.StoreName = OC_Curr_StoreName
-        Hyxx.Qq = ""
-        Hyxx.Sr_Disp = OC_Min_Date.ToString(OC_format_Date)
-        Hyxx.Sr_Year = OC_Min_Date.Year
-        Hyxx.Sr_Month = OC_Min_Date.Month
-        Hyxx.Sr_Day = OC_Min_Date.Day
-        Hyxx.Dz = ""
-        Hyxx.Bz = ""
-        Hyxx.Lb = ""
-        Hyxx.Knye = 0
-        Hyxx.JE_LsWfQk = 0
-        Hyxx.JE_SjYe = 0
-        Hyxx.JE_Allow_TzXf_Sx = 0
-        Hyxx.JE_SyKyed = 0
-        Hyxx.Pass = ""
-        Hyxx.Noyh_Flag = True
-        Hyxx.Zk = 1
-        Hyxx.Creat_Rq = OC_Min_Date
-        Hyxx.Chg_Rq = OC_Min_Date
-        Hyxx.NewSale_Rq = OC_Min_Date.ToString(OC_format_Date)
-        Hyxx.SaleTotalJe = 0
-        Hyxx.MaxJe = 0
-        Hyxx.Xfcs_Flag = False
-        Hyxx.Xfcs = 0
-        Hyxx.Xfcs_AlreadyUse = 0
-        Hyxx.FdspSaleJe = 0
-        Hyxx.FdspFdJe = 0
-        Hyxx.Jfds = 0
-        Hyxx.Xfsj_Flag = False
-        Hyxx.Xfsj_Start = OC_Min_Date
-        Hyxx.Xfsj_End = OC_Min_Date
-        Hyxx.Stop_Flag = False
-        Hyxx.NoChg_flag = True
-        Hyxx.Xgsp_Flag = False
-        Hyxx.Xgsp_spbh = Nothing
+        Khxx.Hykh = ""
+        Khxx.Xm = ""
+        Khxx.Xm_Py = ""
+        Khxx.Zjh = ""
+        Khxx.Dh = ""
+        Khxx.Sj = ""
+        Khxx.Email = ""
+        Khxx.wxhy = "否"
+        Khxx.wxopenid = ""
+        Khxx.StoreName = OC_Curr_StoreName
+        Khxx.Qq = ""
+        Khxx.Sr_Disp = OC_Min_Date.ToString(OC_format_Date)
+        Khxx.Sr_Year = OC_Min_Date.Year
+        Khxx.Sr_Month = OC_Min_Date.Month
+        Khxx.Sr_Day = OC_Min_Date.Day
+        Khxx.Dz = ""
+        Khxx.Bz = ""
+        Khxx.Lb = ""
+        Khxx.Knye = 0
+        Khxx.JE_LsWfQk = 0
+        Khxx.JE_SjYe = 0
+        Khxx.JE_Allow_TzXf_Sx = 0
+        Khxx.JE_SyKyed = 0
+        Khxx.Pass = ""
+        Khxx.Noyh_Flag = True
+        Khxx.Zk = 1
+        Khxx.Creat_Rq = OC_Min_Date
+        Khxx.Chg_Rq = OC_Min_Date
+        Khxx.NewSale_Rq = OC_Min_Date.ToString(OC_format_Date)
+        Khxx.SaleTotalJe = 0
+        Khxx.MaxJe = 0
+        Khxx.Xfcs_Flag = False
+        Khxx.Xfcs = 0
+        Khxx.Xfcs_AlreadyUse = 0
+        Khxx.FdspSaleJe = 0
+        Khxx.FdspFdJe = 0
+        Khxx.Jfds = 0
+        Khxx.Xfsj_Flag = False
+        Khxx.Xfsj_Start = OC_Min_Date
+        Khxx.Xfsj_End = OC_Min_Date
+        Khxx.Stop_Flag = False
+        Khxx.NoChg_flag = True
+        Khxx.Xgsp_Flag = False
+        Khxx.Xgsp_spbh = Nothing
     End Sub
 
     Public Function HY_Read(ByVal Hykh As String, Optional ByVal Read_Xgsp_flag As Boolean = True) As Boolean
@@ -235,6 +235,7 @@ Public Class Class_hy
             If Read_Xgsp_flag = True Then
                 SqlStr = "select * from [会员限购商品] where [会员卡号]='" & Sql_Text(Hykh) & "'"
                 If dc.HasRows = False Then Return False '数据不一至
+                dc.Close()
                 CNmain.RunSql(SqlStr.ToString, dc)
                 If dc.HasRows = False Then
                     Hyxx.Xgsp_spbh = Nothing
@@ -403,7 +404,7 @@ Public Class Class_hy
             If dc.HasRows Then
                 dc.Read()
                 If dc("设有消费次数") = True Then
-                    If dc("允许消费次数") < dc("消费次数") Then
+                    If dc("允许消费次数") <= dc("消费次数") Then
                         Return False
                     Else
                         Return True
@@ -919,7 +920,7 @@ Public Class Class_hy
                         Return -1
                     End If
                 Case Else
-                    If 导入excel_读取会员信息与类别(HYLB) = -1 Then
+                    If 导入excel_读取会员信息与类别(HYLB) <= 0 Then
                         MessageBox.Show("没能读取到会员，导入失败！")
                         Return -1
                     End If
@@ -990,6 +991,7 @@ Public Class Class_hy
         Finally
             If Not IsNothing(dc) Then dc.Close()
             If Not IsNothing(dc2) Then dc2.Close()
+            If Not IsNothing(Tss_Form) Then Tss_Form.Dispose()
         End Try
     End Function
     Public Function HY_Chg(ByVal Sou_hykh As String) As Boolean
@@ -1072,7 +1074,10 @@ Public Class Class_hy
                     CNmain.RunSql(SqlStr.ToString)
                 Next
             End If
-            Hy_Chg_Hykh(Sou_hykh, Hyxx.Hykh)
+            If Hy_Chg_Hykh(Sou_hykh, Hyxx.Hykh) = False Then
+                CNmain.Rollback()
+                Return False
+            End If
 
             CNmain.Commit()
             Return True
@@ -1162,7 +1167,7 @@ Public Class Class_hy
                 HYCZD.bz = "系统重建"
                 HYCZD.StoreName = OC_Curr_StoreName
                 HYCZD.Jqbh = OC_Curr_jqbh
-                Hy_CZ(HYCZD, False)
+                Hy_CZ(HYCZD, False, False)
             End While
             Return True
         Catch err As Exception
@@ -1512,7 +1517,7 @@ Public Class Class_hy
         Try
             SqlStr = "select [" & Field_Name & "] from [会员信息] where [会员卡号]='" & Sql_Text(hykh) & "'"
             CNmain.RunSql(SqlStr.ToString, dc)
-            If dc.HasRows = False Then Return False
+            If dc.HasRows = False Then Return Nothing
             dc.Read()
             If IsDBNull(dc(Field_Name)) Then
                 Return Nothing
@@ -1690,7 +1695,7 @@ Public Class Class_hy
                 Case "卡号"
                     SqlStr = "[会员卡号] like '%" & Sql_Text(Find_hykh) & "%'"
                 Case "综合查询"
-                    SqlStr = " [备注] like '%" & Sql_Text(Find_hykh) & "%' or [拼音字母] like '%" & Sql_Text(Find_hykh) & "%' or [会员卡号] like '%" & Sql_Text(Find_hykh) & "%' or [姓名] like '%" & Sql_Text(Find_hykh) & "%' or [证件号] like '%" & Sql_Text(Find_hykh) & "%' or [联系电话] like '%" & Sql_Text(Find_hykh) & "%'  or [手机] like '%" & Sql_Text(Find_hykh) & "%' or [联系地址] like '%" & Sql_Text(Find_hykh) & "%'"
+                    SqlStr = " ([备注] like '%" & Sql_Text(Find_hykh) & "%' or [拼音字母] like '%" & Sql_Text(Find_hykh) & "%' or [会员卡号] like '%" & Sql_Text(Find_hykh) & "%' or [姓名] like '%" & Sql_Text(Find_hykh) & "%' or [证件号] like '%" & Sql_Text(Find_hykh) & "%' or [联系电话] like '%" & Sql_Text(Find_hykh) & "%'  or [手机] like '%" & Sql_Text(Find_hykh) & "%' or [联系地址] like '%" & Sql_Text(Find_hykh) & "%')"
                     SqlStr += " and 停用 =false "
             End Select
             HYFORM.Set_Window_Findsql(SqlStr, True)
