@@ -125,6 +125,7 @@ Public Class ClassmeYsCm
         '测试Diys_Temp中的颜色是否已经存在于Diys的颜色数组中。
         '如果不存在则加入该颜色到Diys数组中。
         If IsNothing(Diys_Temp) = False Then
+            If IsNothing(Diys) Then Diys = New String() {}
             For i As Integer = 0 To Diys_Temp.GetUpperBound(0)
                 Diys_Exsit_Flag = False
                 For j As Integer = 0 To Diys.GetUpperBound(0)
@@ -146,6 +147,7 @@ Public Class ClassmeYsCm
         '测试Dicm_Temp中的尺码是否已经存在于Dicm的尺码数组中。
         '如果不存在则加入该尺码到Dicm数组中。
         If IsNothing(Dicm_Temp) = False Then
+            If IsNothing(Dicm) Then Dicm = New String() {}
             For i As Integer = 0 To Dicm_Temp.GetUpperBound(0)
                 Dicm_Exsit_Flag = False
                 For j As Integer = 0 To Dicm.GetUpperBound(0)
@@ -324,8 +326,8 @@ Public Class ClassmeYsCm
     ''' </summary>
     Private Sub Set_Select_State(ByVal R As Integer, ByVal C As Integer)
         If YSCM_Select_Mode = "多选" And Me.Allow_Edit_SL = False Then
-            If C = 0 Or C = Me.Columns.Count - 1 Then Exit Sub
-            If R = Me.Rows.Count - 1 Then Exit Sub
+            If C <= 0 Or C = Me.Columns.Count - 1 Then Exit Sub
+            If R < 0 Or R = Me.Rows.Count - 1 Then Exit Sub
 
             If OC_DbFiledVal_Ret_DecimalVal(Me.Rows(R).Cells(C).Value) <> 0 Then
                 Me.Rows(R).Cells(C).Value = DBNull.Value
