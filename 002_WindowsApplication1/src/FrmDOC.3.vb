@@ -107,7 +107,7 @@ Partial Public Class FrmDOC
                                 ' Under Option Compare Text these tests ignore case, so a stored
                                 ' colour "red" fills the row "Red". A later record for the same
                                 ' colour and size overwrites the earlier code.
-                                If Rdr("颜色") = Ys And Rdr("尺码") = Cm Then Dt.Rows(i)(j) = Rdr("助记码")
+                                If Rdr("颜色").ToString = Ys And Rdr("尺码").ToString = Cm Then Dt.Rows(i)(j) = Rdr("助记码")
                             Next
                         Next
 
@@ -284,9 +284,9 @@ Partial Public Class FrmDOC
 
     Private Sub BtnLb_GEt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnLb_GEt.Click
         Try
-            Dim Antr As frmlb
+            Dim Antr As frmlb = Nothing
 
-            ' Errors from the dialog are swallowed here. The outer Finally still returns focus to
+            ' Errors from the dialog are reported here. The outer Finally still returns focus to
             ' CmbLb.
             Try
                 Antr = New frmlb
@@ -308,8 +308,10 @@ Partial Public Class FrmDOC
                         CmbLb.Text = ""
                     End If
                 End If
-                Antr.Dispose()
             Catch ex As Exception
+                MsgBox("选择商品类别失败！" & vbCrLf & vbCrLf & ex.Message, vbCritical)
+            Finally
+                If Antr IsNot Nothing Then Antr.Dispose()
             End Try
             Exit Sub
         Finally
