@@ -322,6 +322,7 @@ Partial Public Class FrmDOC
             ysarr = change_ysz.ysarr
             Call Load_Spxx_dgvyscmzjm(Me.TxtSpbh.Text, cmarr, ysarr)
         End If
+        change_ysz.Dispose()
     End Sub
     Private Sub btnsetcmz_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsetcmz.Click
         Dim ysarr() As String = Nothing
@@ -340,6 +341,7 @@ Partial Public Class FrmDOC
             cmarr = change_ysz.cmarr
             Call Load_Spxx_dgvyscmzjm(Me.TxtSpbh.Text, cmarr, ysarr)
         End If
+        change_ysz.Dispose()
     End Sub
 
     Private Sub 点击获取商品新的编号ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 点击获取商品新的编号ToolStripMenuItem.Click
@@ -421,8 +423,9 @@ Partial Public Class FrmDOC
         If frm_change_cm.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' The edited size list rebuilds the edit grid, together with the colours read from it.
             Me.Load_Spxx_dgvyscmzjm(Me.TxtSpbh.Text, frm_change_cm.ret_arr, ysarr)
-            Me.Disp_dgvyscm(cmarr, ysarr)
+            Me.Disp_dgvyscm(frm_change_cm.ret_arr, ysarr)
         End If
+        frm_change_cm.Dispose()
     End Sub
 
     Private Sub btneditspys_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btneditspys.Click
@@ -440,6 +443,7 @@ Partial Public Class FrmDOC
             Me.Load_Spxx_dgvyscmzjm(Me.TxtSpbh.Text, cmarr, frm_change_arr.ret_arr)
             Me.Disp_dgvyscm(cmarr, frm_change_arr.ret_arr)
         End If
+        frm_change_arr.Dispose()
 
 
     End Sub
