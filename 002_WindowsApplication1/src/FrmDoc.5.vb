@@ -133,7 +133,7 @@ Partial Public Class FrmDOC
             Do While frm.ShowDialog() = DialogResult.OK
                 ' The price text is converted to Decimal at this call, so non-numeric text throws
                 ' here.
-                If DgvKhdj_add_row(frm.Uc_kh1.GetBh, frm.Uc_kh1.Getmc, frm.Txtdj.Text) Then Continue While '重复不允许退出只允许重试
+                If DgvKhdj_add_row(frm.Uc_kh1.GetBh, frm.Uc_kh1.Getmc, frm.Txtdj.Text) Then frm.Dispose() : Continue While '重复不允许退出只允许重试
             Loop
             Exit While
         End While
@@ -219,7 +219,7 @@ Partial Public Class FrmDOC
             Do While frm.ShowDialog() = DialogResult.OK
                 ' Same retry pattern as customer prices: success opens a new dialog, a duplicate
                 ' re-shows the current one.
-                If Dgvgysdj_add_row(frm.Uc_Gys1.GetBh, frm.Uc_Gys1.Getmc, frm.Txtdj.Text) Then Continue While '重新循环
+                If Dgvgysdj_add_row(frm.Uc_Gys1.GetBh, frm.Uc_Gys1.Getmc, frm.Txtdj.Text) Then frm.Dispose() : Continue While '重新循环
             Loop
             Exit While
         End While
@@ -383,6 +383,7 @@ Partial Public Class FrmDOC
             Load_Spxx(DGVfzb.CurrentRow.Cells("商品编号").Value.ToString, False)
             Cur_skip()
         Catch ex As Exception
+            MsgBox("读取商品信息失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             ' Parsed as (TxtSpbh.Text = "") = False, so focus moves only when a code was loaded.
             If TxtSpbh.Text = "" = False Then TxtSpbh.Focus()
@@ -436,6 +437,7 @@ Partial Public Class FrmDOC
             ' The cost price shown takes the value entered in the stock dialog.
             Txtcbj.Text = frm.Txtcbj.Text
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub Timelivdog_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timelivdog.Tick
@@ -542,6 +544,7 @@ Partial Public Class FrmDOC
         frm.Text = "颜色尺码"
         frm.LBmain.Text = TxtSpbh.Text & "," & Txtspmc.Text
         frm.ShowDialog()
+        frm.Dispose()
 
     End Sub
 #End Region
