@@ -184,8 +184,8 @@ Public Class FrmDoc_Tool_Chg
             ' optzk and optje share one tab page, so only one of the two branches runs per click.
             If optzk.Checked Then
                 If Not IsNumeric(txtchgdj_zk.Text) Then MsgBox("单价录入有误！", MsgBoxStyle.Critical) : Exit Sub
-                ' Zero passes this check; only negative multipliers are refused.
-                If CDec(txtchgdj_zk.Text) < 0 Then MessageBox.Show("折扣要求大于0") : Exit Sub
+                ' Zero and negative multipliers are refused.
+                If CDec(txtchgdj_zk.Text) <= 0 Then MessageBox.Show("折扣要求大于0") : Exit Sub
                 Dim i As Integer
                 For i = 0 To DGV.Rows.Count - 1
                     ' Both column names are taken verbatim from the drop-down lists, so their
@@ -354,7 +354,7 @@ Public Class FrmDoc_Tool_Chg
                 ' shelf number.
                 If D_dr.HasRows = False Then Continue For
                 D_dr.Read()
-                R_HJH = D_dr("货架号")
+                R_HJH = If(IsDBNull(D_dr("货架号")), "", CStr(D_dr("货架号")))
                 ' The target store comes from cmbhjh_Storename and the source from
                 ' cmbhjh_Storename_copy. When both name the same store, the copied value equals
                 ' the old one.
