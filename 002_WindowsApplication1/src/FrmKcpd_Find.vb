@@ -49,8 +49,8 @@ Public Class FrmKcpd_Find
     '重置主窗体大小 
     Private Sub UC_find_windows_sp1_Resize(sender As System.Object, e As System.EventArgs) Handles UC_find_windows_sp1.Resize
         ' The search panel grows to the filter control's bottom edge whenever that control changes
-        ' size.
-        Me.Pan_find.Height = Me.UC_find_windows_sp1.Height + Me.UC_find_windows_sp1.Top
+        ' size while it is shown.
+        If Me.Find_SP_Window_FLag Then Me.Pan_find.Height = Me.UC_find_windows_sp1.Height + Me.UC_find_windows_sp1.Top
     End Sub
 
 
@@ -151,7 +151,7 @@ Public Class FrmKcpd_Find
         If e.KeyCode = Keys.Enter Then
             ' Enter only returns a pick. It never opens the record.
             If BtnSelect_djbh.Visible = True Then
-                If Me.Ret_djbh() Then
+                If Me.Check_Btn_Allow() AndAlso Me.Ret_djbh() Then
                     Me.DialogResult = DialogResult.OK
                 End If
             End If
@@ -282,8 +282,8 @@ Public Class FrmKcpd_Find
             ' This mode joins 新商品信息 directly, so the product condition goes in as it is.
             If SP_Query_STR <> "" Then SqlStr = SqlStr & " and (" & SP_Query_STR & ")"
             '检查类型      
-            If UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr = SqlStr & " and 颜色 ='" & Replace(UC_find_windows_sp1.Cmbys.Text, "'", "''") & "'"
-            If UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr = SqlStr & " and 尺码='" & Replace(UC_find_windows_sp1.cmbcm.Text, "'", "''") & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr = SqlStr & " and 颜色 ='" & Replace(UC_find_windows_sp1.Cmbys.Text, "'", "''") & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr = SqlStr & " and 尺码='" & Replace(UC_find_windows_sp1.cmbcm.Text, "'", "''") & "'"
 
             ' Sorting by id within each record keeps its lines together and in stored order.
             SqlStr = SqlStr & " order by [单据编号]," & table_name & ".[id] "
@@ -371,8 +371,8 @@ Public Class FrmKcpd_Find
             ' subquery on it.
             If SP_Query_STR <> "" Then SqlStr = SqlStr & " and [商品编号] in (select [商品编号] from [新商品信息] where " & SP_Query_STR & ")"
             '检查类型      
-            If UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr = SqlStr & " and 颜色 ='" & Replace(UC_find_windows_sp1.Cmbys.Text, "'", "''") & "'"
-            If UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr = SqlStr & " and 尺码='" & Replace(UC_find_windows_sp1.cmbcm.Text, "'", "''") & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr = SqlStr & " and 颜色 ='" & Replace(UC_find_windows_sp1.Cmbys.Text, "'", "''") & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr = SqlStr & " and 尺码='" & Replace(UC_find_windows_sp1.cmbcm.Text, "'", "''") & "'"
 
             SqlStr = SqlStr & " order by [单据编号]  "
             Prompt_Proc_Disp("软件正在处理，请稍等。。。")
@@ -449,9 +449,9 @@ Public Class FrmKcpd_Find
             End Select
             If SP_Query_STR <> "" Then SqlStr = SqlStr & " and 商品编号 in ( select 商品编号 from 新商品信息 where " & SP_Query_STR & ")"
             '检查类型
-            If UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr = SqlStr & " and 颜色 ='" & Replace(UC_find_windows_sp1.Cmbys.Text, "'", "''") & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr = SqlStr & " and 颜色 ='" & Replace(UC_find_windows_sp1.Cmbys.Text, "'", "''") & "'"
 
-            If UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr = SqlStr & " and 尺码='" & Replace(UC_find_windows_sp1.cmbcm.Text, "'", "''") & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr = SqlStr & " and 尺码='" & Replace(UC_find_windows_sp1.cmbcm.Text, "'", "''") & "'"
 
             '按商品编号分组
             SqlStr = SqlStr & " group by 商品编号"
@@ -633,6 +633,7 @@ Public Class FrmKcpd_Find
     Private Sub btnprn_mult_Click(sender As System.Object, e As System.EventArgs) Handles btnprn_mult.Click
         Dim Fmd As Frmprndj_mult = New Frmprndj_mult()
         Fmd.ShowDialog()
+        Fmd.Dispose()
     End Sub
 
     Private Sub btnchgbz_Click(sender As System.Object, e As System.EventArgs) Handles btnchgbz.Click
@@ -641,10 +642,14 @@ Public Class FrmKcpd_Find
         If Check_JZ_Date(Select_rq(0)) = False Then Exit Sub
         Dim Fmd As frminput_chg_bz = New frminput_chg_bz
         ' If the note cannot be loaded, the dialog is not shown.
-        If Not Fmd.Load_dj_bz(Me.Select_djbh(0), Me.Cur_Find_DJ_TYPE) Then Exit Sub
+        If Not Fmd.Load_dj_bz(Me.Select_djbh(0), Me.Cur_Find_DJ_TYPE) Then
+            Fmd.Dispose()
+            Exit Sub
+        End If
         If Fmd.ShowDialog = Windows.Forms.DialogResult.OK Then
             Me.Find_sp("sql")
         End If
+        Fmd.Dispose()
     End Sub
 
     Private Sub BtnDjsh_Click(sender As System.Object, e As System.EventArgs) Handles BtnDjsh.Click
@@ -657,6 +662,7 @@ Public Class FrmKcpd_Find
             If Fmd.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Me.Find_sp("sql")
             End If
+            Fmd.Dispose()
         Else
             MsgBox("您还没有选中单据，请点击表格选择单据")
         End If
