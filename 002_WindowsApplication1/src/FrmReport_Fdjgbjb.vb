@@ -33,7 +33,7 @@ Public Class FrmReport_Fdjgbjb
     End Sub
 
     Private Sub BtnPrn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrn.Click
-        Dim TF As New frmprndgv(DGV, Get_Tab_Dgv_Name, "库存报警", "")
+        Dim TF As New frmprndgv(DGV, Get_Tab_Dgv_Name, "分店价格比较表", "")
         If TF Is Nothing OrElse TF.IsDisposed Then : Exit Sub : End If
         TF.ShowDialog()
         TF.Dispose()
