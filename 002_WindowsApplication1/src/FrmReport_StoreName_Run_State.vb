@@ -239,6 +239,8 @@ Public Class FrmReport_StoreName_Run_State
             Me.Cursor = Cursors.Default
             MessageBox.Show("统计出错！" & vbCrLf & vbCrLf & ex.Message)
             Disp_Kdl = False
+        Finally
+            If IsNothing(STREngine) = False Then STREngine.Close()
         End Try
     End Function
     ''' <summary>
@@ -261,9 +263,9 @@ Public Class FrmReport_StoreName_Run_State
                     ReDim Preserve Start_sj(0 To k1)
                     ReDim Preserve end_sj(0 To k1)
                     Disp_sj_Text(k1) = dtptj_year.Value.ToString("yyyy") & "-" & i.ToString("00")
-                    ' Periods start at 00:00:01 and end at 23:59:59. The strings become dates by
+                    ' Periods start at 00:00:00 and end at 23:59:59. The strings become dates by
                     ' implicit conversion.
-                    Start_sj(k1) = dtptj_year.Value.ToString("yyyy") & "-" & i.ToString("00") & "-01" & " 00:00:01"
+                    Start_sj(k1) = dtptj_year.Value.ToString("yyyy") & "-" & i.ToString("00") & "-01" & " 00:00:00"
                     Dim D1 As DateTime = Start_sj(k1)
                     ' This finds the last day of the month. Moving to the same day next month and
                     ' subtracting its day number lands on the last day: 02-01 becomes 03-01, minus
@@ -283,7 +285,7 @@ Public Class FrmReport_StoreName_Run_State
                 ReDim Preserve Start_sj(0 To k)
                 ReDim Preserve end_sj(0 To k)
                 Disp_sj_Text(k) = dtptj_jd.Value.ToString("yyyy") & " 春季"
-                Start_sj(k) = dtptj_jd.Value.ToString("yyyy") & "-" & "01-01 00:00:01"
+                Start_sj(k) = dtptj_jd.Value.ToString("yyyy") & "-" & "01-01 00:00:00"
                 end_sj(k) = dtptj_jd.Value.ToString("yyyy") & "-" & "03-31 23:59:59"
 
                 k = k + 1
@@ -291,7 +293,7 @@ Public Class FrmReport_StoreName_Run_State
                 ReDim Preserve Start_sj(0 To k)
                 ReDim Preserve end_sj(0 To k)
                 Disp_sj_Text(k) = dtptj_jd.Value.ToString("yyyy") & " 夏季"
-                Start_sj(k) = dtptj_jd.Value.ToString("yyyy") & "-" & "04-01 00:00:01"
+                Start_sj(k) = dtptj_jd.Value.ToString("yyyy") & "-" & "04-01 00:00:00"
                 end_sj(k) = dtptj_jd.Value.ToString("yyyy") & "-" & "06-30 23:59:59"
 
                 k = k + 1
@@ -299,7 +301,7 @@ Public Class FrmReport_StoreName_Run_State
                 ReDim Preserve Start_sj(0 To k)
                 ReDim Preserve end_sj(0 To k)
                 Disp_sj_Text(k) = dtptj_jd.Value.ToString("yyyy") & " 秋季"
-                Start_sj(k) = dtptj_jd.Value.ToString("yyyy") & "-" & "07-01 00:00:01"
+                Start_sj(k) = dtptj_jd.Value.ToString("yyyy") & "-" & "07-01 00:00:00"
                 end_sj(k) = dtptj_jd.Value.ToString("yyyy") & "-" & "09-30 23:59:59"
 
                 k = k + 1
@@ -307,7 +309,7 @@ Public Class FrmReport_StoreName_Run_State
                 ReDim Preserve Start_sj(0 To k)
                 ReDim Preserve end_sj(0 To k)
                 Disp_sj_Text(k) = dtptj_jd.Value.ToString("yyyy") & " 冬季"
-                Start_sj(k) = dtptj_jd.Value.ToString("yyyy") & "-" & "10-01 00:00:01"
+                Start_sj(k) = dtptj_jd.Value.ToString("yyyy") & "-" & "10-01 00:00:00"
                 end_sj(k) = dtptj_jd.Value.ToString("yyyy") & "-" & "12-31 23:59:59"
 
             End If
@@ -325,7 +327,7 @@ Public Class FrmReport_StoreName_Run_State
                     ReDim Preserve Start_sj(0 To k1)
                     ReDim Preserve end_sj(0 To k1)
                     Disp_sj_Text(k1) = dtptj_month.Value.ToString("yyyy-MM") & "-" & i.ToString("00")
-                    Start_sj(k1) = dtptj_month.Value.ToString("yyyy-MM") & "-" & i.ToString("00") & " 00:00:01"
+                    Start_sj(k1) = dtptj_month.Value.ToString("yyyy-MM") & "-" & i.ToString("00") & " 00:00:00"
                     end_sj(k1) = dtptj_month.Value.ToString("yyyy-MM") & "-" & i.ToString("00") & " 23:59:59"
                 Next
             End If
@@ -366,6 +368,10 @@ Public Class FrmReport_StoreName_Run_State
             If opttj_ndtb.Checked = True Then
                 Dim D1 As DateTime = dtptj_ndtb_start_year.Value
                 Dim D2 As DateTime = dtptj_ndtb_end_year.Value
+                If D2.Year < D1.Year Then
+                    MessageBox.Show("计算时间有误！")
+                    Return False
+                End If
                 ' Every year gets the same month-day-time window from the two time pickers,
                 ' indexed from 0 at the start year. A window that is not valid in a given year,
                 ' such as 02-29 in a non-leap year, makes the conversion fail. The error is then
@@ -477,6 +483,8 @@ Public Class FrmReport_StoreName_Run_State
             Me.Cursor = Cursors.Default
             MessageBox.Show("统计出错！" & vbCrLf & vbCrLf & ex.Message)
             Disp_splb_simp = False
+        Finally
+            If IsNothing(STREngine) = False Then STREngine.Close()
         End Try
     End Function
     ''' <summary>
@@ -589,6 +597,8 @@ Public Class FrmReport_StoreName_Run_State
             Me.Cursor = Cursors.Default
             MessageBox.Show("统计出错！" & vbCrLf & vbCrLf & ex.Message)
             Disp_splb = False
+        Finally
+            If IsNothing(STREngine) = False Then STREngine.Close()
         End Try
     End Function
     Private Sub BtnFind_Click(sender As Object, e As EventArgs) Handles BtnFind.Click
@@ -630,7 +640,7 @@ Public Class FrmReport_StoreName_Run_State
 
     Private Sub BtnLb_GEt_Click(sender As Object, e As EventArgs) Handles BtnLb_GEt.Click
         Dim FRMlb As New frmlb
-        If FRMlb Is Nothing OrElse FRMlb.IsDisposed Then
+        If Not (FRMlb Is Nothing OrElse FRMlb.IsDisposed) Then
         Else
             Exit Sub
         End If
@@ -644,7 +654,7 @@ Public Class FrmReport_StoreName_Run_State
 
     Private Sub BtnLb_GEt2_Click(sender As Object, e As EventArgs) Handles BtnLb_GEt2.Click
         Dim FRMlb As New frmlb
-        If FRMlb Is Nothing OrElse FRMlb.IsDisposed Then
+        If Not (FRMlb Is Nothing OrElse FRMlb.IsDisposed) Then
         Else
             Exit Sub
         End If
@@ -682,7 +692,7 @@ Public Class FrmReport_StoreName_Run_State
 
     Private Sub BtnPrn_Click(sender As Object, e As EventArgs) Handles BtnPrn.Click
         Dim frmprn As New frmprndgv(DGV, Me.Name & "." & DGV.Name, "店铺运营情况", "")
-        If frmprn Is Nothing OrElse frmprn.IsDisposed Then
+        If Not (frmprn Is Nothing OrElse frmprn.IsDisposed) Then
         Else
             Exit Sub
         End If
@@ -706,5 +716,6 @@ Public Class FrmReport_StoreName_Run_State
             '运行程序
             Disp_Kdl(SplbSql)
         End If
+        FRM.Dispose()
     End Sub
 End Class
