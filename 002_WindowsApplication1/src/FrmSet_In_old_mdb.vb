@@ -208,6 +208,8 @@ Public Class FrmSet_In_old_mdb
             If Not IsNothing(rs) Then
                 rs.Close()
             End If
+            Me.Cursor = Cursors.Default
+            btnStartIn.Enabled = True
             If Not IsNothing(olddb) Then
                 olddb.Close()
             End If
