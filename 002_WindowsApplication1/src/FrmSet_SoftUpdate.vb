@@ -144,6 +144,7 @@ Public Class FrmSet_SoftUpdate
 
             If updateXMl(OCEAN_ftp_LocalVerInfoFileName) = False Then
                 TextBox1.AppendText("下载文件失败，更新失败..." + vbCrLf)
+                Return False
             Else
                 TextBox1.AppendText("开始执行升级包..." + vbCrLf)
                 Process.Start(OCEAN_ftp_updatepath + "\" & Get_New_UpdateFileName(OCEAN_ftp_LocalVerInfoFileName))
@@ -159,6 +160,7 @@ Public Class FrmSet_SoftUpdate
             End
             Return True
         Catch ex As Exception
+            MsgBox("升级失败：" & ex.Message, MsgBoxStyle.Critical)
             Return False
         Finally
             btnok.Enabled = True
@@ -175,12 +177,12 @@ Public Class FrmSet_SoftUpdate
             reqftp.Method = WebRequestMethods.Ftp.DownloadFile
             reqftp.UseBinary = True
             reqftp.Credentials = New NetworkCredential(OCEAN_ftp_userid, OCEAN_ftp_ftppw)
-            Dim response As FtpWebResponse = reqftp.GetResponse
+            Using response As FtpWebResponse = reqftp.GetResponse
             Dim filesize As Long = getFileSize(filepath)
             Prog.Maximum = filesize
             Dim byteRead As Long = 0
             Dim ftpStream As Stream
-            Dim outPutStream As New FileStream(savepath, FileMode.Create)
+            Using outPutStream As New FileStream(savepath, FileMode.Create)
             ftpStream = response.GetResponseStream()
             Dim bufferSize As Integer = 1024
             Dim buffer(bufferSize) As Byte
@@ -188,13 +190,15 @@ Public Class FrmSet_SoftUpdate
             bytes = ftpStream.Read(buffer, 0, bufferSize)
             Do While bytes > 0
                 byteRead = bytes + byteRead
-                Prog.Value = byteRead
+                If byteRead <= Prog.Maximum Then Prog.Value = byteRead
                 outPutStream.Write(buffer, 0, bytes)
                 bytes = ftpStream.Read(buffer, 0, bufferSize)
             Loop
             ftpStream.Close()
             outPutStream.Close()
+            End Using
             response.Close()
+            End Using
             TextBox1.AppendText(" OK!" + vbCrLf)
             Return True
         Catch ex As Exception
@@ -208,8 +212,9 @@ Public Class FrmSet_SoftUpdate
             reqftp.Method = WebRequestMethods.Ftp.GetFileSize
             reqftp.UseBinary = True
             reqftp.Credentials = New NetworkCredential(OCEAN_ftp_userid, OCEAN_ftp_ftppw)
-            Dim response As FtpWebResponse = reqftp.GetResponse
-            Return response.ContentLength
+            Using response As FtpWebResponse = reqftp.GetResponse
+                Return response.ContentLength
+            End Using
         Catch ex As Exception
             Return 0
         End Try
