@@ -112,18 +112,6 @@ Public Class FrmSet_gsxx
             MessageBox.Show("机器编号:" & cmbjqbh.Text & " 不存在，需要重新选择当前机器的编号!")
             Exit Sub
         End If
-        LOC_Str_gsmc = txtgsmc.Text
-        LOC_Str_gslxr = txtlxr.Text
-        LOC_Str_gsdh = txtdh.Text
-        LOC_Str_gssj = txtsj.Text
-        LOC_Str_gscz = txtcz.Text
-        LOC_Str_gshttp = txthttp.Text
-        LOC_Str_gse_mail = txtemail.Text
-        LOC_Str_gskhh = txtkhh.Text
-        LOC_Str_gszh = txtzh.Text
-        LOC_Str_gssh = txtsh.Text
-        LOC_Str_gsdz = txtdz.Text
-        OC_Curr_jqbh = cmbjqbh.Text
         S_dbtype = LOC_Str_DbType
         newdbtype = ""
         If optdbtype_MDB.Checked Then
@@ -141,6 +129,18 @@ Public Class FrmSet_gsxx
             End If
 
         End If
+        LOC_Str_gsmc = txtgsmc.Text
+        LOC_Str_gslxr = txtlxr.Text
+        LOC_Str_gsdh = txtdh.Text
+        LOC_Str_gssj = txtsj.Text
+        LOC_Str_gscz = txtcz.Text
+        LOC_Str_gshttp = txthttp.Text
+        LOC_Str_gse_mail = txtemail.Text
+        LOC_Str_gskhh = txtkhh.Text
+        LOC_Str_gszh = txtzh.Text
+        LOC_Str_gssh = txtsh.Text
+        LOC_Str_gsdz = txtdz.Text
+        OC_Curr_jqbh = cmbjqbh.Text
 
         ' This is assigned before write_gsxx is called.
         LOC_Str_DbType = newdbtype
