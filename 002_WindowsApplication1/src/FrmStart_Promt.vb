@@ -89,7 +89,7 @@ Public Class FrmStart_Promt
                 Strsql = "select count(*) as hjsl  from 新商品信息 left join (" + strsql_bm + ") jhyd on 新商品信息.商品编号=jhyd.商品编号 "
                 ' Example: lower limit 20, stock 12, pending 5 gives 3 > 0, so the product is
                 ' counted; with pending 10 it gives -2 and is not counted.
-                Strsql = Strsql + " where 新商品信息.库存下限-新商品信息.数量-jhyd.预订数量>0"
+                Strsql = Strsql + " where (新商品信息.库存下限-新商品信息.数量-jhyd.预订数量>0 or (jhyd.预订数量 is null and 新商品信息.库存下限-新商品信息.数量>0))"
                 If MyReader Is Nothing = False Then MyReader.Close()
                 CNmain.RunSql(Strsql, MyReader)
                 MyReader.Read()
@@ -303,6 +303,8 @@ Public Class FrmStart_Promt
 
 
         Catch ex As Exception
+        Finally
+            If MyReader Is Nothing = False Then MyReader.Close()
         End Try
     End Sub
 
