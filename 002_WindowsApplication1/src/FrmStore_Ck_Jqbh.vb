@@ -138,7 +138,7 @@ Public Class FrmStore_Ck_Jqbh
     Private Sub BtnStore_Add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnStore_Add.Click
         Dim Mc As String = "" : Dim BH As String = ""
         Dim Frm As Frmlb_jq = New Frmlb_jq
-        If Frm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If Frm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Frm.Dispose() : Exit Sub
         Mc = Frm.TxtMc.Text : BH = Frm.TxtBh.Text : Frm.Dispose()
         If Mc = "" Or BH = "" Then Exit Sub
         ' The order value comes from the grid row count, which includes the "所有门店" row; with 3
@@ -156,9 +156,9 @@ Public Class FrmStore_Ck_Jqbh
         If SouMc = "所有门店" Then Exit Sub
         Dim Frm As Frmlb_jq = New Frmlb_jq
         Frm.TxtMc.Text = SouMc : Frm.TxtBh.Text = SouBh
-        If Frm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If Frm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Frm.Dispose() : Exit Sub
         NewMc = Frm.TxtMc.Text : NewBh = Frm.TxtBh.Text : Frm.Dispose()
-        If SouMc = "" Or SouBh = "" Then Exit Sub
+        If NewMc = "" Or NewBh = "" Then Exit Sub
         If Store_Chg(SouMc, SouBh, NewMc, NewBh) Then Call Store_ReDisp()
 
     End Sub
@@ -402,10 +402,10 @@ Public Class FrmStore_Ck_Jqbh
         If Not Check_Allow_Add_Flag() Then Exit Sub
         Dim NewMc As String = ""
         Dim Frm As frmlb_mc = New frmlb_mc
-        If Frm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If Frm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Frm.Dispose() : Exit Sub
         NewMc = Frm.TxtMc.Text : Frm.Dispose()
         If NewMc = "" Then Exit Sub
-        If CK_Add(DGV.Rows.Count + 1, NewMc, lbcur_select_storename.Text) Then Call Load_ckxx_dgvck(lbcur_select_storename.Text)
+        If CK_Add(DGVCK.Rows.Count + 1, NewMc, lbcur_select_storename.Text) Then Call Load_ckxx_dgvck(lbcur_select_storename.Text)
     End Sub
 
     Private Sub Btnck_chg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCk_Chg.Click
@@ -414,9 +414,9 @@ Public Class FrmStore_Ck_Jqbh
         SouMc = DGVCK.CurrentRow.Cells("名称").Value
         Dim Frm As frmlb_mc = New frmlb_mc
         Frm.TxtMc.Text = SouMc
-        If Frm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If Frm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Frm.Dispose() : Exit Sub
         NewMc = Frm.TxtMc.Text : Frm.Dispose()
-        If SouMc = "" Then Exit Sub
+        If NewMc = "" Then Exit Sub
         If Ck_Chg(SouMc, NewMc) Then
             Call Load_ckxx_dgvck(lbcur_select_storename.Text)
             Call Load_jqbh_dgvjq(lbcur_select_storename.Text)
@@ -585,7 +585,7 @@ Public Class FrmStore_Ck_Jqbh
         Dim NewJqbh As String = "", NewLs As String = "", NewPf As String = "", NewJh As String = ""
         Dim Frm As Frmlb_jqbh = New Frmlb_jqbh
         Frm.Fill_Ck(lbcur_select_storename.Text)
-        If Frm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If Frm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Frm.Dispose() : Exit Sub
         NewJqbh = Frm.TxtJqbh.Text : NewLs = Frm.cmbls.Text : NewPf = Frm.cmbpf.Text : NewJh = Frm.cmbjh.Text : Frm.Dispose()
         If NewJqbh = "" Then Exit Sub
         If JQ_Add(NewJqbh, NewLs, NewPf, NewJh, lbcur_select_storename.Text) Then Call Load_jqbh_dgvjq(lbcur_select_storename.Text)
@@ -602,7 +602,7 @@ Public Class FrmStore_Ck_Jqbh
         Dim Frm As Frmlb_jqbh = New Frmlb_jqbh
         Frm.Fill_Ck(lbcur_select_storename.Text)
         Frm.TxtJqbh.Text = SouJqbh : Frm.cmbls.Text = SouLs : Frm.cmbpf.Text = SouPf : Frm.cmbjh.Text = SouJh
-        If Frm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If Frm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Frm.Dispose() : Exit Sub
         NewJqbh = Frm.TxtJqbh.Text : NewLs = Frm.cmbls.Text : NewPf = Frm.cmbpf.Text : NewJh = Frm.cmbjh.Text : Frm.Dispose()
         If SouJqbh = "" Then Exit Sub
         If JQ_Chg(SouJqbh, NewJqbh, NewLs, NewPf, NewJh) Then Call Load_jqbh_dgvjq(lbcur_select_storename.Text)
