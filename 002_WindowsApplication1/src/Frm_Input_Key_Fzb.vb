@@ -200,7 +200,7 @@ Public Class Frm_Input_Key_Fzb
     Private Sub DGV_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles DGV.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Space Then Call Btnok_Click(Me, Nothing)
     End Sub
-    Private Sub DGV_ColumnHeaderMouseClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub DGV_ColumnHeaderMouseClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DGV.ColumnHeaderMouseClick
         Call Class_Dgv.OC_Dgv_XH_rewrite()
     End Sub
     Private Sub Frm_Input_Key_Fzb_Shown(sender As Object, e As EventArgs) Handles Me.Shown
