@@ -70,6 +70,15 @@ Public Class Frmckxx
         End Select
     End Sub
 
+    Private Sub DGV_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellEndEdit
+        ' The typed text is committed after CellValidating, so the rules are applied again once
+        ' the edit has ended.
+        If DGV.Columns(e.ColumnIndex).Name.ToString = "名称" Then
+            Dim V As String = "" & DGV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+            If Not V.Equals(MyProg.Mdl_公共子程序.OC_Str_Rules(V)) Then DGV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = MyProg.Mdl_公共子程序.OC_Str_Rules(V)
+        End If
+    End Sub
+
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
         If Check_DGv_RepeatVal() = False Then Exit Sub
         If Me._Save(True) = False Then Exit Sub
@@ -90,6 +99,12 @@ Public Class Frmckxx
         Next
         Return True
     End Function
+    Private Function Is_Other_Ysmc(ByVal Name As String, ByVal Row As Integer) As Boolean
+        For j As Integer = Row + 1 To DGV.Rows.Count - 1
+            If DGV.Rows(j).Cells("原名称").Value.ToString = Name Then Return True
+        Next
+        Return False
+    End Function
     Private Function Sql_Esc(ByVal Str As String) As String
         If Str Is Nothing Then Return Str
         ' Doubles single quotes so the name fits in a quoted literal, for example O'Neil becomes
@@ -106,8 +121,7 @@ Public Class Frmckxx
         Try
             SqlStr = New StringBuilder
             ' Every order is reset to -1 first, and a rename only matches a row still at -1. So a
-            ' swap of A and B works: after A's row becomes B with order 0, the later update for B
-            ' cannot hit that row again.
+            ' later update cannot hit a row already renamed earlier in this pass.
             SqlStr.Append("update  [仓库信息] set [顺序]=-1")
             CNmain.RunSql(SqlStr.ToString)
 
@@ -151,6 +165,13 @@ Public Class Frmckxx
                     CNmain.RunSql(SqlStr.ToString)
 
                 ElseIf Ysmc_str <> "" And Xmmc_str <> "" Then '修改
+                    ' A new name still held by a later row, which is renamed or deleted further down, must
+                    ' wait for a later save.
+                    If Is_Other_Ysmc(Xmmc_str, i) = True Then
+                        CNmain.Rollback()
+                        MessageBox.Show("仓库【" & Xmmc_str & "】的名称仍被其他仓库使用，请分次保存！")
+                        Return False
+                    End If
                     SqlStr = New StringBuilder
                     SqlStr.Append("update [仓库信息] set [名称]='").Append(Sql_Esc(Xmmc_str.ToUpper)).Append("',[顺序]=").Append(i).Append(" where [名称]='").Append(Sql_Esc(Ysmc_str)).Append("' and [顺序]=-1")
                     CNmain.RunSql(SqlStr.ToString)
