@@ -114,6 +114,8 @@ Public Class Frmfk_yf
             BtnSave.Enabled = False
             save_dj()
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            MsgBox("单据保存操作失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             BtnSave.Enabled = True
         End Try
