@@ -221,6 +221,7 @@ Partial Public Class frmgys
             If Chkbh_Add_1.Checked = True Then Txtbh.Text = MyProg.Mdl_公共子程序.OC_Bh_Add_1(cur_bh)
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
 
         Finally
             Me.Cursor = Cursors.Default
@@ -248,6 +249,7 @@ Partial Public Class frmgys
             Call Clear_Val()
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
 
         Finally
             Me.Cursor = Cursors.Default
@@ -375,6 +377,7 @@ Partial Public Class frmgys
             sku(0) = Txtbh.Text
             If Gys.Gys_Del(sku) = True Then MsgBox("供应商已被删除！") : Clear_Val()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
 
         Finally
             Me.Cursor = Cursors.Default : Txtbh.Focus() : Disa_Focus_Flag = True
