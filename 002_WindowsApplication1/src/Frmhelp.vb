@@ -2,14 +2,20 @@ Option Compare Text
 
 Public Class Frmhelp
     Dim FnName As String = ""
+    Dim CloseOnLoad As Boolean = False
     Public Sub New(ByVal fname As String)
 
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
         FnName = fname
-        ' If the page cannot be shown, close the form.
+        ' If the page cannot be shown, close the form once it loads.
         If Disp_Help() = False Then
+            CloseOnLoad = True
+        End If
+    End Sub
+    Private Sub Frmhelp_CloseOnLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If CloseOnLoad Then
             Me.Close()
         End If
     End Sub
