@@ -121,7 +121,7 @@ Partial Public Class frmhyxx
                 '有可能出现数组中数据超过50的情况，加以判断，
                 For i = 1 To 50 - Hyxx.Xgsp_spbh.GetUpperBound(0)
                     Dr = Dt.NewRow
-                    Dr("序号") = Dt.Rows.Count
+                    Dr("序号") = Dt.Rows.Count + 1
                     Dr("商品编号") = ""
                     Dt.Rows.Add(Dr)
                 Next
@@ -355,7 +355,10 @@ Partial Public Class frmhyxx
             Return False
         End If
         ' Without a prompt it returns before Clear_Val, leaving the added member on the form.
-        If Prompt_Flag = False Then Return True
+        If Prompt_Flag = False Then
+            Me.Cursor = Cursors.Default
+            Return True
+        End If
         MsgBox("会员增加成功！", MsgBoxStyle.Information, )
 
         Clear_Val()
