@@ -301,11 +301,14 @@ Partial Public Class Frmjh
             If DGV.ReadOnly Then
                 Exit Sub
             End If
-            curr_col_index = DGV.CurrentCell.ColumnIndex '获取当前单元格所在列的索引号
             ' The overlay editors are hidden whenever the current cell moves, so they never sit
             ' over a cell they do not belong to.
             MaskTxt_Scrq_Dqrq.Visible = False
             CmbBzqDw.Visible = False
+            If IsNothing(DGV.CurrentCell) Then
+                Exit Sub
+            End If
+            curr_col_index = DGV.CurrentCell.ColumnIndex '获取当前单元格所在列的索引号
         Catch ex As Exception
         End Try
     End Sub
