@@ -244,6 +244,7 @@ Partial Public Class Frmjh
             End If
 
         Catch ex As Exception
+            MessageBox.Show("保存失败：" & ex.Message)
 
         Finally
             BtnSave.Enabled = True
