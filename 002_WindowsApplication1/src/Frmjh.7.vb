@@ -71,7 +71,7 @@ Partial Public Class Frmjh
         '使用代码显示报表后，不会弹出“打印设置”对话框。可以通过设置Report对象的PrintSettings.ShowDialog属性为false
         '这种解决方法的前提是已经通过“打印设置”弹出窗口设置了默认打印机。一旦设置了默认打印机，会自动选定打印机。
 
-        Dim Report1 As New Report                                                           '创建打印报表
+        Using Report1 As New Report                                                         '创建打印报表
         ' The four table names above are the names the templates bind to, so renaming a table
         ' breaks the templates that use it.
         Report1.RegisterData(Dst_Prn_target)                                            '关联数据集
@@ -107,6 +107,7 @@ Partial Public Class Frmjh
 
             Report1.Print()                                                                '将报表数据发送到当前的打印设备
         End If
+        End Using
     End Sub
 
     '记忆价格
@@ -152,11 +153,9 @@ Partial Public Class Frmjh
             Return False
         End If
 
-        If Cur_Dj_Type <> YwDj_Type.Jh_cjtzd Then
-            '检测是否会导致 负库存。
-            If Check_kc(djbh, "作废") = False Then
-                Return False
-            End If
+        '检测是否会导致 负库存。
+        If Check_kc(djbh, "作废") = False Then
+            Return False
         End If
 
         Dim rdr As OleDb.OleDbDataReader = Nothing
@@ -321,10 +320,9 @@ UndoJhzsd:
         Dim rdr As OleDb.OleDbDataReader = Nothing
         Dim Lop As Integer = 0
         '采购暂估单提交时，是属于买方提供的，需要收货后才会做采购收货单。不管是退货还是采购。都有库存。
-        If Cur_Dj_Type = YwDj_Type.Jh_cjtzd Then Return True
         Try
             SqlStr = New StringBuilder
-            SqlStr.Append("select [仓库],[退货] from [进货总表] ")
+            SqlStr.Append("select [仓库],[退货],[业务类型] from [进货总表] ")
             SqlStr.Append(" where [单据编号]='").Append(Replace(djbh, "'", "''")).Append("'")
             CNmain.RunSql(SqlStr.ToString, rdr)
             ' No transaction is open yet when this is called from Dj_ZF, so returning here changes
@@ -334,6 +332,8 @@ UndoJhzsd:
                 Return False
             End If
             rdr.Read()
+            ' A price-adjustment receipt moves no stock, so its stored type skips the check.
+            If rdr("业务类型") = YwDj_Type.Jh_cjtzd Then Return True
             ' This sets the form's TH_Flag from the stored receipt before Dj_ZF reads it again.
             TH_Flag = IIf(rdr("退货") = "退货", True, False)
             Ck = rdr("仓库")
