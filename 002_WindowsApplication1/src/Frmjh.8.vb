@@ -13,11 +13,8 @@ Partial Public Class Frmjh
     Public Function Dj_CXZF(ByVal djbh As String) As Boolean
         If MsgBox("您确认要对单据:" & djbh & " 进行撤消作废吗？", MsgBoxStyle.YesNo, Nothing) = MsgBoxResult.No Then Return False
 
-        ' This check runs before the document is read, so it uses the type the screen currently
-        ' holds, not the stored 业务类型 loaded further down.
-        If Cur_Dj_Type <> YwDj_Type.Jh_cjtzd Then
-            If Not Check_kc(djbh, "撤消作废") Then Return False
-        End If
+        ' Check_kc skips the stock check for price-adjustment receipts by their stored 业务类型.
+        If Not Check_kc(djbh, "撤消作废") Then Return False
 
         Dim rst As System.Data.OleDb.OleDbDataReader = Nothing
         Dim SPinf As New Class_SP
@@ -316,7 +313,7 @@ L2:
     End Sub
 
     Private Sub Chg_Zk()
-        Dim FRM_inputjh As New Frminput_Chg_Zk
+        Using FRM_inputjh As New Frminput_Chg_Zk
 
         If If(FRM_inputjh Is Nothing OrElse FRM_inputjh.IsDisposed, 1, 0) Then Exit Sub
 
@@ -381,6 +378,7 @@ L2:
         Next
 
         MessageBox.Show("已对 " & irow_Index.GetUpperBound(0) + 1 & " 行的商品做了折扣修改。", "操作完成", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Using
     End Sub
     '**************************************************************************************
     Private Sub 调整数量ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 调整数量ToolStripMenuItem.Click
@@ -388,7 +386,7 @@ L2:
     End Sub
 
     Private Sub Chg_SL()
-        Dim FRM_inputjh As New Frminput_Chg_SL
+        Using FRM_inputjh As New Frminput_Chg_SL
 
         If If(FRM_inputjh Is Nothing OrElse FRM_inputjh.IsDisposed, 1, 0) Then Exit Sub
 
@@ -456,6 +454,7 @@ L2:
 
         Next
         MessageBox.Show("已对 " & irow_Index.GetUpperBound(0) + 1 & " 行的商品做了数量修改。", "操作完成", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Using
     End Sub
 
     ''' <summary>
