@@ -234,7 +234,7 @@ Public Class Frmjh_Creat_Select
 
     '选择进价
     Private Sub BtnSelect_Dj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSelect_Dj.Click
-        Dim FrmSdj As New FrmSelect_Info("进货单价:", "供应商价", {"进货价", "最后进货价", "供应商价"})
+        Using FrmSdj As New FrmSelect_Info("进货单价:", "供应商价", {"进货价", "最后进货价", "供应商价"})
         Dim jes As Decimal, jsl As Decimal, sl As Decimal, hjje As Decimal, hjsl As Decimal
         If FrmSdj.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
         For Each NRow As DataGridViewRow In DGV.Rows
@@ -248,11 +248,12 @@ Public Class Frmjh_Creat_Select
             NRow.Cells("金额").Value = jes * sl * jsl
             JE_Row_Chg(3, NRow, hjsl, hjje)
         Next NRow
+        End Using
     End Sub
 
     '选择供应商
     Private Sub BtnSelect_Gys_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSelect_Gys.Click
-        Dim Frmgys As New FrmSelect_gys(False, "")
+        Using Frmgys As New FrmSelect_gys(False, "")
         Dim r As Integer
         If Frmgys.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
         r = MsgBox("选择的商品:" & vbCrLf & "是(Yes):所有商品" & vbCrLf & "否(No ):选中的商品" & vbCrLf & "取消(Cancel):返回", MsgBoxStyle.YesNoCancel)
@@ -266,6 +267,7 @@ Public Class Frmjh_Creat_Select
             End If
         Next NRow
         JE_Row_Chg(5, Nothing, 0, 0)
+        End Using
     End Sub
 
     Private Sub Cmp_GYsDj(ByVal dr As DataGridViewRow)
