@@ -66,7 +66,7 @@ Public Class Frmjh_Find
     ''' </summary>
     Private Sub UC_find_windows_sp1_Resize(sender As Object, e As EventArgs) Handles UC_find_windows_sp1.Resize
         '创建条件的panel的大小和uc控件一样大
-        Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
+        If Find_SP_Window_FLag Then Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
     End Sub
     ''' <summary>
     ''' Hidden gives Pan_find the height of Pandj (169 in the designer). Shown gives the bottom edge
@@ -196,6 +196,7 @@ Public Class Frmjh_Find
     Private Sub DGV_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGV.KeyDown
         If e.KeyCode = Keys.Enter Then
             If BtnSelect_djbh.Visible = True Then
+                If Check_Btn_Allow() = False Then Exit Sub
                 If Ret_djbh() = True Then
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
@@ -337,7 +338,7 @@ Public Class Frmjh_Find
             End If
 
             '如果商品uc中color或者size combbox 不为空，则表示需要根据颜色或尺码过滤
-            If UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso (UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "") Then
                 '必须和前面一个条件之间连接
                 If spstr <> "" Then
                     Jhmxsql = Jhmxsql & " and"
@@ -576,7 +577,7 @@ Public Class Frmjh_Find
                 SqlStr.Append(" and [单据编号] in (" & spfind_Jhmx & ")")
             End If
             '如果商品uc中color或者size combbox 不为空，则表示需要根据颜色或尺码过滤
-            If UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso (UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "") Then
                 ' Each colour or size filter is its own IN test on document numbers, separate from
                 ' the product test above. A document therefore passes when one line has the
                 ' product and another line has the colour or size.
@@ -669,9 +670,8 @@ Public Class Frmjh_Find
 
 
             ' Colour and size are filtered before grouping, so the totals count only matching
-            ' lines. Unlike the product condition, these are applied whether or not the product
-            ' panel is shown.
-            If UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "" Then
+            ' lines. Like the product condition, they apply only while the product panel is shown.
+            If Find_SP_Window_FLag AndAlso (UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "") Then
 
                 If UC_find_windows_sp1.Cmbys.Text <> "" Then
 
@@ -819,7 +819,7 @@ Public Class Frmjh_Find
             If cmbStoreName.Text <> "" And cmbStoreName.Text <> "所有门店" Then SqlStr.Append(" and  门店名称 = '" & Replace(cmbStoreName.Text, "'", "''") & "'")
 
 
-            If UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso (UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "") Then
 
                 If UC_find_windows_sp1.Cmbys.Text <> "" Then
 
@@ -1091,6 +1091,7 @@ Public Class Frmjh_Find
     Private Sub btnprn_mult_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnprn_mult.Click
         Dim fm As New Frmprndj_mult()
         fm.ShowDialog()
+        fm.Dispose()
     End Sub
 
     Private Sub btnchgbz_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnchgbz.Click
@@ -1099,11 +1100,15 @@ Public Class Frmjh_Find
         If Check_JZ_Date(Select_rq(0)) = False Then Exit Sub
         Dim frm As New frminput_chg_bz
         ' A False result exits without showing the dialog. The grid is refreshed only on OK.
-        If frm.Load_dj_bz(Select_djbh(0), Cur_Find_DJ_TYPE) = False Then Exit Sub
+        If frm.Load_dj_bz(Select_djbh(0), Cur_Find_DJ_TYPE) = False Then
+            frm.Dispose()
+            Exit Sub
+        End If
 
         If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Find_sp("sql")
         End If
+        frm.Dispose()
 
     End Sub
 
