@@ -42,7 +42,7 @@ Partial Public Class frmkczc
         '-----------------------------------------
         Fastreport_Prn.Mdl_prn.Prn_Fill_Dgv_To_DataTable(Prn_Dt_mxjl, DGV)
 
-        Dim Report_Prn As New FastReport.Report
+        Using Report_Prn As New FastReport.Report
         Report_Prn.RegisterData(Prn_DataSet)
         Report_Prn.PrintSettings.ShowDialog = False
 
@@ -60,6 +60,7 @@ Partial Public Class frmkczc
                 ' shows the report without printing. A named printer prints at once.
                 If _PrinterName = "" Then
                     _frm_prn = New frmprndj(DGV, LOC_Str_PrnFile_zc, YwDj_Type.Zc_zsd)
+                    Using _frm_prn
                     If Not _frm_prn.ShowDialog = System.Windows.Forms.DialogResult.OK Then Exit Sub
                     Report_Prn.PrintSettings.Printer = _frm_prn.CmbPrinter.Text
                     Report_Prn.PrintSettings.Copies = _frm_prn.NUDcopierNum.Value
@@ -67,11 +68,13 @@ Partial Public Class frmkczc
                         Report_Prn.Show(True)
                         Exit Sub
                     End If
+                    End Using
                 Else
                     Report_Prn.PrintSettings.Printer = _PrinterName
                 End If
                 Report_Prn.Print()
         End Select
+        End Using
     End Sub
 #End Region
 
@@ -142,6 +145,7 @@ Partial Public Class frmkczc
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
             BtnSave.Enabled = True
         End Try
@@ -224,6 +228,7 @@ Partial Public Class frmkczc
         '--------------------------------------
         Dim Obj_kc As New Class_SP
         Dim DR As OleDbDataReader = Nothing
+        Dim Committed As Boolean = False
 
         ' Every failure from here jumps to EEE, which rolls back, so no partial document or stock
         ' change is kept.
@@ -369,6 +374,7 @@ Partial Public Class frmkczc
 
             '-----------------
             CNmain.Commit()
+            Committed = True
 
             Me.Cursor = Cursors.Default
             ' Deleting the source pending document happens after the commit, outside the
@@ -409,6 +415,10 @@ Partial Public Class frmkczc
 
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            If Committed Then
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
+                Return Txtdjbh.Text
+            End If
             CNmain.Rollback()
             MsgBox("单据保存失败！" + vbCrLf + vbCrLf + ex.Message, MsgBoxStyle.Critical)
             Return ""
