@@ -59,7 +59,7 @@ Partial Public Class frmpf
             End If
 
         Catch ex As Exception
-
+            MsgBox("单据保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             ' Runs even when Save_dj throws, so the button can never stay disabled.
             BtnSave.Enabled = True
@@ -158,6 +158,7 @@ Partial Public Class frmpf
         Dim i As Integer
         Dim j As Integer
         Dim Zcd_Dj_Type As String
+        Dim Committed As Boolean = False
 
 
         If Check_Save() = False Then
@@ -613,6 +614,7 @@ Partial Public Class frmpf
             ' Anything after Commit, such as deleting the draft or printing, is outside the
             ' transaction and cannot undo the save.
             CNmain.Commit()
+            Committed = True
             Me.Cursor = Cursors.Default
 
 
@@ -681,8 +683,12 @@ Partial Public Class frmpf
         Catch ex As Exception
             Me.Cursor = Cursors.Default
 
-            ' Any exception inside the Try rolls back the whole invoice, reports the message and
-            ' returns "".
+            ' An exception before Commit rolls back the whole invoice, reports the message and
+            ' returns "". After Commit the invoice stays saved and its number is returned.
+            If Committed Then
+                MsgBox("单据保存成功！" & vbCrLf & vbCrLf & "单据编号:" & Txtdjbh.Text & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
+                Return Txtdjbh.Text
+            End If
             CNmain.Rollback()
             MsgBox("单据保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return ""
