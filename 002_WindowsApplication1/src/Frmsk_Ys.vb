@@ -147,7 +147,7 @@ Public Class frmsk_ys
             BtnSave.Enabled = False
             Call save_dj()
         Catch ex As Exception
-
+            Call MsgBox("单据保存操作失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             BtnSave.Enabled = True
         End Try
