@@ -96,8 +96,8 @@ Module Mdl_IC
                 Exit Function
             End If
 
-            Class_IC.hex_asc(DataA, DataH, 16)
-            Ret_Info = Encoding.ASCII.GetString(DataH)
+            Class_IC.hex_asc(DataA, DataH, CShort(LOC_Int_IC_Data_Len))
+            Ret_Info = Encoding.ASCII.GetString(DataH, 0, LOC_Int_IC_Data_Len * 2)
             IC_Read = True
 
         Catch ex As Exception
@@ -139,7 +139,7 @@ Module Mdl_IC
                 IC_Check_Pass = False
                 Exit Function
             End If
-            ' Only letters are checked. A letter outside A-F, in either case, ends the loop early.
+            ' Other characters must be digits. A letter outside A-F, in either case, ends the loop early.
             For loopi = 0 To icPassLen - 1
                 ret = Char.IsLetter(DataS(loopi))
                 If ret = True Then
@@ -150,6 +150,8 @@ Module Mdl_IC
                         If DataS(loopi) < "A" Then Exit For
                         If DataS(loopi) > "F" Then Exit For
                     End If
+                ElseIf DataS(loopi) < "0"c OrElse DataS(loopi) > "9"c Then
+                    Exit For
                 End If
             Next
 
@@ -218,6 +220,8 @@ Module Mdl_IC
                         If DataStr(loopi) < "A" Then Exit For
                         If DataStr(loopi) > "F" Then Exit For
                     End If
+                ElseIf DataStr(loopi) < "0"c OrElse DataStr(loopi) > "9"c Then
+                    Exit For
                 End If
             Next
             ret = (loopi <> DataStr.Length)
