@@ -19,12 +19,15 @@ Module Mdl_软件更新
             UpDB.RunSql("select 名称 from 结算方式 where 名称='微信'", Dr)
             If Dr.HasRows = False Then
                 SQLstr = New Text.StringBuilder
+                If Not IsNothing(Dr) Then Dr.Close()
                 SQLstr.Append("insert into [结算方式] (顺序,名称,金额) values (4,'微信',0)")
                 UpDB.RunSql(SQLstr.ToString)
             End If
+            If Not IsNothing(Dr) Then Dr.Close()
             UpDB.RunSql("select 名称 from 结算方式 where 名称='支付宝'", Dr)
             If Dr.HasRows = False Then
                 SQLstr = New Text.StringBuilder
+                If Not IsNothing(Dr) Then Dr.Close()
                 SQLstr.Append("insert into [结算方式] (顺序,名称,金额) values (4,'支付宝',0)")
                 UpDB.RunSql(SQLstr.ToString)
             End If
@@ -33,6 +36,7 @@ Module Mdl_软件更新
             UpDB.RunSql("select 名称 from 结算方式 where 名称='微信代金券'", Dr)
             If Dr.HasRows = False Then
                 SQLstr = New Text.StringBuilder
+                If Not IsNothing(Dr) Then Dr.Close()
                 SQLstr.Append("insert into [结算方式] (顺序,名称,金额) values (4,'微信代金券',0)")
                 UpDB.RunSql(SQLstr.ToString)
             End If
@@ -41,15 +45,21 @@ Module Mdl_软件更新
 
             UpDB.RunSql("select 名称,权限 from 员工用户组 ", Dr)
             Dim StrZGYH As String, 权限 As String
+            Dim 名称表 As New List(Of String), 权限表 As New List(Of String)
             While Dr.Read = True
                 StrZGYH = OC_DbFiledVal_Ret_StrVal(Dr("名称"))
                 权限 = OC_DbFiledVal_Ret_StrVal(Dr("权限"))
                 权限 = 权限.Replace(":所有仓库:", "")
                 权限 = 权限.Replace(":所有门店:", "")
+                名称表.Add(StrZGYH) : 权限表.Add(权限)
+            End While
+            Dr.Close()
+            For I As Integer = 0 To 名称表.Count - 1
+                StrZGYH = 名称表(I) : 权限 = 权限表(I)
                 ' Doubling single quotes keeps a name such as O'Neil inside the SQL literal as
                 ' O''Neil.
                 UpDB.RunSql("update 员工用户组 set 权限='" & 权限.Replace("'", "''") & "' where 名称='" & StrZGYH.Replace("'", "''") & "'")
-            End While
+            Next
             ' Errors inside it end it without a message. A missing spcmz or spysz table therefore
             ' leaves the default rows absent without notice.
             yszcmz_check(UpDB)
@@ -72,18 +82,21 @@ Module Mdl_软件更新
 
             UpDB.RunSql("select * from spcmz where 名称='均码' ", br)
             If br.HasRows = False Then
+                If Not IsNothing(br) Then br.Close()
                 UpDB.RunSql("insert into spcmz(名称,尺码) values ('均码','均码')")
             End If
             If Not IsNothing(br) Then br.Close()
 
             UpDB.RunSql("select * from spysz where 名称='均色' ", br)
             If br.HasRows = False Then
+                If Not IsNothing(br) Then br.Close()
                 UpDB.RunSql("insert into spysz(名称,颜色) values ('均色','均色')")
             End If
             If Not IsNothing(br) Then br.Close()
 
             UpDB.RunSql("select * from spysz where 名称='全部' ", br)
             If br.HasRows = False Then
+                If Not IsNothing(br) Then br.Close()
                 ' The colours of the '全部' group are separated by '|'.
                 UpDB.RunSql("insert into spysz(名称,颜色) values ('全部','白色|橙色|粉色|黑色|红色|黄色|灰色|金色|蓝色|绿色|银灰|藏青|紫色|棕色')")
             End If
@@ -200,7 +213,7 @@ Module Mdl_软件更新
             While Dr.Read
                 YGZH_sum += 1 : ReDim Preserve StrZGYH(YGZH_sum) : ReDim Preserve StrZGQX(YGZH_sum)
                 StrZGYH(YGZH_sum) = CStr(Dr("名称"))
-                StrZGQX(YGZH_sum) = CStr(Dr("权限"))
+                StrZGQX(YGZH_sum) = OC_DbFiledVal_Ret_StrVal(Dr("权限"))
             End While
             For I = 0 To YGZH_sum
                 ' The right 管理商品产地 marks groups not yet converted. It is removed below, so a
@@ -235,10 +248,10 @@ Module Mdl_软件更新
                 End Select
                 UpDB.RunSql("update 员工信息 set 门店仓库权限=':所有仓库::所有门店:' ")
             End If
-            ' Called with no argument, so it always works on CNmain even when UpDB is another
-            ' connection. It must stay after the spcmz and spysz tables are created, or its
+            ' Called with UpDB, so it works on the connection being upgraded. It must stay after
+            ' the spcmz and spysz tables are created, or its
             ' default group rows cannot be inserted.
-            Must_Update()
+            Must_Update(UpDB)
             If UpDB.DB_Field_Check_exist("供应商信息", "门店名称") = False Then
                 UpDB.DB_field_add("供应商信息", "门店名称", "nvarchar(255) NULL")
                 UpDB.RunSql("update 供应商信息 set 门店名称='所有门店'")
