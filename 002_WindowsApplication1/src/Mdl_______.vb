@@ -34,19 +34,20 @@ Module Mdl_业务单据表格
             If Ywlx = YwDj_Type.Lsd And LOC_Int_QTLS_Disp_Kcsl_ALLCK = 1 Then
                 '完全屏蔽零售单的显示当前仓库库存，这样数据检索量会大大减少；
             Else
-                ' The single-warehouse subquery is not grouped. When colour or size is left empty,
-                ' every matching stock row joins, and the product can appear once for each of
-                ' those rows.
+                ' The single-warehouse subquery is grouped. When colour or size is left empty,
+                ' the matching stock rows are summed, so the product appears once with the
+                ' warehouse total.
                 If Ck_Kcsl_CkName <> "" And Ck_Kcsl_CkName <> "所有仓库" Then
                     '仓库专用
-                    Sqlstr2 = "select 商品编号,数量,仓库 from spyscmb  where 商品编号='" & Sql_Text(Spbh) & "' and 仓库='" & Sql_Text(Ck_Kcsl_CkName) & "'"
+                    Sqlstr2 = "select 商品编号,sum(数量) as 合计数量 from spyscmb  where 商品编号='" & Sql_Text(Spbh) & "' and 仓库='" & Sql_Text(Ck_Kcsl_CkName) & "'"
                     If Ys <> "" Then
                         Sqlstr2 = Sqlstr2 & " and 颜色='" & Sql_Text(Ys) & "'"
                     End If
                     If Cm <> "" Then
                         Sqlstr2 = Sqlstr2 & " and 尺码='" & Sql_Text(Cm) & "'"
                     End If
-                    SqlStr.Append(",ck.数量 as [当前仓库库存]")
+                    Sqlstr2 = Sqlstr2 & " group by 商品编号 "
+                    SqlStr.Append(",ck.合计数量 as [当前仓库库存]")
                     SqlStr.Append(" from [新商品信息] left join (" & Sqlstr2 & ") as ck on 新商品信息.商品编号=ck.商品编号 ")
                     SqlStr.Append(" where ")
                     If Compare_Mode = "=" Then
@@ -61,8 +62,10 @@ Module Mdl_业务单据表格
             End If
             '所有仓库数据，默认
             Sqlstr2 = "select 商品编号,sum(数量) as 合计数量" _
-                & "  from spyscmb  where 商品编号='" & Sql_Text(Spbh) & "'" _
-                & "  and 仓库='" & Sql_Text(Ck_Kcsl_CkName) & "'"
+                & "  from spyscmb  where 商品编号='" & Sql_Text(Spbh) & "'"
+            If Ck_Kcsl_CkName <> "" And Ck_Kcsl_CkName <> "所有仓库" Then
+                Sqlstr2 = Sqlstr2 & "  and 仓库='" & Sql_Text(Ck_Kcsl_CkName) & "'"
+            End If
             If Ys <> "" Then
                 Sqlstr2 = Sqlstr2 & " and 颜色='" & Sql_Text(Ys) & "'"
             End If
@@ -304,6 +307,7 @@ L1:
         End If
         CNmain.RunSql(SqlStr.ToString, sqlrd)
         If sqlrd.HasRows = False Then
+            sqlrd.Close()
             Return Nothing
         Else
             Dim Rec_Index As Integer = 0
@@ -315,6 +319,7 @@ L1:
                 ReDim Ret_SP(0)
                 Ret_SP(0) = OC_DbFiledVal_Ret_StrVal(sqlrd("商品编号"))
             End While
+            sqlrd.Close()
             ' For these document types a single match skips the selection dialog.
             Select Case Ywlx
                 Case YwDj_Type.Lsd, YwDj_Type.Lsthd, YwDj_Type.pf_cjtzd, YwDj_Type.Pf_ydd, YwDj_Type.Pf_zsd
@@ -397,9 +402,11 @@ L1:
             End If
         End If
         If Select_Fm.ShowDialog <> DialogResult.OK Then
+            Select_Fm.Dispose()
             Return Nothing
         End If
 L_Disp_SelectDoc_End:
+        Select_Fm.Dispose()
         ' An empty product code in the first entry is treated as no selection.
         If Ret_Input_Val(0).spbh = "" Then
             Return Nothing
@@ -490,12 +497,14 @@ L_Disp_SelectDoc_End:
         If Spbh Is Nothing Then
             Spbh = ""
         End If
-        ' An open window is reused, and only its product code is changed, so its warehouse stays
-        ' as it was when first opened.
+        ' An open window is reused, and its warehouse and product code are changed; a changed
+        ' warehouse clears the product code first, so the same product is shown again.
         Dim Chck_Form = Check_WinForm_Open(frmdoc_disp_yscm.Name)
         If Not IsNothing(Chck_Form) Then
             ' If updating the open window fails, the error is dropped and a new window is opened.
             Try
+                If DirectCast(Chck_Form, frmdoc_disp_yscm).Ck <> Ck Then DirectCast(Chck_Form, frmdoc_disp_yscm).Spbh = ""
+                DirectCast(Chck_Form, frmdoc_disp_yscm).Ck = Ck
                 DirectCast(Chck_Form, frmdoc_disp_yscm).Spbh = Spbh
                 DirectCast(Chck_Form, frmdoc_disp_yscm).TopMost = True
                 Return
