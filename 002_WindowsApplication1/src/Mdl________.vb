@@ -210,10 +210,10 @@ Module Mdl_单据打开_删除
         Return True
     End Function
     Public Function KH_Save_qc_dj(ByVal Soukhbh As String, ByVal khbh As String, ByVal je As Decimal) As Boolean
-        ' Same pattern for customers. The result of Save_QC_DJ is not checked here.
+        ' Same pattern for customers.
         Dim Frm As New frmpf(YwDj_Type.Pf_zsd, False)
         If Frm Is Nothing OrElse Frm.IsDisposed = True Then Return False
-        Frm.Save_QC_DJ(Soukhbh, khbh, je)
+        If Frm.Save_QC_DJ(Soukhbh, khbh, je) = False Then Return False
         Frm.Dispose()
         Return True
     End Function
