@@ -106,7 +106,7 @@ Module Mdl_促销
         Dim id As Integer = 0, SaleDocNo As String = ""
 
         Try
-            SqlStr = "select top 1 mx.id,mx.单据编号 from  商品促销单明细表 mx left join 商品促销单总表 zb on mx.单据编号=zb.单据编号" & _
+            SqlStr = "select top 1 mx.id,mx.单据编号,mx.已销售数量 from  商品促销单明细表 mx left join 商品促销单总表 zb on mx.单据编号=zb.单据编号" & _
                   " where [商品编号]='" & Replace(Spbh, "'", "''") & "'"
 
             SqlStr += " and 颜色 = '" & Replace(Ys, "'", "''") & "'"
@@ -117,7 +117,7 @@ Module Mdl_促销
             SqlStr += " and  有效 = true "
             If hykh = "" Then SqlStr += " and 只限会员参加 = false "
             SqlStr += " and ([促销门店] like '%:所有门店:%' or [促销门店] like '%:" & Replace(StoreName, "'", "''") & ":%')"
-            SqlStr += " and ([数量]-[已销售数量]>0)"
+            If Sl < 0 Then SqlStr += " and ([已销售数量]>0)" Else SqlStr += " and ([数量]-[已销售数量]>0)"
             SqlStr += " order by mx.[单据编号]"
             If Not IsNothing(Dr) Then Dr.Close()
             CNmain.RunSql(SqlStr, Dr)
@@ -125,10 +125,11 @@ Module Mdl_促销
             Dr.Read()
             id = Dr("id")
             SaleDocNo = Dr("单据编号")
+            If Sl < -OC_DbFiledVal_Ret_DecimalVal(Dr("已销售数量")) Then Sl = -OC_DbFiledVal_Ret_DecimalVal(Dr("已销售数量"))
             If Not IsNothing(Dr) Then Dr.Close()
 
-            ' A negative Sl lowers the count, and the next statement sets it to zero if it drops
-            ' below. 已销售数量 2 with Sl -5 gives -3, then 0.
+            ' A negative Sl lowers the count, but by no more than the line has sold, so 已销售数量 2
+            ' with Sl -5 gives 0. The next statement still sets it to zero if it drops below.
             CNmain.RunSql("update 商品促销单明细表 set 已销售数量=已销售数量+" & Sl & " where id=" & id & " and [商品编号]='" & Replace(Spbh, "'", "''") & "' and [颜色]='" & Replace(Ys, "'", "''") & "' and [尺码]='" & Replace(Cm, "'", "''") & "' and 单据编号='" & Replace(SaleDocNo, "'", "''") & "'")
             CNmain.RunSql("update 商品促销单明细表 set 已销售数量=0 where id=" & id & " and 已销售数量<0")
 
