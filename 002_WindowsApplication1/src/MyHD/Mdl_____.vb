@@ -842,7 +842,7 @@ next_Hdij:
         Dim tmp_hd(0) As _HD_GDZHXS
 
         tmp_hd = HD_GDZHXS_Read_ALL(HDBH)
-        If tmp_hd Is Nothing Then
+        If tmp_hd Is Nothing OrElse tmp_hd(0).HDspbh Is Nothing Then
             Return False
         End If
         If Check_HD_GDZHXS_Allow_Flag(Fqt, tmp_hd(0), True) = False Then
@@ -954,7 +954,7 @@ next_Hdij:
 
                 Fqt.DGV.Rows(dg_row).Cells("金额").Value = Fqt.DGV.Rows(dg_row).Cells("数量").Value * Fqt.DGV.Rows(dg_row).Cells("单价").Value * Fqt.DGV.Rows(dg_row).Cells("折扣").Value
                 Fqt.JE_Row_Chg(3, Fqt.DGV.Rows(dg_row), Fqt.DGV.Rows(dg_row).Cells("数量").Value, Fqt.DGV.Rows(dg_row).Cells("金额").Value)
-                hj_use_sl = hj_use_sl - dgv_sl
+                hj_use_sl = hj_use_sl - Math.Min(hj_use_sl, dgv_sl)
                 ret_flag = True
             Next
 
@@ -1057,7 +1057,7 @@ up_done:
             ' Example: SaleSPsl 2, HDspsl 1, five 满足 units and three 活动 units. The multiplier is
             ' Int(5 / 2) = 2, so four 满足 units are marked and two 活动 units are zeroed.
             hj_Use_Multiplier = Int(hj_sl / HD_GspZsp.SaleSPsl)
-            If hj_sl >= hj_Use_Multiplier * HD_GspZsp.SaleSPsl Then '满足的hj_sl大于等于使用的数量 可以参加活动
+            If hj_Hdsl >= hj_Use_Multiplier * HD_GspZsp.HDspsl Then '活动商品数量足够 按满足倍数使用
                 hj_use_sl = hj_Use_Multiplier * HD_GspZsp.SaleSPsl '分批使用数量
                 hj_use_hdsl = hj_Use_Multiplier * HD_GspZsp.HDspsl
             Else
