@@ -346,11 +346,11 @@ Partial Module Mdl_公共子程序
         Return (dt.ToString("yyyy-MM-dd") & " 00:00:00")
     End Function
     Function Get_CurWeek_First_DateTime() As Date
-        ' Weekday with Sunday as first day gives Monday = 2, so going back (Weekday - 2) days
-        ' reaches this week's Monday. On Sunday the value is 1, so one day is added and the
-        ' following Monday is returned. The time is one second past midnight, and the string built
+        ' Weekday with Monday as first day gives Monday = 1 and Sunday = 7, so going back
+        ' (Weekday - 1) days reaches this week's Monday, also on Sunday. The time is one second
+        ' past midnight, and the string built
         ' with OC_format_Date must parse back as a Date.
-        Dim dt As Date = (DateAdd(DateInterval.Day, 0 - (Weekday(Now(), FirstDayOfWeek.Sunday) - 2), Date.Today).ToString(OC_format_Date) & " 00:00:01")
+        Dim dt As Date = (DateAdd(DateInterval.Day, 0 - (Weekday(Now(), FirstDayOfWeek.Monday) - 1), Date.Today).ToString(OC_format_Date) & " 00:00:01")
         Return dt
     End Function
     Function Get_CurMonth_First_Date() As Date
