@@ -30,8 +30,9 @@ Partial Module Mdl_公共子程序
         Dim Dlg As New frmenter("进入系统")
         ' A cancelled login leaves every other window already closed and the operator label
         ' unchanged.
-        If Dlg.ShowDialog() = DialogResult.Cancel Then Exit Sub
+        If Dlg.ShowDialog() = DialogResult.Cancel Then Dlg.Dispose() : Exit Sub
         Frmmain.Lbcurgh.Text = Dlg.Cmbgh.Text
+        Dlg.Dispose()
         If Re_open_Frmqt_flag Then
             Re_Frmqt = New frmqt(True)
             If Re_Frmqt Is Nothing OrElse Re_Frmqt.IsDisposed Then Exit Sub
