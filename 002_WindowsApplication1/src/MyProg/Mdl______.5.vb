@@ -252,9 +252,9 @@ Lab_U7:
                     ' e.g. O'Neil becomes 'O''Neil'.
                     Select Case mRs.GetFieldType(mRs.GetOrdinal(DstP_Field(i)))
                         Case GetType(Integer), GetType(Decimal), GetType(Boolean)
-                            Strsql &= " " & mRs(DstP_Field(i)) & " ,"
+                            Strsql &= " " & If(IsDBNull(mRs(DstP_Field(i))), "null", mRs(DstP_Field(i))) & " ,"
                         Case GetType(Date)
-                            Strsql &= "###" & CDate(mRs(DstP_Field(i))).ToString(OC_format_DateTime) & "###,"
+                            If IsDBNull(mRs(DstP_Field(i))) Then Strsql &= " null ," Else Strsql &= "###" & CDate(mRs(DstP_Field(i))).ToString(OC_format_DateTime) & "###,"
                         Case Else
                             Strsql &= "'" & mRs(DstP_Field(i)).ToString.Replace("'", "''") & "',"
                     End Select
@@ -289,10 +289,6 @@ Lab_U7:
         Dim mRs As OleDbDataReader = Nothing
 
         Try
-            ' Rows are deleted before the file is opened or compared. A later failure leaves the
-            ' main table without them.
-            If Del_Owner_ALL_Rec_Flag = True Then CNmain.RunSql(" delete * from " & TableName) '删除全部记录
-
             CN_Dst.OpenDb("access", FN, "admin", Mdb_Pass, "")
             DstP_Field = Get_MdbFN_ALL_Fields_Name(CN_Dst, TableName)
             SouP_Field = Get_CNmain_ALL_Fields_Name(TableName)
@@ -307,6 +303,10 @@ Lab_U7:
             If Not IsNothing(mRs) Then mRs.Close()
             CN_Dst.RunSql("select * from " & TableName, mRs)
 
+            ' Rows are deleted only after the file is opened and compared. A later failure leaves
+            ' the main table without them.
+            If Del_Owner_ALL_Rec_Flag = True Then CNmain.RunSql(" delete * from " & TableName) '删除全部记录
+
             While mRs.Read
                 InsertSql = "insert into " & TableName & "("
                 For I As Integer = 0 To SouP_Field.GetUpperBound(0)
@@ -318,9 +318,9 @@ Lab_U7:
 
                     Select Case mRs.GetFieldType(mRs.GetOrdinal(SouP_Field(i)))
                         Case GetType(Integer), GetType(Decimal), GetType(Boolean)
-                            InsertSql &= " " & mRs(SouP_Field(i)) & " ,"
+                            InsertSql &= " " & If(IsDBNull(mRs(SouP_Field(i))), "null", mRs(SouP_Field(i))) & " ,"
                         Case GetType(Date)
-                            InsertSql &= "###" & CDate(mRs(SouP_Field(i))).ToString(OC_format_DateTime) & "###,"
+                            If IsDBNull(mRs(SouP_Field(i))) Then InsertSql &= " null ," Else InsertSql &= "###" & CDate(mRs(SouP_Field(i))).ToString(OC_format_DateTime) & "###,"
                         Case Else
                             InsertSql &= "'" & mRs(SouP_Field(i)).ToString.Replace("'", "''") & "',"
                     End Select
