@@ -310,8 +310,8 @@ errhand:
                 Exit Sub
             End If
             Dim Ycolname_Param As String = ""
-            ' Ycol_arr starts with one empty slot. If none of Ycolname is visible, that empty name
-            ' is what gets charted.
+            ' Ycol_arr starts with one empty slot. If none of Ycolname is visible, nothing is
+            ' charted.
             Dim Ycol_arr(0) As String
             Dim ii As Integer = -1
             For i As Integer = 0 To Ycolname.GetUpperBound(0)
@@ -321,6 +321,10 @@ errhand:
                     Ycol_arr(ii) = Ycolname(i)
                 End If
             Next
+            If ii < 0 Then
+                MessageBox.Show("表格中没有可显示的数值列！")
+                Exit Sub
+            End If
             ' Two or more visible value columns make the user pick one; a single one is used
             ' directly.
             If Ycol_arr.GetUpperBound(0) >= 1 Then '大于1个须选择
@@ -337,6 +341,10 @@ errhand:
             If DgvTotalRow > 40 Then
                 num_str = InputBox("选择图表显示的表格行数（从第1行起,最大行数到:" & DgvTotalRow & "):", "选择行数", DgvTotalRow)
                 If IsNumeric(num_str) = False Then Exit Sub
+                If CDbl(num_str) < 1 Or CDbl(num_str) > DgvTotalRow Then
+                    MessageBox.Show("您录入的行数超出了范围！")
+                    Exit Sub
+                End If
                 DispDataRowNum = CInt(num_str)
             Else
                 DispDataRowNum = DgvTotalRow
