@@ -318,6 +318,7 @@ Partial Module Mdl_公共子程序
         Fastreport_Prn.Mdl_prn.Prn_Fill_Dgv_To_DataTable(A_Dt_Selected_Tmc, Dgv)
 
         A_Report = New FastReport.Report
+        Try
         ' Reports must use the table names "公司信息" and "明细记录" set above, or their bands get no
         ' data.
         A_Report.RegisterData(A_DS)
@@ -331,8 +332,7 @@ Partial Module Mdl_公共子程序
         End If
 
         If _PrinterName = "" Then
-            Dim F As frmprndj
-            F = New frmprndj(Dgv, CStr(IIf(_FrxFilename <> "", _FrxFilename, Mdl_全局变量.LOC_Str_PrnFile_spbq)), Bq_Type)
+            Using F As New frmprndj(Dgv, CStr(IIf(_FrxFilename <> "", _FrxFilename, Mdl_全局变量.LOC_Str_PrnFile_spbq)), Bq_Type)
             F.cmbprnfilename.Visible = True
             If F.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
             If F.cmbprnfilename.Text = "" Then Exit Sub
@@ -346,12 +346,16 @@ Partial Module Mdl_公共子程序
                 A_Report.Show(True)
                 Exit Sub
             End If
+            End Using
         Else
             A_Report.PrintSettings.Printer = _PrinterName
         End If
 
         A_Report.PrintSettings.ShowDialog = False
         A_Report.Print()
+        Finally
+            A_Report.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
