@@ -52,13 +52,13 @@ Partial Module Mdl_公共子程序
             Dim SPBM As String = ""
             ' The grid must have columns named 商品编号, 商品名称 and 条形码. All three are read before the
             ' menu item is checked, even when only one of them is copied.
-            SPBM = .CurrentRow.Cells("商品编号").Value.ToString
+            SPBM = Convert.ToString(.CurrentRow.Cells("商品编号").Value)
 
             Dim SPMC As String = ""
-            SPMC = .CurrentRow.Cells("商品名称").Value.ToString
+            SPMC = Convert.ToString(.CurrentRow.Cells("商品名称").Value)
 
             Dim M条形码 As String = ""
-            M条形码 = .CurrentRow.Cells("条形码").Value.ToString
+            M条形码 = Convert.ToString(.CurrentRow.Cells("条形码").Value)
 
             Select Case Object_Name
                 Case "查看商品"
@@ -286,6 +286,7 @@ Partial Module Mdl_公共子程序
                 rd.Read()
                 myPX = rd("顺序") + 1
             End If
+            rd.Close()
 
             ' 将编号写入库存中
             CNmain.RunSql("insert into [类别] (顺序,类别,类别层次,项目) values (" & myPX & ",'" & Replace(lbmc, "'", "''") & "'," & 1 & ",'" _
@@ -299,6 +300,9 @@ Partial Module Mdl_公共子程序
         Catch ex As Exception
             MessageBox.Show("添加信息:" & LbType & " 失败！" & vbCrLf & ex.Message)
             Return False
+
+        Finally
+            If IsNothing(rd) = False Then rd.Close()
 
         End Try
     End Function
