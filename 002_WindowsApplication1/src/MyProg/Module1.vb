@@ -27,9 +27,10 @@ Partial Module Mdl_公共子程序
             End If
             Dim fkm As String = ""
 
-            Dim frm As New frmpay_input_fkm(zfje.ToString("0.00"))
-            If frm.ShowDialog <> Windows.Forms.DialogResult.OK Then Return ""
-            fkm = frm.txtfkm.Text
+            Using frm As New frmpay_input_fkm(zfje.ToString("0.00"))
+                If frm.ShowDialog <> Windows.Forms.DialogResult.OK Then Return ""
+                fkm = frm.txtfkm.Text
+            End Using
             If String.IsNullOrEmpty(fkm) Then Return ""
             ' Codes shorter than 10 characters are rejected here, which also keeps the
             ' two-character Substring below in range.
@@ -113,11 +114,12 @@ Partial Module Mdl_公共子程序
     End Function
 
     Public Function Selct_btn_info_RetMC(ByVal Mc() As String, ByVal TitleName As String, Optional ByVal Font_Bold_Mc As String = "") As String
-        Dim frm As New frmselect_Btn
-        frm.Disp_Info(Mc, TitleName, Font_Bold_Mc)
-        If frm.ShowDialog = DialogResult.OK Then
-            Return frm.Ret_Mc
-        End If
+        Using frm As New frmselect_Btn
+            frm.Disp_Info(Mc, TitleName, Font_Bold_Mc)
+            If frm.ShowDialog = DialogResult.OK Then
+                Return frm.Ret_Mc
+            End If
+        End Using
         Return ""
     End Function
 
@@ -199,16 +201,17 @@ Partial Module Mdl_公共子程序
 
     Public Function Select_info(ByVal InfoType As String) As String
 
-        Dim frm As New Frminfo
+        Using frm As New Frminfo
 
-        If frm Is Nothing OrElse frm.IsDisposed Then Return ""
-        frm.Set_Item_Type = InfoType
-        frm.Set_Select_Mode()
+            If frm Is Nothing OrElse frm.IsDisposed Then Return ""
+            frm.Set_Item_Type = InfoType
+            frm.Set_Select_Mode()
 
-        ' A value is returned only when the dialog closes with OK. Otherwise the result is "".
-        If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Return frm.get_select_val()
-        End If
+            ' A value is returned only when the dialog closes with OK. Otherwise the result is "".
+            If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                Return frm.get_select_val()
+            End If
+        End Using
 
         Return ""
 
