@@ -208,8 +208,8 @@ Partial Public Class UC_find_windows_sp
             ' applies even while the state panel is hidden. The dates below behave the same way.
             If LOA_Int_FDJG_Use = 0 Or StoreName = "" Or StoreName = "所有门店" Then
                 Dim xslsj1 As Decimal = CDec(txtLSJ1.Text)
-                ' When txtLSJ2 is not numeric the upper bound stays 0. "价格区间" with 50 and a blank
-                ' upper bound gives >= 50 and <= 0.
+                ' When txtLSJ2 is not numeric no upper bound is applied. "价格区间" with 50 and a blank
+                ' upper bound gives >= 50.
                 Dim xslsj2 As Decimal = 0
                 '价格的上下限
                 If IsNumeric(txtLSJ2.Text) = True Then
@@ -227,7 +227,8 @@ Partial Public Class UC_find_windows_sp
                     Case "小于等于"
                         GetSelectSql = GetSelectSql & " and [新商品信息].[零售价]<= " & xslsj1
                     Case "价格区间"
-                        GetSelectSql = GetSelectSql & " and [新商品信息].[零售价]>= " & xslsj1 & " and [新商品信息].[零售价]<= " & xslsj2
+                        GetSelectSql = GetSelectSql & " and [新商品信息].[零售价]>= " & xslsj1
+                        If IsNumeric(txtLSJ2.Text) = True Then GetSelectSql = GetSelectSql & " and [新商品信息].[零售价]<= " & xslsj2
                 End Select
             Else
                 ' When LOA_Int_FDJG_Use is non-zero and one store is named, prices come from 分店价格表
@@ -253,7 +254,8 @@ Partial Public Class UC_find_windows_sp
                     Case "小于等于"
                         selectfdzj = selectfdzj & " and [零售价]<= " & xslsj1
                     Case "价格区间"
-                        selectfdzj = selectfdzj & " and [零售价]>= " & xslsj1 & " and [零售价]<= " & xslsj2
+                        selectfdzj = selectfdzj & " and [零售价]>= " & xslsj1
+                        If IsNumeric(txtLSJ2.Text) = True Then selectfdzj = selectfdzj & " and [零售价]<= " & xslsj2
                 End Select
                 GetSelectSql = GetSelectSql & " and [新商品信息].[商品编号] in (" & selectfdzj & ")"
 
