@@ -18,6 +18,7 @@ Public Class frmDoc_Find
     Dim Sumcol_hjcols() As String = {"库存数"}
 
     Dim Cur_Find_Type As String = "sql"
+    Private Cur_Outform_in_Sqlstr As String = ""
     Private Dgv_Select_Focust_Flag As Boolean = False
     '加载窗体
     Public Sub New()
@@ -224,6 +225,7 @@ Public Class frmDoc_Find
         End If
 
         Cur_Find_Type = "outform_in_sqlstr"
+        Cur_Outform_in_Sqlstr = Outform_in_Sqlstr
         Find_sp(Cur_Find_Type, Outform_in_Sqlstr)
     End Sub
     ''' <summary>
@@ -692,7 +694,9 @@ Public Class frmDoc_Find
         Dim frm0 As New Frmselect_window
         frm0.btnall.Text = "所有商品"
         frm0.btnselect.Text = "选中的商品"
-        Return frm0.ShowDialog()
+        Dim Ret As Integer = frm0.ShowDialog()
+        frm0.Dispose()
+        Return Ret
     End Function
 
     ''' <summary>
@@ -786,6 +790,7 @@ Public Class frmDoc_Find
         If frm0 Is Nothing OrElse frm0.IsDisposed Then Exit Sub
 
         frm0.ShowDialog()
+        frm0.Dispose()
     End Sub
 
     ''' <summary>
@@ -1100,7 +1105,8 @@ Public Class frmDoc_Find
         If spBh = "" Then Return
 
         Dim frm0 As New frmDoc_Chgkcsl(spBh, "")
-        If frm0.ShowDialog = Windows.Forms.DialogResult.OK Then Call Find_sp("sql")
+        If frm0.ShowDialog = Windows.Forms.DialogResult.OK Then Call Find_sp(Cur_Find_Type, Cur_Outform_in_Sqlstr)
+        frm0.Dispose()
 
     End Sub
 
