@@ -184,6 +184,15 @@ Public Class frmGroup_Ys
         End Select
     End Sub
 
+    Private Sub DGV_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellEndEdit
+        ' The typed text is committed after CellValidating, so the rules are applied again once
+        ' the edit has ended.
+        If DGV.Columns(e.ColumnIndex).Name.ToUpper = UCase("组名称") Then
+            Dim V As String = "" & DGV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+            If Not V.Equals(OC_Str_Rules(V)) Then DGV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = OC_Str_Rules(V)
+        End If
+    End Sub
+
     Private Sub BtnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSave.Click
 
         ' Blank group names are not checked, so any number of blank rows may stay.
@@ -221,7 +230,7 @@ Public Class frmGroup_Ys
                     ysaryname(count) = DGV.Rows(I).Cells("组名称").Value.ToString()
                     yscolary(count) = DGV.Rows(I).Cells("原名称").Value.ToString()
                     Dim tmpstr As String = ""
-                    For J As Integer = 1 To DGV.Columns.Count - 3
+                    For J As Integer = 1 To DGV.Columns.Count - 2
                         If DGV.Rows(I).Cells(J).Value.ToString() = "" Then Continue For
                         For K As Integer = J + 1 To DGV.Columns.Count - 2
                             ' Under Option Compare Text this comparison ignores case, so "Red" and
