@@ -12,7 +12,7 @@ Public Class frmset_runsql
             MessageBox.Show("请先选择一个执行对象！")
             Exit Sub
         End If
-        If txtsql.Text = "" Then
+        If txtsql.Text.Trim() = "" Then
             MessageBox.Show("请先录入sql命令！")
             Exit Sub
         End If
@@ -20,7 +20,7 @@ Public Class frmset_runsql
             txtsql.Text = txtsql.Text.Trim()
             Sysrec_Add(Now, OC_Curr_Gh, txtsql.Text.Replace("'", "''").Replace("""", """"))
 
-            If txtsql.Text.Substring(0, 7).ToLower = "select " Then
+            If txtsql.Text.ToLower.StartsWith("select ") Then
 
 
                 Dim rd As OleDbDataReader = Nothing
