@@ -189,8 +189,9 @@ Public Class frmabout
     ''' dialog returns.
     ''' </summary>
     Private Sub btnsoft_update_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsoft_update.Click
-        Dim frm As New FrmSet_SoftUpdate
-        frm.ShowDialog()
+        Using frm As New FrmSet_SoftUpdate
+            frm.ShowDialog()
+        End Using
     End Sub
 
     Public Sub New()
