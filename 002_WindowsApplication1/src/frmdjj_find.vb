@@ -233,7 +233,7 @@ Public Class frmdjj_find
         Me.DialogResult = DialogResult.OK
     End Sub
     Private Sub Ret_jhm() '返回券号码（选择单行）
-        If Me.DGV.CurrentRow Is Nothing Then
+        If Me.DGV.CurrentRow Is Nothing OrElse Me.DGV.CurrentRow.Cells("券号码").Value.ToString = "" Then
             MsgBox("请先选择表格中的券号码！", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -331,6 +331,7 @@ Public Class frmdjj_find
             Ofrm = New frmDjj_Mult_chg(T_jhms)
             If Ofrm Is Nothing OrElse Ofrm.IsDisposed Then Exit Sub
             Ofrm.ShowDialog()
+            Ofrm.Dispose()
 
         Catch ex As Exception
             MessageBox.Show("更改失败！" & vbCrLf & ex.Message)
