@@ -128,7 +128,9 @@ Public Class frmdoc_disp_yscm
             If GH.ShowDialog() = Windows.Forms.DialogResult.OK And _Spbh <> "" Then
                 Disp_YsCm()
             End If
+            GH.Dispose()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             ' Restored in Finally, so it also runs after Exit Sub or an error.
             TopMost = True
@@ -141,6 +143,7 @@ Public Class frmdoc_disp_yscm
         If f.ShowDialog = Windows.Forms.DialogResult.OK Then
             DGVYsCmHeight_Set()
         End If
+        f.Dispose()
         TopMost = True
     End Sub
 End Class
