@@ -104,6 +104,8 @@ Public Class frmdoc_input_yscm
                 CmbYs.Font = DGV.DefaultCellStyle.Font
                 CmbYs.Visible = True
                 CmbYs.Focus()
+            Else
+                CmbYs.Visible = False
             End If
 
         Catch ex As Exception
@@ -140,6 +142,15 @@ Public Class frmdoc_input_yscm
         Dim colname As String = DGV.Columns(e.ColumnIndex).Name.ToString
         If colname = "名称" Then
             DGV.CurrentCell.Value = OC_Str_Rules(e.FormattedValue.ToString)
+        End If
+    End Sub
+
+    Private Sub DGV_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellEndEdit
+        ' The typed text is committed after CellValidating, so the rules are applied again once
+        ' the edit has ended.
+        If DGV.Columns(e.ColumnIndex).Name.ToUpper = UCase("名称") Then
+            Dim V As String = "" & DGV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+            If Not V.Equals(OC_Str_Rules(V)) Then DGV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = OC_Str_Rules(V)
         End If
     End Sub
 
@@ -225,12 +236,20 @@ Public Class frmdoc_input_yscm
     Private Sub btnsetys_Click(sender As System.Object, e As System.EventArgs) Handles btnsetys.Click
         Set_yscm("颜色")
         CmbYs.Items.Clear()
-        Fill_Ys(CmbYs)
+        If Item_Type = "颜色" Then
+            Fill_Ys(CmbYs)
+        Else
+            Fill_Cm(CmbYs)
+        End If
     End Sub
 
     Private Sub btnsetcm_Click(sender As System.Object, e As System.EventArgs) Handles btnsetcm.Click
         Set_yscm("尺码")
         CmbYs.Items.Clear()
-        Fill_Cm(CmbYs)
+        If Item_Type = "颜色" Then
+            Fill_Ys(CmbYs)
+        Else
+            Fill_Cm(CmbYs)
+        End If
     End Sub
 End Class
