@@ -616,6 +616,7 @@ ReCheck:
             Exit Sub
         End If
         Me.Cursor = Cursors.WaitCursor
+        Try
         ' Rows are written one at a time. If one fails, the loop stops, and rows already written
         ' stay written.
         For i As Integer = 0 To Index
@@ -646,7 +647,9 @@ ReCheck:
                 SPF.TxtSpbh.Text = Spbh_Arr(i)
                 SPF.cmbys.Text = Ys_Arr(i)
                 SPF.cmbcm.Text = Cm_Arr(i)
-                If SPF.Save_Add(False, False) = False Then
+                Dim Add_Ok As Boolean = SPF.Save_Add(False, False)
+                SPF.Dispose()
+                If Add_Ok = False Then
                     Exit Sub
                 End If
                 Continue For
@@ -658,11 +661,11 @@ ReCheck:
             ' stored values. Only the shared fields, the code, the colour and the size are then
             ' overwritten.
             SPF1 = Read_doc_info(Old_SpbhArr(i))
-            SPF1.chkspbh_auto.Checked = False
 
             If SPF1 Is Nothing Then
                 Exit Sub
             End If
+            SPF1.chkspbh_auto.Checked = False
             If Write_info_To_Doc(SPF1) = False Then
                 Exit Sub
             End If
@@ -674,14 +677,16 @@ ReCheck:
             ' SP_Chg is keyed by the original code, which lets a row change its product code in
             ' place.
             SPF1.Write_xx_To_SP(SP)
+            SPF1.Dispose()
             '更改 商品
             If SP.SP_Chg(Old_SpbhArr(i), "更改商品", False) = False Then
                 Exit Sub
             End If
 
         Next
-
-        Me.Cursor = Cursors.Default
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
         ' OK tells the caller that products were saved.
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
@@ -853,6 +858,7 @@ ReCheck:
             txtKhao.Text = khao
             If khao = "" Then
                 MessageBox.Show("当前选中的商品款号为空!")
+                frm.Dispose()
                 Exit Sub
             End If
             LoadDoc(txtKhao.Text)
