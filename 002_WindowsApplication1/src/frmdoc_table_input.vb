@@ -578,8 +578,8 @@ Public Class frmdoc_table_input
         SP.Spxx.Pp = OC_Str_Rules(dr.Cells("品牌").Value.ToString)
         SP.Spxx.Hjh = OC_Str_Rules(dr.Cells("货架号").Value.ToString)
 
-        If IsNumeric(dr.Cells("库存上限").Value.ToString) Then SP.Spxx.KcXx = CDec(dr.Cells("库存上限").Value.ToString) Else SP.Spxx.KcXx = 0
-        If IsNumeric(dr.Cells("库存下限").Value.ToString) Then SP.Spxx.KcSx = CDec(dr.Cells("库存下限").Value.ToString) Else SP.Spxx.KcSx = 0
+        If IsNumeric(dr.Cells("库存下限").Value.ToString) Then SP.Spxx.KcXx = CDec(dr.Cells("库存下限").Value.ToString) Else SP.Spxx.KcXx = 0
+        If IsNumeric(dr.Cells("库存上限").Value.ToString) Then SP.Spxx.KcSx = CDec(dr.Cells("库存上限").Value.ToString) Else SP.Spxx.KcSx = 0
         If IsNumeric(dr.Cells("成本单价").Value.ToString) Then SP.Spxx.Cbj = CDec(dr.Cells("成本单价").Value.ToString) Else SP.Spxx.Cbj = 0
         If IsNumeric(dr.Cells("最后进货价").Value.ToString) Then SP.Spxx.Zhjhj = CDec(dr.Cells("最后进货价").Value.ToString) Else SP.Spxx.Zhjhj = 0
 
