@@ -433,6 +433,8 @@ Public Class frmdoc_Yw_add     '---调用方法: 创建 frmdoc_Yw_add 的实例 
     Private Sub BtnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOk.Click
         ' Used-only layout: each row with a non-zero quantity becomes one line for the row's
         ' product. OK is returned even if nothing was entered, and Innum then stays -1.
+        Innum = -1
+        In_data = Nothing
         If optdisp_use.Checked Then
             Dim dgvr As DataGridViewRow
             Dim spbh As String
@@ -472,6 +474,7 @@ Public Class frmdoc_Yw_add     '---调用方法: 创建 frmdoc_Yw_add 的实例 
             ' and size, only the code, colour and size are changed before saving.
             Frm = New FrmDOC("", True)
             If IsNothing(Frm) OrElse Frm.IsDisposed Then Exit Sub
+            Try
             Frm.txtKhao.Text = txtKhao.Text
             Frm.Txtspmc.Text = Txtspmc.Text
             Frm.CmbLb.Text = CmbLb.Text
@@ -540,6 +543,9 @@ Public Class frmdoc_Yw_add     '---调用方法: 创建 frmdoc_Yw_add 的实例 
 
                 Next Ii
             Next dgvr
+            Finally
+                Frm.Dispose()
+            End Try
         End If
         ' This is reached only when every cell was handled, and it closes the modal dialog.
         Me.DialogResult = DialogResult.OK
@@ -744,6 +750,7 @@ Public Class frmdoc_Yw_add     '---调用方法: 创建 frmdoc_Yw_add 的实例 
         Fdoc = New FrmDOC("", True)
         If IsNothing(Fdoc) OrElse Fdoc.IsDisposed Then Exit Sub
         Fdoc.ShowDialog()
+        Fdoc.Dispose()
         If txtKhao.Text <> "" Then
             LoadDoc(txtKhao.Text)
         End If
@@ -754,6 +761,7 @@ Public Class frmdoc_Yw_add     '---调用方法: 创建 frmdoc_Yw_add 的实例 
         Fdoc = New frmdoc_khao(txtKhao.Text)
         If IsNothing(Fdoc) OrElse Fdoc.IsDisposed Then Exit Sub
         Fdoc.ShowDialog()
+        Fdoc.Dispose()
         If txtKhao.Text <> "" Then
             LoadDoc(txtKhao.Text)
         End If
@@ -776,6 +784,7 @@ Public Class frmdoc_Yw_add     '---调用方法: 创建 frmdoc_Yw_add 的实例 
             txtKhao.Text = khao
             If khao = "" Then
                 MessageBox.Show("当前选中的商品款号为空!")
+                frm.Dispose()
                 Exit Sub
             End If
             LoadDoc(txtKhao.Text)
