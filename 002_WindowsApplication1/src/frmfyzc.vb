@@ -205,6 +205,9 @@ Public Class frmfyzc
         Call Uc_Gys1.Fill_Val(True, Nothing)
         ' Company is the default type. The radio handler then hides both counterpart panels and
         ' the amount panel.
+        Optdwtype_gs.Visible = True
+        Optdwtype_gys.Visible = True
+        Optdwtype_kh.Visible = True
         Optdwtype_gs.Checked = True
     End Sub
     Private Sub focusmove_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs  _
@@ -481,7 +484,7 @@ Flag_1:         'New
                     Call Clear_val(False)
                 End If
             Catch ex As Exception
-
+                MsgBox("单据保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             End Try
 
         Finally
@@ -661,7 +664,6 @@ Flag_neraly_Err:
     Public Sub Prn_Dj(Optional ByVal _PrinterName As String = "", Optional ByVal _Edit_Flag As Boolean = False, Optional ByVal _FrxFilename As String = "")
         Dim MyDataSet = New DataSet()
         Try
-            Dim dr As DataRow
             ' The category combo floats over the grid and would otherwise stay on screen while
             ' rows are removed.
             cmbLB.Visible = False
@@ -711,7 +713,7 @@ Flag_neraly_Err:
             ' always kept.
             For I As Integer = DGV.Rows.Count - 1 To 1 Step -1
                 If DGV.Rows(I).Cells("费用类别").Value.ToString = "" Then
-                    DGV.Rows.RemoveAt(I)
+                    Dt.Rows.RemoveAt(I)
                 Else
                     Exit For
                 End If
@@ -719,7 +721,7 @@ Flag_neraly_Err:
 
             Call Prn_Fill_Dgv_To_DataTable(Dt单据明细, DGV)
 
-            Dim objRpt = New FastReport.Report()
+            Using objRpt As New FastReport.Report()
             objRpt.RegisterData(MyDataSet)
             objRpt.PrintSettings.ShowDialog = False
             If _Edit_Flag = True Then
@@ -730,7 +732,7 @@ Flag_neraly_Err:
                 ' An empty printer name opens the chooser dialog. Any other name prints straight
                 ' to that printer.
                 If _PrinterName = "" Then
-                    Dim f As New frmprndj(DGV, LOC_Str_PrnFile_fyzc, YwDj_Type.Fyzc)
+                    Using f As New frmprndj(DGV, LOC_Str_PrnFile_fyzc, YwDj_Type.Fyzc)
                     If f.ShowDialog = Windows.Forms.DialogResult.OK Then
                         objRpt.PrintSettings.Printer = f.CmbPrinter.Text
                         objRpt.PrintSettings.Copies = f.NUDcopierNum.Value
@@ -743,14 +745,20 @@ Flag_neraly_Err:
                         ' refilled.
                         GoTo Flag_Refill
                     End If
+                    End Using
                 Else
                     objRpt.PrintSettings.Printer = _PrinterName
                 End If
                 objRpt.Print()
             End If
+            End Using
 ' Every path through the print branch ends here. The grid is padded back to Row_Num rows so entry
 ' can go on after printing.
 Flag_Refill:
+        Catch ex As Exception
+            MessageBox.Show("打印失败！" & vbCrLf & ex.Message)
+        Finally
+            Dim dr As DataRow
             Dt = New DataTable
             Dt = DGV.DataSource
             ' Counting starts at the remaining row count. Example: 3 rows left gives new rows
@@ -765,8 +773,6 @@ Flag_Refill:
             Next
             DGV.DataSource = Dt
 
-        Catch ex As Exception
-            MessageBox.Show("打印失败！" & vbCrLf & ex.Message)
         End Try
     End Sub
     Private Sub BtnFind_dj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFind_dj.Click
