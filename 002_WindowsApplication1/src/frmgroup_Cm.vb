@@ -119,8 +119,8 @@ Public Class frmgroup_Cm
                 Exit Sub
             End If
             Dim curcol As Integer = DGV.CurrentCell.ColumnIndex
-            If curcol <> DGV.Columns("组名称").Index AndAlso _
-              curcol <> DGV.Columns("原名称").Index Then
+            If curcol = DGV.Columns("组名称").Index OrElse _
+              curcol = DGV.Columns("原名称").Index Then
                 CmbCm.Visible = False
             Else
                 Dim r As Rectangle = DGV.GetCellDisplayRectangle( _
@@ -173,12 +173,19 @@ Public Class frmgroup_Cm
         Dim ss As String = DGV.Columns(e.ColumnIndex).Name.ToString
         Select Case ss
             Case "组名称"
-                ' The group name is replaced by the result of OC_Str_Rules before the edit is
-                ' committed.
                 DGV.CurrentCell.Value = OC_Str_Rules(e.FormattedValue.ToString)
             Case Else
 
         End Select
+    End Sub
+
+    Private Sub DGV_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellEndEdit
+        ' The typed text is committed after CellValidating, so the rules are applied again once
+        ' the edit has ended.
+        If DGV.Columns(e.ColumnIndex).Name.ToUpper = UCase("组名称") Then
+            Dim V As String = "" & DGV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+            If Not V.Equals(OC_Str_Rules(V)) Then DGV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = OC_Str_Rules(V)
+        End If
     End Sub
 
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
@@ -227,7 +234,7 @@ Public Class frmgroup_Cm
                     ' sizes come next, and 原名称 is last. A size repeated in the same row ends the
                     ' save here, before anything is deleted. The Finally block still resets the
                     ' cursor.
-                    For j As Integer = 1 To DGV.Columns.Count - 3
+                    For j As Integer = 1 To DGV.Columns.Count - 2
                         If DGV.Rows(i).Cells(j).Value.ToString <> "" Then
                             For k As Integer = j + 1 To DGV.Columns.Count - 2
                                 If DGV.Rows(i).Cells(j).Value.ToString = DGV.Rows(i).Cells(k).Value.ToString Then
