@@ -300,7 +300,7 @@ Public Class frmgys_Find
         Dim No_ As Integer = 0
         For Each DGVR As DataGridViewRow In DGV.Rows
 
-            If DGVR.Selected Then
+            If DGVR.Selected AndAlso DGVR.Index < DGV.Rows.Count - 1 Then
                 If No_ = 0 Then
                     ReDim Me.Select_gys_2(No_), Me.Select_gysmc_2(No_)
                 Else
@@ -324,7 +324,7 @@ Public Class frmgys_Find
 
     End Sub
     Private Sub Ret_sp()
-        If DGV.CurrentRow Is Nothing Then
+        If DGV.CurrentRow Is Nothing OrElse DGV.CurrentRow.Cells("供应商编号").Value.ToString = "" Then
             Dim T_str As String = "请先选择表格中的供应商！"
             MsgBox(T_str, MsgBoxStyle.Information)
             Exit Sub
@@ -422,7 +422,10 @@ Public Class frmgys_Find
             myfrm.Dispose()
             Exit Sub
         End If
-        If myfrm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If myfrm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
+            myfrm.Dispose()
+            Exit Sub
+        End If
 
 
         Dim counts = 0
@@ -434,6 +437,7 @@ Public Class frmgys_Find
                 CNmain.RunSql("update 供应商信息 set 类别='" & Replace(myfrm.cmblb.Text, "'", "''") & "' where 供应商编号='" & Replace(DGV.Rows(Row_index).Cells("供应商编号").Value & "", "'", "''") & "'")
             End If
         Next
+        myfrm.Dispose()
 
         MsgBox("操作完成！" & vbCrLf & "共有:" & counts.ToString & " 个供应商被更改", MsgBoxStyle.Information)
         Find_gys(Cur_Find_Type)
@@ -489,7 +493,9 @@ Public Class frmgys_Find
         myfrm.btnall.Text = "所有供应商"
         myfrm.btnselect.Text = "选中的供应商"
 
-        Return myfrm.ShowDialog()
+        Dim Ret As Integer = myfrm.ShowDialog()
+        myfrm.Dispose()
+        Return Ret
     End Function
 
     Private Sub 导出为mdb文件ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 导出为mdb文件ToolStripMenuItem.Click
@@ -555,7 +561,7 @@ Public Class frmgys_Find
         myfrm.cmblb.DropDownStyle = ComboBoxStyle.DropDownList
         Fill_StoreName(myfrm.cmblb, True, False, True)
 
-        If myfrm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If myfrm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then myfrm.Dispose() : Exit Sub
 
 
         Dim counts = 0
@@ -567,6 +573,7 @@ Public Class frmgys_Find
                 CNmain.RunSql("update 供应商信息 set 门店名称='" & Replace(myfrm.cmblb.Text, "'", "''") & "' where 供应商编号='" & Replace(DGV.Rows(Row_index).Cells("供应商编号").Value & "", "'", "''") & "'")
             End If
         Next
+        myfrm.Dispose()
 
         MsgBox("操作完成！" & vbCrLf & "共有:" & counts.ToString & " 个供应商被更改", MsgBoxStyle.Information)
         Find_gys(Cur_Find_Type)
