@@ -2,8 +2,8 @@ Option Compare Text
 Imports System.Data.OleDb
 Public Class frmhyxx_GetHykh
     ''' <summary>
-    ''' Start time of the current card entry. It is reset whenever the box is empty, so the elapsed
-    ''' time at OK covers only the typing of the present number.
+    ''' Start time of the current card entry. It is reset whenever the box is empty or takes its first
+    ''' character, so the elapsed time at OK covers only the typing of the present number.
     ''' </summary>
     Dim DS As DateTime = Now
     Dim hy As New Class_hy
@@ -45,7 +45,7 @@ Public Class frmhyxx_GetHykh
         End If
     End Sub
     Private Sub txthykh_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txthykh.TextChanged
-        If Me.txthykh.Text = "" Then
+        If Me.txthykh.Text.Length <= 1 Then
             DS = Now
         End If
     End Sub
@@ -128,12 +128,11 @@ Public Class frmhyxx_GetHykh
         If Loc_Str_Qtls_hykh_input_mode <> "手工录入" Then
             Try
                 Dim NS As DateTime = Now
-                ' DateDiff "s" counts second boundaries crossed, and the millisecond difference
-                ' corrects it. Example: 10:00:00.900 to 10:00:01.100 gives TS=1 and MS=-800, so
-                ' lms=200.
+                ' The elapsed time is taken directly from the difference of the two instants in
+                ' milliseconds. Example: 10:00:00.900 to 10:00:01.100 gives lms=200.
                 Dim TS As Integer = DateDiff("s", DS, NS)
                 Dim MS As Integer = NS.Millisecond - DS.Millisecond
-                Dim lms As Integer = TS * 1000 + MS
+                Dim lms As Integer = CInt((NS - DS).TotalMilliseconds)
                 ' Outside manual mode, entry slower than the configured limit is treated as hand
                 ' typing and rejected, so only a card swipe or a scan gets through.
                 If lms > LOC_Int_Qtls_hykh_input_time Then
@@ -183,6 +182,7 @@ Public Class frmhyxx_GetHykh
             ii += 1
             SS = sds("会员卡号")
         End While
+        sds.Close()
 
         If ii = 0 Then
             System.Windows.Forms.MessageBox.Show("不能找到满足条件的卡号，请检查！")
