@@ -241,7 +241,8 @@ Public Class frmhyxx_hycz
             txtczje.Text = CDec(txtczje.Text).ToString(LOA_Str_dj_xsd)
             txtzsje.Text = CDec(txtzsje.Text).ToString(LOA_Str_dj_xsd)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            Exit Sub
         Finally
             btnok.Enabled = True
         End Try
