@@ -96,6 +96,7 @@ Public Class frmhyxx_jf_use
         cmbbz.Text = ""
 
         BtnSelect_sp1.Enabled = True
+        txtSL1.Enabled = True
         lbspbh1.Text = ""
         lbspys1.Text = ""
         lbspcm1.Text = ""
@@ -104,6 +105,7 @@ Public Class frmhyxx_jf_use
 
 
         BtnSelect_sp2.Enabled = True
+        txtSL2.Enabled = True
         lbspbh2.Text = ""
         lbspys2.Text = ""
         lbspcm2.Text = ""
@@ -111,6 +113,7 @@ Public Class frmhyxx_jf_use
         txtSL2.Text = ""
 
         BtnSelect_sp3.Enabled = True
+        txtSL3.Enabled = True
         lbspbh3.Text = ""
         lbspys3.Text = ""
         lbspcm3.Text = ""
@@ -118,6 +121,7 @@ Public Class frmhyxx_jf_use
         txtSL3.Text = ""
 
         BtnSelect_sp4.Enabled = True
+        txtSL4.Enabled = True
         lbspbh4.Text = ""
         lbspys4.Text = ""
         lbspcm4.Text = ""
@@ -174,6 +178,8 @@ Public Class frmhyxx_jf_use
 
 
         Catch ex As Exception
+            MessageBox.Show("保存出错！" & vbCrLf & ex.Message)
+            Exit Sub
         Finally
             Me.btnok.Enabled = True
         End Try
