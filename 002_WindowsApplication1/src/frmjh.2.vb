@@ -262,12 +262,12 @@ Partial Public Class Frmjh
         Sou_Dj_Type = ""
         ' The number is always generated for Jh_zsd, whatever Cur_Dj_Type is.
         Txtdjbh.Text = GetORSet_New_Djbh(YwDj_Type.Jh_zsd, False, True)
+        DTPrq.Value = Now
         txtdrlsh.Text = GYS.Get_New_jhdrLsh(DTPrq.Value)
         Txtgyslsh.Text = ""
         Fill_Ywdjbz(cmbdjbz)
         Fill_Ck(cmbck, YwDj_Type.Jh_zsd, False, True, True)
         Fill_JSFS(cmbjsfs, YwDj_Type.Jh_zsd, False)
-        DTPrq.Value = Now
         dtpfkqx.Value = Now
         cmbdjbz.Text = ""
         JE_Row_Chg(4, Nothing, 0, 0)
