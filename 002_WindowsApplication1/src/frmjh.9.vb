@@ -159,7 +159,7 @@ Partial Public Class Frmjh
         dgvjhjr.Visible = chkdisp_jhjr.Checked
         optdisp_jhjr_mx.Visible = chkdisp_jhjr.Checked
         optdisp_jhjr_hz.Visible = chkdisp_jhjr.Checked
-
+        If chkdisp_jhjr.Checked Then Dgvjhjr_Load(Cur_Spbh, True)
     End Sub
     Private Sub 查看本单的结算记录ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 查看本单的结算记录ToolStripMenuItem.Click
         Look_Dj_Js_History(YwDj_Type.Jh_zsd, Txtdjbh.Text)
