@@ -131,6 +131,7 @@ Public Class frmjsfs
                 If Not IsNumeric(e.FormattedValue.ToString()) Then
                     e.Cancel = True
                     MsgBox("要求录入数字！", MsgBoxStyle.Information)
+                    Exit Sub
                 End If
                 ' Amounts above OC_Max_Val are rejected.
                 If CDec(e.FormattedValue.ToString()) > OC_Max_Val Then
@@ -147,6 +148,15 @@ Public Class frmjsfs
                 MsgBox("要求录入数字！", MsgBoxStyle.Information)
             End Try
 
+        End If
+    End Sub
+
+    Private Sub DGV_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellEndEdit
+        ' The typed text is committed after CellValidating, so the rules are applied again once
+        ' the edit has ended.
+        If DGV.Columns(e.ColumnIndex).Name.ToString = "名称" Then
+            Dim V As String = "" & DGV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+            If Not V.Equals(OC_Str_Rules(V)) Then DGV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = OC_Str_Rules(V)
         End If
     End Sub
 
@@ -188,6 +198,8 @@ Public Class frmjsfs
 
         Me.Cursor = Cursors.WaitCursor
         CNmain.BeginTransaction()
+        Dim Old_Default_PF As String = LOC_Str_JSFS_Default_PF
+        Dim Old_Default_JH As String = LOC_Str_JSFS_Default_JH
 
         Dim Rd As OleDbDataReader = Nothing
         Try
@@ -197,6 +209,9 @@ Public Class frmjsfs
 
             Dim C_oldname As String
             Dim C_newname As String
+            Dim Jsfs_Old As New List(Of String), Jsfs_New As New List(Of String)
+            Dim table(-1) As String
+            Dim x As Integer
 
             For t As Integer = 0 To DGV.Rows.Count - 1
 
@@ -206,7 +221,7 @@ Public Class frmjsfs
                 ' A row whose old and new names are both empty is a padding row and is skipped.
                 If C_oldname <> "" And C_newname = "" Then
                     '删除该结算方式
-                    CNmain.RunSql("delete * from [结算方式] where [名称]='" & C_oldname.Replace("'", "''") & "'")
+                    CNmain.RunSql("delete * from [结算方式] where [名称]='" & C_oldname.Replace("'", "''") & "' and [顺序]=-1")
                 ElseIf C_oldname = "" And C_newname <> "" Then
                     ' The order is the grid row index, so blank padding rows in between leave gaps
                     ' in the order. New methods start with amount 0, and QC_JE_Save writes the
@@ -234,11 +249,11 @@ Public Class frmjsfs
                     End If
 
                     '更新默认的结算方式
-                    If LOC_Str_JSFS_Default_PF = C_oldname Then
+                    If Old_Default_PF = C_oldname Then
                         LOC_Str_JSFS_Default_PF = C_newname
                     End If
 
-                    If LOC_Str_JSFS_Default_JH = C_oldname Then
+                    If Old_Default_JH = C_oldname Then
                         LOC_Str_JSFS_Default_JH = C_newname
                     End If
 
@@ -246,17 +261,19 @@ Public Class frmjsfs
                     ' the whole save.
                     If write_gsxx_simp_para("默认的批发结算方式", LOC_Str_JSFS_Default_PF.ToString) = False Then
                         CNmain.Rollback()
+                        LOC_Str_JSFS_Default_PF = Old_Default_PF
+                        LOC_Str_JSFS_Default_JH = Old_Default_JH
                         Return False
                     End If
 
                     If write_gsxx_simp_para("默认的采购结算方式", LOC_Str_JSFS_Default_JH.ToString) = False Then
                         CNmain.Rollback()
+                        LOC_Str_JSFS_Default_PF = Old_Default_PF
+                        LOC_Str_JSFS_Default_JH = Old_Default_JH
                         Return False
                     End If
 
 
-                    Dim table(-1) As String
-                    Dim x As Integer
                     ReDim Preserve table(100)
 
                     x = 0
@@ -283,11 +300,22 @@ Public Class frmjsfs
                     table(x) = "收款单"
 
                     ' The table list is filled from index 1, so index 0 is never used.
-                    For t1 As Integer = 1 To x
-                        Me.SqlStr = "update [" & table(t1) & "] set [结算方式]='" & C_newname.Replace("'", "''") & "' where [结算方式]='" & C_oldname.Replace("'", "''") & "'"
-                        CNmain.RunSql(SqlStr.ToString)
-                    Next
+                    Jsfs_Old.Add(C_oldname) : Jsfs_New.Add(C_newname)
                 End If
+            Next
+
+            ' The history records of every renamed method are first parked under a temporary name
+            ' (~0, ~1, ...) and only then take the new name, so each record changes once.
+            For k As Integer = 0 To 2 * Jsfs_Old.Count - 1
+                If k < Jsfs_Old.Count Then
+                    C_oldname = Jsfs_Old(k) : C_newname = "~" & k
+                Else
+                    C_oldname = "~" & (k - Jsfs_Old.Count) : C_newname = Jsfs_New(k - Jsfs_Old.Count)
+                End If
+                For t1 As Integer = 1 To x
+                    Me.SqlStr = "update [" & table(t1) & "] set [结算方式]='" & C_newname.Replace("'", "''") & "' where [结算方式]='" & C_oldname.Replace("'", "''") & "'"
+                    CNmain.RunSql(SqlStr.ToString)
+                Next
             Next
 
             CNmain.Commit()
@@ -301,6 +329,8 @@ Public Class frmjsfs
             Return True
         Catch ex As Exception
             CNmain.Rollback()
+            LOC_Str_JSFS_Default_PF = Old_Default_PF
+            LOC_Str_JSFS_Default_JH = Old_Default_JH
             MsgBox("保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return False
         Finally
