@@ -162,8 +162,8 @@ Public Class frmjz
                 SQL2 &= " group by 商品编号"
                 SQL = "select ck.商品编号,ck.数量,dtb.动态数量,ck.金额,dtb.动态成本金额 from (" & SQL & ") as ck" & _
                     " left join (" & SQL2 & ") as dtb on ck.商品编号=dtb.商品编号"
-                If Not IsNothing(reader_2) Then
-                    reader_2.Close()
+                If Not IsNothing(reader) Then
+                    reader.Close()
                 End If
                 CNmain.RunSql(SQL, reader)
                 While reader.Read
@@ -225,6 +225,7 @@ Public Class frmjz
             '供应商帐结帐完毕 =============================================================
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MessageBox.Show("结帐失败！" & vbCrLf & ex.Message)
             Return False
         Finally
