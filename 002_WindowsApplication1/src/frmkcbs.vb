@@ -779,6 +779,7 @@ Public Class frmkcbs
                    
                     ''------------------------------------------------
                     Me.ZF_Flag = False
+                    bHead_Load_Flag = True
                 End If
 
                 Add_Row_Field.spbh = Reader("商品编号")
@@ -991,7 +992,7 @@ Public Class frmkcbs
     ''' </summary>
     Private Sub Chg_SL()
 
-        Dim Frm_Chg_SL As New Frminput_Chg_SL
+        Using Frm_Chg_SL As New Frminput_Chg_SL
 
         If Frm_Chg_SL Is Nothing OrElse Frm_Chg_SL.IsDisposed = True Then
             Return
@@ -1065,6 +1066,7 @@ Public Class frmkcbs
         Next
         ''------------------------------------------------
         MessageBox.Show("已对 " & Select_IDX_Arr.GetUpperBound(0) + 1 & " 行的商品做了报损数量修改。", "操作完成", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Using
 
     End Sub
     ''' <summary>
@@ -1316,7 +1318,7 @@ Public Class frmkcbs
         ''明细------从表格获取
         Call Fastreport_Prn.Mdl_prn.Prn_Fill_Dgv_To_DataTable(dt_mx, Me.DGV)
         ''--------------------------------------------------------------
-        Dim frp As New FastReport.Report
+        Using frp As New FastReport.Report
         frp.RegisterData(ds)
         frp.PrintSettings.ShowDialog = False
         If _Edit_Flag = True Then
@@ -1328,7 +1330,7 @@ Public Class frmkcbs
             frp.PrintSettings.ShowDialog = False
             If _PrinterName = "" Then
 
-                Dim frmPrn As New frmprndj(Me.DGV, LOC_Str_PrnFile_bs, YwDj_Type.Bs_zsd)
+                Using frmPrn As New frmprndj(Me.DGV, LOC_Str_PrnFile_bs, YwDj_Type.Bs_zsd)
                 If frmPrn.ShowDialog() <> Windows.Forms.DialogResult.OK Then
                     Exit Sub
                 End If
@@ -1339,11 +1341,13 @@ Public Class frmkcbs
                     frp.Show(True)
                     Exit Sub
                 End If
+                End Using
             Else
                 frp.PrintSettings.Printer = _PrinterName
             End If
             frp.Print()
         End If
+        End Using
 
     End Sub
     Private Sub Btnclose_Click(sender As System.Object, e As System.EventArgs) Handles Btnclose.Click
@@ -1397,7 +1401,7 @@ Public Class frmkcbs
                 ''-------------------------------------------------
             End If
         Catch ex As Exception
-
+            MsgBox("单据保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             Me.BtnSave.Enabled = True
         End Try
@@ -1494,6 +1498,7 @@ Public Class frmkcbs
         ''--------------
         Dim SP As New Class_SP
         Dim Reader As OleDb.OleDbDataReader = Nothing
+        Dim Commit_Flag As Boolean = False
         ' Everything up to Commit is one transaction. Each failure jumps to Save_err, which rolls
         ' it back.
         CNmain.BeginTransaction()
@@ -1606,6 +1611,7 @@ Public Class frmkcbs
             ' Everything after Commit runs outside the transaction, so a failure deleting the old
             ' pending document leaves the final one saved.
             CNmain.Commit()
+            Commit_Flag = True
             Me.Cursor = Cursors.Default
             ''是否打印
             If Djsh_Flag = False Then
@@ -1636,6 +1642,10 @@ Public Class frmkcbs
             Return Me.Txtdjbh.Text
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            If Commit_Flag = True Then
+                MsgBox("单据已保存！" & vbCrLf & vbCrLf & "单据编号:" & Me.Txtdjbh.Text & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+                Return Me.Txtdjbh.Text
+            End If
             CNmain.Rollback()
             MsgBox("单据保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return ""
