@@ -64,7 +64,7 @@ Public Class frmkcbs_Find
     ''' </summary>
     Private Sub UC_find_windows_sp1_Resize(sender As Object, e As System.EventArgs) Handles UC_find_windows_sp1.Resize
         '只能当大小发生改变了，才改变pan的高度，否则不改变，
-        Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
+        If Find_SP_Window_FLag Then Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
     End Sub
     Private Sub Find_SP_Windows_Disp()
         If Find_SP_Window_FLag = False Then
@@ -176,6 +176,7 @@ Public Class frmkcbs_Find
         ' Enter only acts in selection mode; otherwise it does nothing here.
         If e.KeyCode = Keys.Enter Then
             If BtnSelect_djbh.Visible = True Then
+                If Check_Btn_Allow() = False Then Exit Sub
                 If Ret_djbh() = True Then
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
@@ -305,10 +306,9 @@ Public Class frmkcbs_Find
             If Find_Tj <> "" Then
                 SqlStr &= " and (" & Find_Tj & ")"
             End If
-            ' Colour and size apply whenever their combos hold text, even while the filter panel
-            ' is collapsed.
-            If UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr &= " and 颜色 ='" & UC_find_windows_sp1.Cmbys.Text.Replace("'", "''") & "'"
-            If UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr &= " and 尺码='" & UC_find_windows_sp1.cmbcm.Text.Replace("'", "''") & "'"
+            ' Colour and size apply only while the filter panel is shown.
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr &= " and 颜色 ='" & UC_find_windows_sp1.Cmbys.Text.Replace("'", "''") & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr &= " and 尺码='" & UC_find_windows_sp1.cmbcm.Text.Replace("'", "''") & "'"
             ' Ordering by [id] keeps the line items of a slip in their stored order.
             SqlStr = SqlStr & " order by [单据编号]," & Tablename_dj & ".[id] "
             Prompt_Proc_Disp("软件正在处理，请稍等。。。")
@@ -386,8 +386,8 @@ Public Class frmkcbs_Find
                 ' joined product details.
                 SqlStr &= " and 商品编号 in ( select 商品编号 from 新商品信息 where " & Find_Tj & ")"
             End If
-            If UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr &= " and 颜色 ='" & UC_find_windows_sp1.Cmbys.Text.Replace("'", "''") & "'"
-            If UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr &= " and 尺码='" & UC_find_windows_sp1.cmbcm.Text.Replace("'", "''") & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr &= " and 颜色 ='" & UC_find_windows_sp1.Cmbys.Text.Replace("'", "''") & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr &= " and 尺码='" & UC_find_windows_sp1.cmbcm.Text.Replace("'", "''") & "'"
 
             SqlStr = SqlStr & " group by 商品编号"
 
@@ -477,8 +477,8 @@ Public Class frmkcbs_Find
             ' still cover all of its lines.
             If Find_Tj <> "" Then SqlStr &= " and [商品编号] in (select [商品编号] from [新商品信息] where " & Find_Tj & ")"
             '以下为颜色和尺码的过滤筛选
-            If UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr &= " and 颜色 ='" & UC_find_windows_sp1.Cmbys.Text.Replace("'", "''") & "'"
-            If UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr &= " and 尺码='" & UC_find_windows_sp1.cmbcm.Text.Replace("'", "''") & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr &= " and 颜色 ='" & UC_find_windows_sp1.Cmbys.Text.Replace("'", "''") & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr &= " and 尺码='" & UC_find_windows_sp1.cmbcm.Text.Replace("'", "''") & "'"
             SqlStr = SqlStr & " order by [单据编号]"
             Prompt_Proc_Disp("软件正在处理，请稍等。。。")
 
@@ -652,6 +652,7 @@ Public Class frmkcbs_Find
         '批量打印单据
         Dim FRM As New Frmprndj_mult
         FRM.ShowDialog()
+        FRM.Dispose()
     End Sub
 
     Private Sub btnchgbz_Click(sender As Object, e As EventArgs) Handles btnchgbz.Click
@@ -661,12 +662,13 @@ Public Class frmkcbs_Find
         If Not Check_JZ_Date(Select_rq(0)) Then Exit Sub
 
         '20160720 读取单据的备注，并赋给frminput_ch_bz的bz
-        Dim Frm = New frminput_chg_bz
+        Using Frm = New frminput_chg_bz
         ' If the remark cannot be loaded, no dialog is shown.
         If Not Frm.Load_dj_bz(Select_djbh(0), Cur_Find_DJ_TYPE) Then Exit Sub
         If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             Call Find_sp("sql")
         End If
+        End Using
 
     End Sub
 
@@ -681,6 +683,7 @@ Public Class frmkcbs_Find
             If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Call Find_sp("sql")
             End If
+            frm.Dispose()
 
         Else
             MsgBox("您还没有选中单据，请点击表格选择单据")
