@@ -449,6 +449,7 @@ Public Class frmkcby
                     Me.txtgh.Text = OC_Curr_Gh
                     Me.txtStoreName.Text = OC_Curr_StoreName
                     Me.ZF_Flag = False
+                    ckx = True
                 End If
 
                 Add_Row_Field.spbh = reader("商品编号")
@@ -604,7 +605,7 @@ Public Class frmkcby
         Call Chg_SL()
     End Sub
     Private Sub Chg_SL()
-        Dim Frm_input As New Frminput_Chg_SL
+        Using Frm_input As New Frminput_Chg_SL
         If Frm_input Is Nothing OrElse Frm_input.IsDisposed Then
             Exit Sub
         End If
@@ -664,6 +665,7 @@ Public Class frmkcby
             End With
         Next
         MessageBox.Show("已对 " & SelRowS_ind.GetUpperBound(0) + 1 & " 行的商品做了报溢数量修改。", "操作完成", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+        End Using
     End Sub
     ''' <summary>
     ''' The totals are kept incrementally from the label text, not by summing the grid. Every add,
@@ -833,7 +835,7 @@ Public Class frmkcby
         Dt_Add_ColAndVal_Str(_Dt_Dj, "金额合计", Me.Lbhjje.Text)
         Call Prn_Fill_Dgv_To_DataTable(_Dt_Dj_View, Me.DGV)
 
-        Dim Rep = New FastReport.Report
+        Using Rep = New FastReport.Report
         Rep.RegisterData(Prn_Dt)
         Rep.PrintSettings.ShowDialog = False
         ' Edit mode opens the designer on the given file and does not print.
@@ -844,7 +846,7 @@ Public Class frmkcby
             Rep.Load(Application.StartupPath & "\" & LOC_Str_PrnFile_by)
             Rep.PrintSettings.ShowDialog = False
             If _PrinterName = "" Then
-                Dim frm As New frmprndj(Me.DGV, LOC_Str_PrnFile_by, YwDj_Type.By_zsd)
+                Using frm As New frmprndj(Me.DGV, LOC_Str_PrnFile_by, YwDj_Type.By_zsd)
                 If frm.ShowDialog <> Windows.Forms.DialogResult.OK Then
                     Exit Sub
                 End If
@@ -855,11 +857,13 @@ Public Class frmkcby
                     Rep.Show(True)
                     Exit Sub
                 End If
+                End Using
             Else
                 Rep.PrintSettings.Printer = _PrinterName
             End If
             Rep.Print()
         End If
+        End Using
     End Sub
 
     Private Sub Btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnclose.Click
@@ -905,7 +909,7 @@ Public Class frmkcby
                 Clear_val(False)
             End If
         Catch ex As Exception
-
+            MsgBox("单据保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             Me.BtnSave.Enabled = True
         End Try
@@ -986,6 +990,7 @@ Public Class frmkcby
         End If
 
         Me.Cursor = Cursors.WaitCursor
+        Dim Commit_Flag As Boolean = False
         Dim Class_SP As New Class_SP
         Dim SP_Dr As OleDbDataReader = Nothing
 
@@ -1093,6 +1098,7 @@ Public Class frmkcby
 
 
             CNmain.Commit()
+            Commit_Flag = True
             Me.Cursor = Cursors.Default
 
             ' Removing the source pending document happens after Commit, so it is not part of the
@@ -1123,6 +1129,10 @@ Public Class frmkcby
             Return Me.Txtdjbh.Text
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            If Commit_Flag = True Then
+                MsgBox("单据已保存！" & vbCrLf & vbCrLf & "单据编号:" & Me.Txtdjbh.Text & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+                Return Me.Txtdjbh.Text
+            End If
             CNmain.Rollback()
             MsgBox("单据保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return ""
