@@ -87,6 +87,7 @@ Public Class frmkcby_Find
     Private Sub DGV_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGV.KeyDown
         If e.KeyCode = Keys.Enter Then
             If BtnSelect_djbh.Visible Then
+                If Check_Btn_Allow() = False Then Exit Sub
                 If Ret_djbh() Then DialogResult = DialogResult.OK
 
             End If
@@ -172,10 +173,10 @@ Public Class frmkcby_Find
     End Sub
     ''' <summary>
     ''' This keeps the search panel tall enough to show the product criteria control whenever that
-    ''' control changes size.
+    ''' control changes size while the product filter is shown.
     ''' </summary>
     Private Sub UC_find_windows_sp1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles UC_find_windows_sp1.Resize
-        Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
+        If Find_SP_Window_FLag Then Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
     End Sub
     Private Sub Find_SP_Windows_Disp()
         If Find_SP_Window_FLag = False Then
@@ -310,8 +311,8 @@ Public Class frmkcby_Find
 
             '-------------------------------------------------------------------------------------
             '上面的是高级查询通用的部分，下面的是个人添加的查询
-            If UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr &= " and 颜色 ='" & Replace(UC_find_windows_sp1.Cmbys.Text, "'", "''") & "'"
-            If UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr &= " and 尺码='" & Replace(UC_find_windows_sp1.cmbcm.Text, "'", "''") & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr &= " and 颜色 ='" & Replace(UC_find_windows_sp1.Cmbys.Text, "'", "''") & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr &= " and 尺码='" & Replace(UC_find_windows_sp1.cmbcm.Text, "'", "''") & "'"
 
             ' Sorting by id after 单据编号 keeps each document's lines in the order they were stored.
             SqlStr &= " order by [单据编号]," & table_name & ".[id] "
@@ -414,8 +415,8 @@ Public Class frmkcby_Find
 
             '-------------------------------------------------------------------------------------
             '上面的是高级查询通用的部分，下面的是个人添加的查询
-            If UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr &= " and 颜色 ='" & Replace(UC_find_windows_sp1.Cmbys.Text, "'", "''") & "'"
-            If UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr &= " and 尺码='" & Replace(UC_find_windows_sp1.cmbcm.Text, "'", "''") & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr &= " and 颜色 ='" & Replace(UC_find_windows_sp1.Cmbys.Text, "'", "''") & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr &= " and 尺码='" & Replace(UC_find_windows_sp1.cmbcm.Text, "'", "''") & "'"
 
             SqlStr &= " group by 商品编号"
 
@@ -540,8 +541,8 @@ Public Class frmkcby_Find
 
             '-------------------------------------------------------------------------------------
             '上面的是高级查询通用的部分，下面的是个人添加的查询
-            If UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr &= " and 颜色 ='" & Replace(UC_find_windows_sp1.Cmbys.Text, "'", "''") & "'"
-            If UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr &= " and 尺码='" & Replace(UC_find_windows_sp1.cmbcm.Text, "'", "''") & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr &= " and 颜色 ='" & Replace(UC_find_windows_sp1.Cmbys.Text, "'", "''") & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr &= " and 尺码='" & Replace(UC_find_windows_sp1.cmbcm.Text, "'", "''") & "'"
 
             SqlStr &= " order by [单据编号]"
 
@@ -623,6 +624,7 @@ Public Class frmkcby_Find
     Private Sub btnprn_mult_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnprn_mult.Click
         Dim Frm_prn_mult As New Frmprndj_mult
         Frm_prn_mult.ShowDialog()
+        Frm_prn_mult.Dispose()
     End Sub
 
 
@@ -772,11 +774,13 @@ Public Class frmkcby_Find
         Dim _Frm As New frminput_chg_bz
         ' If the current remark cannot be loaded, the dialog is never shown.
         If _Frm.Load_dj_bz(Select_djbh(0), Cur_Find_DJ_TYPE) = False Then
+            _Frm.Dispose()
             Exit Sub
         End If
         If _Frm.ShowDialog = DialogResult.OK Then
             Call Find_sp("sql")
         End If
+        _Frm.Dispose()
     End Sub
 
     Private Sub BtnDjsh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDjsh.Click
@@ -795,6 +799,7 @@ Public Class frmkcby_Find
 
                 Call Find_sp("sql")
             End If
+            _frmdjsh.Dispose()
         Else
             MsgBox("您还没有选中单据，请点击表格选择单据", MsgBoxStyle.OkOnly)
         End If
