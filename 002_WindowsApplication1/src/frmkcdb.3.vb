@@ -40,6 +40,7 @@ Partial Public Class frmkcdb
                     txtgh.Text = OC_Curr_Gh
                     txtStoreName.Text = OC_Curr_StoreName
                     ZF_Flag = False
+                    NOT_Read_Gh = True
                 End If
 
                 InputValtemp.spbh = CN_T.Item("商品编号")
@@ -228,7 +229,7 @@ Partial Public Class frmkcdb
     ''' current row. With none of these, nothing changes and 0 rows are reported.
     ''' </summary>
     Private Sub Chg_SL()
-        Dim FrmChgSl As New Frminput_Chg_SL
+        Using FrmChgSl As New Frminput_Chg_SL
         If Not (IsNothing(FrmChgSl) = False AndAlso FrmChgSl.IsDisposed = False) Then Exit Sub
 
         If FrmChgSl.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
@@ -292,6 +293,7 @@ Partial Public Class frmkcdb
             JE_Row_Chg(3, ObjectRow, souSl, souJE)
         Next
         MessageBox.Show("已对 " & ArrSelIdx.GetUpperBound(0) + 1 & " 行的商品做了调拨数量修改。", "操作完成", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Using
 
     End Sub
 
