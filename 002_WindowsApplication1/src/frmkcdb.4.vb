@@ -14,7 +14,7 @@ Partial Public Class frmkcdb
 
 
     Public Sub Prn_Dj(ByVal Djtype As String, Optional ByVal _PrinterName As String = "", Optional ByVal _Edit_Flag As Boolean = False, Optional ByVal _FrxFilename As String = "")
-        Dim frmprndjfrm As frmprndj
+        Dim frmprndjfrm As frmprndj = Nothing
 
         Dim dsPrn As DataSet '待打印的数据集
         Dim dtGSXX As DataTable, dtKHXX As DataTable
@@ -60,6 +60,7 @@ Partial Public Class frmkcdb
         Prn_Fill_Dgv_To_DataTable(dtMxjl, Me.DGV)
 
         MyReport = New FastReport.Report
+        Try
         MyReport.RegisterData(dsPrn)
         MyReport.PrintSettings.ShowDialog = False
 
@@ -89,6 +90,10 @@ Partial Public Class frmkcdb
 
             MyReport.Print()
         End If
+        Finally
+            If frmprndjfrm IsNot Nothing Then frmprndjfrm.Dispose()
+            MyReport.Dispose()
+        End Try
 
     End Sub
 
@@ -124,7 +129,7 @@ Partial Public Class frmkcdb
                 Me.Clear_val(False)
             End If
         Catch ex As Exception
-
+            MsgBox("单据保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             Me.BtnSave.Enabled = True
         End Try
@@ -253,6 +258,7 @@ Partial Public Class frmkcdb
             dr = Nothing
             ' The transaction starts only after every check and dialog, so cancelling or failing
             ' earlier leaves nothing to roll back.
+            Dim Committed As Boolean = False
             Call CNmain.BeginTransaction()
 
             Try
@@ -361,6 +367,7 @@ Partial Public Class frmkcdb
                 End If
 
                 Call CNmain.Commit()
+                Committed = True
                 Me.Cursor = Cursors.Default
 
                 If Djsh_Flag = False Then
@@ -395,6 +402,10 @@ Partial Public Class frmkcdb
                 Return Me.Txtdjbh.Text
             Catch ex As Exception
                 Me.Cursor = Cursors.Default
+                If Committed Then
+                    MsgBox(ex.Message, MsgBoxStyle.Critical)
+                    Return Me.Txtdjbh.Text
+                End If
                 CNmain.Rollback()
                 MsgBox("单据保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
                 Return ""
