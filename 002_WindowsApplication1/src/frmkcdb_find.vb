@@ -46,8 +46,8 @@ Public Class frmkcdb_find
     End Property
     Private Sub UC_find_windows_sp1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles UC_find_windows_sp1.Resize
         ' Keeps the search area ending exactly at the product filter's bottom edge whenever the
-        ' filter changes size.
-        Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
+        ' filter changes size while it is shown.
+        If Find_SP_Window_FLag Then Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
     End Sub
     Private Sub Find_SP_Windows_Disp()
         If Me.Find_SP_Window_FLag = False Then
@@ -150,6 +150,7 @@ Public Class frmkcdb_find
     Private Sub DGV_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles DGV.KeyDown
         If e.KeyCode = Keys.Enter Then
             If BtnSelect_djbh.Visible = True Then
+                If Check_Btn_Allow() = False Then Exit Sub
                 If Ret_djbh() = True Then
                     Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 End If
@@ -249,7 +250,7 @@ Public Class frmkcdb_find
             End If
             SqlStr = "select 单据编号,客户编号,调拨方向, 日期, 仓库, 作废"
             SqlStr = SqlStr & "," & TableName & ".[商品编号],[条形码],[商品名称],[颜色],[尺码],[类别],[单位]"
-            SqlStr = SqlStr & "," & TableName & ".成本单价, 调拨数量, 成本金额 as 调拨金额,备注,工号,门店名称"
+            SqlStr = SqlStr & "," & TableName & ".成本单价, 调拨数量, 成本金额 as 调拨金额,备注,工号,门店名称," & TableName & ".[id]"
             SqlStr = SqlStr & ",[货架号],[产地]"
             SqlStr = SqlStr & " from " & TableName
             SqlStr = SqlStr & " left join [新商品信息] on " & TableName & ".[商品编号]=[新商品信息].[商品编号] "
@@ -285,10 +286,8 @@ Public Class frmkcdb_find
             ' chain. Here it applies directly to the joined 新商品信息 row. The other modes test it
             ' through a 商品编号 subquery instead.
             If SqlFind <> "" Then SqlStr = SqlStr & " and (" & SqlFind & ")"
-            If UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr = SqlStr & " and 颜色 ='" & Sql_Str(UC_find_windows_sp1.Cmbys.Text) & "'"
-            If UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr = SqlStr & " and 尺码='" & Sql_Str(UC_find_windows_sp1.cmbcm.Text) & "'"
-            ' Ordering by id keeps the lines of each document in their stored order.
-            SqlStr = SqlStr & " order by [单据编号]," & TableName & ".[id] "
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr = SqlStr & " and 颜色 ='" & Sql_Str(UC_find_windows_sp1.Cmbys.Text) & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr = SqlStr & " and 尺码='" & Sql_Str(UC_find_windows_sp1.cmbcm.Text) & "'"
             Sqlheader = SqlStr
             '将上面的再详细一些
             SqlStr = "select 单据编号,客户,调拨方向, 日期, 仓库, 作废"
@@ -297,6 +296,8 @@ Public Class frmkcdb_find
             SqlStr = SqlStr & ",[货架号],[产地]"
             SqlStr = SqlStr & " from (" & Sqlheader & ") djmx "
             SqlStr = SqlStr & " left join [客户信息] kh on djmx.[客户编号]=kh.[客户编号] "
+            ' Ordering by id keeps the lines of each document in their stored order.
+            SqlStr = SqlStr & " order by djmx.[单据编号],djmx.[id] "
             Prompt_Proc_Disp("软件正在处理，请稍等。。。")
             '执行sql语句
             CNmain.RunSql(SqlStr.ToString, sqlreader)
@@ -369,8 +370,8 @@ Public Class frmkcdb_find
                     SqlFind = Outform_in_Sqlstr
             End Select
             If SqlFind <> "" Then SqlStr = SqlStr & " and 商品编号 in ( select 商品编号 from 新商品信息 where " & SqlFind & ")"
-            If UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr = SqlStr & " and 颜色 ='" & Sql_Str(UC_find_windows_sp1.Cmbys.Text) & "'"
-            If UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr = SqlStr & " and 尺码='" & Sql_Str(UC_find_windows_sp1.cmbcm.Text) & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr = SqlStr & " and 颜色 ='" & Sql_Str(UC_find_windows_sp1.Cmbys.Text) & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr = SqlStr & " and 尺码='" & Sql_Str(UC_find_windows_sp1.cmbcm.Text) & "'"
             SqlStr = SqlStr & " group by 商品编号"
             Dim Sqlheader As String = ""
             Sqlheader = ""
@@ -460,8 +461,8 @@ Public Class frmkcdb_find
                     SqlFind = Outform_in_Sqlstr
             End Select
             If SqlFind <> "" Then SqlStr = SqlStr & " and [商品编号] in (select [商品编号] from [新商品信息] where " & SqlFind & ")"
-            If UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr = SqlStr & " and 颜色 ='" & Sql_Str(UC_find_windows_sp1.Cmbys.Text) & "'"
-            If UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr = SqlStr & " and 尺码='" & Sql_Str(UC_find_windows_sp1.cmbcm.Text) & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr = SqlStr & " and 颜色 ='" & Sql_Str(UC_find_windows_sp1.Cmbys.Text) & "'"
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr = SqlStr & " and 尺码='" & Sql_Str(UC_find_windows_sp1.cmbcm.Text) & "'"
             SqlStr = SqlStr & " order by [单据编号]"
             Prompt_Proc_Disp("软件正在处理，请稍等。。。")
             '执行sql语句
@@ -632,18 +633,20 @@ Public Class frmkcdb_find
     Private Sub btnprn_mult_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnprn_mult.Click
         Dim _frm As New Frmprndj_mult
         _frm.ShowDialog()
+        _frm.Dispose()
     End Sub
 
     Private Sub btnchgbz_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnchgbz.Click
         If Check_Btn_Allow() = False Then Exit Sub
         If Ret_djbh() = False Then Exit Sub
         If Check_JZ_Date(Me.Select_rq(0)) = False Then Exit Sub
-        Dim _frm As New frminput_chg_bz
+        Using _frm As New frminput_chg_bz
         ' If the note cannot be loaded, the dialog is not shown.
         If _frm.Load_dj_bz(Me.Select_djbh(0), Cur_Find_DJ_TYPE) = False Then Exit Sub
         If _frm.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             Me.Find_sp("sql")
         End If
+        End Using
     End Sub
 
     Private Sub BtnDjsh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDjsh.Click
@@ -656,6 +659,7 @@ Public Class frmkcdb_find
             If _Frmdjsh.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 Me.Find_sp("sql")
             End If
+            _Frmdjsh.Dispose()
         Else
             MsgBox("您还没有选中单据，请点击表格选择单据")
         End If
