@@ -148,6 +148,7 @@ Partial Public Class frmkcpd
                     txtgh.Text = OC_Curr_Gh
                     txtStoreName.Text = OC_Curr_StoreName
                     ZF_Flag = False
+                    flag_read = True
                 End If
                 Lcf.spbh = dr.Item("商品编号")
                 Lcf.Ys = dr.Item("颜色")
@@ -331,7 +332,7 @@ Partial Public Class frmkcpd
     Private Sub Chg_SL()
 
         Dim NewSL As Decimal
-        Dim frm As New Frminput_Chg_SL
+        Using frm As New Frminput_Chg_SL
         If frm Is Nothing OrElse frm.IsDisposed Then Exit Sub
 
         If frm.ShowDialog() <> DialogResult.OK Then Exit Sub
@@ -400,6 +401,7 @@ Partial Public Class frmkcpd
         Next
 
         MessageBox.Show("已对 " & (SelRows.GetUpperBound(0) + 1) & " 行的商品做了盘点数量修改。", "操作完成", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+        End Using
 
     End Sub
 
