@@ -257,6 +257,7 @@ Partial Public Class frmkcpd
         Prn_Fill_Dgv_To_DataTable(Dt_Mxjl, Me.DGV)
 
         Rpt = New FastReport.Report
+        Try
         Rpt.RegisterData(ds)
 
         Rpt.PrintSettings.ShowDialog = False
@@ -270,16 +271,20 @@ Partial Public Class frmkcpd
             ' With no printer given, the user picks one. Cancelling prints nothing, and choosing
             ' preview shows the report without printing.
             If _PrinterName = "" Then
-                Dim FRMYLJY As New frmprndj(Me.DGV, LOC_Str_PrnFile_pd, YwDj_Type.Pd_zsd)
+                Using FRMYLJY As New frmprndj(Me.DGV, LOC_Str_PrnFile_pd, YwDj_Type.Pd_zsd)
                 If FRMYLJY.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
                 Rpt.PrintSettings.Printer = FRMYLJY.CmbPrinter.Text
                 Rpt.PrintSettings.Copies = CInt(FRMYLJY.NUDcopierNum.Value)
                 If FRMYLJY.Pre_Flag Then Rpt.Show(True) : Exit Sub
+                End Using
             Else
                 Rpt.PrintSettings.Printer = _PrinterName
             End If
             Rpt.Print()
         End If
+        Finally
+            Rpt.Dispose()
+        End Try
     End Sub
 
     Private Sub Btnclose_Click(sender As System.Object, e As System.EventArgs) Handles Btnclose.Click
@@ -351,6 +356,7 @@ CL_Step:
             ' A non-empty ID means the sheet was saved, so the form is reset for the next count.
             If Not ID = "" Then Clear_val()
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             BtnSave.Enabled = True
         End Try
