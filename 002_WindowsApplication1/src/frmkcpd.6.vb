@@ -131,6 +131,7 @@ Partial Public Class frmkcpd
     End Sub
     Private Sub 导入当前仓库中未被盘点过的商品并置数量为0ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 导入当前仓库中未被盘点过的商品并置数量为0ToolStripMenuItem.Click
         Dim dr As OleDb.OleDbDataReader = Nothing
+        Dim myfrm As frmselect_sp = Nothing
         Try
             If Me.cmbck.Text = "" Then
                 MessageBox.Show("请先选择盘点的仓库！")
@@ -142,7 +143,7 @@ Partial Public Class frmkcpd
                 Exit Sub
             End If
 
-            Dim myfrm As New frmselect_sp(YwDj_Type.Pd_zsd, Me.cmbck.Text)
+            myfrm = New frmselect_sp(YwDj_Type.Pd_zsd, Me.cmbck.Text)
             If myfrm Is Nothing OrElse myfrm.IsDisposed = True Then
                 Exit Sub
             End If
@@ -173,6 +174,7 @@ Partial Public Class frmkcpd
             MessageBox.Show("导入未被盘点过商品失败！" & vbCrLf & ex.Message)
         Finally
             If IsNothing(dr) = False Then dr.Close()
+            If IsNothing(myfrm) = False Then myfrm.Dispose()
         End Try
     End Sub
     Private Sub DGV_MouseUp(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles DGV.MouseUp
@@ -211,7 +213,7 @@ Partial Public Class frmkcpd
         End If
         ' Rows are added only when the dialog closes with OK and something was selected.
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-            If frm.Rec_num = -1 Then Exit Sub
+            If frm.Rec_num = -1 Then frm.Dispose() : Exit Sub
             For i = LBound(Ret_Input_Val) To UBound(Ret_Input_Val)
                 Dim ret As New _Ret_Input_Val
                 ret.spbh = Ret_Input_Val(i).spbh
