@@ -56,7 +56,7 @@ Public Class frmkcpd_cls_pd_flag
     End Sub
     Private Sub Disp_SP(ByVal Find_sqlstr As String)
         Dim frm2 As New frmDoc_Find
-        If frm2 Is Nothing OrElse frm2.IsDisposed Then
+        If Not (frm2 Is Nothing OrElse frm2.IsDisposed) Then
         Else
             Exit Sub
         End If
