@@ -206,6 +206,7 @@ Partial Public Class frmkczc
 
         If Frm.ShowDialog <> Windows.Forms.DialogResult.OK Then
             '-----未选择修改
+            Frm.Dispose()
             Exit Sub
         End If
 
@@ -296,6 +297,7 @@ Partial Public Class frmkczc
                     tmprw.Cells("数量").Value = Local_Sum_SL
                 Else
                     MessageBox.Show("第 " & (tmprw.Index + 1).ToString & " 行的数量过大，修改失败！")
+                    Frm.Dispose()
                     Exit Sub
                 End If
 
@@ -307,6 +309,8 @@ Partial Public Class frmkczc
 
             MessageBox.Show("已对 " & (Sel_Row.GetUpperBound(0) + 1) & " 行的商品做了数量修改。", "操作完成", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         End With
+
+        Frm.Dispose()
     End Sub
 #End Region
 
