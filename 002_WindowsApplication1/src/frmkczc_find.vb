@@ -46,7 +46,7 @@ Public Partial Class frmkczc_find
         End Set
     End Property
     Private Sub UC_find_windows_sp1_Resize(sender As Object, e As EventArgs) Handles UC_find_windows_sp1.Resize
-        Me.Pan_find.Height = Me.UC_find_windows_sp1.Height + Me.UC_find_windows_sp1.Top
+        If Me.Find_SP_Window_FLag Then Me.Pan_find.Height = Me.UC_find_windows_sp1.Height + Me.UC_find_windows_sp1.Top
     End Sub
     Private Sub Find_SP_Windows_Disp()
         If Me.Find_SP_Window_FLag = False Then
@@ -151,6 +151,7 @@ Public Partial Class frmkczc_find
     Private Sub DGV_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles DGV.KeyDown
         If e.KeyCode = Keys.Enter Then
             If Me.BtnSelect_djbh.Visible = True Then
+                If Me.Check_Btn_Allow() = False Then Exit Sub
                 If Ret_djbh() = True Then
                     Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 End If
@@ -264,10 +265,10 @@ Public Partial Class frmkczc_find
             If Sqlstr_sp <> "" Then
                 SqlStr = SqlStr & " and (" & Sqlstr_sp & ")"
             End If
-            If Not Me.UC_find_windows_sp1.Cmbys.Text = "" Then
+            If Me.Find_SP_Window_FLag AndAlso Not Me.UC_find_windows_sp1.Cmbys.Text = "" Then
                 SqlStr = SqlStr & " and 颜色 ='" & Me.UC_find_windows_sp1.Cmbys.Text.Replace("'", "''") & "'"
             End If
-            If Not Me.UC_find_windows_sp1.cmbcm.Text = "" Then
+            If Me.Find_SP_Window_FLag AndAlso Not Me.UC_find_windows_sp1.cmbcm.Text = "" Then
                 SqlStr = SqlStr & " and 尺码='" & Me.UC_find_windows_sp1.cmbcm.Text.Replace("'", "''") & "'"
             End If
             SqlStr += " order by [单据编号]," & Ywdj_tname & ".[id] "
@@ -348,10 +349,10 @@ Public Partial Class frmkczc_find
             If Sqlstr_sp <> "" Then
                 SqlStr = SqlStr & " and [商品编号] in (select [商品编号] from [新商品信息] where " & Sqlstr_sp & ")"
             End If
-            If Not Me.UC_find_windows_sp1.Cmbys.Text = "" Then
+            If Me.Find_SP_Window_FLag AndAlso Not Me.UC_find_windows_sp1.Cmbys.Text = "" Then
                 SqlStr = SqlStr & " and 颜色 ='" & Me.UC_find_windows_sp1.Cmbys.Text.Replace("'", "''") & "'"
             End If
-            If Not Me.UC_find_windows_sp1.cmbcm.Text = "" Then
+            If Me.Find_SP_Window_FLag AndAlso Not Me.UC_find_windows_sp1.cmbcm.Text = "" Then
                 SqlStr = SqlStr & " and 尺码='" & Me.UC_find_windows_sp1.cmbcm.Text.Replace("'", "''") & "'"
             End If
             SqlStr += " order by [单据编号]"
@@ -429,10 +430,10 @@ Public Partial Class frmkczc_find
             If Sqlstr_sp <> "" Then
                 SqlStr = SqlStr & " and 商品编号 in ( select 商品编号 from 新商品信息 where " & Sqlstr_sp & ")"
             End If
-            If Not Me.UC_find_windows_sp1.Cmbys.Text = "" Then
+            If Me.Find_SP_Window_FLag AndAlso Not Me.UC_find_windows_sp1.Cmbys.Text = "" Then
                 SqlStr = SqlStr & " and 颜色 ='" & Me.UC_find_windows_sp1.Cmbys.Text.Replace("'", "''") & "'"
             End If
-            If Not Me.UC_find_windows_sp1.cmbcm.Text = "" Then
+            If Me.Find_SP_Window_FLag AndAlso Not Me.UC_find_windows_sp1.cmbcm.Text = "" Then
                 SqlStr = SqlStr & " and 尺码='" & Me.UC_find_windows_sp1.cmbcm.Text.Replace("'", "''") & "'"
             End If
             SqlStr += " group by 商品编号"
@@ -592,6 +593,7 @@ Public Partial Class frmkczc_find
     Private Sub btnprn_mult_Click(sender As Object, e As EventArgs) Handles btnprn_mult.Click
         Dim frm As New Frmprndj_mult()
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
     Private Sub btnchgbz_Click(sender As Object, e As EventArgs) Handles btnchgbz.Click
         If Me.Check_Btn_Allow = False Then Exit Sub
@@ -600,10 +602,11 @@ Public Partial Class frmkczc_find
         If Check_JZ_Date(Select_rq(0)) = False Then Exit Sub
 
         Dim myfrm_input_chg_bz As New frminput_chg_bz
-        If myfrm_input_chg_bz.Load_dj_bz(Me.Select_djbh(0), Me.Cur_Find_DJ_TYPE) = False Then Exit Sub
+        If myfrm_input_chg_bz.Load_dj_bz(Me.Select_djbh(0), Me.Cur_Find_DJ_TYPE) = False Then myfrm_input_chg_bz.Dispose() : Exit Sub
         If myfrm_input_chg_bz.ShowDialog = DialogResult.OK Then
             Me.Find_sp("sql")
         End If
+        myfrm_input_chg_bz.Dispose()
     End Sub
 
     Private Sub BtnDjsh_Click(sender As Object, e As EventArgs) Handles BtnDjsh.Click
@@ -618,6 +621,7 @@ Public Partial Class frmkczc_find
             If myfrm.ShowDialog = DialogResult.OK Then
                 Me.Find_sp("sql")
             End If
+            myfrm.Dispose()
         Else
             MsgBox("您还没有选中单据，请点击表格选择单据")
         End If
