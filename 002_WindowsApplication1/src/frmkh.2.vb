@@ -436,6 +436,7 @@ Partial Public Class frmkh
                     Txtbh.Text = OC_Bh_Add_1(Lv_bh)
                 End If
             Catch ex As Exception
+                MsgBox("增加客户失败：" & ex.Message, MsgBoxStyle.Critical)
             End Try
         Finally
             Me.Cursor = Cursors.Default
@@ -472,6 +473,7 @@ Partial Public Class frmkh
                 ' again.
                 Call Clear_Val()
             Catch ex As Exception
+                MsgBox("更改客户失败：" & ex.Message, MsgBoxStyle.Critical)
             End Try
         Finally
             Me.Cursor = Cursors.Default
