@@ -95,6 +95,7 @@ Partial Public Class frmkh
                 Clear_Val()
             End If
         Catch ex As Exception
+            MsgBox("删除客户出错！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
 
         Finally
             Me.Cursor = Cursors.Default
