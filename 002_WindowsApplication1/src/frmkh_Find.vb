@@ -22,7 +22,7 @@ Public Class frmkh_Find
         Call SetIcon(Me)
         If Not OC_Check_Ygqx("查看客户", True, "") Then
             Me.Close()
-            Call Ret_sp()
+            Exit Sub
         End If
 
         '设置导入、到出按钮的可用性
@@ -323,7 +323,7 @@ Public Class frmkh_Find
     Private Sub BtnSelect_kh_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSelect_kh_2.Click
         Dim myi As Integer = 0
         For Each thisrow As DataGridViewRow In Me.DGV.Rows
-            If thisrow.Selected Then
+            If thisrow.Selected AndAlso thisrow.Index < Me.DGV.Rows.Count - 1 Then
                 If myi = 0 Then
                     ReDim Select_kh_2(myi)
                     ReDim Select_khmc_2(myi)
@@ -343,7 +343,7 @@ Public Class frmkh_Find
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
     Private Sub Ret_sp()
-        If Me.DGV.CurrentRow Is Nothing Then
+        If Me.DGV.CurrentRow Is Nothing OrElse Me.DGV.CurrentRow.Cells("客户编号").Value.ToString = "" Then
             MsgBox("请先选择表格中的客户！", MsgBoxStyle.Information)
             Exit Sub
         End If
