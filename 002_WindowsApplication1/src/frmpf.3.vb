@@ -404,6 +404,7 @@ DisP:
                     Me.txtgh.Text = OC_Curr_Gh
                     Me.txtStoreName.Text = OC_Curr_StoreName
                     Me.Txtkhlsh.Text = KH.Get_New_KhLsh(Uc_kh1.GetBh)
+                    Firstrow = True
                 End If
                 Zb_Row.spbh = Reader("商品编号")
                 Zb_Row.Ys = Reader("颜色")
