@@ -237,11 +237,10 @@ Partial Public Class frmpf
         If MsgBox("您确认要对单据:" & djbh & " 进行作废吗？", MsgBoxStyle.YesNo) = vbNo Then
             Return False
         End If
-        ' The stock check is skipped for price-adjustment slips, as the detail reversal below is.
-        If Cur_Dj_Type <> YwDj_Type.pf_cjtzd Then
-            If Check_kc(djbh, "作废") = False Then
-                Return False
-            End If
+        ' Check_kc skips the stock check for price-adjustment slips by their stored type, as the
+        ' detail reversal below does.
+        If Check_kc(djbh, "作废") = False Then
+            Return False
         End If
 
         Dim dr As OleDb.OleDbDataReader = Nothing
