@@ -104,6 +104,7 @@ Partial Public Class frmpf
             Check_DjLowCbj_Color(-1)
             MessageBox.Show("已对 " & Index.GetUpperBound(0) + 1 & " 行的商品做了折扣修改。", "操作完成", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
+        Frm_input.Dispose()
 
     End Sub
     Private Sub 调整数量ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 调整数量ToolStripMenuItem.Click
@@ -184,6 +185,7 @@ Partial Public Class frmpf
                     MessageBox.Show("第 " & (DR.Index + 1).ToString & " 行的数量过大，修改失败！")
                     ' Leaving here keeps the new values on rows already processed, and no summary
                     ' message is shown.
+                    Frm_input.Dispose()
                     Exit Sub
                 End If
                 DR.Cells("金额").Value = DR.Cells("数量").Value * DR.Cells("单价").Value * DR.Cells("折扣").Value
@@ -192,6 +194,7 @@ Partial Public Class frmpf
 
             MessageBox.Show("已对 " & Index.GetUpperBound(0) + 1 & " 行的商品做了数量修改。", "操作完成", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
+        Frm_input.Dispose()
 
     End Sub
 #End Region
@@ -283,12 +286,13 @@ Partial Public Class frmpf
 
         If spbh = "" Then
             dgvxsjr.DataSource = Nothing
+            Last_Spbh = ""
             Exit Sub
         End If
 
         ' While the box is unchecked the grid is emptied, so checking it again shows data only
         ' after the next row click.
-        If chkdisp_xsjr.Checked = False Then dgvxsjr.DataSource = Nothing : Exit Sub
+        If chkdisp_xsjr.Checked = False Then dgvxsjr.DataSource = Nothing : Last_Spbh = "" : Exit Sub
 
 
         Dim RdSql As OleDb.OleDbDataReader = Nothing
@@ -322,6 +326,7 @@ Partial Public Class frmpf
                 .OC_Dt_To_Dgv()
             End With
             dgvxsjr.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
+            Last_Spbh = spbh
 
         Catch ex As Exception
             MsgBox("显示价格信息出错！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
