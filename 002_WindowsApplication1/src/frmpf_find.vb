@@ -104,8 +104,8 @@ Public Class frmpf_find
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub UC_find_windows_sp1_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UC_find_windows_sp1.Resize
-        ' Keeps Pan_find tall enough to show the whole product control when it changes size.
-        Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
+        ' Keeps Pan_find tall enough to show the whole product control when it changes size while shown.
+        If Find_SP_Window_FLag Then Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
     End Sub
 
     ''' <summary>
@@ -200,6 +200,7 @@ Public Class frmpf_find
         If e.KeyCode = Keys.Enter Then
             ' Enter only acts in select mode; in the normal mode it is ignored.
             If BtnSelect_djbh.Visible = True Then
+                If Check_Btn_Allow() = False Then Exit Sub
                 If Ret_djbh() Then
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
@@ -323,9 +324,8 @@ Public Class frmpf_find
                     Where_sqlstr = Outform_in_Sqlstr
             End Select
             If Where_sqlstr <> "" Then SP_BASE_SQLSTR &= " where (" & Where_sqlstr & ")"
-            ' The colour and size boxes are read whether or not the product panel is shown, so a
-            ' leftover value still narrows the result.
-            If Me.UC_find_windows_sp1.Cmbys.Text <> "" Or Me.UC_find_windows_sp1.cmbcm.Text <> "" Then
+            ' The colour and size boxes are read only while the product panel is shown.
+            If Find_SP_Window_FLag AndAlso (Me.UC_find_windows_sp1.Cmbys.Text <> "" Or Me.UC_find_windows_sp1.cmbcm.Text <> "") Then
                 If Where_sqlstr <> "" Then
                     SP_BASE_SQLSTR &= " and"
                 Else
@@ -546,7 +546,7 @@ Public Class frmpf_find
                 Where_sqlstr = "select [单据编号] from " & Sp_Str & " where [商品编号] in (" & hhh & ")"
                 SqlStr.Append(" and [单据编号] in (" & Where_sqlstr & ")")
             End If
-            If Me.UC_find_windows_sp1.Cmbys.Text <> "" Or Me.UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso (Me.UC_find_windows_sp1.Cmbys.Text <> "" Or Me.UC_find_windows_sp1.cmbcm.Text <> "") Then
                 hhh = "select [单据编号] from " & Sp_Str
                 If Me.UC_find_windows_sp1.Cmbys.Text <> "" And Me.UC_find_windows_sp1.cmbcm.Text <> "" Then
                     hhh = hhh & " where 颜色 ='" & Sql_Text(Me.UC_find_windows_sp1.Cmbys.Text) & "' and 尺码='" & Sql_Text(Me.UC_find_windows_sp1.cmbcm.Text) & "'"
@@ -642,7 +642,7 @@ Public Class frmpf_find
             ' than by the 客户 name used in the other two modes.
             If Uc_kh1.GetBh() <> "" Then SqlStr.Append(" and dj.[客户编号]='").Append(Sql_Text(Uc_kh1.GetBh())).Append("'")
             If cmbStoreName.Text <> "" And cmbStoreName.Text <> "所有门店" Then SqlStr.Append(" and  门店名称 = '" & Sql_Text(cmbStoreName.Text) & "'")
-            If Me.UC_find_windows_sp1.Cmbys.Text <> "" Or Me.UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso (Me.UC_find_windows_sp1.Cmbys.Text <> "" Or Me.UC_find_windows_sp1.cmbcm.Text <> "") Then
                 If Me.UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr.Append(" and djmx.颜色 ='" & Sql_Text(Me.UC_find_windows_sp1.Cmbys.Text) & "'")
                 If Me.UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr.Append(" and djmx.尺码 ='" & Sql_Text(Me.UC_find_windows_sp1.cmbcm.Text) & "'")
             End If
@@ -670,7 +670,7 @@ Public Class frmpf_find
                 If chkzt_ZFDJ.Checked Then SqlStr.Append(" and dj.[作废]='" & Mdl_全局变量.YwDj_Zt.ZFDJ & "'")
             End If
             If chkzt_XS.Checked = False Or chkzt_TH.Checked = False Then
-                If chkzt_XS.Checked Then SqlStr.Append(" and dj.[退货]='批发'")
+                If chkzt_XS.Checked Then SqlStr.Append(" and dj.[退货]='销售'")
                 If chkzt_TH.Checked Then SqlStr.Append(" and dj.[退货]='退货'")
             End If
 
@@ -766,7 +766,7 @@ Public Class frmpf_find
             If cmbdjbz.Text <> "" Then SqlStr.Append(" and dj.[单据备注] like '%").Append(Sql_Text(cmbdjbz.Text)).Append("%'")
             If Uc_kh1.GetBh() <> "" Then SqlStr.Append(" and dj.[客户编号]='").Append(Sql_Text(Uc_kh1.GetBh())).Append("'")
             If cmbStoreName.Text <> "" And cmbStoreName.Text <> "所有门店" Then SqlStr.Append(" and  门店名称 = '" & Sql_Text(cmbStoreName.Text) & "'")
-            If Me.UC_find_windows_sp1.Cmbys.Text <> "" Or Me.UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso (Me.UC_find_windows_sp1.Cmbys.Text <> "" Or Me.UC_find_windows_sp1.cmbcm.Text <> "") Then
                 If Me.UC_find_windows_sp1.Cmbys.Text <> "" Then SqlStr.Append(" and djmx.颜色 ='" & Sql_Text(Me.UC_find_windows_sp1.Cmbys.Text) & "'")
                 If Me.UC_find_windows_sp1.cmbcm.Text <> "" Then SqlStr.Append(" and djmx.尺码 ='" & Sql_Text(Me.UC_find_windows_sp1.cmbcm.Text) & "'")
             End If
@@ -796,7 +796,7 @@ Public Class frmpf_find
                 If chkzt_ZFDJ.Checked Then SqlStr.Append(" and dj.[作废]='" & Mdl_全局变量.YwDj_Zt.ZFDJ & "'")
             End If
             If chkzt_XS.Checked = False Or chkzt_TH.Checked = False Then
-                If chkzt_XS.Checked Then SqlStr.Append(" and dj.[退货]='批发'")
+                If chkzt_XS.Checked Then SqlStr.Append(" and dj.[退货]='销售'")
                 If chkzt_TH.Checked Then SqlStr.Append(" and dj.[退货]='退货'")
             End If
 
@@ -1013,7 +1013,7 @@ Public Class frmpf_find
 
     Private Function Check_Btn_Allow() As Boolean
         '根据当前的显示方式 来判断一些按钮是否可以使用，否则会弹出：当前处于XX显示方式，不可以进行此项操作的提示！
-        If Optdispmode_tjsp.Checked Then
+        If Optdispmode_tjsp.Checked Or Optdispmode_tjyscm.Checked Then
             MessageBox.Show("当前是在商品汇总方式，不可以做此项操作！")
             Return False
         Else
@@ -1025,6 +1025,7 @@ Public Class frmpf_find
     Private Sub btnprn_mult_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnprn_mult.Click
         Dim F As New Frmprndj_mult
         F.ShowDialog()
+        F.Dispose()
     End Sub
 
 
@@ -1035,10 +1036,14 @@ Public Class frmpf_find
         Dim F As New frminput_chg_bz
         ' Cur_Find_DJ_TYPE decides whether a formal or a pending document's note is loaded. If
         ' loading fails, nothing is shown.
-        If F.Load_dj_bz(Select_djbh(0), Cur_Find_DJ_TYPE) = False Then Exit Sub
+        If F.Load_dj_bz(Select_djbh(0), Cur_Find_DJ_TYPE) = False Then
+            F.Dispose()
+            Exit Sub
+        End If
         If F.ShowDialog = Windows.Forms.DialogResult.OK Then
             Find_sp("sql")
         End If
+        F.Dispose()
     End Sub
 
     Private Sub BtnDjsh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDjsh.Click
