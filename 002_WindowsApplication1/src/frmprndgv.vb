@@ -90,6 +90,7 @@ Public Class frmprndgv
                         End If
 
                         PrnRowNum = PrnRowNum + 1
+                        If PrnRowNum > PrnRow.GetUpperBound(0) Then ReDim Preserve PrnRow(PrnRowNum)
                         PrnRow(PrnRowNum) = k3
                     Next
                 End If
@@ -108,6 +109,7 @@ Public Class frmprndgv
                 End If
 
                 PrnRowNum = PrnRowNum + 1
+                If PrnRowNum > PrnRow.GetUpperBound(0) Then ReDim Preserve PrnRow(PrnRowNum)
                 PrnRow(PrnRowNum) = strrow(j)
             End If
         Next
@@ -153,7 +155,7 @@ Public Class frmprndgv
     Private Sub frmprndgv_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
 
 
-        btnprn.Enabled = Mdl_相关函数_员工.OC_Check_Ygqx("打印、导出", False, "")
+        btnprn.Enabled = PrinterSettings.InstalledPrinters.Count > 0 AndAlso Mdl_相关函数_员工.OC_Check_Ygqx("打印、导出", False, "")
         ' btnoutxls is re-checked only while it is enabled. Once the permission check disables it,
         ' later activations leave it disabled.
         If btnoutxls.Enabled Then
