@@ -78,6 +78,7 @@ Public Class frmprndj
             Exit Sub
         End If
         myfrmset_prn.ShowDialog()
+        myfrmset_prn.Dispose()
     End Sub
 
     Private Sub btnoutxls_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnoutxls.Click
