@@ -181,11 +181,11 @@ Partial Public Class frmqt
                 If Not IsNothing(myBtnCtr) Then
                     ' myBtnCtr is an Object, so Text is set late-bound. Every control assigned
                     ' above must expose a Text property, or the row throws and loading stops.
-                    myBtnCtr.text = RsTmp.Item("显示文字")
+                    myBtnCtr.text = OC_DbFiledVal_Ret_StrVal(RsTmp.Item("显示文字"))
                 End If
 
                 If Not IsNothing(myMnuCtr) Then
-                    myMnuCtr.Text = RsTmp.Item("显示文字")
+                    myMnuCtr.Text = OC_DbFiledVal_Ret_StrVal(RsTmp.Item("显示文字"))
                 End If
 
                 ' Only Button controls get the visibility switch; the other controls mapped above
