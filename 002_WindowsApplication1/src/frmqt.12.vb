@@ -80,8 +80,11 @@ Partial Public Class frmqt
         End Get
         Set(value As String)
             _Str_Up_Dj_Info = value
-            ' Joined without a separator, unlike the Str_Jygq_Num setter.
-            lbUp_Dj_info_And_Jygq.Text = _Str_Up_Dj_Info & _Str_Jygq_Num
+            ' Joined with a comma, as in the Str_Jygq_Num setter.
+            lbUp_Dj_info_And_Jygq.Text = _Str_Up_Dj_Info & "," & _Str_Jygq_Num
+            If lbUp_Dj_info_And_Jygq.Text = "," Then
+                lbUp_Dj_info_And_Jygq.Text = ""
+            End If
             lbUp_Dj_info_And_Jygq.Left = Me.Width - lbUp_Dj_info_And_Jygq.Width - 30
         End Set
     End Property
@@ -215,10 +218,11 @@ Partial Public Class frmqt
                 MnuOfflineSale_Upload.Visible = False
             End If
             Timer_OfflineSale.Enabled = IIf(OffLineSale.Mdl_断网销售.Cur_OffLine_State_Flag = True, True, False)
-            ' The sleep time is in minutes, e.g. 5 gives 300000 ms. It must be at least 1, since
-            ' an interval below 1 raises an error, the empty Catch swallows it, and the later
-            ' steps are skipped.
-            Timer_OfflineSale.Interval = OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Upload_Mode_Sleep_Time * 60000
+            ' The sleep time is in minutes, e.g. 5 gives 300000 ms. Values below 1 are not
+            ' applied, since an interval below 1 raises an error.
+            If OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Upload_Mode_Sleep_Time > 0 Then
+                Timer_OfflineSale.Interval = OffLineSale.Mdl_断网销售.LOC_Int_OffLineSale_Upload_Mode_Sleep_Time * 60000
+            End If
             ' Member top-up and new-member actions are disabled while working offline.
             BtnHy_Lsqk_Js.Enabled = Not OffLineSale.Mdl_断网销售.Cur_OffLine_State_Flag
             MnuHy_Lsqk_Js.Enabled = Not OffLineSale.Mdl_断网销售.Cur_OffLine_State_Flag
@@ -290,6 +294,7 @@ Partial Public Class frmqt
         Next
         For j As Integer = i To 0 Step -1
             FlowLayoutDocSPLBmin.Controls.Remove(Scb(j))
+            Scb(j).Dispose()
             Scb(j) = Nothing
         Next
 
