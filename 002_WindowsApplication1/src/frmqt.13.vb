@@ -67,7 +67,7 @@ Partial Public Class frmqt
                 ReDim Preserve DispInfo(ItemCount)
                 DispInfo(ItemCount).spbh = Reader.Item("商品编号")
                 DispInfo(ItemCount).spmc = Reader.Item("商品名称")
-                DispInfo(ItemCount).dw = Reader.Item("单位")
+                DispInfo(ItemCount).dw = Reader.Item("单位").ToString
                 DispInfo(ItemCount).lsj = OC_DbFiledVal_Ret_DecimalVal(Reader.Item("零售价"))
                 DispInfo(ItemCount).cbdj = OC_DbFiledVal_Ret_DecimalVal(Reader.Item("成本单价"))
             Loop
