@@ -277,6 +277,7 @@ Partial Public Class frmqt
             JYWC(1)
             txtbhtm.Focus()
         Catch ex As Exception
+            MessageBox.Show("结算失败！" & vbCrLf & ex.Message)
         End Try
     End Sub
 
