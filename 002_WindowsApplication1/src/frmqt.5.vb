@@ -26,10 +26,12 @@ Partial Public Class frmqt : Inherits System.Windows.Forms.Form
         Dim ADO_Transaction_Flag As Boolean = False
         '--------------------------------------------------
         If END_QCJZ(False) = False Then
+            Cur_OfflineSale_UploadingOR_Downing_Flag = False
             Save_Lsdj = ""
             Exit Function
         End If
         If Check_JZ_Date(Now) = False Then
+            Cur_OfflineSale_UploadingOR_Downing_Flag = False
             Save_Lsdj = ""
             Exit Function
         End If
@@ -58,6 +60,7 @@ Partial Public Class frmqt : Inherits System.Windows.Forms.Form
                 Select Case f_Qtjs.ShowDialog
                     Case DialogResult.OK
                         If Check_Djj_jsje(f_Qtjs) = False Then
+                            Cur_OfflineSale_UploadingOR_Downing_Flag = False
                             Save_Lsdj = ""
                             Exit Function
                         End If
@@ -81,9 +84,11 @@ Partial Public Class frmqt : Inherits System.Windows.Forms.Form
                                 Close_Window_Prompt_Flag = False
                                 Me.Close()
                                 Close_Window_Prompt_Flag = True
+                                Cur_OfflineSale_UploadingOR_Downing_Flag = False
                                 Save_Lsdj = ""
                                 Exit Function
                             Case Else
+                                Cur_OfflineSale_UploadingOR_Downing_Flag = False
                                 Save_Lsdj = ""
                                 Exit Function
                         End Select
@@ -118,6 +123,8 @@ Partial Public Class frmqt : Inherits System.Windows.Forms.Form
         txtdjbh.Text = GetORSet_New_Djbh(YwDj_Type.Lsd, True, True)
 
         If txtdjbh.Text = "" Then
+            CNmain.Rollback()
+            Cur_OfflineSale_UploadingOR_Downing_Flag = False
             Save_Lsdj = ""
             Exit Function
         End If
@@ -428,7 +435,7 @@ Partial Public Class frmqt : Inherits System.Windows.Forms.Form
                     Else
                         '---------2018.7.13 积分优惠
                         If LOA_Int_hyjf_use = 1 Then      '表示使用积分优惠
-                            Dim tmp_Jf_2018_7_13 As Decimal = Comput_spjf(Lshy_je_Countz)
+                            Dim tmp_Jf_2018_7_13 As Decimal = Comput_spjf(If(TH_Flag = True, Lshy_je_Countz * -1, Lshy_je_Countz))
                             If TH_Flag = True Then tmp_Jf_2018_7_13 = tmp_Jf_2018_7_13 * -1
                             If tmp_Jf_2018_7_13 <> 0 Then
                                 If hy.Jf_Add_Dec(_FirstData.hykh, tmp_Jf_2018_7_13, _FirstData.rq, hy.Jf_Add_Dec_Ywlx.LsAddJf, IIf(TH_Flag = True, "零售退货减少积分，", "零售增加积分，") & "零售单号:" & _FirstData.djbh) = False Then
@@ -538,6 +545,7 @@ Partial Public Class frmqt : Inherits System.Windows.Forms.Form
             ' Once inside Try, both dialogs are closed and the upload switch is lowered on every
             ' exit path.
             If f_Qtjs.Visible = True Then f_Qtjs.Close()
+            f_Qtjs.Dispose()
             If f_zl.Visible Then f_zl.Close()
             Me.Cursor = Cursors.Default
             If ADO_Transaction_Flag = True Then CNmain.Rollback()
