@@ -150,9 +150,7 @@ Partial Public Class frmqt
 
         frmtemp.txthykh.Text = lbhykh.Text
         If frmtemp.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Call Input_HY(frmtemp.txthykh.Text)
-
-            ' Runs after Input_HY. A cleared card resets every row, including activity rows that
+            ' Runs before Input_HY. A cleared card resets every row, including activity rows that
             ' the recompute skips, to retail price and discount.
             If frmtemp.txthykh.Text = "" Then
                 For Each Row In DGV.Rows
@@ -171,7 +169,9 @@ Partial Public Class frmqt
                 Next
             End If
 
-            ' Activities are rechecked on the reset prices and the current card.
+            Call Input_HY(frmtemp.txthykh.Text)
+
+            ' Activities are rechecked on the recomputed prices and the current card.
             Call Check_HD(Me, "")
         End If
         frmtemp.Dispose()
@@ -305,10 +305,11 @@ Partial Public Class frmqt
     Private Sub Del_Row()
         '权限判断
         If OC_Check_Ygqx("零售_删除商品", False, "") = False Then
-            Dim frmtmp As New frmenter("零售_删除商品")
-            If frmtmp.ShowDialog <> Windows.Forms.DialogResult.OK Then
-                Exit Sub
-            End If
+            Using frmtmp As New frmenter("零售_删除商品")
+                If frmtmp.ShowDialog <> Windows.Forms.DialogResult.OK Then
+                    Exit Sub
+                End If
+            End Using
         End If
         If MessageBox.Show("您确认要删除商品吗？", "删除提示", MessageBoxButtons.YesNo) = DialogResult.No Then
             Exit Sub
@@ -422,14 +423,17 @@ Partial Public Class frmqt
         Dim Je As Decimal
         Dim XCJE As Decimal
         Dim val_je As String
+        Dim Qx_Sq As Boolean = False
 
         Try
             If OC_Check_Ygqx("零售_允许修改整单金额", False, "") = False Then
-                Dim frmtmp As New frmenter("零售_允许修改整单金额")
-                If frmtmp.ShowDialog <> DialogResult.OK Then
-                    txtbhtm.Focus()
-                    Return False
-                End If
+                Using frmtmp As New frmenter("零售_允许修改整单金额")
+                    If frmtmp.ShowDialog <> DialogResult.OK Then
+                        txtbhtm.Focus()
+                        Return False
+                    End If
+                End Using
+                Qx_Sq = True
             End If
             If LOC_Int_QTLS_ssje = 0 Then
                 MessageBox.Show("系统设置了不允许少收！")
@@ -475,11 +479,12 @@ Partial Public Class frmqt
                 Return False
             End If
 
-            If OC_Check_Ygqx("零售_允许修改整单金额", False, "") = False Then
-                Dim frmtmp As New frmenter("零售_允许修改整单金额")
-                If frmtmp.ShowDialog <> DialogResult.OK Then
-                    Return False
-                End If
+            If Qx_Sq = False AndAlso OC_Check_Ygqx("零售_允许修改整单金额", False, "") = False Then
+                Using frmtmp As New frmenter("零售_允许修改整单金额")
+                    If frmtmp.ShowDialog <> DialogResult.OK Then
+                        Return False
+                    End If
+                End Using
             End If
             XCJE = CDec(txthjje_sou.Text) - Je
             Call Chg_ZD_XCJE(XCJE, "所有商品")
