@@ -73,10 +73,10 @@ Partial Public Class frmqt
                 ' Example: rounding leaves 400.03 against a target of 400, so 0.03 comes off the
                 ' largest row. Its discount is then recomputed from the new amount without
                 ' rounding.
-                Y_Dgr.Cells("金额").Value = Y_Dgr.Cells("金额").Value - (JE_ZK - ADJ_JE)
-                Y_Dgr.Cells("折扣").Value = Y_Dgr.Cells("金额").Value / (Y_Dgr.Cells("单价").Value * Y_Dgr.Cells("数量").Value)
                 Y_sL = CDec(Y_Dgr.Cells("数量").Value)
                 Y_je = CDec(Y_Dgr.Cells("金额").Value)
+                Y_Dgr.Cells("金额").Value = Y_Dgr.Cells("金额").Value - (JE_ZK - ADJ_JE)
+                Y_Dgr.Cells("折扣").Value = Y_Dgr.Cells("金额").Value / (Y_Dgr.Cells("单价").Value * Y_Dgr.Cells("数量").Value)
                 JE_Row_Chg(3, Y_Dgr, Y_sL, Y_je)
 
             End If
@@ -143,10 +143,10 @@ Partial Public Class frmqt
                 End If
             Next
             If Sub_JE <> -10000 Then
-                Y_Dgr.Cells("金额").Value = Y_Dgr.Cells("金额").Value - (CDec(Me.txthjje.Text) - ADJ_JE)
-                Y_Dgr.Cells("折扣").Value = Y_Dgr.Cells("金额").Value / (Y_Dgr.Cells("单价").Value * Y_Dgr.Cells("数量").Value)
                 Y_sL = CDec(Y_Dgr.Cells("数量").Value)
                 Y_JE = CDec(Y_Dgr.Cells("金额").Value)
+                Y_Dgr.Cells("金额").Value = Y_Dgr.Cells("金额").Value - (CDec(Me.txthjje.Text) - ADJ_JE)
+                Y_Dgr.Cells("折扣").Value = Y_Dgr.Cells("金额").Value / (Y_Dgr.Cells("单价").Value * Y_Dgr.Cells("数量").Value)
                 JE_Row_Chg(3, Y_Dgr, Y_sL, Y_JE)
 
             End If
@@ -216,6 +216,7 @@ Partial Public Class frmqt
                 MyDevice.Mdl_硬件接口.Pd_Disp("商品", DGV.Rows(Old_Row_index).Cells("商品名称").Value.ToString, CDec(DGV.Rows(Old_Row_index).Cells("单价").Value), Me.txthjje.Text, 0)
 
             End If
+            ZD.Dispose()
             Me.txtbhtm.Focus()
             Return True
         Catch ex As Exception
