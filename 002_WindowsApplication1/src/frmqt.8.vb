@@ -18,6 +18,7 @@ Partial Public Class frmqt
         Dim _xsdj_Double As Decimal
 
         Dim Reader As OleDbDataReader = Nothing
+        Dim rpt As FastReport.Report = Nothing
 
         Dim i, j As Integer
 
@@ -183,7 +184,7 @@ Partial Public Class frmqt
                         ' Option Compare Text makes these string comparisons case-insensitive. The
                         ' keys are the formatted display strings, so prices or discounts count as
                         ' equal when they round to the same printed text.
-                        If dt.Rows(i)("商品编号") = dt.Rows(j)("商品编号") And dt.Rows(i)("单据_颜色") = dt.Rows(j)("单据_颜色") And dt.Rows(i)("单据_尺码") = dt.Rows(j)("单据_尺码") Then
+                        If dt.Rows(i)("商品编号").ToString = dt.Rows(j)("商品编号").ToString And dt.Rows(i)("单据_颜色").ToString = dt.Rows(j)("单据_颜色").ToString And dt.Rows(i)("单据_尺码").ToString = dt.Rows(j)("单据_尺码").ToString Then
                             If dt.Rows(i)("单据_单价") = dt.Rows(j)("单据_单价") And dt.Rows(i)("单据_折扣") = dt.Rows(j)("单据_折扣") And dt.Rows(i)("单据_活动名称") = dt.Rows(j)("单据_活动名称") Then
                                 ' The totals are rebuilt from the already-rounded display strings,
                                 ' so a merged amount is the sum of the printed figures. For
@@ -311,15 +312,15 @@ Partial Public Class frmqt
                 Dt_Add_ColAndVal_Str(_dj_dt, "合计优惠金额", (OC_DbFiledVal_Ret_DecimalVal(Reader.Item("合计优惠金额")) * _xsdj_Double).ToString(LOA_Str_dj_xsd))
                 Dt_Add_ColAndVal_Str(_dj_dt, "合计优惠金额_大写", RMB_DX(OC_DbFiledVal_Ret_DecimalVal(Reader.Item("合计优惠金额")) * _xsdj_Double))
 
-                Dt_Add_ColAndVal_Str(_dj_dt, "合计数量", CDbl(OC_DbFiledVal_Ret_DecimalVal(Reader.Item("合计数量"))) * (_xsdj_Double.ToString(OC_format_Num)))
-                Dt_Add_ColAndVal_Str(_dj_dt, "合计商品种类", CDbl(OC_DbFiledVal_Ret_DecimalVal(Reader.Item("合计商品种类"))) * (_xsdj_Double.ToString(OC_format_Num)))
+                Dt_Add_ColAndVal_Str(_dj_dt, "合计数量", (OC_DbFiledVal_Ret_DecimalVal(Reader.Item("合计数量")) * _xsdj_Double).ToString(OC_format_Num))
+                Dt_Add_ColAndVal_Str(_dj_dt, "合计商品种类", (OC_DbFiledVal_Ret_DecimalVal(Reader.Item("合计商品种类")) * _xsdj_Double).ToString(OC_format_Num))
 
                 Dt_Add_ColAndVal_Str(_dj_dt, "合计返点金额", (OC_DbFiledVal_Ret_DecimalVal(Reader.Item("合计返点金额")) * _xsdj_Double).ToString(LOA_Str_dj_xsd))
                 Dt_Add_ColAndVal_Str(_dj_dt, "合计返点金额_大写", RMB_DX(OC_DbFiledVal_Ret_DecimalVal(Reader.Item("合计返点金额")) * _xsdj_Double))
 
                 Dt_Add_ColAndVal_Str(_dj_dt, "客户给付", (OC_DbFiledVal_Ret_DecimalVal(Reader.Item("客户给付")) * _xsdj_Double).ToString(LOA_Str_dj_xsd))
                 Dt_Add_ColAndVal_Str(_dj_dt, "找零金额", (OC_DbFiledVal_Ret_DecimalVal(Reader.Item("找零金额")) * _xsdj_Double).ToString(LOA_Str_dj_xsd))
-                Dt_Add_ColAndVal_Str(_dj_dt, "本单积分", CDbl(OC_DbFiledVal_Ret_DecimalVal(Reader.Item("本单积分"))) * _xsdj_Double.ToString(OC_format_Num))
+                Dt_Add_ColAndVal_Str(_dj_dt, "本单积分", (OC_DbFiledVal_Ret_DecimalVal(Reader.Item("本单积分")) * _xsdj_Double).ToString(OC_format_Num))
 
                 Dim _hykh As String = OC_DbFiledVal_Ret_StrVal(Reader.Item("会员卡号"))
                 ' When the header has no card number, the card is taken from the first payment
@@ -375,7 +376,7 @@ Partial Public Class frmqt
             For j = 0 To SysVal_Jsfs_name.GetUpperBound(0)
                 ' One 实收 column is added for every configured method, including those with nothing
                 ' taken, so the template can bind to any of them.
-                Dt_Add_ColAndVal_Str(_dj_dt, "实收" & SysVal_Jsfs_name(j), _korndouble(j) * _xsdj_Double.ToString(LOA_Str_dj_xsd))
+                Dt_Add_ColAndVal_Str(_dj_dt, "实收" & SysVal_Jsfs_name(j), (_korndouble(j) * _xsdj_Double).ToString(LOA_Str_dj_xsd))
                 If _korndouble(j) <> 0 Then
                     ' Only methods with takings appear in the summary, for example
                     ' "现金:50.00,会员卡:20.00".
@@ -395,7 +396,7 @@ Partial Public Class frmqt
             ' loading or printing then throws. It also runs in design and test-page mode.
             Ls_Prn_Flag_Set(djbh)
 
-            Dim rpt As New FastReport.Report()
+            rpt = New FastReport.Report()
             rpt.RegisterData(_ds)
             rpt.PrintSettings.ShowDialog = False
 
@@ -442,6 +443,7 @@ Partial Public Class frmqt
                 Next j
             End If
 
+            rpt.Dispose()
             rpt = Nothing
 
         Catch ex As Exception
@@ -450,6 +452,7 @@ Partial Public Class frmqt
             MessageBox.Show("打印出错" & vbCrLf & ex.Message)
         Finally
             If Not IsNothing(Reader) Then Reader.Close()
+            If Not IsNothing(rpt) Then rpt.Dispose()
         End Try
     End Sub
 End Class
