@@ -111,7 +111,7 @@ Partial Public Class frmqt
 
 
             ' This log entry is written before the 数量 cell is overwritten.
-            Sysrec_Add(Now, OC_Curr_Gh, "前台零售-更改数量-商品编号:" & DGV.CurrentRow.Cells("商品编号").Value.ToString & ",原数量:" & DGV.CurrentRow.Cells("数量").Value.ToString.Chars(LOA_Str_dj_xsd) & ",新数量:" & cur_sl.ToString)
+            Sysrec_Add(Now, OC_Curr_Gh, "前台零售-更改数量-商品编号:" & DGV.CurrentRow.Cells("商品编号").Value.ToString & ",原数量:" & old_sl.ToString(LOA_Str_dj_xsd) & ",新数量:" & cur_sl.ToString)
             DGV.CurrentRow.Cells("数量").Value = cur_sl
             ' Amount is unit price × quantity × discount, passed through je_to_zero. For example,
             ' 12.5 × 3 × 0.8 = 30 before je_to_zero.
