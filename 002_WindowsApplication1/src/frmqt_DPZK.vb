@@ -107,7 +107,12 @@ Public Class frmqt_DPZK
 
     Private Sub nudzk_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles nudzk.Validating
         Dim je_new As Decimal = nuddj.Value * SL * nudzk.Value
-        nudje.Value = je_new
+        If je_new > OC_Max_Val Then
+            MessageBox.Show("数量乘以单价计算得出的金额过大，请修改小一些！")
+            e.Cancel = True
+        Else
+            nudje.Value = je_new
+        End If
     End Sub
 
     Private Sub nudje_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles nudje.Validating
