@@ -49,7 +49,7 @@ Public Class frmqt_crj
             Case Keys.F1
                 Call Btnhelp_Click(Me, Nothing)
             Case Keys.F2
-                Call btnok_Click(Me, Nothing)
+                If btnok.Enabled Then Call btnok_Click(Me, Nothing)
             Case Keys.F5
                 Call btncancel_Click(Me, Nothing)
         End Select
@@ -68,13 +68,13 @@ Public Class frmqt_crj
         End If
         ' The trimmed text is written back so the later parse and the slip both use it.
         txtje.Text = txtje.Text.Trim
-        If Not IsNumeric(txtje.Text) Then
+        If Not IsNumeric(txtje.Text) OrElse CDbl(txtje.Text) <= 0 Then
             MessageBox.Show("请录入正确的金额！")
             Exit Sub
         End If
         Try
             ' Disabled so a second F2 or click cannot book the same entry twice; it is re-enabled
-            ' only when an exception is caught.
+            ' when the entry is not completed.
             btnok.Enabled = False
             If MyProg.Mdl_公共子程序.END_QCJZ(False) = False Then Exit Sub
             If MyProg.Mdl_公共子程序.Check_JZ_Date(Now) = False Then Exit Sub
@@ -122,8 +122,9 @@ Public Class frmqt_crj
             Me.DialogResult = DialogResult.OK
         Catch ex As Exception
             btnok.Enabled = True
+            MessageBox.Show(ex.Message)
         Finally
-
+            If Me.DialogResult <> DialogResult.OK Then btnok.Enabled = True
         End Try
     End Sub
 
