@@ -76,8 +76,8 @@ Public Class frmqt_find
 
     Private Sub UC_find_windows_sp1_Resize(sender As Object, e As EventArgs) Handles UC_find_windows_sp1.Resize
         ' Sizes Pan_find to the bottom edge of the product filter. With the designer values that
-        ' is Top 181 plus Height 106, giving 287.
-        Pan_find.Height = Me.UC_find_windows_sp1.Height + Me.UC_find_windows_sp1.Top
+        ' is Top 181 plus Height 106, giving 287, while the filter is shown.
+        If Find_SP_Window_FLag Then Pan_find.Height = Me.UC_find_windows_sp1.Height + Me.UC_find_windows_sp1.Top
     End Sub
 
     Private Sub Find_SP_Windows_Disp()
@@ -244,7 +244,7 @@ Public Class frmqt_find
                 djmx_sqlstr = djmx_sqlstr & " where (" & Find_SP_ExtSqlStr & ")"
             End If
             '颜色尺码----
-            If UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso (UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "") Then
                 djmx_sqlstr = djmx_sqlstr & IIf(Have_Where_Flag, " and ", " where ")
 
                 Have_Where_Flag = True
@@ -481,7 +481,7 @@ Public Class frmqt_find
             End If
 
             '颜色尺码----
-            If UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso (UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "") Then
                 Dim table_Ext_fg_Sqlstr As String = "select [单据编号] from " & mx_tablename
 
                 If UC_find_windows_sp1.Cmbys.Text <> "" And UC_find_windows_sp1.cmbcm.Text <> "" Then
@@ -613,7 +613,7 @@ Public Class frmqt_find
                 SqlStr.Append(" and  机器编号 = '" & Sql_Text(Me.cmbjqbh.Text) & "'")
             End If
 
-            If UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso (UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "") Then
                 If UC_find_windows_sp1.Cmbys.Text <> "" Then
                     SqlStr.Append(" and djmx.颜色 ='" & Sql_Text(UC_find_windows_sp1.Cmbys.Text) & "'")
                 End If
@@ -758,7 +758,7 @@ Public Class frmqt_find
                 SqlStr.Append(" and  机器编号 = '" & Sql_Text(Me.cmbjqbh.Text) & "'")
             End If
 
-            If UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso (UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "") Then
                 If UC_find_windows_sp1.Cmbys.Text <> "" Then
                     SqlStr.Append(" and djmx.颜色 ='" & Sql_Text(UC_find_windows_sp1.Cmbys.Text) & "'")
                 End If
@@ -1058,9 +1058,11 @@ Public Class frmqt_find
             ' been written yet.
             If frmqt_jywc1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Else
+                frmqt_jywc1.Dispose()
                 Return False
             End If
         Catch ex As Exception
+            frmqt_jywc1.Dispose()
             MessageBox.Show("结算失败！" & vbNewLine & ex.Message)
             Return False
         End Try
@@ -1102,8 +1104,8 @@ Public Class frmqt_find
             Return False
         Finally
             ' Runs on success and failure alike. Leaving the Try through GoTo also runs this
-            ' first, so by the time RollBackAndRet executes the dialog has already been closed.
-            If Not IsNothing(frmqt_jywc1) Then frmqt_jywc1.Close()
+            ' first, so by the time RollBackAndRet executes the dialog has already been disposed.
+            If Not IsNothing(frmqt_jywc1) Then frmqt_jywc1.Dispose()
         End Try
         Exit Function
 ' Reached only by GoTo from inside the transaction loop, when a helper reports failure without
