@@ -242,7 +242,9 @@ Public Class frmqt_hd_input
 
 
             '先删除
+            Dim Old_hdpz As _HD_MJJE() = Nothing
             If Cur_HDName <> "" Then
+                Old_hdpz = HD_MJJE_Read_ALL(Cur_HDName)
                 If Not Del_hdmc(Cur_HDName) Then
                     Return False
                 End If
@@ -252,6 +254,7 @@ Public Class frmqt_hd_input
             hdpz.Salesplb = Creat_Splb_String()
 
             If Not HD_mjje_Add(hdpz) Then
+                If Old_hdpz IsNot Nothing AndAlso Old_hdpz.Length > 0 Then HD_mjje_Add(Old_hdpz(0))
                 Return False
             End If
 
@@ -376,13 +379,16 @@ Public Class frmqt_hd_input
             hdpz.HDZK = CDec(txthdzk.Text)
 
             '先删除
+            Dim Old_hdpz As _HD_MJZK() = Nothing
             If Cur_HDName <> "" Then
+                Old_hdpz = HD_MJZK_Read_ALL(Cur_HDName)
                 If Not Del_hdmc(Cur_HDName) Then
                     Return False
                 End If
             End If
 
             If Not HD_MJZK_Add(hdpz) Then
+                If Old_hdpz IsNot Nothing AndAlso Old_hdpz.Length > 0 Then HD_MJZK_Add(Old_hdpz(0))
                 Return False
             End If
 
@@ -548,7 +554,9 @@ Public Class frmqt_hd_input
             hdpz.HDspsl = CDec(txthdspsl.Text)
 
             '先删除
+            Dim Old_hdpz As _HD_GSPZSP() = Nothing
             If Cur_HDName <> "" Then
+                Old_hdpz = HD_GSPZSP_Read_ALL(Cur_HDName)
                 If Not Del_hdmc(Cur_HDName) Then
                     Return False
                 End If
@@ -557,6 +565,7 @@ Public Class frmqt_hd_input
 
             '再添加
             If Not HD_GSPZSP_Add(hdpz) Then
+                If Old_hdpz IsNot Nothing AndAlso Old_hdpz.Length > 0 Then HD_GSPZSP_Add(Old_hdpz(0))
                 Return False
             End If
 
@@ -734,6 +743,7 @@ Public Class frmqt_hd_input
     End Sub
 
     Private Sub dgv_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv.CellClick '商品类别表格
+        If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Exit Sub
         If dgv.Columns(e.ColumnIndex).Name.ToString = "参加" Then
             '如果是标题便跳出
             If dgv.Rows(e.RowIndex).Cells("商品类别").Value.ToString.StartsWith("【") Then
@@ -750,6 +760,7 @@ Public Class frmqt_hd_input
     '全选所有商品
     Private Sub btnsale_selectallsplb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsale_selectallsplb.Click
         For i As Integer = 0 To dgv.Rows.Count - 1
+            If dgv.Rows(i).Cells("商品类别").Value.ToString.StartsWith("【") Then Continue For
             dgv.Rows(i).Cells("参加").Value = "√"
         Next
     End Sub
