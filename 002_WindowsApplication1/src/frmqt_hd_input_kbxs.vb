@@ -1211,13 +1211,16 @@ Public Class frmqt_hd_input_kbxs
             ' A non-empty Cur_HDName means an existing promotion is being edited. The stored
             ' record under the old name is deleted and the whole promotion is added again, so a
             ' changed name or number replaces the old entry. If the delete fails, nothing is
-            ' added.
+            ' added; if the add fails, the stored record is added back.
+            Dim Old_HD As Mdl_零售活动._HD_KBXS() = Nothing
             If Cur_HDName <> "" Then
+                Old_HD = Mdl_零售活动.HD_KBXS_Read_ALL(Cur_HDName)
                 If Mdl_零售活动.Del_hdmc(Cur_HDName) = False Then
                     Return False
                 End If
             End If
             If Mdl_零售活动.HD_KBXS_Add(HD_KBXS) = False Then
+                If Old_HD IsNot Nothing AndAlso Old_HD.Length > 0 Then Mdl_零售活动.HD_KBXS_Add(Old_HD(0))
                 Return False
             End If
             Save_HD_KBXS = True
@@ -1272,12 +1275,15 @@ Public Class frmqt_hd_input_kbxs
                 HD_GDZHXS.HDspzk(I) = DGV.Rows(I).Cells("折扣").Value
             Next
 
+            Dim Old_HD As Mdl_零售活动._HD_GDZHXS() = Nothing
             If Cur_HDName <> "" Then
+                Old_HD = Mdl_零售活动.HD_GDZHXS_Read_ALL(Cur_HDName)
                 If Mdl_零售活动.Del_hdmc(Cur_HDName) = False Then
                     Return False
                 End If
             End If
             If Mdl_零售活动.HD_GDZHXS_Add(HD_GDZHXS) = False Then
+                If Old_HD IsNot Nothing AndAlso Old_HD.Length > 0 Then Mdl_零售活动.HD_GDZHXS_Add(Old_HD(0))
                 Return False
             End If
             Save_HD_GDZHXS = True
@@ -1343,12 +1349,15 @@ Public Class frmqt_hd_input_kbxs
                 HD_RXSPZH.HDspcm(I) = DGV.Rows(I).Cells("尺码").Value
             Next
 
+            Dim Old_HD As Mdl_零售活动._HD_RXSPZH() = Nothing
             If Cur_HDName <> "" Then
+                Old_HD = Mdl_零售活动.HD_RXSPZH_Read_ALL(Cur_HDName)
                 If Mdl_零售活动.Del_hdmc(Cur_HDName) = False Then
                     Return False
                 End If
             End If
             If Mdl_零售活动.HD_RXSPZH_Add(HD_RXSPZH) = False Then
+                If Old_HD IsNot Nothing AndAlso Old_HD.Length > 0 Then Mdl_零售活动.HD_RXSPZH_Add(Old_HD(0))
                 Return False
             End If
             Save_HD_RXSPZH = True
@@ -1401,12 +1410,15 @@ Public Class frmqt_hd_input_kbxs
                 HD_DPZK.HDspzk(I) = DGV.Rows(I).Cells("折扣").Value
             Next
 
+            Dim Old_HD As Mdl_零售活动._HD_DPZK() = Nothing
             If Cur_HDName <> "" Then
+                Old_HD = Mdl_零售活动.HD_DPZK_Read_ALL(Cur_HDName)
                 If Mdl_零售活动.Del_hdmc(Cur_HDName) = False Then
                     Return False
                 End If
             End If
             If Mdl_零售活动.HD_DPZK_Add(HD_DPZK) = False Then
+                If Old_HD IsNot Nothing AndAlso Old_HD.Length > 0 Then Mdl_零售活动.HD_DPZK_Add(Old_HD(0))
                 Return False
             End If
             Save_HD_DPZK = True
@@ -1590,6 +1602,7 @@ Public Class frmqt_hd_input_kbxs
                 MessageBox.Show("已对 " & (Row_I.GetUpperBound(0) + 1) & " 行的商品做了折扣修改。", "操作完成", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             End If
+            .Dispose()
         End With
     End Sub
     '-----------------------------------------------------------------------------------------------------------
