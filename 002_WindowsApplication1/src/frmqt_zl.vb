@@ -44,7 +44,7 @@ Public Class frmqt_zl
                 End If
         End Select
 
-        ' Only in this mode does any other key pass a character back and close the form.
+        ' Only in this mode do digit, letter and decimal keys pass a character back and close the form.
         If LOC_Int_qtls_ZL_input = 1 Then
             Select Case e.KeyCode
                 Case Keys.NumPad0
@@ -67,10 +67,14 @@ Public Class frmqt_zl
                     fqt.QTLS_ZL_input_str = "8"
                 Case Keys.NumPad9
                     fqt.QTLS_ZL_input_str = "9"
-                Case Else
-                    ' Other keys pass their key code as a character, so letter keys arrive upper
-                    ' case.
+                Case Keys.Decimal
+                    fqt.QTLS_ZL_input_str = "."
+                Case Keys.A To Keys.Z, Keys.D0 To Keys.D9
+                    ' Letter and digit keys pass their key code as a character, so letter keys
+                    ' arrive upper case.
                     fqt.QTLS_ZL_input_str = Chr(e.KeyCode)
+                Case Else
+                    Exit Sub
             End Select
             Me.Close()
         End If
