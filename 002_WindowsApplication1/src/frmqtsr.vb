@@ -218,6 +218,9 @@ Public Class frmqtsr
         Uc_kh1.Fill_Val(True, Nothing)
         Uc_Gys1.Fill_Val(True, Nothing)
         ' A cleared voucher defaults to the company counterparty.
+        Optdwtype_gs.Visible = True
+        Optdwtype_gys.Visible = True
+        Optdwtype_kh.Visible = True
         Optdwtype_gs.Checked = True
     End Sub
 
@@ -478,6 +481,9 @@ Public Class frmqtsr
                     report1.Print()  '打印  
                 End If
             End If
+        Catch ex As Exception
+            MessageBox.Show("打印失败！" & vbCrLf & ex.Message)
+        Finally
             ' The grid is padded back to Row_Num rows after printing. Example: 3 filled lines get
             ' rows 4 to 50 appended.
             Dim drt As DataRow
@@ -492,8 +498,6 @@ Public Class frmqtsr
                 Dt.Rows.Add(drt)
             Next
             DGV.DataSource = Dt
-        Catch ex As Exception
-            MessageBox.Show("打印失败！" & vbCrLf & ex.Message)
         End Try
     End Sub
 
@@ -600,6 +604,8 @@ Public Class frmqtsr
                     Call Clear_val(False)
                 End If
             Catch ex As Exception
+                Me.Cursor = Cursors.Default
+                MsgBox("单据保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             End Try
         Finally
             BtnSave.Enabled = True
