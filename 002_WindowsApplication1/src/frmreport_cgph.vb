@@ -107,7 +107,7 @@ Public Class frmreport_cgph
                     ' Ranking and TOP happen in the inner query, grouped on 商品编号 alone. The
                     ' product join comes afterwards to add barcode, name, category and unit
                     ' without changing the grouping.
-                    MySqlstr = "select sp.商品编号,sp.条形码, sp.商品名称,sp.类别,sp.单位,mx.采购数量,mx.采购金额 " & "  from (" & MySqlstr & ") as mx left join 新商品信息 as sp on mx.商品编号=sp.商品编号"
+                    MySqlstr = "select sp.商品编号,sp.条形码, sp.商品名称,sp.类别,sp.单位,mx.采购数量,mx.采购金额 " & "  from (" & MySqlstr & ") as mx left join 新商品信息 as sp on mx.商品编号=sp.商品编号 order by mx.采购数量 desc"
                 Case Else
 
             End Select
