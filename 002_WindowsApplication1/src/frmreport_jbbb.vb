@@ -97,6 +97,7 @@ Public Class frmreport_jbbb
         If _Edit_Flag = True Then
             frep.Load(_FrxFilename)
             frep.Design()
+            frep.Dispose()
             Exit Sub
         End If
         frep.Load(Application.StartupPath & "\" & LOC_Str_PrnFile_Jbbb)
@@ -108,6 +109,7 @@ Public Class frmreport_jbbb
             If LOC_Str_prn_lsd_printername <> "" Then frep.PrintSettings.Printer = LOC_Str_prn_lsd_printername '若已定义小票打印机，那么，就是用小票打印机来打印
         End If
         frep.Print()
+        frep.Dispose()
     End Sub
     Private Sub Btnclose_Click(sender As Object, e As EventArgs) Handles Btnclose.Click, Btnclose2.Click
         Me.Close()
