@@ -92,7 +92,7 @@ Public Class frmreport_kcbj
                 "from 新商品信息 left join (" & jhyd_SQL & ") jhyd on 新商品信息.商品编号=jhyd.商品编号 "
                 ' A product is listed only when its lower limit exceeds stock plus pending
                 ' quantity, e.g. limit 50, stock 20, pending 10 gives 20 short.
-                strSQL += " where 新商品信息.库存下限-新商品信息.数量-jhyd.预订数量>0"
+                strSQL += " where ((jhyd.预订数量 is null and 新商品信息.库存下限-新商品信息.数量>0) or 新商品信息.库存下限-新商品信息.数量-jhyd.预订数量>0)"
 
             Else
                 ' 预订数量 is fixed at 0 so both branches return the same columns, which keeps the
