@@ -301,7 +301,7 @@ Public Class frmreport_spkc
             Case "所有仓库"
 
                 F_zd_Str = -1
-                ReDim ColName(SysVal_Ck_Info.GetUpperBound(0) * 2 + 2)
+                ReDim ColName(SysVal_Ck_Info.GetUpperBound(0) * 2 + 3)
                 ReDim NumColName(SysVal_Ck_Info.GetUpperBound(0) * 2 + 1)
 
                 For j = 0 To SysVal_Ck_Info.GetUpperBound(0)
@@ -310,6 +310,8 @@ Public Class frmreport_spkc
                     F_zd_Str = F_zd_Str + 1
                     ColName(F_zd_Str) = SysVal_Ck_Info(j).CkName & "_金额"
                 Next
+                ColName(ColName.GetUpperBound(0) - 1) = "库存金额"
+                NumColName(NumColName.GetUpperBound(0)) = "库存数量"
                 ' 单价 is always the last entry of ColName.
                 ColName(ColName.GetUpperBound(0)) = "单价"
 
