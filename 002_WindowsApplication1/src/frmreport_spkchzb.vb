@@ -50,7 +50,7 @@ Public Class frmreport_spkchzb
     Private Sub UC_find_windows_sp1_Resize(sender As System.Object, e As System.EventArgs) Handles UC_find_windows_sp1.Resize
         ' Keeps the filter panel just tall enough to show the whole product filter control after
         ' it resizes.
-        Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
+        If Find_SP_Window_FLag Then Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
     End Sub
 
     Private Sub Find_SP_Windows_Disp()
@@ -159,8 +159,8 @@ Public Class frmreport_spkchzb
                     sp_sql &= " where (" & str & ")"
                 End If
 
-                sp_sql = "select sp.商品编号, sp.条形码,sp.商品名称,sp.类别,sp.单位,(sp.上期结存数量 + dtb.动态数量) as 上期结存数量,(sp.上期结存金额+dtb.动态成本金额) as 上期结存金额  from (" & sp_sql & ") as sp left join (" & dtb_sql &
-                    ") dtb on sp.商品编号=dtb.商品编号"
+                sp_sql = "select sp.商品编号, sp.条形码,sp.商品名称,sp.类别,sp.单位,qc.上期结存数量,qc.上期结存金额  from (" & sp_sql & ") as sp left join (select 商品编号,sum(数量) as 上期结存数量,sum(金额) as 上期结存金额 from (select 商品编号,结余数量 as 数量,结余金额 as 金额 from (" & jz_sql & ") as jzb union all select 商品编号,动态数量,动态成本金额 from (" & dtb_sql &
+                    ") as dtb) as u group by 商品编号) as qc on sp.商品编号=qc.商品编号"
             Else
 
                 Dim dtb_sql As String = "select 商品编号,sum(数量) as 动态数量,sum(成本金额) as 动态成本金额  "
