@@ -54,7 +54,7 @@ Public Class frmreport_spkcmxb
         End Set
     End Property
     Private Sub UC_find_windows_sp1_Resize(sender As Object, e As EventArgs) Handles UC_find_windows_sp1.Resize
-        Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
+        If Find_SP_Window_FLag Then Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
     End Sub
     Private Sub Find_SP_Windows_Disp()
         If Find_SP_Window_FLag = False Then
@@ -162,11 +162,11 @@ Public Class frmreport_spkcmxb
             End If
 
             '添加颜色
-            If UC_find_windows_sp1.Cmbys.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.Cmbys.Text <> "" Then
                 sql += " and 库存动态表.颜色='" & Replace(UC_find_windows_sp1.Cmbys.Text, "'", "''") & "'"
             End If
             '添加尺码
-            If UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.cmbcm.Text <> "" Then
                 sql += " and 库存动态表.尺码='" & Replace(UC_find_windows_sp1.cmbcm.Text, "'", "''") & "'"
             End If
             '添加供应商
