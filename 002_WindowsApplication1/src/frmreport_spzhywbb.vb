@@ -44,7 +44,9 @@ Public Class frmreport_spzhywbb
     Private Sub UC_find_windows_sp1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles UC_find_windows_sp1.Resize
 
         ' Keeps the filter panel tall enough to show the whole filter control after it resizes.
-        Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
+        If Find_SP_Window_FLag Then
+            Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
+        End If
 
     End Sub
     Private Sub Find_SP_Windows_Disp()
@@ -137,12 +139,11 @@ Public Class frmreport_spzhywbb
             If findstr_sp <> "" Then
                 str_xssl = str_xssl & " and 商品编号 in (" & findstr_sp & ")"
             End If
-            ' Colour and size filters are read even while the filter panel is hidden. The other
-            ' item criteria apply only when it is shown.
-            If Me.UC_find_windows_sp1.Cmbys.Text <> "" Then
+            ' Colour, size and the other item criteria apply only while the filter panel is shown.
+            If Find_SP_Window_FLag AndAlso Me.UC_find_windows_sp1.Cmbys.Text <> "" Then
                 str_xssl = str_xssl & " and 库存动态表.颜色='" & Sql_Text(Me.UC_find_windows_sp1.Cmbys.Text) & "'"
             End If
-            If Me.UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso Me.UC_find_windows_sp1.cmbcm.Text <> "" Then
                 str_xssl = str_xssl & " and 库存动态表.尺码='" & Sql_Text(Me.UC_find_windows_sp1.cmbcm.Text) & "'"
             End If
             str_xssl = str_xssl & " group by 商品编号"
@@ -160,10 +161,10 @@ Public Class frmreport_spzhywbb
             If findstr_sp <> "" Then
                 str_cgsl = str_cgsl & " and 商品编号 in (" & findstr_sp & ")"
             End If
-            If Me.UC_find_windows_sp1.Cmbys.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso Me.UC_find_windows_sp1.Cmbys.Text <> "" Then
                 str_cgsl = str_cgsl & " and 库存动态表.颜色='" & Sql_Text(Me.UC_find_windows_sp1.Cmbys.Text) & "'"
             End If
-            If Me.UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso Me.UC_find_windows_sp1.cmbcm.Text <> "" Then
                 str_cgsl = str_cgsl & " and 库存动态表.尺码='" & Sql_Text(Me.UC_find_windows_sp1.cmbcm.Text) & "'"
             End If
             str_cgsl = str_cgsl & " group by 商品编号"
@@ -181,10 +182,10 @@ Public Class frmreport_spzhywbb
             If findstr_sp <> "" Then
                 str_pdsl = str_pdsl & " and 商品编号 in (" & findstr_sp & ")"
             End If
-            If Me.UC_find_windows_sp1.Cmbys.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso Me.UC_find_windows_sp1.Cmbys.Text <> "" Then
                 str_pdsl = str_pdsl & " and 库存动态表.颜色='" & Sql_Text(Me.UC_find_windows_sp1.Cmbys.Text) & "'"
             End If
-            If Me.UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso Me.UC_find_windows_sp1.cmbcm.Text <> "" Then
                 str_pdsl = str_pdsl & " and 库存动态表.尺码='" & Sql_Text(Me.UC_find_windows_sp1.cmbcm.Text) & "'"
             End If
             str_pdsl = str_pdsl & " group by 商品编号"
@@ -209,10 +210,10 @@ Public Class frmreport_spzhywbb
             ' stocktake subqueries, so every listed row can receive totals.
             strsp = strsp & " and dtp.[业务] in ('" & YwDj_Type.Pd_zsd & "','" & YwDj_Type.Lsd & "','" & YwDj_Type.Pf_zsd & "','" & YwDj_Type.pf_cjtzd & "','" & YwDj_Type.Jh_zsd & "','" & YwDj_Type.Jh_cjtzd & "')"
 
-            If Me.UC_find_windows_sp1.Cmbys.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso Me.UC_find_windows_sp1.Cmbys.Text <> "" Then
                 strsp = strsp & " and dtp.颜色='" & Sql_Text(Me.UC_find_windows_sp1.Cmbys.Text) & "'"
             End If
-            If Me.UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso Me.UC_find_windows_sp1.cmbcm.Text <> "" Then
                 strsp = strsp & " and dtp.尺码='" & Sql_Text(Me.UC_find_windows_sp1.cmbcm.Text) & "'"
             End If
             If findstr_sp <> "" Then
