@@ -109,7 +109,8 @@ Public Class frmreport_xsph
                     ' For products the ranked subquery is joined back to 新商品信息 to add barcode,
                     ' name, category and unit beside each product number.
                     sql = "select sp.商品编号,sp.条形码, sp.商品名称,sp.类别,sp.单位,mx.销售数量,mx.销售金额,mx.销售成本 " & _
-                    " from (" & sql & ") as mx left join 新商品信息 as sp on mx.商品编号=sp.商品编号"
+                    " from (" & sql & ") as mx left join 新商品信息 as sp on mx.商品编号=sp.商品编号" & _
+                    " order by mx.销售数量 desc"
             End Select
             If Not IsNothing(rd) Then
                 rd.Close()
@@ -135,7 +136,7 @@ Public Class frmreport_xsph
                 For Each rw As DataRow In Dt.Rows
                     ' Rows without a customer name are shown as 零售. Grouping leaves at most one
                     ' blank name, so the loop stops at the first.
-                    If rw("单位名称") = "" Then
+                    If IsDBNull(rw("单位名称")) OrElse rw("单位名称") = "" Then
                         rw("单位名称") = "零售"
                         Exit For
                     End If
