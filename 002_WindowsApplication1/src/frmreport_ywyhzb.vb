@@ -44,7 +44,7 @@ Public Class frmreport_ywyhzb
     End Property
     Private Sub UC_find_windows_sp1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles UC_find_windows_sp1.Resize
         ' Keeps the filter area tall enough for the product filter control whenever it resizes.
-        Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top '处理 Pan_find 高
+        If Find_SP_Window_FLag Then Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top '处理 Pan_find 高
     End Sub
     Private Sub Find_SP_Windows_Disp()
         If Find_SP_Window_FLag = False Then
@@ -121,21 +121,21 @@ Public Class frmreport_ywyhzb
                 SqlStr_DTb = SqlStr_DTb & "  and " & SumStr
             End If
             '块间 色码
-            If UC_find_windows_sp1.Cmbys.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.Cmbys.Text <> "" Then
                 SqlStr_DTb = SqlStr_DTb & " and dtb.颜色='" & Replace(UC_find_windows_sp1.Cmbys.Text, "'", "''") & "'"
             End If
-            If UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.cmbcm.Text <> "" Then
                 SqlStr_DTb = SqlStr_DTb & " and dtb.尺码='" & Replace(UC_find_windows_sp1.cmbcm.Text, "'", "''") & "'"
             End If
             ' Rows are grouped by product number only. The colour and size filters narrow the rows
             ' but never split them.
             SqlStr_DTb = SqlStr_DTb & " group by dtb.商品编号"
             ColorName = UC_find_windows_sp1.Cmbys.Text
-            If ColorName = "" Then
+            If ColorName = "" Or Not Find_SP_Window_FLag Then
                 ColorName = "所有"
             End If
             SizeName = UC_find_windows_sp1.cmbcm.Text
-            If SizeName = "" Then
+            If SizeName = "" Or Not Find_SP_Window_FLag Then
                 SizeName = "所有"
             End If
             ' Colour and size here are constants: the chosen filter text, or 所有 when blank. They
@@ -229,6 +229,7 @@ Public Class frmreport_ywyhzb
         frmmx.DTPrq1.Value = DTPrq1.Value
         frmmx.DTPrq2.Value = DTPrq2.Value
         frmmx.cmbStoreName.Text = cmbStoreName.Text
+        frmmx.cmbywy.Text = cmbywy.Text
         frmmx.Find_sp()
     End Sub
 
