@@ -92,7 +92,7 @@ Public Class frmselect_sp
             End If
 
             Dim all_Ret_Input_Val() As _Ret_Input_Val = Nothing
-            Lastsqlstr = "select 商品编号,颜色,尺码 from spyscmb where  仓库='" & LbPdCkName.Text.Replace("'", "''") & "' and 数量<>0"
+            Lastsqlstr = "select 商品编号,颜色,尺码 from spyscmb where  仓库='" & LbPdCkName.Text.Replace("'", "''") & "' and 数量<>0 and 商品编号 in (" & Sqlstr2 & ")"
 
             If IsNothing(DRin) = False Then DRin.Close()
             CNmain.RunSql(Lastsqlstr, DRin)
