@@ -146,7 +146,7 @@ ByVal e As System.EventArgs) Handles Btnok.Click
             End If
 
         Catch ex As Exception
-
+            MsgBox("保存商品或读取颜色尺码时出错！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             Me.Cursor = Cursors.Default
             Me.Btnok.Enabled = True
