@@ -63,8 +63,9 @@ Partial Public Class frmselect_ys_cm_sl_dj_zk
     End Sub
 
     Private Sub BtnLb_GEt_Click(sender As System.Object, e As System.EventArgs) Handles BtnLb_GEt.Click
+        Dim frmNewchild As frmlb = Nothing
         Try
-            Dim frmNewchild As New frmlb
+            frmNewchild = New frmlb
             If IsNothing(frmNewchild) OrElse frmNewchild.IsDisposed = True Then
                 Return
             End If
@@ -86,8 +87,11 @@ Partial Public Class frmselect_ys_cm_sl_dj_zk
             End If
             frmNewchild.Dispose()
         Catch ex As Exception
-
+            MessageBox.Show("选择类别失败!" & vbCrLf & ex.Message)
         Finally
+            If frmNewchild IsNot Nothing AndAlso frmNewchild.IsDisposed = False Then
+                frmNewchild.Dispose()
+            End If
             CmbLb.Focus()
         End Try
     End Sub
@@ -268,6 +272,7 @@ Partial Public Class frmselect_ys_cm_sl_dj_zk
             If sender.Name.ToUpper = Txtspbh.Name.ToUpper Then
                 If Txtspbh.Text <> "" Then
                     LoadDoc(Txtspbh.Text)
+                    Disp_Dgv()
                 End If
             End If
         End If
@@ -438,6 +443,7 @@ Partial Public Class frmselect_ys_cm_sl_dj_zk
         If frmNewChild.ShowDialog = Windows.Forms.DialogResult.OK Then
             DGVHeight_Add()
         End If
+        frmNewChild.Dispose()
 
     End Sub
 
