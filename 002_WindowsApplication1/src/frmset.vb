@@ -93,6 +93,9 @@ Public Class frmset
         f.WindowState = Windows.Forms.FormWindowState.Maximized
         f.Dock = Windows.Forms.DockStyle.Fill
         ' Only one settings form sits in the pane at a time; the one shown before is removed.
+        For i As Integer = Me.panset.Controls.Count - 1 To 0 Step -1
+            Me.panset.Controls(i).Dispose()
+        Next
         Me.panset.Controls.Clear()
         ' A Form must stop being top-level before it can be added to a panel's Controls; adding it
         ' while still top-level throws.
