@@ -8,7 +8,7 @@ Partial Public Class frmset_LS
     ''' Copies the dialog's controls into the shared settings variables, then calls write_gsxx and
     ''' Write_sysinfo. Returns True only when every step finishes. Returns False, with the cursor
     ''' restored, when a first payment slot is empty, when write_LS_ButtonAndMenu reports failure,
-    ''' or when any exception is thrown. An exception shows no message.
+    ''' or when any exception is thrown. An exception shows its message.
     ''' </summary>
     Private Function Save() As Boolean
         Try
@@ -214,6 +214,7 @@ Partial Public Class frmset_LS
             Return True
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            MessageBox.Show("保存设置失败：" & ex.Message)
             Return False
         End Try
     End Function
