@@ -190,7 +190,7 @@ Public Class frmset_qtyw
 
 
 
-            LOA_Int_qlje = IIf(Convert.ToBoolean(nudqlje.Value) = True, 1, 0)
+            LOA_Int_qlje = CInt(nudqlje.Value)
             write_sysinfo_simp_para("去零金额", LOA_Int_qlje.ToString)
 
             LOA_Str_PF_QKCSX_TX = (cmbpf_qkcsx_tx.Text)
@@ -256,7 +256,6 @@ Public Class frmset_qtyw
             If chknewadd_bs.Checked = True Then LOC_Str_Ywdj_Input_NoFind_NewAdd += YwDj_Type.Bs_zsd & ","
             If chknewadd_by.Checked = True Then LOC_Str_Ywdj_Input_NoFind_NewAdd += YwDj_Type.By_zsd & ","
             If chknewadd_zc.Checked = True Then LOC_Str_Ywdj_Input_NoFind_NewAdd += YwDj_Type.Zc_zsd & ","
-            If chknewadd_jh.Checked = True Then LOC_Str_Ywdj_Input_NoFind_NewAdd += YwDj_Type.Jh_zsd & ","
             LOC_Str_Ywdj_Input_NoFind_NewAdd = LOC_Str_Ywdj_Input_NoFind_NewAdd.Trim(","c)
 
             write_gsxx_simp_para("业务单据商品找不到提示新增", LOC_Str_Ywdj_Input_NoFind_NewAdd.ToString)
