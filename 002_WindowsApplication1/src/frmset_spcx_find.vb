@@ -56,8 +56,9 @@ Public Class frmset_spcx_find
         End Set
     End Property
     Private Sub UC_find_windows_sp1_Resize(sender As Object, e As EventArgs) Handles UC_find_windows_sp1.Resize
-        ' Keeps Pan_find's bottom at the filter control's bottom when the control changes size.
-        Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
+        ' Keeps Pan_find's bottom at the filter control's bottom when the control changes size
+        ' while it is shown.
+        If Find_SP_Window_FLag Then Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
     End Sub
     Private Sub Find_SP_Windows_Disp()
         If Find_SP_Window_FLag = False Then
@@ -165,7 +166,7 @@ Public Class frmset_spcx_find
                 ' conditions added after it.
                 Sqlstr_sp_cx_mx &= " where (" & Where_wz_str & ")"
             End If
-            If UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso (UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "") Then
                 '假如只选择了颜色或尺码中的一个属性
                 If Where_wz_str <> "" Then
                     ' Color and size are joined with "and" if a WHERE already exists, otherwise
@@ -303,7 +304,7 @@ Public Class frmset_spcx_find
                 SqlStr.Append(" and djmx.[单据编号] like '%").Append(Sql_Quote(Txtdjbh.Text)).Append("%'")
             End If
             '------------------------------------------增加商品属性筛选条件----------------------------------------------------------
-            If UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso (UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "") Then
                 If UC_find_windows_sp1.Cmbys.Text <> "" Then
                     SqlStr.Append(" and djmx.颜色 ='" & Sql_Quote(UC_find_windows_sp1.Cmbys.Text) & "'")
                 End If
@@ -444,7 +445,7 @@ Public Class frmset_spcx_find
             ' The color/size subquery is a separate IN condition from the product filter. A
             ' document passes when any of its lines matches each condition, even if different
             ' lines meet them.
-            If UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso (UC_find_windows_sp1.Cmbys.Text <> "" Or UC_find_windows_sp1.cmbcm.Text <> "") Then
                 Dim Sp_mx_ss_sqlstr_spdjbh As String = "select [单据编号] from 商品促销单明细表"
                 '假如即选择了颜色，又选择了尺码
                 If UC_find_windows_sp1.Cmbys.Text <> "" And UC_find_windows_sp1.cmbcm.Text <> "" Then
@@ -623,6 +624,7 @@ Public Class frmset_spcx_find
             '重新调用刚才的查找语句
             Call Find_sp("sql")
         End If
+        Frm.Dispose()
     End Sub
     Private Function Check_Btn_Allow() As Boolean
         If Optdispmode_tj.Checked Then
