@@ -142,6 +142,7 @@ Public Class frmset_wjsb
 
             Return True
         Catch ex As Exception
+            MessageBox.Show("保存失败：" & ex.Message)
             Return False
         End Try
     End Function
