@@ -107,6 +107,7 @@ Public Class frmsk
             SQL_Read.Read()
             txtYdd_je.Text = OC_DbFiledVal_Ret_DecimalVal(SQL_Read("je")).ToString(Mdl_全局变量.LOA_Str_dj_xsd)
             txtYdd_num.Text = OC_DbFiledVal_Ret_IntegetVal(SQL_Read("djnum")).ToString
+            SQL_Read.Close()
             Sqlstr_zb = "select 日期, 业务类型,单据编号,收款期限,合计金额,已收款 as 已收金额,去零 as 去零金额,应收款 as 未收金额,单据备注"
             Sqlstr_zb += " from   [批发总表] "
             Sqlstr_zb += " where [客户编号]='" & Replace(Uc_kh1.GetBh, "'", "''") & "'"
@@ -223,22 +224,24 @@ Public Class frmsk
             Sqlstr_zb += " and [作废]='" & YwDj_Zt.YXDJ & "'"
             Sqlstr_zb += " order by [日期],[单据编号]"
             CNmain.RunSql(Sqlstr_zb.ToString, SQL_Read)
-            Dt = New DataTable
-            CLass_Dgv.T_Dt = Dt
-            CLass_Dgv.T_SQLreader = SQL_Read
-            CLass_Dgv.T_Dgv = Frm.DGV
-            CLass_Dgv.T_Sumcol_Text = Sumcol_Text
-            CLass_Dgv.T_Sumcol_hjcols = Sumcol_hjcols
-            CLass_Dgv.T_Add_NO = True
-            CLass_Dgv.T_RowHeadersVisible = True
-            CLass_Dgv.T_table_Name = Me.Name & "." & DGV.Name
-            CLass_Dgv.OC_SQLreader_fill_DT()
-            CLass_Dgv.OC_DT_Add_SumRow(Nothing, Nothing, "", "")
-            CLass_Dgv.OC_Dt_To_Dgv()
+            Dim Ydd_Dt As New DataTable
+            Dim CLass_Ydd_Dgv As New Class_SQLRD_DT_DGV
+            CLass_Ydd_Dgv.T_Dt = Ydd_Dt
+            CLass_Ydd_Dgv.T_SQLreader = SQL_Read
+            CLass_Ydd_Dgv.T_Dgv = Frm.DGV
+            CLass_Ydd_Dgv.T_Sumcol_Text = Sumcol_Text
+            CLass_Ydd_Dgv.T_Sumcol_hjcols = Sumcol_hjcols
+            CLass_Ydd_Dgv.T_Add_NO = True
+            CLass_Ydd_Dgv.T_RowHeadersVisible = True
+            CLass_Ydd_Dgv.T_table_Name = Me.Name & "." & DGV.Name
+            CLass_Ydd_Dgv.OC_SQLreader_fill_DT()
+            CLass_Ydd_Dgv.OC_DT_Add_SumRow(Nothing, Nothing, "", "")
+            CLass_Ydd_Dgv.OC_Dt_To_Dgv()
             Frm.DGV.ReadOnly = True
             Frm.Text = Uc_kh1.Getmc & "的销售待审核单"
             Frm.LBmain.Text = Frm.Text
             Frm.ShowDialog()
+            Frm.Dispose()
         Catch ex As Exception
             MsgBox("列出预订单失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
@@ -262,7 +265,7 @@ Public Class frmsk
     Private Sub DGV_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DGV.CellMouseClick
         If DGV.ReadOnly Then Exit Sub
         Dim Rowi As Integer = e.RowIndex
-        If e.ColumnIndex < 0 Then Exit Sub '右键点击列头前，先左键单击列头，否则会导致错误
+        If e.ColumnIndex < 0 OrElse e.RowIndex < 0 Then Exit Sub '右键点击列头前，先左键单击列头，否则会导致错误
         Dim ColName As String = DGV.Columns(e.ColumnIndex).Name.ToString
 
         Select Case ColName
@@ -397,7 +400,7 @@ Public Class frmsk
                 lbysje_use2.Text = "【实际只收到:" & 0.ToString(Mdl_全局变量.LOA_Str_dj_xsd) & "】"
                 txtjyqk.Text = (Dqje - ThQlje).ToString(Mdl_全局变量.LOA_Str_dj_xsd)
             End If
-            lbysje_use1.Text += "，预收款剩余:" & IIf((YsjeAL - ThJSK) <= 0, "0.00", YsjeAL - ThJSK.ToString(Mdl_全局变量.LOA_Str_dj_xsd)) & "】"
+            lbysje_use1.Text += "，预收款剩余:" & IIf((YsjeAL - ThJSK) <= 0, "0.00", (YsjeAL - ThJSK).ToString(Mdl_全局变量.LOA_Str_dj_xsd)) & "】"
         Else
             txtjyqk.Text = (Dqje - ThJSK - ThQlje).ToString(Mdl_全局变量.LOA_Str_dj_xsd)
         End If
@@ -478,7 +481,8 @@ Public Class frmsk
             BtnSave.Enabled = False
             save_dj()
         Catch ex As Exception
-
+            Me.Cursor = Cursors.Default
+            MsgBox("单据保存操作失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             BtnSave.Enabled = True
         End Try
