@@ -45,6 +45,10 @@ Public Class frmzz
             ' Round the amount through the display format so the limit check and both entries use
             ' the same value, and the two entries cancel exactly.
             dj_val = CType(dj_val1.ToString(LOA_Str_dj_xsd), Decimal)
+            If dj_val <= 0 Then
+                MessageBox.Show("转帐金额录入有误！")
+                Exit Sub
+            End If
             If dj_val > MyVal.Mdl_全局常量.OC_Max_Val Then
                 MessageBox.Show("转帐金额过大！")
                 Exit Sub
