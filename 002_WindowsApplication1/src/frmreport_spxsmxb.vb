@@ -51,9 +51,9 @@ Public Class frmreport_spxsmxb
         If Find_SP_Window_FLag Then
             Dim w As String = UC_find_windows_sp1.Get_SQLstr(cmbStoreName.Text, cmbck.Text)
             If w <> "" Then s &= " and " & w
+            If UC_find_windows_sp1.Cmbys.Text <> "" Then s &= " and kc.颜色='" & Q(UC_find_windows_sp1.Cmbys.Text) & "'"
+            If UC_find_windows_sp1.cmbcm.Text <> "" Then s &= " and kc.尺码='" & Q(UC_find_windows_sp1.cmbcm.Text) & "'"
         End If
-        If UC_find_windows_sp1.Cmbys.Text <> "" Then s &= " and kc.颜色='" & Q(UC_find_windows_sp1.Cmbys.Text) & "'"
-        If UC_find_windows_sp1.cmbcm.Text <> "" Then s &= " and kc.尺码='" & Q(UC_find_windows_sp1.cmbcm.Text) & "'"
         Return s
     End Function
     Protected Overrides Sub Init_Filter()
