@@ -43,8 +43,10 @@ Public Class frmreport_spxshzb
     Private Sub UC_find_windows_sp1_Resize(sender As Object, e As EventArgs) Handles UC_find_windows_sp1.Resize
         ' Keeps the filter panels tall enough to hold the product filter control whenever it
         ' resizes.
-        Pansp.Height = UC_find_windows_sp1.Top + UC_find_windows_sp1.Height
-        Pan_find.Height = Pansp.Height + Pansp.Top
+        If Find_SP_Window_FLag Then
+            Pansp.Height = UC_find_windows_sp1.Top + UC_find_windows_sp1.Height
+            Pan_find.Height = Pansp.Height + Pansp.Top
+        End If
     End Sub
     Private Sub Find_SP_Windows_Disp()
         If Find_SP_Window_FLag = False Then
@@ -168,10 +170,10 @@ Public Class frmreport_spxshzb
             If cmbywy.Text <> "" Then
                 sqlXS &= " and 库存动态表.业务员='" & Sql_Esc(cmbywy.Text) & "'"
             End If
-            If UC_find_windows_sp1.Cmbys.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.Cmbys.Text <> "" Then
                 sqlXS = sqlXS & " and 颜色='" & Sql_Esc(UC_find_windows_sp1.Cmbys.Text) & "'"
             End If
-            If UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.cmbcm.Text <> "" Then
                 sqlXS = sqlXS & " and 尺码='" & Sql_Esc(UC_find_windows_sp1.cmbcm.Text) & "'"
             End If
             sqlXS &= " group by 库存动态表.商品编号"
@@ -200,10 +202,10 @@ Public Class frmreport_spxshzb
             ' Customer, business type, warehouse, store and staff filters apply to sales only.
             SQL_JH &= " and 库存动态表.业务  in ('" & YwDj_Type.Jh_zsd & "')"
 
-            If UC_find_windows_sp1.Cmbys.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.Cmbys.Text <> "" Then
                 SQL_JH = SQL_JH & " and 颜色='" & Sql_Esc(UC_find_windows_sp1.Cmbys.Text) & "'"
             End If
-            If UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.cmbcm.Text <> "" Then
                 SQL_JH = SQL_JH & " and 尺码='" & Sql_Esc(UC_find_windows_sp1.cmbcm.Text) & "'"
             End If
             SQL_JH &= " group by 库存动态表.商品编号"
@@ -214,9 +216,9 @@ Public Class frmreport_spxshzb
             Dim SQL_XS_Sp As String = ""
 
             Dim yskz As String = UC_find_windows_sp1.Cmbys.Text
-            If yskz = "" Then yskz = "所有"
+            If yskz = "" Or Not Find_SP_Window_FLag Then yskz = "所有"
             Dim cmkz As String = UC_find_windows_sp1.cmbcm.Text
-            If cmkz = "" Then cmkz = "所有"
+            If cmkz = "" Or Not Find_SP_Window_FLag Then cmkz = "所有"
             ' Sales sums are negated here so they display as positive. Profit, margin, daily and
             ' average price below all use these negated values. 颜色 and 尺码 are constants, either
             ' the filter value or 所有, and the stock lookup receives them as given.
