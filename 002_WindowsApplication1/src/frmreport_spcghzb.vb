@@ -42,7 +42,7 @@ Public Class frmreport_spcghzb
     End Property
 
     Private Sub UC_find_windows_sp1_Resize(sender As Object, e As EventArgs) Handles UC_find_windows_sp1.Resize
-        Pan_find.Height = Me.UC_find_windows_sp1.Height + Me.UC_find_windows_sp1.Top
+        If Find_SP_Window_FLag Then Pan_find.Height = Me.UC_find_windows_sp1.Height + Me.UC_find_windows_sp1.Top
 
     End Sub
 
@@ -108,11 +108,11 @@ Public Class frmreport_spcghzb
                 str_sql = str_sql & " and 仓库='" & Replace(cmbck.Text, "'", "''") & "'"
             End If
 
-            If UC_find_windows_sp1.Cmbys.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.Cmbys.Text <> "" Then
                 str_sql = str_sql & " and 颜色='" & Replace(UC_find_windows_sp1.Cmbys.Text, "'", "''") & "'"
             End If
 
-            If UC_find_windows_sp1.cmbcm.Text <> "" Then
+            If Find_SP_Window_FLag AndAlso UC_find_windows_sp1.cmbcm.Text <> "" Then
                 str_sql = str_sql & " and 尺码='" & Replace(UC_find_windows_sp1.cmbcm.Text, "'", "''") & "'"
             End If
 
@@ -126,9 +126,9 @@ Public Class frmreport_spcghzb
             ' Results are grouped by 商品编号 only, so colour and size appear as fixed columns showing
             ' the chosen filter, or 所有 when none is set.
             Dim ys = UC_find_windows_sp1.Cmbys.Text
-            If ys = "" Then ys = "所有"
+            If ys = "" Or Not Find_SP_Window_FLag Then ys = "所有"
             Dim cm = UC_find_windows_sp1.cmbcm.Text
-            If cm = "" Then cm = "所有"
+            If cm = "" Or Not Find_SP_Window_FLag Then cm = "所有"
             Dim str As String = "select [新商品信息].[商品编号],[新商品信息].[条形码],[新商品信息].[商品名称] ,'" & Replace(ys, "'", "''") & "' as 颜色 ,'" & Replace(cm, "'", "''") & "' as 尺码  ,[新商品信息].[类别],[新商品信息].[单位],mx.采购数量,mx.采购金额 "
             str = str & " from  (" & str_sql & ") mx left join 新商品信息  on mx.商品编号=新商品信息.商品编号"
 
