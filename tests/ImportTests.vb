@@ -326,6 +326,21 @@ Public Class ImportTests
         U.按条件筛选导入商品ToolStripMenuItem.PerformClick() : Fz.Pump(300)
         Assert.That(Lines(), [Is].EqualTo("S1 3 0.00 1"))
     End Sub
+    <Test> Public Sub M9_Stock_Count_Uncounted_Products_Keep_The_Filter()
+        Sp("S3", 4, 8)
+        Stock("S1", 5) : Stock("S3", 2)
+        Dim U = Host(YwDj_Type.Pd_zsd)
+        Act = Sub(D)
+                  Dim S = CType(D, frmselect_sp)
+                  S.UC_find_windows_sp1.Txtspbh.Text = "S1"
+                  S.txtsl.Text = "3"
+                  S.cmbpdstate.Text = "未盘点过的商品"
+                  Fz.Answers.Enqueue(DialogResult.Yes)
+                  S.BtnFind.PerformClick()
+              End Sub
+        U.按条件筛选导入商品ToolStripMenuItem.PerformClick() : Fz.Pump(300)
+        Assert.That(Lines(), [Is].EqualTo("S1 3 0.00 1"))
+    End Sub
     <Test> Public Sub M9_Purchase_Imports_Products_Matching_The_Filter()
         Dim U = Host(YwDj_Type.Jh_zsd)
         Act = Sub(D)

@@ -112,6 +112,30 @@ Public Class ProductTests
         Assert.That(Fz.Q("select 尺码 from spcmz where 名称='童码'"), [Is].EqualTo("110|120"), String.Join("|", Fz.Msgs))
     End Sub
 
+    <Test> Public Sub F6_F7_Groups_Keep_The_35th_Colour_And_Size()
+        Dim M = FzMain.Main()
+        Dim G = FzMain.Click_Open(Of frmGroup_Ys)(M.设置颜色组ToolStripMenuItem)
+        G.DGV.Rows(0).Cells("组名称").Value = "全色"
+        For I = 1 To 35 : G.DGV.Rows(0).Cells("颜色" & I.ToString("00")).Value = "C" & I : Next
+        G.BtnSave.PerformClick() : Fz.Pump(50)
+        Assert.That("" & Fz.Q("select 颜色 from spysz where 名称='全色'"), Does.EndWith("|C34|C35"), String.Join("|", Fz.Msgs))
+        Dim C = FzMain.Click_Open(Of frmgroup_Cm)(M.设置尺码组ToolStripMenuItem)
+        C.DGV.Rows(0).Cells("组名称").Value = "全码"
+        For I = 1 To 35 : C.DGV.Rows(0).Cells("尺码" & I.ToString("00")).Value = "S" & I : Next
+        C.BtnSave.PerformClick() : Fz.Pump(50)
+        Assert.That("" & Fz.Q("select 尺码 from spcmz where 名称='全码'"), Does.EndWith("|S34|S35"), String.Join("|", Fz.Msgs))
+    End Sub
+
+    <Test> Public Sub F1_Product_Without_Colour_Group_Opens_Without_Error()
+        CNmain.RunSql("insert into 新商品信息(商品编号,商品名称,颜色,尺码,零售价,使用) values('S1','商品S1','红','M',20,1)")
+        Dim M = FzMain.Main()
+        Dim F = FzMain.Click_Open(Of FrmDOC)(M.商品档案ToolStripMenuItem)
+        Fz.Msgs.Clear()
+        F.Load_Spxx("S1", True) : Fz.Pump(50)
+        Assert.That(F.Txtspmc.Text, [Is].EqualTo("商品S1"))
+        Assert.That(Fz.Msgs, [Is].Empty)
+    End Sub
+
     <Test> Public Sub F8_Colour_List_From_Group_Window()
         Dim M = FzMain.Main()
         Dim G = FzMain.Click_Open(Of frmGroup_Ys)(M.设置颜色组ToolStripMenuItem)
@@ -190,6 +214,39 @@ Public Class ProductTests
         F.批量更改ToolStripMenuItem.PerformClick() : Fz.Pump(50)
         Assert.That(N("select 零售价 from 新商品信息 where 商品编号='A001'"), [Is].EqualTo(75D), String.Join("|", Fz.Msgs))
         Assert.That(N("select 零售价 from 新商品信息 where 商品编号='B002'"), [Is].EqualTo(75D))
+    End Sub
+
+    <Test> Public Sub F3_Batch_Change_Price_Refuses_Zero_Multiplier()
+        Category("上衣")
+        Dim M = FzMain.Main()
+        AddSp(M, "A001", "衬衫", "100")
+        Dim F = FzMain.Click_Open(Of frmDoc_Find)(M.商品查询ToolStripMenuItem)
+        F.BtnFind.PerformClick() : Fz.Pump(50)
+        Modal(Sub(D)
+                  If TypeOf D Is Frmselect_window Then
+                      CType(D, Frmselect_window).btnall.PerformClick()
+                  ElseIf TypeOf D Is FrmDoc_Tool_Chg Then
+                      Dim T = CType(D, FrmDoc_Tool_Chg)
+                      T.cmbdjnew.Text = "零售价" : T.cmbdjsou.Text = "进货价" : T.optzk.Checked = True : T.txtchgdj_zk.Text = "0"
+                      Clk(T.btnchgdj) : T.Close()
+                  End If
+              End Sub)
+        F.批量更改ToolStripMenuItem.PerformClick() : Fz.Pump(50)
+        Assert.That(N("select 零售价 from 新商品信息 where 商品编号='A001'"), [Is].EqualTo(100D), String.Join("|", Fz.Msgs))
+        Assert.That(Fz.Msgs, Has.Some.Contains("折扣要求大于0"))
+    End Sub
+
+    <Test> Public Sub F2_Search_By_Price_Range_Without_Upper_Bound()
+        Category("上衣")
+        Dim M = FzMain.Main()
+        AddSp(M, "A001", "衬衫", "100") : AddSp(M, "B002", "裤子", "30")
+        Dim F = FzMain.Click_Open(Of frmDoc_Find)(M.商品查询ToolStripMenuItem)
+        With F.UC_find_windows_sp1
+            .ChkFind_LSJ.Checked = True : .cmbLsj_Gs.Text = "价格区间" : .txtLSJ1.Text = "50" : .txtLSJ2.Text = ""
+        End With
+        F.BtnFind.PerformClick() : Fz.Pump(50)
+        Dim Bh = F.DGV.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow AndAlso "" & r.Cells("商品编号").Value <> "").Select(Function(r) "" & r.Cells("商品编号").Value).ToList
+        Assert.That(Bh, [Is].EqualTo({"A001"}), String.Join("|", Fz.Msgs))
     End Sub
 
     <Test> Public Sub F13_Print_Labels_Through_Report()
