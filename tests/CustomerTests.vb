@@ -191,6 +191,21 @@ Public Class CustomerTests
         Assert.That(Fz.Q("select 类别 from 客户信息 where 客户编号='K1'"), [Is].EqualTo("团购"))
     End Sub
 
+    <Test> Public Sub H6b_Credit_Grade_Name_Typed_In_The_Grid_Is_Cleaned()
+        Dim M = FzMain.Main()
+        T4.Dlg(Of Frminfo)(Sub(i)
+                            i.DGV.Focus()
+                            i.DGV.CurrentCell = i.DGV.Rows(0).Cells("名称")
+                            i.DGV.BeginEdit(True)
+                            i.DGV.EditingControl.Text = "A(1)"
+                            i.DGV.CurrentCell = i.DGV.Rows(1).Cells("名称")
+                            Fz.Pump(30)
+                            i.BtnSave.PerformClick()
+                        End Sub)
+        M.信用等级ToolStripMenuItem.PerformClick()
+        Assert.That(Fz.Q("select 类别 from 类别 where 项目='信用等级'"), [Is].EqualTo("A（1）"), String.Join("|", Fz.Msgs))
+    End Sub
+
     <Test> Public Sub H6_Credit_Grade_List_Offered_On_Customer_Record()
         Dim M = FzMain.Main()
         T4.Dlg(Of Frminfo)(Sub(i)

@@ -253,6 +253,22 @@ Public Class MoneyTests
         Assert.That(S.cmbjsfs.Text, [Is].EqualTo("银行"))
     End Sub
 
+    <Test> Public Sub I6b_Swapped_Settlement_Method_Names_Keep_Their_Records()
+        Fz.Q("insert into 结算方式 (顺序,名称,金额) values (20,'甲',0)")
+        Fz.Q("insert into 结算方式 (顺序,名称,金额) values (21,'乙',0)")
+        Fz.Q("insert into 出入金记录 (结算方式,金额,日期) values ('甲',10,'2026-01-01 00:00:00')")
+        Fz.Q("insert into 出入金记录 (结算方式,金额,日期) values ('乙',20,'2026-01-01 00:00:00')")
+        Dim M = FzMain.Main()
+        Dim F = FzMain.Click_Open(Of frmjsfs)(M.结算方式ToolStripMenuItem)
+        Dim A = F.DGV.Rows.Cast(Of DataGridViewRow).First(Function(x) "" & x.Cells("名称").Value = "甲").Index
+        Dim B = F.DGV.Rows.Cast(Of DataGridViewRow).First(Function(x) "" & x.Cells("名称").Value = "乙").Index
+        T4.SetCell(F.DGV, A, "名称", "乙")
+        T4.SetCell(F.DGV, B, "名称", "甲")
+        F.BtnSave.PerformClick()
+        Assert.That(Crj("乙"), [Is].EqualTo(10), String.Join("|", Fz.Msgs))
+        Assert.That(Crj("甲"), [Is].EqualTo(20))
+    End Sub
+
     <Test> Public Sub I7_Income_Category_Added()
         Dim M = FzMain.Main()
         T4.Dlg(Of frmlb)(Sub(f)
