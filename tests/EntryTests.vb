@@ -243,6 +243,30 @@ Public Class EntryTests
         Assert.That(N("select count(*) from 新商品信息"), [Is].EqualTo(0D))
     End Sub
 
+    <Test> Public Sub F5_Count_Window_OK_Again_After_A_Refusal_Hands_On_Each_Line_Once()
+        Category("上衣") : YsCm() : Mk_Sp("K0401S", "K04")
+        Dim D As New frmdoc_Yw_add("K04", YwDj_Type.Pf_zsd, False, "总仓")
+        D.Show() : Fz.Pump()
+        D.Txtspmc.Text = "夹克" : D.CmbLb.Text = "上衣" : D.chknewAddSp.Checked = False
+        D.DGV.Rows(0).Cells("颜色").Value = "红色" : D.DGV.Rows(0).Cells("S").Value = "2"
+        D.DGV.Rows(1).Cells("颜色").Value = "蓝色" : D.DGV.Rows(1).Cells("M").Value = "4"
+        D.BtnOk.PerformClick() : Fz.Pump()
+        Assert.That(Fz.Msgs, Has.Some.EqualTo("颜色:蓝色 , 尺码:M对应的商品编号:K0402M 不存在,不可以操作!"), M)
+        D.chknewAddSp.Checked = True
+        D.BtnOk.PerformClick() : Fz.Pump()
+        Assert.That(D.In_data.Take(CInt(D.Innum) + 1).Select(Function(x) x.spbh & "=" & x.sl.ToString("0")), [Is].EqualTo({"K0401S=2", "K0402M=4"}), M)
+    End Sub
+
+    <Test> Public Sub F4_Grid_Saves_Stock_Lower_And_Upper_Limit_In_Their_Own_Fields()
+        Category("上衣")
+        Dim F As New frmdoc_table_input
+        F.Show() : Fz.Pump()
+        Cell(F.DGV, 0, "商品编号", "T001") : Cell(F.DGV, 0, "商品名称", "衬衫") : Cell(F.DGV, 0, "单位", "件") : Cell(F.DGV, 0, "类别", "上衣")
+        Cell(F.DGV, 0, "库存下限", "5") : Cell(F.DGV, 0, "库存上限", "50")
+        F.BtnSave.PerformClick() : Fz.Pump()
+        Assert.That(Fz.Q("select 库存下限 & '/' & 库存上限 from 新商品信息 where 商品编号='T001'"), [Is].EqualTo("5/50"), M)
+    End Sub
+
     <Test> Public Sub F11_FrmDOC_New_Code_Counts_Up_In_Category_Past_Taken_Codes()
         Category("上衣") : Mk_Sp("SP0009") : Mk_Sp("SP0010")
         CNmain.RunSql("update 新商品信息 set 类别='裤子' where 商品编号='SP0010'")
@@ -338,5 +362,19 @@ Public Class EntryTests
         Dim R = Select_YsCmSlDjZkHjhBz_From_Spbh(YwDj_Type.Pf_zsd, "多选", "", "表格", "A001", "总仓", True, False, True, True, False)
         Assert.That(R, [Is].Not.Null, M)
         Assert.That(R.Select(Function(x) x.spbh & "," & x.Ys & "," & x.Cm & "=" & x.sl.ToString("0") & "@" & x.Dj.ToString("0")), [Is].EquivalentTo({"A001,红色,M=2@70", "A001,蓝色,S=3@70"}))
+    End Sub
+
+    <Test> Public Sub F14_Colour_Size_Dialog_Enter_On_Code_Shows_That_Products_Colours_And_Sizes()
+        Mk_Sp("A002")
+        CNmain.RunSql("update spysz set 颜色='红色|蓝色' where 名称='A002'")
+        CNmain.RunSql("update spcmz set 尺码='S|M' where 名称='A002'")
+        Dim Cols As String = ""
+        Modal(Of frmselect_ys_cm_sl_dj_zk)(Sub(D)
+                                               D.Txtspbh.Text = "A002" : Key(D.Txtspbh, Keys.Enter)
+                                               Cols = String.Join(",", D.dgvyscm.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.Name))
+                                               D.Close()
+                                           End Sub)
+        Select_YsCmSlDjZkHjhBz_From_Spbh(YwDj_Type.Pf_zsd, "多选", "", "表格", "NEW1", "总仓", True, False, True, True, False)
+        Assert.That(Cols, Does.Contain("S,M"), M)
     End Sub
 End Class

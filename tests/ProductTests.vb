@@ -513,4 +513,14 @@ Public Class ProductTests
         F.BtnChg.PerformClick() : Fz.Pump(50)
         Assert.That(N("select length(图片) from 新商品图片 where 商品编号='A001'"), [Is].EqualTo(CDec(New IO.FileInfo(Png2).Length)), String.Join("|", Fz.Msgs))
     End Sub
+
+    <Test> Public Sub F1_Colour_Size_Codes_Load_Beside_A_Stored_Row_Without_Colour()
+        Category("上衣")
+        Dim F = AddSp(FzMain.Main(), "A001", "衬衫")
+        Dim Ys = CStr(Fz.Q("select 颜色 from spysz where 名称='A001'")), Cm = CStr(Fz.Q("select 尺码 from spcmz where 名称='A001'"))
+        CNmain.RunSql("insert into spyscmzjm (助记码,商品编号,颜色,尺码) values ('Z0','A001',null,'" & Cm & "')")
+        CNmain.RunSql("insert into spyscmzjm (助记码,商品编号,颜色,尺码) values ('Z1','A001','" & Ys & "','" & Cm & "')")
+        F.Load_Spxx("A001", True) : Fz.Pump(50)
+        Assert.That(F.DGVyscmzjm.Rows(0).Cells(Cm).Value, [Is].EqualTo("Z1"), String.Join("|", Fz.Msgs))
+    End Sub
 End Class
