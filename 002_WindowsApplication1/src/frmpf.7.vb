@@ -18,12 +18,9 @@ Partial Public Class frmpf
         '检查库存
         Dim SqlDr As OleDb.OleDbDataReader = Nothing, Cur_ck As String, i As Integer
         Cur_ck = "" : i = 0
-        ' Documents of type pf_cjtzd never move stock, so the negative-stock check is skipped
-        ' before any query runs.
-        If Cur_Dj_Type = YwDj_Type.pf_cjtzd Then Return True
         Try
             SqlStr = New StringBuilder
-            SqlStr.Append("select [仓库],[退货] from [批发总表] ")
+            SqlStr.Append("select [仓库],[退货],[业务类型] from [批发总表] ")
             SqlStr.Append(" where [单据编号]='").Append(Replace(djbh, "'", "''")).Append("'")
             CNmain.RunSql(SqlStr.ToString, SqlDr)
             If SqlDr.HasRows = False Then
@@ -31,6 +28,9 @@ Partial Public Class frmpf
                 Return False
             Else
                 SqlDr.Read()
+                ' Documents of type pf_cjtzd never move stock, so the stored type skips the
+                ' negative-stock check.
+                If SqlDr.Item("业务类型") = YwDj_Type.pf_cjtzd Then Return True
                 ' TH_Flag is set from the stored document as a side effect of the check, not from
                 ' the form.
                 TH_Flag = IIf(SqlDr.Item("退货") = "退货", True, False)
@@ -77,10 +77,8 @@ Partial Public Class frmpf
 
     Public Function Dj_CXZF(ByVal djbh As String) As Boolean
         If MsgBox("您确认要对单据:" & djbh & " 进行撤消作废吗？", vbYesNo) = vbNo Then Return False
-        If Cur_Dj_Type <> YwDj_Type.pf_cjtzd Then
-            If Check_kc(djbh, "撤消作废") = False Then
-                Return False
-            End If
+        If Check_kc(djbh, "撤消作废") = False Then
+            Return False
         End If
         Dim SqlDr As OleDb.OleDbDataReader = Nothing, KHbh As String = "", KHmc As String = "", KCSP As New Class_SP, gh As String = "", YWY As String = ""
         Dim dje As Decimal = 0, cbje As Decimal = 0, sl As Decimal = 0, dj As Decimal = 0, cbdj As Decimal = 0, fdl As Decimal = 0, fddj As Decimal = 0
