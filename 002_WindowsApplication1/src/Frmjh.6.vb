@@ -285,8 +285,13 @@ Partial Public Class Frmjh
             End If
             Return GysDjZb.djbh
         Catch ex As Exception
-            ' The error is shown here; Finally then rolls back the transaction.
+            ' The error is shown here; Finally then rolls back the transaction. After the commit
+            ' the receipt stays saved and its number is returned.
             Me.Cursor = Cursors.Default
+            If TransBegin = False Then
+                MsgBox("单据保存成功！" & vbCrLf & vbCrLf & "单据编号:" & Txtdjbh.Text & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
+                Return Txtdjbh.Text
+            End If
             MsgBox("单据保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return ""
         Finally
