@@ -480,4 +480,56 @@ Public Class DocumentTests
         Bill(Of Frmjh)(M.采购进货ToolStripMenuItem1, "G1", "S1")
         Assert.That(N("select 总金额 from 供应商信息 where 供应商编号='G1'"), [Is].EqualTo(18), Msg())
     End Sub
+
+    <Test> Public Sub D6_Void_And_Unvoid_Purchase_Price_Adjustment_Without_Stock()
+        Bill(Of Frmjh)(M.采购差价调整单ToolStripMenuItem, "G1", "S1")
+        Assert.That(N("select count(*) from 进货总表"), [Is].EqualTo(1), Msg())
+        LOA_Int_xskcbztx = 3
+        Dim F = FzMain.Click_Open(Of Frmjh_Find)(M.zhcx_进货单ToolStripMenuItem)
+        F.BtnFind.PerformClick() : Fz.Pump()
+        Pick(F)
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        F.btndj_zf.PerformClick() : Fz.Pump()
+        Assert.That(CStr(Fz.Q("select 作废 from 进货总表")), [Is].EqualTo("作废"), Msg())
+        Pick(F)
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        F.btndj_cxzf.PerformClick() : Fz.Pump()
+        Assert.That(CStr(Fz.Q("select 作废 from 进货总表")), [Is].EqualTo("有效"), Msg())
+        Assert.That(Kcsl("S1"), [Is].EqualTo(0))
+    End Sub
+
+    <Test> Public Sub C6_Void_Sales_Price_Adjustment_Without_Stock()
+        Bill(Of frmpf)(M.销售差价调整单ToolStripMenuItem, "K1", "S1")
+        Assert.That(N("select count(*) from 批发总表"), [Is].EqualTo(1), Msg())
+        LOA_Int_xskcbztx = 3
+        Dim F = FzMain.Click_Open(Of frmpf_find)(M.zhcx_批发单ToolStripMenuItem)
+        F.BtnFind.PerformClick() : Fz.Pump()
+        Pick(F)
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        F.btndj_zf.PerformClick() : Fz.Pump()
+        Assert.That(CStr(Fz.Q("select 作废 from 批发总表")), [Is].EqualTo("作废"), Msg())
+        Assert.That(Kcsl("S1"), [Is].EqualTo(0))
+    End Sub
+
+    <Test> Public Sub C6_Product_Summary_Of_Sales_Only()
+        Stock("S1", 5, 10)
+        Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
+        Dim F = FzMain.Click_Open(Of frmpf_find)(M.zhcx_批发单ToolStripMenuItem)
+        F.chkzt_TH.Checked = False
+        F.Optdispmode_tjsp.Checked = True
+        F.BtnFind.PerformClick() : Fz.Pump()
+        Assert.That(F.DGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) "" & r.Cells("商品编号").Value = "S1"), [Is].EqualTo(1), Msg())
+    End Sub
+
+    <Test> Public Sub C6_View_Refused_In_Colour_Size_Summary()
+        Stock("S1", 5, 10)
+        Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
+        Dim F = FzMain.Click_Open(Of frmpf_find)(M.zhcx_批发单ToolStripMenuItem)
+        F.Optdispmode_tjyscm.Checked = True
+        F.BtnFind.PerformClick() : Fz.Pump()
+        Pick(F)
+        Assert.DoesNotThrow(Sub() F.btnlook.PerformClick())
+        Fz.Pump()
+        Assert.That(Msg(), Does.Contain("商品汇总方式"))
+    End Sub
 End Class
