@@ -54,6 +54,7 @@ Partial Public Class frmkcpd
         Me.Cursor = Cursors.WaitCursor
         Dim myjk As New Class_SP
         Dim dr_del As OleDb.OleDbDataReader = Nothing
+        Dim Commit_Flag As Boolean = False
         ' When Creat_Cj_Flag is True, this function never begins, commits or rolls back a
         ' transaction.
         If Creat_Cj_Flag = False Then CNmain.BeginTransaction()
@@ -164,7 +165,7 @@ Partial Public Class frmkcpd
 
             ' The commit happens before any message box, so the pending-document deletions below
             ' run outside this transaction.
-            If Creat_Cj_Flag = False Then CNmain.Commit()
+            If Creat_Cj_Flag = False Then CNmain.Commit() : Commit_Flag = True
 
             Me.Cursor = Cursors.Default
 
@@ -195,6 +196,10 @@ Partial Public Class frmkcpd
             Return Txtdjbh.Text
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            If Commit_Flag = True Then
+                MsgBox("单据已保存！" & vbCrLf & vbCrLf & "单据编号:" & Txtdjbh.Text & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+                Return Txtdjbh.Text
+            End If
             ' A rollback happens only where this function began the transaction.
             If Creat_Cj_Flag = False Then CNmain.Rollback()
             MsgBox("单据保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
