@@ -100,6 +100,7 @@ Partial Public Class frmkczc
                     txtgh.Text = OC_Curr_Gh
                     txtStoreName.Text = OC_Curr_StoreName
                     ZF_Flag = False
+                    i_Load_Dj = True
                 End If
 
                 Add_Row_Field.spbh = dr1("商品编号")
