@@ -385,6 +385,42 @@ Public Class DocumentTests
         Assert.That(Found(Of frmkcdb_find)(M.zhcx_调拨单ToolStripMenuItem), [Is].EqualTo(1))
     End Sub
 
+    <Test> Public Sub E3_Transfer_Print_Failing_After_Save_Keeps_It_Saved_Once()
+        Stock("S1", 5, 10)
+        LOC_Str_PrnFile_zc = "无此模板.frx" 'printing throws after the commit
+        Dim F = FzMain.Click_Open(Of frmkczc)(M.库存转仓ToolStripMenuItem)
+        F.cmbckout.Text = "总仓" : F.cmbckin.Text = "分仓"
+        Input(F, "S1")
+        Fz.Answers.Enqueue(DialogResult.OK) '保存操作完成
+        Fz.Answers.Enqueue(DialogResult.Yes) '打印
+        Click(F, "BtnSave")
+        Assert.That(N("select count(*) from 转仓单"), [Is].EqualTo(1), Msg())
+        Assert.That(Kcsl("S1", "分仓"), [Is].EqualTo(1))
+        Assert.That(Msg(), Does.Not.Contain("单据保存失败"))
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(0), "saved bill left in the form: " & Msg())
+    End Sub
+
+    <Test> Public Sub E1_Count_Flag_Window_Lists_Counted_Products()
+        Dim F As New frmkcpd_cls_pd_flag
+        F.查看仓库里盘点过的商品ToolStripMenuItem.PerformClick() : Fz.Pump()
+        F.Dispose()
+        Assert.That(Msg(), Does.Contain("[frmDoc_Find]"))
+    End Sub
+
+    <Test> Public Sub E1_Enter_In_Pick_Mode_Summary_View_Is_Refused()
+        Stock("S1", 5, 10)
+        Bill(Of frmkcpd)(M.库存盘点ToolStripMenuItem, "", "S1")
+        Dim F As New FrmKcpd_Find
+        F.Set_Window_Work_State("单选")
+        F.Show() : Fz.Pump()
+        F.Optdispmode_tj.Checked = True : Fz.Pump()
+        Click(F, "BtnFind")
+        Pick(F)
+        Key(F.DGV, Keys.Enter)
+        Assert.That(Msg(), Does.Contain("商品汇总方式"))
+        Assert.That(F.DialogResult, [Is].EqualTo(DialogResult.None))
+    End Sub
+
     <Test> Public Sub K5_Numbering_Settings_Change_Next_Bill_Number()
         Dim S = FzMain.Click_Open(Of frmset)(M.系统设置ToolStripMenuItem1)
         S.btndjbh.PerformClick() : Fz.Pump()
