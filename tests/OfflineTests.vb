@@ -76,6 +76,22 @@ Public Class OfflineTests
         Return F
     End Function
 
+    <Test> Public Sub L3_Upload_Still_Runs_After_A_Cancelled_Checkout()
+        Dim F = Sell()
+        FzMain.Ring(F, "A1")
+        Dim Seen As New HashSet(Of Form)
+        Fz.OnDialog = Sub(D As Form)
+                          If Not Seen.Add(D) Then Exit Sub
+                          If TypeOf D Is frmqt_jywc Then D.BeginInvoke(New MethodInvoker(Sub() CType(D, frmqt_jywc).btncancel.PerformClick()))
+                      End Sub
+        F.GetType.GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.BtnJs_Cash, {EventArgs.Empty})
+        Fz.Pump(100)
+        Fz.OnDialog = Nothing
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(1), "checkout cancelled")
+        F.MnuOfflineSale_Upload.PerformClick() : Fz.Pump(100)
+        Assert.That(S("select count(*) from 零售总表"), [Is].EqualTo(1), String.Join("|", Fz.Msgs))
+    End Sub
+
     <Test> Public Sub L3_Offline_Sale_Uploaded_From_Till_Menu()
         Dim F = Sell()
         F.MnuOfflineSale_Upload.PerformClick() : Fz.Pump(100)

@@ -251,6 +251,54 @@ Public Class PromoTests
         Assert.That(CStr(Fz.Q("select 金额||'/'||活动名称 from 零售明细表")), [Is].EqualTo("80/八折"))
     End Sub
 
+    <Test> Public Sub B25_Return_Of_Sold_Out_Promotion_Item_Lowers_Sold_Count()
+        Mk_Sp("A1", 100)
+        Dim Fmt = "yyyy-MM-dd HH:mm:ss"
+        CNmain.RunSql("insert into 商品促销单总表 (单据编号,日期,起始时间,终止时间,促销门店,有效,只限会员参加,合计数量,合计已销售数量) values ('CX1','" & Now.ToString(Fmt) & "','" & Now.AddDays(-1).ToString(Fmt) & "','" & Now.AddDays(1).ToString(Fmt) & "',':所有门店:',1,0,1,0)")
+        CNmain.RunSql("insert into 商品促销单明细表 (单据编号,商品编号,颜色,尺码,数量,已销售数量,单价,折扣) values ('CX1','A1','均色','均码',1,0,80,1)")
+        Dim F = Till("A1")
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(80D))
+        Checkout(F, "现金", 80)
+        Assert.That(N("select 已销售数量 from 商品促销单明细表"), [Is].EqualTo(1), String.Join("|", Fz.Msgs))
+        F.GetType.GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.optth, {EventArgs.Empty})
+        FzMain.Ring(F, "A1")
+        Checkout(F, "现金", CDec(F.txthjje.Text))
+        Assert.That(N("select count(*) from 零售总表 where 退货='退货'"), [Is].EqualTo(1), String.Join("|", Fz.Msgs))
+        Assert.That(N("select 已销售数量 from 商品促销单明细表"), [Is].EqualTo(0), "returned unit back in the promotion")
+        Assert.That(N("select 合计已销售数量 from 商品促销单总表"), [Is].EqualTo(0))
+    End Sub
+
+    <Test> Public Sub B24_Pick_Any_Combo_Split_Middle_Row_Leaves_Later_Rows()
+        For Each B In {"A1", "B1", "C1", "D1"}
+            Mk_Sp(B, 100)
+        Next
+        Dim F = Till("A1", "B1", "B1", "B1", "B1", "B1", "B1", "C1", "C1", "D1", "D1")
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(4))
+        Dim Hd As New MyHD.Mdl_零售活动._HD_RXSPZH With {.mc = "任选4件", .HDsl = 4, .HDdj = 50, .HDZK = -1,
+            .HDspbh = {"A1", "B1", "C1", "D1"}, .HDspys = {"均色", "均色", "均色", "均色"}, .HDspcm = {"均码", "均码", "均码", "均码"}}
+        Dim M = GetType(frmqt).Assembly.GetType("WindowsApplication1.MyHD.Mdl_零售活动").GetMethod("CheckHD_RXSPZH", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Assert.That(M.Invoke(Nothing, {F, Hd}), [Is].True, String.Join("|", Fz.Msgs))
+        Dim Rows = F.DGV.Rows.Cast(Of DataGridViewRow).ToList
+        Assert.That(Rows.All(Function(r) CDec(r.Cells("数量").Value) > 0), [Is].True, "no row split with a negative quantity")
+        Assert.That(Rows.Where(Function(r) r.Cells("活动名称").Value.ToString = "任选4件").Sum(Function(r) CDec(r.Cells("数量").Value)), [Is].EqualTo(8D))
+        Assert.That(Rows.Sum(Function(r) CDec(r.Cells("数量").Value)), [Is].EqualTo(11D))
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(8 * 50D + 3 * 100D))
+    End Sub
+
+    <Test> Public Sub B24_Renaming_Activity_To_A_Used_Name_Keeps_The_Activity()
+        For Each Mc In {"满100减20", "满200减50"}
+            MyHD.Mdl_零售活动.HD_mjje_Add(New MyHD.Mdl_零售活动._HD_MJJE With {.mc = Mc, .bz = "", .StartTime = Now.AddDays(-1), .EndTime = Now.AddDays(1), .HdStoreName = ":所有门店:", .SaleJe = 100, .DecJe = 20, .Salesplb = "所有商品"})
+        Next
+        Using H As New frmqt_hd_input
+            Assert.That(H.Load_HD(Mdl_全局变量.LSHD.MJJE, "满100减20"), [Is].True)
+            H.txthdmc.Text = "满200减50"
+            H.GetType.GetMethod("btnsave_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(H, {H.btnsave, EventArgs.Empty})
+        End Using
+        Assert.That(Fz.Msgs.Any(Function(m) m.Contains("已经在活动有使用")), [Is].True, String.Join("|", Fz.Msgs))
+        Assert.That(N("select count(*) from 零售活动 where 活动名称='满100减20'"), [Is].EqualTo(1), "edited activity lost")
+        Assert.That(N("select count(*) from 零售活动"), [Is].EqualTo(2))
+    End Sub
+
     <Test> Public Sub L2_Offline_Start_Decision()
         Dim Qc = LOA_Int_qcjz_flag
         Try

@@ -297,6 +297,20 @@ Public Class RetailTests
         Assert.That(CStr(Fz.Q("select group_concat(金额) from (select 金额 from 出入金记录 order by id)")), [Is].EqualTo("50,-50"))
     End Sub
 
+    <Test> Public Sub B12_Negative_Cash_Out_Refused()
+        Dim F = Open_Qt()
+        On_Dialogs(Sub(D)
+                       If TypeOf D Is frmqt_crj Then
+                           Dim C = CType(D, frmqt_crj)
+                           C.cmbjsfs.Text = "现金" : C.txtje.Text = "-50" : C.btnok.PerformClick()
+                           If C.DialogResult = DialogResult.None Then C.Close()
+                       End If
+                   End Sub)
+        Click(F.BtnCj)
+        Assert.That(CInt(Fz.Q("select count(*) from 出入金记录")), [Is].EqualTo(0), "a cash-out of -50 booked as +50")
+        Assert.That(Fz.Msgs, Has.Member("请录入正确的金额！"))
+    End Sub
+
     <Test> Public Sub B18_Lock_And_Unlock()
         Dim F = Open_Qt()
         On_Dialogs(Sub(D)
@@ -368,6 +382,20 @@ Public Class RetailTests
         Assert.That(CStr(Fz.Q("select 会员卡号||'/'||合计金额 from 零售总表")), [Is].EqualTo("V1/90"))
     End Sub
 
+    <Test> Public Sub B6_Clearing_The_Member_Card_Keeps_The_Promotion_Price()
+        Mk_Sp("A1", 100, 10)
+        Dim Fmt = "yyyy-MM-dd HH:mm:ss"
+        CNmain.RunSql("insert into 商品促销单总表 (单据编号,日期,起始时间,终止时间,促销门店,有效,只限会员参加,合计数量,合计已销售数量) values ('CX1','" & Now.ToString(Fmt) & "','" & Now.AddDays(-1).ToString(Fmt) & "','" & Now.AddDays(1).ToString(Fmt) & "',':所有门店:',1,0,10,0)")
+        CNmain.RunSql("insert into 商品促销单明细表 (单据编号,商品编号,颜色,尺码,数量,已销售数量,单价,折扣) values ('CX1','A1','均色','均码',10,0,80,1)")
+        CNmain.RunSql("insert into 会员信息 (会员卡号,姓名,卡内余额,出生日期,建卡日期,最后变更日期,最新消费日期,起始消费时间,终止消费时间) values ('V1','张三',0,'2000-01-01','2020-01-01','2020-01-01','2020-01-01','2020-01-01','2099-01-01')")
+        Dim F = Open_Qt()
+        Ring(F, "69A1")
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(80D), "promotion price")
+        Attach_Member(F, "V1")
+        Attach_Member(F, "")
+        Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(80D), "promotion price after the card is cleared")
+    End Sub
+
     <Test> Public Sub B6_B7_Member_Card_Pay_Then_Debt_And_Settle()
         Mk_Sp("A1", 100, 10)
         CNmain.RunSql("insert into 会员信息 (会员卡号,姓名,卡内余额,出生日期,建卡日期,最后变更日期,最新消费日期,起始消费时间,终止消费时间) values ('V1','张三',500,'2000-01-01','2020-01-01','2020-01-01','2020-01-01','2020-01-01','2099-01-01')")
@@ -404,6 +432,29 @@ Public Class RetailTests
         Assert.That(CInt(Fz.Q("select count(*) from 零售总表 where 欠款=1")), [Is].EqualTo(0))
         Assert.That(CDec(Fz.Q("select 金额 from 出入金记录 where 备注='结清欠款'")), [Is].EqualTo(90D))
     End Sub
+    <Test> Public Sub B6_Return_Paid_Partly_By_Card_Takes_Back_The_Sale_Points()
+        Mk_Sp("A1", 100, 10)
+        CNmain.RunSql("update 新商品信息 set 积分商品=1")
+        CNmain.RunSql("insert into 会员信息 (会员卡号,姓名,卡内余额,积分点数,出生日期,建卡日期,最后变更日期,最新消费日期,起始消费时间,终止消费时间) values ('V1','张三',500,0,'2000-01-01','2020-01-01','2020-01-01','2020-01-01','2020-01-01','2099-01-01')")
+        Dim F = Open_Qt()
+        LOA_Int_hyjf_use = 1 : LOA_Sng_hyjf_Hsmode = 0 : LOA_Sng_hyjf_Hsmode_0_je = 1 : LOA_Int_JF_hyjs_Nojf = 1
+        ' sale of 90 (member price), 40 of it by card: 50 points
+        Attach_Member(F, "V1")
+        Ring(F, "69A1")
+        Pay_With("会员卡", 40, "现金", 50)
+        Click(F.BtnJs_Cash)
+        Assert.That(Errs, [Is].Empty)
+        Assert.That(CDec(Fz.Q("select 本单积分 from 零售总表 where 退货='销售'")), [Is].EqualTo(50D))
+        ' the same item returned the same way takes the 50 points back
+        Click(F.optth)
+        Attach_Member(F, "V1")
+        Ring(F, "69A1")
+        Pay_With("会员卡", 40, "现金", 50)
+        Click(F.BtnJs_Cash)
+        Assert.That(Errs, [Is].Empty)
+        Assert.That(CDec(Fz.Q("select 本单积分 from 零售总表 where 退货='退货'")), [Is].EqualTo(-50D))
+    End Sub
+
     Private Sub Sell_Cash(ByVal F As frmqt, ByVal Code As String, ByVal Je As Decimal)
         Ring(F, Code)
         Pay_With("现金", Je)
@@ -432,6 +483,24 @@ Public Class RetailTests
         Click(F.BtnRe_Prn)
         Dim Txt = String.Join("", IO.Directory.GetFiles(Prn).Select(Function(x) IO.File.ReadAllText(x)))
         Assert.That(Txt, Does.Contain(Djbh))
+    End Sub
+
+    <Test> Public Sub B14_Reprint_Of_A_Bill_With_Lines_Without_Colour_And_Size()
+        Mk_Sp("A1", 100, 10) : Mk_Sp("B1", 50, 10)
+        Dim Prn = Dir_Env("FZSALE_PRINT_DIR")
+        Dim F = Open_Qt()
+        F.chkprn.Checked = False
+        Ring(F, "69A1")
+        Sell_Cash(F, "69B1", 150)
+        Assert.That(CInt(Fz.Q("select count(*) from 零售明细表")), [Is].EqualTo(2), String.Join("|", Fz.Msgs))
+        ' lines as kept by older versions or imports: no colour or size
+        CNmain.RunSql("update 零售明细表 set 颜色=null,尺码=null")
+        LOC_Int_QTLS_Prn_SampSp_HB = 1
+        LOC_Str_PrnFile_ls = Frx("打印格式_零售单_48mm.frx")
+        Dim Djbh = CStr(Fz.Q("select 单据编号 from 零售总表"))
+        F.Prn_Dj(Djbh, 1, False, "", False)
+        Assert.That(Fz.Msgs.Where(Function(m) m.StartsWith("打印出错")), [Is].Empty)
+        Assert.That(String.Join("", IO.Directory.GetFiles(Prn).Select(Function(x) IO.File.ReadAllText(x))), Does.Contain(Djbh))
     End Sub
 
     <Test> Public Sub B16_B17_Cash_Records_Find_And_Shift_Report()
