@@ -303,8 +303,9 @@ Partial Public Class frmqt
 
     '软件升级
     Private Sub MnuSoft_Update_Click(sender As Object, e As System.EventArgs) Handles MnuSoft_Update.Click
-        Dim frm As New FrmSet_SoftUpdate
-        frm.ShowDialog()
+        Using frm As New FrmSet_SoftUpdate
+            frm.ShowDialog()
+        End Using
     End Sub
 
     Private Sub MnuAbout_Click(sender As Object, e As System.EventArgs) Handles MnuAbout.Click
