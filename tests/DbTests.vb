@@ -74,6 +74,37 @@ Public Class DbTests
         Assert.That(Fz.Msgs, [Is].Empty)
     End Sub
 
+    <Test> Public Sub A7_Upgrade_Goes_On_Past_A_Group_Without_Rights()
+        CNmain.RunSql("insert into 员工用户组 (名称,权限) values ('空组',null)")
+        CNmain.DB_field_del("赠券活动", "折扣商品不能赠送")
+        DbUpdate_Main(LOC_Str_DbType)
+        Assert.That(Fz.Msgs, [Is].Empty)
+        Assert.That(CBool(CNmain.DB_Field_Check_exist("赠券活动", "折扣商品不能赠送")), [Is].True)
+    End Sub
+
+    <Test> Public Sub K26_Move_Out_A_Bill_With_An_Empty_Amount()
+        Add_Ls("LS-IN", #3/5/2024 10:00:00 AM#)
+        CNmain.RunSql("update 零售总表 set 找零金额=null where 单据编号='LS-IN'")
+        Dim Emp = Path.Combine(Application.StartupPath, "fzdb_emp.mdb")
+        Dim Own_Emp = Not File.Exists(Emp)
+        If Own_Emp Then File.Copy(Path.Combine(Fz.ExeDir, "fzdb_emp.mdb"), Emp)
+        Dim M = FzMain.Main()
+        Dim F = FzMain.Click_Open(Of frmMoveORDel_DJ)(M.移出单据删除单据ToolStripMenuItem)
+        F.DTPrq1.Value = #3/1/2024# : F.DTPrq2.Value = #3/31/2024#
+        F.chklsd.Checked = True
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        F.btnmove.PerformClick() : Fz.Pump(100)
+        If Own_Emp Then File.Delete(Emp)
+        Assert.That(N("select count(*) from 零售总表"), [Is].EqualTo(0), String.Join("|", Fz.Msgs))
+        Dim Fn = Directory.GetFiles(Get_Output_Path(), "移出单据_*.mdb").OrderBy(Function(x) File.GetLastWriteTime(x)).Last
+        Dim Arc As New MyDB
+        Arc.OpenDb("access", Fn, "admin", "", "")
+        Assert.That(CStr(Arc.GetOneData("select 单据编号 from 零售总表")), [Is].EqualTo("LS-IN"))
+        Assert.That(Arc.GetOneData("select 找零金额 from 零售总表"), [Is].EqualTo(DBNull.Value))
+        Arc.Close()
+        File.Delete(Fn)
+    End Sub
+
     ''' <summary>Every table with its columns and row count, of both databases.</summary>
     Private Shared Function Snapshot() As String
         Dim Sb As New Text.StringBuilder

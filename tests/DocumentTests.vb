@@ -203,6 +203,21 @@ Public Class DocumentTests
         Assert.That(N("select 总金额 from 客户信息 where 客户编号='K1'"), [Is].EqualTo(20))
     End Sub
 
+    <Test> Public Sub C1_Stock_Column_Of_A_Product_With_Several_Colours()
+        X("insert into spyscmb(仓库,商品编号,颜色,尺码,数量) values('总仓','S1','红','M',3)")
+        X("insert into spyscmb(仓库,商品编号,颜色,尺码,数量) values('总仓','S1','蓝','M',5)")
+        X("insert into spyscmb(仓库,商品编号,颜色,尺码,数量) values('分仓','S1','红','M',4)")
+        ' the query a bill runs for a product entered without colour and size
+        Dim Ds As DataSet = Nothing
+        CNmain.RunSql(Mdl_业务单据表格.filed_SP_Get_SQLSTR(YwDj_Type.Pf_zsd, "S1", "", "", "=", "总仓", ""), Ds)
+        Assert.That(Ds.Tables(0).Rows.Count, [Is].EqualTo(1))
+        Assert.That(CDec(Ds.Tables(0).Rows(0)("当前仓库库存")), [Is].EqualTo(8D))
+        Ds = Nothing
+        CNmain.RunSql(Mdl_业务单据表格.filed_SP_Get_SQLSTR("", "S1", "", "", "=", "", ""), Ds)
+        Assert.That(Ds.Tables(0).Rows.Count, [Is].EqualTo(1))
+        Assert.That(CDec(Ds.Tables(0).Rows(0)("当前仓库库存")), [Is].EqualTo(12D))
+    End Sub
+
     <Test> Public Sub C2_Wholesale_Return_Brings_Stock_Back()
         Stock("S1", 5, 10)
         Bill(Of frmpf)(M.批发退货ToolStripMenuItem1, "K1", "S1")
