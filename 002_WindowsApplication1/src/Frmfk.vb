@@ -178,6 +178,7 @@ Public Class frmfk
             StrSql_pgd &= " and [作废]='" & YwDj_Zt.YXDJ & "'"
             StrSql_pgd &= " order by [日期],[单据编号]"
             CNmain.RunSql(StrSql_pgd.ToString, cmd)
+            Dim CLass_Dgv As New Class_SQLRD_DT_DGV
             Dt = New DataTable
             CLass_Dgv.T_Dt = Dt : CLass_Dgv.T_SQLreader = cmd
             CLass_Dgv.T_Dgv = Dlg_Dgv.DGV : CLass_Dgv.T_Sumcol_Text = m : CLass_Dgv.T_Sumcol_hjcols = bHjcol : CLass_Dgv.T_Add_NO = True
@@ -191,6 +192,7 @@ Public Class frmfk
             Dlg_Dgv.Text = Uc_Gys1.Getmc() & "的采购待审核单"
             Dlg_Dgv.LBmain.Text = Dlg_Dgv.Text
             Dlg_Dgv.ShowDialog()
+            Dlg_Dgv.Dispose()
 
         Catch ex As Exception
             MsgBox("列出预订单失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
@@ -215,7 +217,7 @@ Public Class frmfk
     Private Sub DGV_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DGV.CellMouseClick
         If DGV.ReadOnly = True Then Exit Sub
         Dim i As Integer = e.RowIndex
-        If e.ColumnIndex < 0 Then Exit Sub
+        If e.ColumnIndex < 0 OrElse e.RowIndex < 0 Then Exit Sub
         Dim ColName As String = DGV.Columns(e.ColumnIndex).Name.ToString
 
         If ColName = "点击结清" Then
@@ -365,6 +367,8 @@ Public Class frmfk
             BtnSave.Enabled = False '防止重复点击
             save_dj()
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            MsgBox("单据保存操作失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             BtnSave.Enabled = True
         End Try
