@@ -43,8 +43,10 @@ Public Class FrmReport_cgxqfx
 
     Private Sub UC_find_windows_sp1_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UC_find_windows_sp1.Resize
         ' Both panels are resized to follow the filter control's height.
-        Pansp.Height = UC_find_windows_sp1.Top + UC_find_windows_sp1.Height
-        Pan_find.Height = Pansp.Height + Pansp.Top
+        If Find_SP_Window_FLag Then
+            Pansp.Height = UC_find_windows_sp1.Top + UC_find_windows_sp1.Height
+            Pan_find.Height = Pansp.Height + Pansp.Top
+        End If
     End Sub
     Private Sub Find_SP_Windows_Disp()
         If Find_SP_Window_FLag = False Then
