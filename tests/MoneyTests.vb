@@ -320,4 +320,32 @@ Public Class MoneyTests
         Assert.That(T4.Num("select count(*) from 结帐表_日期"), [Is].EqualTo(0))
         Assert.That(Fz.Msgs, Has.Some.Contains("期初建帐状态"))
     End Sub
+
+    <Test> Public Sub I5_Transfer_Of_Zero_Is_Refused()
+        Dim M = FzMain.Main()
+        Dim Z = FzMain.Click_Open(Of frmzz)(M.转帐ToolStripMenuItem)
+        Z.cmbjsfs_sou.Text = "现金" : Z.cmbjsfs_dsg.Text = "微信" : Z.txtzzje.Text = "0"
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        Z.btnok.PerformClick()
+        Assert.That(Fz.Msgs, Does.Contain("转帐金额录入有误！"))
+        Assert.That(T4.Num("select count(*) from 出入金记录"), [Is].EqualTo(0))
+    End Sub
+
+    <Test> Public Sub I1_Other_Income_Print_Failure_Keeps_Entry_Rows()
+        Dim M = FzMain.Main()
+        Dim F = FzMain.Click_Open(Of frmqtsr)(M.其它收入ToolStripMenuItem)
+        Dim N = F.DGV.Rows.Count
+        F.Prn_Dj("", True, IO.Path.Combine(Fz.DbDir, "none.frx"))
+        Assert.That(Fz.Msgs.Last, Does.StartWith("打印失败！"))
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(N))
+    End Sub
+
+    <Test> Public Sub I2_Expense_Print_Failure_Keeps_Entry_Rows()
+        Dim M = FzMain.Main()
+        Dim F = FzMain.Click_Open(Of frmfyzc)(M.费用支出ToolStripMenuItem)
+        Dim N = F.DGV.Rows.Count
+        F.Prn_Dj("", True, IO.Path.Combine(Fz.DbDir, "none.frx"))
+        Assert.That(Fz.Msgs.Last, Does.StartWith("打印失败！"))
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(N))
+    End Sub
 End Class

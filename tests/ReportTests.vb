@@ -409,4 +409,28 @@ Public Class ReportTests
             Assert.That(Cells, Does.Contain("销售金额").And.Contain("商品S1").And.Contain("20"))
         End Using
     End Sub
+
+    <Test> Public Sub J8_Low_Stock_Alert_With_Pending_Orders_Keeps_Product_Without_Any()
+        X("update 新商品信息 set 库存下限=10 where 商品编号='S1'")
+        Dim F = FzMain.Click_Open(Of Form)(Item("zhkc_库存报警ToolStripMenuItem"))
+        CType(F.Controls.Find("chkjhyd", True)(0), CheckBox).Checked = True
+        Click(F, "BtnFind")
+        Assert.That(Col(F, "商品编号"), Does.Contain("S1"), String.Join("|", Fz.Msgs))
+    End Sub
+
+    <Test> Public Sub J6_Stock_Summary_Opening_From_Closing_Without_Movements()
+        X("insert into 新商品信息(商品编号,商品名称,进货价,批发价,零售价,成本单价,使用,数量) values('S2','商品S2',10,20,20,10,1,7)")
+        Dim D = Get_CurMonth_First_DateAndTime().AddDays(-5)
+        X("insert into 结帐表_日期(结帐日期,发生时间,工号) values ('" & D.ToString(OC_format_DateTime) & "','" & D.ToString(OC_format_DateTime) & "','001')")
+        X("insert into 结帐表_商品 (结帐日期,商品编号,仓库,结余数量,结余金额) values ('" & D.ToString(OC_format_DateTime) & "','S2','总仓',7,70)")
+        Dim F = Run("zhkc_库存汇总ToolStripMenuItem")
+        Dim Row = Grid(F).Rows.Cast(Of DataGridViewRow).First(Function(r) "S2".Equals(r.Cells("商品编号").Value))
+        Assert.That(Convert.ToDecimal(If(IsDBNull(Row.Cells("上期结存数量").Value), 0, Row.Cells("上期结存数量").Value)), [Is].EqualTo(7), String.Join("|", Fz.Msgs))
+    End Sub
+
+    <Test> Public Sub J39_Store_Operations_Counts_A_Bill_At_Midnight()
+        X("update 批发总表 set 日期='" & New Date(Now.Year, Now.Month, 1).ToString(OC_format_DateTime) & "'")
+        Dim F = Run("zhcw_店铺运营情况ToolStripMenuItem")
+        Assert.That(Col(F, "销售金额"), Does.Contain("20"), String.Join("|", Fz.Msgs))
+    End Sub
 End Class
