@@ -583,4 +583,15 @@ Public Class DocumentTests
         Fz.Pump()
         Assert.That(Msg(), Does.Contain("商品汇总方式"))
     End Sub
+
+    <Test> Public Sub C6_Collapsed_Product_Filter_Colour_Does_Not_Hide_Bills()
+        Stock("S1", 5, 10)
+        Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
+        Dim F = FzMain.Click_Open(Of frmpf_find)(M.zhcx_批发单ToolStripMenuItem)
+        F.btnfind_sp.PerformClick() : Fz.Pump()
+        F.UC_find_windows_sp1.Cmbys.Text = "蓝"
+        F.btnfind_sp.PerformClick() : Fz.Pump()
+        F.BtnFind.PerformClick() : Fz.Pump()
+        Assert.That(F.DGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow AndAlso "" & r.Cells("单据编号").Value <> ""), [Is].EqualTo(1), Msg())
+    End Sub
 End Class
