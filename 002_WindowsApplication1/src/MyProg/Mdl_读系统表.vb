@@ -1,6 +1,6 @@
 Option Compare Text
 
-' UC_input_Key.4.vb calls MyProg.Mdl_读系统表.write_gsxx_simp_para(...). The settings module
+' UC_input_key.录入设置.vb calls MyProg.Mdl_读系统表.write_gsxx_simp_para(...). The settings module
 ' Mdl_读系统表 (Mdl_读系统表.默认初值.vb … Mdl_读系统表.表格列格式.vb) is at the root of the project, so this module
 ' gives the MyProg-qualified name and hands on to it. It also holds the document-input settings
 ' that UC_input_key and frmdoc_yw_add use but that no other module declares.
