@@ -7,7 +7,7 @@ Partial Public Class frmhyxx
     Private SqlStr As New System.Text.StringBuilder
     Private Dt As New DataTable
     Private HY As New Class_hy
-    ' Frmhyxx.3.vb works on the member record through HY: Hyxx is the form's copy of HY.Hyxx, taken
+    ' frmhyxx.会员资料维护.vb works on the member record through HY: Hyxx is the form's copy of HY.Hyxx, taken
     ' after each read and handed back before each save.
     Private Hyxx As Class_hy._HY
     Private ReadOnly Property Hy_Pass_Check_Mode As Class_hy._Hy_Pass_Check_Mode
