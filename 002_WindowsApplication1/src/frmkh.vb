@@ -6,7 +6,7 @@ Partial Public Class frmkh
     Inherits System.Windows.Forms.Form
 
     Dim Kh As New Class_Kh
-    ' frmkh.2 uses the record and its routines as if they were the form's own: they pass through to Kh.
+    ' frmkh.客户资料维护 uses the record and its routines as if they were the form's own: they pass through to Kh.
     Private Khxx As Class_Kh._Khxx
     Private Sub KH_Init(ByRef Kh_Rec As Class_Kh._Khxx)
         Kh.KH_Init(Kh_Rec)
