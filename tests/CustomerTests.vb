@@ -66,7 +66,7 @@ Public Class CustomerTests
         Fz.Stop() : T4.Reset()
     End Sub
 
-    <Test> Public Sub H1_Customer_Record_Add_Change_Delete_And_Links()
+    <Test> Public Sub Customer_Record_Add_Change_Delete_And_Links()
         Dim M = FzMain.Main()
         Dim F = FzMain.Click_Open(Of frmkh_Find)(M.客户信息ToolStripMenuItem)
         T4.Dlg(Of frmkh)(Sub(k)
@@ -107,7 +107,7 @@ Public Class CustomerTests
         Assert.That(K.KH_Add("增加客户"), [Is].True)
     End Sub
 
-    <Test> Public Sub H2_Find_Customers_Over_Credit_Limit_And_Batch_Change_Category()
+    <Test> Public Sub Find_Customers_Over_Credit_Limit_And_Batch_Change_Category()
         Kh("K1", 1000, 500) : Kh("K2", 100, 500) : Kh("K3", 0, 0)
         Fz.Q("insert into 类别 (顺序,类别,类别层次,项目) values (1,'批发',1,'客户')") : SysVal_read("客户")
         Dim M = FzMain.Main()
@@ -126,7 +126,7 @@ Public Class CustomerTests
         Assert.That(T4.Num("select count(*) from 客户信息 where 类别='批发'"), [Is].EqualTo(3), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub H3_K19_Supplier_Record_With_Opening_Payable()
+    <Test> Public Sub Supplier_Record_With_Opening_Payable()
         Dim M = FzMain.Main()
         Dim F = FzMain.Click_Open(Of frmgys_Find)(M.录入供应商的期初应付款ToolStripMenuItem)
         T4.Dlg(Of frmgys)(Sub(g)
@@ -157,7 +157,7 @@ Public Class CustomerTests
         Assert.That(T4.Num("select count(*) from 进货总表"), [Is].EqualTo(0))
     End Sub
 
-    <Test> Public Sub H4_Find_Suppliers_By_Name_And_Delete()
+    <Test> Public Sub Find_Suppliers_By_Name_And_Delete()
         For Each B In {"G1", "G2"}
             Dim G As New Class_GYS
             G.Gysxx.Gysbh = B : G.Gysxx.Gysmc = "厂" & B
@@ -174,7 +174,7 @@ Public Class CustomerTests
         Assert.That(T4.Num("select count(*) from 供应商信息"), [Is].EqualTo(1))
     End Sub
 
-    <Test> Public Sub H5_Customer_Category_Renamed_Follows_To_Customers()
+    <Test> Public Sub Customer_Category_Renamed_Follows_To_Customers()
         Fz.Q("insert into 类别 (顺序,类别,类别层次,项目) values (1,'零售',1,'客户')")
         Kh("K1", 0, 0) : Fz.Q("update 客户信息 set 类别='零售'")
         Dim M = FzMain.Main()
@@ -191,7 +191,7 @@ Public Class CustomerTests
         Assert.That(Fz.Q("select 类别 from 客户信息 where 客户编号='K1'"), [Is].EqualTo("团购"))
     End Sub
 
-    <Test> Public Sub H6b_Credit_Grade_Name_Typed_In_The_Grid_Is_Cleaned()
+    <Test> Public Sub Credit_Grade_Name_Typed_In_The_Grid_Is_Cleaned()
         Dim M = FzMain.Main()
         T4.Dlg(Of Frminfo)(Sub(i)
                             i.DGV.Focus()
@@ -206,7 +206,7 @@ Public Class CustomerTests
         Assert.That(Fz.Q("select 类别 from 类别 where 项目='信用等级'"), [Is].EqualTo("A（1）"), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub H6_Credit_Grade_List_Offered_On_Customer_Record()
+    <Test> Public Sub Credit_Grade_List_Offered_On_Customer_Record()
         Dim M = FzMain.Main()
         T4.Dlg(Of Frminfo)(Sub(i)
                             T4.SetCell(i.DGV, 0, "名称", "A级")
@@ -223,7 +223,7 @@ Public Class CustomerTests
         Assert.That(Items, Does.Contain("A级"), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub K18_Opening_Customer_Receivable()
+    <Test> Public Sub Opening_Customer_Receivable()
         Dim M = FzMain.Main()
         Dim F = FzMain.Click_Open(Of frmkh_Find)(M.录入客户的期初应收款ToolStripMenuItem)
         T4.Dlg(Of frmkh)(Sub(k)
@@ -237,7 +237,7 @@ Public Class CustomerTests
         Assert.That(T4.Num("select 单据金额 from 收款单 where 单据类型_单据编号='QCJZ_K9'"), [Is].EqualTo(500))
     End Sub
 
-    <Test> Public Sub M5_M2_Customers_Exported_To_Mdb_And_Imported_Back()
+    <Test> Public Sub Customers_Exported_To_Mdb_And_Imported_Back()
         Kh("K1", 250, 0)
         ' The export copies the empty template beside the program; under the test runner that is the runner's folder.
         Dim Emp = IO.Path.Combine(Application.StartupPath, "fzdb_emp.mdb")
@@ -263,7 +263,7 @@ Public Class CustomerTests
         Assert.That(T4.Num("select 应收款 from 批发总表 where 单据编号='QCJZ_K1'"), [Is].EqualTo(250))
     End Sub
 
-    <Test> Public Sub M3_Suppliers_Imported_From_Excel()
+    <Test> Public Sub Suppliers_Imported_From_Excel()
         ' A sheet laid out as the import's sample file: the header row from column A.
         Dim Xls = IO.Path.Combine(Fz.DbDir, "gys.xls")
         Dim Book As New NPOI.HSSF.UserModel.HSSFWorkbook
@@ -289,7 +289,7 @@ Public Class CustomerTests
         Assert.That(T4.Num("select 应付款 from 进货总表 where 单据编号='QCJZ_G7'"), [Is].EqualTo(90))
         Assert.That(T4.Num("select count(*) from 类别 where 项目='供应商' and 类别='辅料'"), [Is].EqualTo(1))
     End Sub
-    <Test> Public Sub H3_Supplier_Record_Purchase_And_Report_Links()
+    <Test> Public Sub Supplier_Record_Purchase_And_Report_Links()
         Dim Gy As New Class_GYS
         Gy.Gysxx.Gysbh = "G5" : Gy.Gysxx.Gysmc = "布厂"
         Assert.That(Gy.Gys_Add("增加供应商"), [Is].True)
@@ -313,7 +313,7 @@ Public Class CustomerTests
         Assert.That(Rep.Uc_Gys1.GetBh, [Is].EqualTo("G5"))
         Assert.That(Dt.Uc_Gys1.GetBh, [Is].EqualTo("G5"))
     End Sub
-    <Test> Public Sub H2_Customer_Labels_Printed_For_Found_Customers()
+    <Test> Public Sub Customer_Labels_Printed_For_Found_Customers()
         Kh("K1", 0, 0) : Kh("K2", 0, 0)
         Dim Dir = IO.Path.Combine(Fz.DbDir, "prn")
         Environment.SetEnvironmentVariable("FZSALE_PRINT_DIR", Dir)
@@ -334,7 +334,7 @@ Public Class CustomerTests
         Assert.That(Txt, Does.Contain("行数: 2"), Txt)
         Assert.That(Txt, Does.Contain("客户K2"))
     End Sub
-    <Test> Public Sub M5_M3_Suppliers_Exported_To_Mdb_And_Imported_Back()
+    <Test> Public Sub Suppliers_Exported_To_Mdb_And_Imported_Back()
         For Each B In {"G1", "G2"}
             Dim Gy As New Class_GYS
             Gy.Gysxx.Gysbh = B : Gy.Gysxx.Gysmc = "厂" & B : Gy.Gysxx.Zje = 40

@@ -40,7 +40,7 @@ Public Class DbTests
 
     ' ---------------------------------------------------------------- jobs
 
-    <Test> Public Sub A7_Upgrade_Adds_Missing_Tables_And_Columns_Once()
+    <Test> Public Sub Upgrade_Adds_Missing_Tables_And_Columns_Once()
         For Each T In {"spysz", "spcmz", "spyscmzjm", "wx_token"}
             CNmain.DB_Table_del(T)
         Next
@@ -74,7 +74,7 @@ Public Class DbTests
         Assert.That(Fz.Msgs, [Is].Empty)
     End Sub
 
-    <Test> Public Sub A7_Upgrade_Goes_On_Past_A_Group_Without_Rights()
+    <Test> Public Sub Upgrade_Goes_On_Past_A_Group_Without_Rights()
         CNmain.RunSql("insert into 员工用户组 (名称,权限) values ('空组',null)")
         CNmain.DB_field_del("赠券活动", "折扣商品不能赠送")
         DbUpdate_Main(LOC_Str_DbType)
@@ -82,7 +82,7 @@ Public Class DbTests
         Assert.That(CBool(CNmain.DB_Field_Check_exist("赠券活动", "折扣商品不能赠送")), [Is].True)
     End Sub
 
-    <Test> Public Sub K26_Move_Out_A_Bill_With_An_Empty_Amount()
+    <Test> Public Sub Move_Out_A_Bill_With_An_Empty_Amount()
         Add_Ls("LS-IN", #3/5/2024 10:00:00 AM#)
         CNmain.RunSql("update 零售总表 set 找零金额=null where 单据编号='LS-IN'")
         Dim Emp = Path.Combine(Application.StartupPath, "fzdb_emp.mdb")
@@ -124,7 +124,7 @@ Public Class DbTests
         Return Sb.ToString
     End Function
 
-    <Test> Public Sub K7_Special_Sql_Runs_Commands_And_Shows_Select_Rows()
+    <Test> Public Sub Special_Sql_Runs_Commands_And_Shows_Select_Rows()
         Dim M = FzMain.Main()
         Dim S = FzMain.Click_Open(Of frmset)(M.系统设置ToolStripMenuItem1)
         S.btnsql.PerformClick() : Fz.Pump(100)
@@ -141,7 +141,7 @@ Public Class DbTests
         Assert.That(Dt.Select("名称='现金'")(0)("金额"), [Is].EqualTo(12.5D))
     End Sub
 
-    <Test> Public Sub K26_K27_Move_Documents_Out_And_Back()
+    <Test> Public Sub Move_Documents_Out_And_Back()
         Add_Ls("LS-IN", #3/5/2024 10:00:00 AM#)
         Add_Ls("LS-OUT", #6/5/2024 10:00:00 AM#)
         ' the template beside the program (under NUnit the program folder is the runner's)
@@ -173,7 +173,7 @@ Public Class DbTests
         File.Delete(Fn)
     End Sub
 
-    <Test> Public Sub K26_Delete_Documents_In_Range()
+    <Test> Public Sub Delete_Documents_In_Range()
         CNmain.RunSql("insert into 出入金记录 (金额,日期) values (5,###2024-03-05###)")
         CNmain.RunSql("insert into 出入金记录 (金额,日期) values (7,###2024-04-05###)")
         Dim M = FzMain.Main()
@@ -185,7 +185,7 @@ Public Class DbTests
         Assert.That(Fz.Q("select sum(金额) from 出入金记录"), [Is].EqualTo(7D))
     End Sub
 
-    <Test> Public Sub K31_Backup_By_Hand_And_By_Timer_At_Set_Interval()
+    <Test> Public Sub Backup_By_Hand_And_By_Timer_At_Set_Interval()
         Dim BakDir = Path.Combine(Fz.DbDir, "bak")
         WindowsApplication1.Mdl_读系统表.write_gsxx_simp_para("备份数据库路径", BakDir)
         WindowsApplication1.Mdl_读系统表.write_gsxx_simp_para("备份方式", "覆盖")
@@ -211,7 +211,7 @@ Public Class DbTests
         B.Close()
     End Sub
 
-    <Test> Public Sub A15_Quick_Setup_Adds_Store_And_Warehouses_For_The_Till()
+    <Test> Public Sub Quick_Setup_Adds_Store_And_Warehouses_For_The_Till()
         Dim M = FzMain.Main()
         Dim F = FzMain.Click_Open(Of FrmFirstRun)(M.BtnFastSet)
         F.txtgsmc.Text = "新公司"
@@ -226,7 +226,7 @@ Public Class DbTests
         Assert.That(OC_Curr_StoreName, [Is].EqualTo("东门店"))
     End Sub
 
-    <Test> Public Sub K32_Download_From_The_Set_Address()
+    <Test> Public Sub Download_From_The_Set_Address()
         Dim Port = 18000 + New Random().Next(1000)
         Dim Url = "http://127.0.0.1:" & Port & "/ace/AccessDatabaseEngine.exe"
         Dim Body = Text.Encoding.ASCII.GetBytes("MZ-fake-installer")
@@ -290,12 +290,12 @@ Public Class DbTests
         OC_Curr_Gh_Qx = MyYgxx.Mdl_相关函数_员工.OC_Read_Ygqx("")
     End Sub
 
-    <Test> Public Sub K29_Clear_All_Data_Keeps_Staff_And_Settings()
+    <Test> Public Sub Clear_All_Data_Keeps_Staff_And_Settings()
         CNmain.RunSql("insert into 出入金记录 (金额,日期) values (5,###2024-03-05###)")
         CNmain.RunSql("insert into 新商品信息 (商品编号) values ('SP1')")
         CNmain.RunSql("update 结算方式 set 金额=99")
         WindowsApplication1.Mdl_读系统表.write_sysinfo_simp_para("期初建帐", "0")
-        Assert.That(Run_Child("K29"), [Is].Empty)
+        Assert.That(Run_Child("Clear_All_Data"), [Is].Empty)
         Open_Dir(Fz.DbDir)
         Assert.That(N("select count(*) from 出入金记录") + N("select count(*) from 新商品信息"), [Is].EqualTo(0))
         Assert.That(N("select count(*) from 员工信息 where 工号='001'"), [Is].EqualTo(1))
@@ -304,20 +304,20 @@ Public Class DbTests
         Assert.That(LOA_Int_qcjz_flag, [Is].EqualTo(1))
     End Sub
 
-    <Test> Public Sub K6_Switch_To_Sql_Server_And_Back()
+    <Test> Public Sub Switch_To_Sql_Server_And_Back()
         Dim SqlDir = Path.Combine(Fz.DbDir, "sql")
         Directory.CreateDirectory(SqlDir)
         Environment.SetEnvironmentVariable("FZSALE_SQLDIR", SqlDir)
         File.Copy(Path.Combine(Fz.ExeDir, "fzdb.mdb"), Path.Combine(SqlDir, "fzsql.db"))
         Try
-            Assert.That(Run_Child("K6_To_Sql"), [Is].Empty)
+            Assert.That(Run_Child("To_Sql"), [Is].Empty)
             Open_Dir(Fz.DbDir)
             Assert.That(LOC_Str_DbType, [Is].EqualTo("sqlserveroledb"))
             Assert.That(CNmain.ConnString, Does.Contain("fzsql"))
             Quick_Setup("云店")
             Assert.That(N("select count(*) from 门店信息 where 名称='云店'"), [Is].EqualTo(1))
 
-            Assert.That(Run_Child("K6_To_Access"), [Is].Empty)
+            Assert.That(Run_Child("To_Access"), [Is].Empty)
             Open_Dir(Fz.DbDir)
             Assert.That(LOC_Str_DbType, [Is].EqualTo("access"))
             Assert.That(N("select count(*) from 门店信息 where 名称='云店'"), [Is].EqualTo(0))
@@ -372,9 +372,9 @@ Public Class DbTests
         O.Close()
     End Sub
 
-    <Test> Public Sub M8_Import_Old_Version_Data_Then_Quick_Setup()
+    <Test> Public Sub Import_Old_Version_Data_Then_Quick_Setup()
         Make_Old_Db(Path.Combine(Fz.DbDir, "wjjxc.mdb"))
-        Assert.That(Run_Child("M8"), [Is].Empty)
+        Assert.That(Run_Child("Import_Old_Version_Data"), [Is].Empty)
         Open_Dir(Fz.DbDir)
         Assert.That(N("select count(*) from 新商品信息 where 商品编号='K100红色XL' and 零售价=99 and 商品名称='旧衬衫'"), [Is].EqualTo(1))
         Assert.That(Fz.Q("select sum(数量) from wj仓库 where 仓库='老仓'"), [Is].EqualTo(7D))
@@ -420,7 +420,7 @@ Public Class DbTests
         End Try
     End Sub
 
-    <Test> Public Sub K27_Move_Back_From_Wrong_File_Rolls_Back_All()
+    <Test> Public Sub Move_Back_From_Wrong_File_Rolls_Back_All()
         Dim Fn = Path.Combine(Fz.DbDir, "bad.mdb")
         File.Copy(Path.Combine(Fz.ExeDir, "fzdb_emp.mdb"), Fn)
         Dim O As New MyDB
@@ -534,7 +534,7 @@ Public Class DbEndChild
                       End Sub
     End Sub
 
-    <Test> Public Sub K29()
+    <Test> Public Sub Clear_All_Data()
         Dim M = FzMain.Main()
         [On](Of frmenter)(Sub(E)
                               E.Cmbgh.Text = "001" : E.TxtPass.Text = "" : E.Btnenter.PerformClick()
@@ -545,7 +545,7 @@ Public Class DbEndChild
         Assert.Fail("did not end: " & String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub K6_To_Sql()
+    <Test> Public Sub To_Sql()
         Dim M = FzMain.Main()
         [On](Of frmSet_db_select_SQL)(Sub(S)
                                           S.TxtSQLServerName.Text = "127.0.0.1" : S.TxtSQLDBname.Text = "fzsql"
@@ -562,7 +562,7 @@ Public Class DbEndChild
         Assert.Fail("did not end: " & String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub K6_To_Access()
+    <Test> Public Sub To_Access()
         Dim M = FzMain.Main()
         [On](Of frmset_db_select_Mdb)(Sub(S)
                                           S.TxtDbPath.Text = Environment.GetEnvironmentVariable("FZT_CHILD_DIR")
@@ -578,7 +578,7 @@ Public Class DbEndChild
         Assert.Fail("did not end: " & String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub M8()
+    <Test> Public Sub Import_Old_Version_Data()
         Dim F As New FrmSet_In_old_mdb
         F.Show() : Fz.Pump(50)
         F.TxtDbPath.Text = Path.Combine(Environment.GetEnvironmentVariable("FZT_CHILD_DIR"), "wjjxc.mdb")

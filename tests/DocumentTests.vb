@@ -166,7 +166,7 @@ Public Class DocumentTests
         Return CType(F.Controls.Find("DGV", True)(0), DataGridView).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow AndAlso "" & r.Cells("单据编号").Value <> "")
     End Function
 
-    <Test> Public Sub D1_Purchase_Receipt_Moves_Stock_Average_Cost_And_Supplier()
+    <Test> Public Sub Purchase_Receipt_Moves_Stock_Average_Cost_And_Supplier()
         Stock("S1", 2, 5)
         Bill(Of Frmjh)(M.采购进货ToolStripMenuItem1, "G1", "S1", "S1")
         Assert.That(N("select count(*) from 进货总表"), [Is].EqualTo(1), Msg())
@@ -177,7 +177,7 @@ Public Class DocumentTests
         Assert.That(N("select 总金额 from 供应商信息 where 供应商编号='G1'"), [Is].EqualTo(20))
     End Sub
 
-    <Test> Public Sub D2_Purchase_Return_Takes_Stock_Out_And_Lowers_Supplier()
+    <Test> Public Sub Purchase_Return_Takes_Stock_Out_And_Lowers_Supplier()
         Stock("S1", 5, 10)
         Bill(Of Frmjh)(M.采购退货ToolStripMenuItem, "G1", "S1")
         Assert.That(N("select count(*) from 进货总表"), [Is].EqualTo(1), Msg())
@@ -185,7 +185,7 @@ Public Class DocumentTests
         Assert.That(N("select 总金额 from 供应商信息 where 供应商编号='G1'"), [Is].EqualTo(-10))
     End Sub
 
-    <Test> Public Sub D3_Purchase_Price_Adjustment_Moves_Only_Money()
+    <Test> Public Sub Purchase_Price_Adjustment_Moves_Only_Money()
         Stock("S1", 5, 10)
         Bill(Of Frmjh)(M.采购差价调整单ToolStripMenuItem, "G1", "S1")
         Assert.That(N("select count(*) from 进货总表"), [Is].EqualTo(1), Msg())
@@ -193,7 +193,7 @@ Public Class DocumentTests
         Assert.That(N("select 总金额 from 供应商信息 where 供应商编号='G1'"), [Is].Not.EqualTo(0))
     End Sub
 
-    <Test> Public Sub C1_Wholesale_Bill_Moves_Stock_And_Customer()
+    <Test> Public Sub Wholesale_Bill_Moves_Stock_And_Customer()
         Stock("S1", 5, 10)
         Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
         Assert.That(N("select count(*) from 批发总表"), [Is].EqualTo(1), Msg())
@@ -203,7 +203,7 @@ Public Class DocumentTests
         Assert.That(N("select 总金额 from 客户信息 where 客户编号='K1'"), [Is].EqualTo(20))
     End Sub
 
-    <Test> Public Sub C1_Stock_Column_Of_A_Product_With_Several_Colours()
+    <Test> Public Sub Stock_Column_Of_A_Product_With_Several_Colours()
         X("insert into spyscmb(仓库,商品编号,颜色,尺码,数量) values('总仓','S1','红','M',3)")
         X("insert into spyscmb(仓库,商品编号,颜色,尺码,数量) values('总仓','S1','蓝','M',5)")
         X("insert into spyscmb(仓库,商品编号,颜色,尺码,数量) values('分仓','S1','红','M',4)")
@@ -218,7 +218,7 @@ Public Class DocumentTests
         Assert.That(CDec(Ds.Tables(0).Rows(0)("当前仓库库存")), [Is].EqualTo(12D))
     End Sub
 
-    <Test> Public Sub C2_Wholesale_Return_Brings_Stock_Back()
+    <Test> Public Sub Wholesale_Return_Brings_Stock_Back()
         Stock("S1", 5, 10)
         Bill(Of frmpf)(M.批发退货ToolStripMenuItem1, "K1", "S1")
         Assert.That(N("select count(*) from 批发总表"), [Is].EqualTo(1), Msg())
@@ -226,7 +226,7 @@ Public Class DocumentTests
         Assert.That(N("select 总金额 from 客户信息 where 客户编号='K1'"), [Is].EqualTo(-20))
     End Sub
 
-    <Test> Public Sub C3_Sales_Price_Adjustment_Moves_Only_Money()
+    <Test> Public Sub Sales_Price_Adjustment_Moves_Only_Money()
         Stock("S1", 5, 10)
         Bill(Of frmpf)(M.销售差价调整单ToolStripMenuItem, "K1", "S1")
         Assert.That(N("select count(*) from 批发总表"), [Is].EqualTo(1), Msg())
@@ -234,7 +234,7 @@ Public Class DocumentTests
         Assert.That(N("select 总金额 from 客户信息 where 客户编号='K1'"), [Is].Not.EqualTo(0))
     End Sub
 
-    <Test> Public Sub C1_Bills_Are_Numbered_Per_Day_In_Sequence()
+    <Test> Public Sub Bills_Are_Numbered_Per_Day_In_Sequence()
         Stock("S1", 5, 10)
         Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
         Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
@@ -243,21 +243,21 @@ Public Class DocumentTests
         Assert.That(CStr(Fz.Q("select max(单据编号) from 批发总表")), [Is].EqualTo("PF" & D & "0002"))
     End Sub
 
-    <Test> Public Sub C1_Negative_Stock_Refused_When_Policy_Forbids()
+    <Test> Public Sub Negative_Stock_Refused_When_Policy_Forbids()
         LOA_Int_xskcbztx = 3
         Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
         Assert.That(N("select count(*) from 批发总表"), [Is].EqualTo(0))
         Assert.That(Msg(), Does.Contain("库存不足"))
     End Sub
 
-    <Test> Public Sub C1_Save_Before_Closing_Date_Refused()
+    <Test> Public Sub Save_Before_Closing_Date_Refused()
         X("insert into 结帐表_日期(结帐日期) values(###" & Now.AddDays(1).ToString("yyyy-MM-dd HH:mm:ss") & "###)")
         Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
         Assert.That(N("select count(*) from 批发总表"), [Is].EqualTo(0))
         Assert.That(Msg(), Does.Contain("已经结帐"))
     End Sub
 
-    <Test> Public Sub C6_Pending_Bill_Moves_Nothing_Until_Reviewed()
+    <Test> Public Sub Pending_Bill_Moves_Nothing_Until_Reviewed()
         Stock("S1", 5, 10)
         SaveAs = "N"
         Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
@@ -274,7 +274,7 @@ Public Class DocumentTests
         Assert.That(N("select 总金额 from 客户信息 where 客户编号='K1'"), [Is].EqualTo(20))
     End Sub
 
-    <Test> Public Sub C6_Delete_Pending_Bill()
+    <Test> Public Sub Delete_Pending_Bill()
         SaveAs = "N"
         Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
         Dim F = FzMain.Click_Open(Of frmpf_find)(M.zhcx_批发单ToolStripMenuItem)
@@ -286,7 +286,7 @@ Public Class DocumentTests
         Assert.That(N("select count(*) from 批发待审核单明细表"), [Is].EqualTo(0))
     End Sub
 
-    <Test> Public Sub C6_Void_And_Unvoid_Reverse_Stock_And_Balance()
+    <Test> Public Sub Void_And_Unvoid_Reverse_Stock_And_Balance()
         Stock("S1", 5, 10)
         Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
         Dim F = FzMain.Click_Open(Of frmpf_find)(M.zhcx_批发单ToolStripMenuItem)
@@ -303,7 +303,7 @@ Public Class DocumentTests
         Assert.That(N("select 总金额 from 客户信息 where 客户编号='K1'"), [Is].EqualTo(20))
     End Sub
 
-    <Test> Public Sub C6_View_Copy_Change_Note_And_Print()
+    <Test> Public Sub View_Copy_Change_Note_And_Print()
         Stock("S1", 5, 10)
         Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
         Dim Djbh = CStr(Fz.Q("select 单据编号 from 批发总表"))
@@ -333,7 +333,7 @@ Public Class DocumentTests
         Assert.That(N("select count(*) from 批发总表"), [Is].EqualTo(2), Msg())
     End Sub
 
-    <Test> Public Sub D6_Find_Review_And_Void_Purchase_Bills()
+    <Test> Public Sub Find_Review_And_Void_Purchase_Bills()
         SaveAs = "N"
         Bill(Of Frmjh)(M.采购进货ToolStripMenuItem1, "G1", "S1")
         Assert.That(N("select count(*) from 进货待审核单总表"), [Is].EqualTo(1), Msg())
@@ -352,7 +352,7 @@ Public Class DocumentTests
         Assert.That(N("select 总金额 from 供应商信息 where 供应商编号='G1'"), [Is].EqualTo(0))
     End Sub
 
-    <Test> Public Sub E1_Stock_Count_Sets_Counted_Quantity()
+    <Test> Public Sub Stock_Count_Sets_Counted_Quantity()
         Stock("S1", 5, 10)
         Bill(Of frmkcpd)(M.库存盘点ToolStripMenuItem, "", "S1", "S1", "S1")
         Assert.That(N("select count(*) from 盘点单"), [Is].GreaterThan(0), Msg())
@@ -364,7 +364,7 @@ Public Class DocumentTests
         Assert.That(N("select count(*) from 盘点过商品清单"), [Is].EqualTo(0), Msg())
     End Sub
 
-    <Test> Public Sub E3_Transfer_Moves_Between_Warehouses()
+    <Test> Public Sub Transfer_Moves_Between_Warehouses()
         Stock("S1", 5, 10)
         Dim F = FzMain.Click_Open(Of frmkczc)(M.库存转仓ToolStripMenuItem)
         F.cmbckout.Text = "总仓" : F.cmbckin.Text = "分仓"
@@ -378,7 +378,7 @@ Public Class DocumentTests
         Assert.That(CStr(Z.DGV.Rows(0).Cells("单据编号").Value), Does.StartWith("ZC"))
     End Sub
 
-    <Test> Public Sub E4_E5_Loss_And_Surplus()
+    <Test> Public Sub Loss_And_Surplus()
         Stock("S1", 5, 10)
         Bill(Of frmkcbs)(M.库存报损ToolStripMenuItem, "", "S1", "S1")
         Assert.That(Kcsl("S1"), [Is].EqualTo(3), Msg())
@@ -389,7 +389,7 @@ Public Class DocumentTests
         Assert.That(Found(Of frmkcby_Find)(M.zhcx_报溢单ToolStripMenuItem), [Is].EqualTo(1))
     End Sub
 
-    <Test> Public Sub E6_Allocation_Out_To_Customer()
+    <Test> Public Sub Allocation_Out_To_Customer()
         Stock("S1", 5, 10)
         Dim F = FzMain.Click_Open(Of frmkcdb)(M.调拨单ToolStripMenuItem)
         F.Uc_kh1.SetBh("K1")
@@ -400,7 +400,7 @@ Public Class DocumentTests
         Assert.That(Found(Of frmkcdb_find)(M.zhcx_调拨单ToolStripMenuItem), [Is].EqualTo(1))
     End Sub
 
-    <Test> Public Sub E3_Transfer_Print_Failing_After_Save_Keeps_It_Saved_Once()
+    <Test> Public Sub Transfer_Print_Failing_After_Save_Keeps_It_Saved_Once()
         Stock("S1", 5, 10)
         LOC_Str_PrnFile_zc = "无此模板.frx" 'printing throws after the commit
         Dim F = FzMain.Click_Open(Of frmkczc)(M.库存转仓ToolStripMenuItem)
@@ -415,14 +415,14 @@ Public Class DocumentTests
         Assert.That(F.DGV.Rows.Count, [Is].EqualTo(0), "saved bill left in the form: " & Msg())
     End Sub
 
-    <Test> Public Sub E1_Count_Flag_Window_Lists_Counted_Products()
+    <Test> Public Sub Count_Flag_Window_Lists_Counted_Products()
         Dim F As New frmkcpd_cls_pd_flag
         F.查看仓库里盘点过的商品ToolStripMenuItem.PerformClick() : Fz.Pump()
         F.Dispose()
         Assert.That(Msg(), Does.Contain("[frmDoc_Find]"))
     End Sub
 
-    <Test> Public Sub E1_Enter_In_Pick_Mode_Summary_View_Is_Refused()
+    <Test> Public Sub Enter_In_Pick_Mode_Summary_View_Is_Refused()
         Stock("S1", 5, 10)
         Bill(Of frmkcpd)(M.库存盘点ToolStripMenuItem, "", "S1")
         Dim F As New FrmKcpd_Find
@@ -436,7 +436,7 @@ Public Class DocumentTests
         Assert.That(F.DialogResult, [Is].EqualTo(DialogResult.None))
     End Sub
 
-    <Test> Public Sub K5_Numbering_Settings_Change_Next_Bill_Number()
+    <Test> Public Sub Numbering_Settings_Change_Next_Bill_Number()
         Dim S = FzMain.Click_Open(Of frmset)(M.系统设置ToolStripMenuItem1)
         S.btndjbh.PerformClick() : Fz.Pump()
         Dim Y = S.panset.Controls.OfType(Of frmset_ywdjbh).First
@@ -448,7 +448,7 @@ Public Class DocumentTests
         Assert.That(CStr(Fz.Q("select 单据编号 from 批发总表")), [Is].EqualTo("XS" & Now.ToString("yyyyMMdd") & "007"), Msg())
     End Sub
 
-    <Test> Public Sub M9_Stock_Count_Imports_Products_By_Filter()
+    <Test> Public Sub Stock_Count_Imports_Products_By_Filter()
         Stock("S1", 5, 10)
         Dim F = FzMain.Click_Open(Of frmkcpd)(M.库存盘点ToolStripMenuItem)
         F.cmbck.Text = "总仓"
@@ -458,7 +458,7 @@ Public Class DocumentTests
         Assert.That(Kcsl("S1"), [Is].EqualTo(2), Msg())
     End Sub
 
-    <Test> Public Sub C6_Batch_Print_Reaches_Typed_Printer()
+    <Test> Public Sub Batch_Print_Reaches_Typed_Printer()
         Stock("S1", 5, 10)
         Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
         Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
@@ -482,7 +482,7 @@ Public Class DocumentTests
         Return Application.OpenForms.Cast(Of Form).Where(Function(x) Not Before.Contains(x)).OfType(Of frmpf).FirstOrDefault
     End Function
 
-    <Test> Public Sub C1_Previous_And_Next_Bill_With_F10_F11()
+    <Test> Public Sub Previous_And_Next_Bill_With_F10_F11()
         Stock("S1", 5, 10)
         Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
         Dim F = Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1", "S1")
@@ -499,7 +499,7 @@ Public Class DocumentTests
         Assert.That(Msg(), Does.Contain("没能找到上一张单据"))
     End Sub
 
-    <Test> Public Sub C1_Numbering_Per_Machine()
+    <Test> Public Sub Numbering_Per_Machine()
         X("delete from 单据编号定义 where 单据类型='批发单'")
         X("insert into 单据编号定义(单据类型,前缀,中间,流水号位数,当前流水号) values('批发单','PF','机器编号',3,1)")
         OC_Curr_jqbh = "07"
@@ -512,7 +512,7 @@ Public Class DocumentTests
         Assert.That(CStr(Fz.Q("select 机器编号 from 批发总表 where 单据编号='PF08002'")), [Is].EqualTo("08"))
     End Sub
 
-    <Test> Public Sub C8_Remembered_Customer_Price_Used_In_Next_Bill()
+    <Test> Public Sub Remembered_Customer_Price_Used_In_Next_Bill()
         Stock("S1", 5, 10)
         LOA_Str_JgType_Pf = "记忆价格"
         Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
@@ -523,7 +523,7 @@ Public Class DocumentTests
         Assert.That(N("select 总金额 from 客户信息 where 客户编号='K1'"), [Is].EqualTo(35))
     End Sub
 
-    <Test> Public Sub D10_Remembered_Supplier_Price_Used_In_Next_Receipt()
+    <Test> Public Sub Remembered_Supplier_Price_Used_In_Next_Receipt()
         LOA_Str_JgType_Jh = "记忆价格"
         Bill(Of Frmjh)(M.采购进货ToolStripMenuItem1, "G1", "S1")
         Assert.That(N("select 单价 from wj进货单价 where 供应商编号='G1' and 商品编号='S1'"), [Is].EqualTo(10), Msg())
@@ -532,7 +532,7 @@ Public Class DocumentTests
         Assert.That(N("select 总金额 from 供应商信息 where 供应商编号='G1'"), [Is].EqualTo(18), Msg())
     End Sub
 
-    <Test> Public Sub D6_Void_And_Unvoid_Purchase_Price_Adjustment_Without_Stock()
+    <Test> Public Sub Void_And_Unvoid_Purchase_Price_Adjustment_Without_Stock()
         Bill(Of Frmjh)(M.采购差价调整单ToolStripMenuItem, "G1", "S1")
         Assert.That(N("select count(*) from 进货总表"), [Is].EqualTo(1), Msg())
         LOA_Int_xskcbztx = 3
@@ -549,7 +549,7 @@ Public Class DocumentTests
         Assert.That(Kcsl("S1"), [Is].EqualTo(0))
     End Sub
 
-    <Test> Public Sub C6_Void_Sales_Price_Adjustment_Without_Stock()
+    <Test> Public Sub Void_Sales_Price_Adjustment_Without_Stock()
         Bill(Of frmpf)(M.销售差价调整单ToolStripMenuItem, "K1", "S1")
         Assert.That(N("select count(*) from 批发总表"), [Is].EqualTo(1), Msg())
         LOA_Int_xskcbztx = 3
@@ -562,7 +562,7 @@ Public Class DocumentTests
         Assert.That(Kcsl("S1"), [Is].EqualTo(0))
     End Sub
 
-    <Test> Public Sub C6_Product_Summary_Of_Sales_Only()
+    <Test> Public Sub Product_Summary_Of_Sales_Only()
         Stock("S1", 5, 10)
         Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
         Dim F = FzMain.Click_Open(Of frmpf_find)(M.zhcx_批发单ToolStripMenuItem)
@@ -572,7 +572,7 @@ Public Class DocumentTests
         Assert.That(F.DGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) "" & r.Cells("商品编号").Value = "S1"), [Is].EqualTo(1), Msg())
     End Sub
 
-    <Test> Public Sub C6_View_Refused_In_Colour_Size_Summary()
+    <Test> Public Sub View_Refused_In_Colour_Size_Summary()
         Stock("S1", 5, 10)
         Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
         Dim F = FzMain.Click_Open(Of frmpf_find)(M.zhcx_批发单ToolStripMenuItem)
@@ -584,7 +584,7 @@ Public Class DocumentTests
         Assert.That(Msg(), Does.Contain("商品汇总方式"))
     End Sub
 
-    <Test> Public Sub C6_Collapsed_Product_Filter_Colour_Does_Not_Hide_Bills()
+    <Test> Public Sub Collapsed_Product_Filter_Colour_Does_Not_Hide_Bills()
         Stock("S1", 5, 10)
         Bill(Of frmpf)(M.批发销售ToolStripMenuItem1, "K1", "S1")
         Dim F = FzMain.Click_Open(Of frmpf_find)(M.zhcx_批发单ToolStripMenuItem)

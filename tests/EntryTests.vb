@@ -35,7 +35,7 @@ Public Class EntryTests
         Fz.Pump(20)
     End Sub
 
-    <Test> Public Sub F4_Grid_Entry_Adds_And_Changes_Products()
+    <Test> Public Sub Grid_Entry_Adds_And_Changes_Products()
         Category("上衣") : Mk_Sp("A001")
         Dim F As New frmdoc_table_input
         F.Show() : Fz.Pump()
@@ -62,7 +62,7 @@ Public Class EntryTests
         Assert.That(Fz.Q("select 零售价 & '/' & 颜色组 & '/' & 尺码组 from 新商品信息 where 商品编号='A001'"), [Is].EqualTo("120/A001/A001"), "groups kept")
     End Sub
 
-    <Test> Public Sub F11_Numbering_Rule_Saved_And_Read_At_Start()
+    <Test> Public Sub Numbering_Rule_Saved_And_Read_At_Start()
         Dim F As New FrmSet_Doc_Spbh_Auto
         F.Show() : Fz.Pump()
         F.chkSPBH_Auto.Checked = True : F.cmbbh1.Text = "固定值" : F.txtbh1_text.Text = "XY"
@@ -100,7 +100,7 @@ Public Class EntryTests
         Return U
     End Function
 
-    <Test> Public Sub F14_Entry_Bar_Hands_On_Code_Quantity_And_Price()
+    <Test> Public Sub Entry_Bar_Hands_On_Code_Quantity_And_Price()
         Mk_Sp("A001")
         Dim Got As New List(Of _Ret_Input_Val)
         Dim U = Host(YwDj_Type.Pf_zsd, Got)
@@ -135,7 +135,7 @@ Public Class EntryTests
                       End Sub
     End Sub
 
-    <Test> Public Sub F5_Style_Number_Grid_Creates_Products_And_Hands_On_Lines()
+    <Test> Public Sub Style_Number_Grid_Creates_Products_And_Hands_On_Lines()
         Category("上衣") : YsCm()
         Dim Got As New List(Of _Ret_Input_Val)
         Dim U = Host(YwDj_Type.Jh_zsd, Got)
@@ -176,7 +176,7 @@ Public Class EntryTests
         Return F
     End Function
 
-    <Test> Public Sub F5_Style_Window_Adds_Colour_Size_Products()
+    <Test> Public Sub Style_Window_Adds_Colour_Size_Products()
         Category("上衣") : YsCm()
         Dim F = Khao_Window("K02", {"红色", "S"}, {"蓝色", "M"})
         Assert.That(F.DGV.Rows(1).Cells("商品编号").Value, [Is].EqualTo("K0202M"))
@@ -203,7 +203,7 @@ Public Class EntryTests
         Assert.That(Fz.Q("select 零售价 & '/' & 款号 & '/' & 颜色 & '/' & 尺码 from 新商品信息 where 商品编号='K0202M'"), [Is].EqualTo("170/K02/蓝色/M"), M)
     End Sub
 
-    <Test> Public Sub F4_Grid_Refuses_Duplicate_Code_Or_Half_Rows_And_Saves_Nothing()
+    <Test> Public Sub Grid_Refuses_Duplicate_Code_Or_Half_Rows_And_Saves_Nothing()
         Category("上衣") : Mk_Sp("A001")
         Dim F As New frmdoc_table_input
         F.Show() : Fz.Pump()
@@ -219,7 +219,7 @@ Public Class EntryTests
         Assert.That(N("select count(*) from 新商品信息"), [Is].EqualTo(1D))
     End Sub
 
-    <Test> Public Sub F5_Style_Window_Refuses_Repeated_Colour_Size_And_Taken_Code()
+    <Test> Public Sub Style_Window_Refuses_Repeated_Colour_Size_And_Taken_Code()
         Category("上衣") : YsCm() : Mk_Sp("K0302M")
         Dim F = Khao_Window("K03", {"红色", "S"}, {"红色", "S"})
         F.BtnOk.PerformClick() : Fz.Pump()
@@ -231,7 +231,7 @@ Public Class EntryTests
         Assert.That(N("select count(*) from 新商品信息 where 款号='K03'"), [Is].EqualTo(0D))
     End Sub
 
-    <Test> Public Sub F5_Count_Window_Refuses_Unknown_Colour_Size_Unless_New_Products_Allowed()
+    <Test> Public Sub Count_Window_Refuses_Unknown_Colour_Size_Unless_New_Products_Allowed()
         Category("上衣") : YsCm()
         Dim D As New frmdoc_Yw_add("K04", YwDj_Type.Pf_zsd, False, "总仓")
         D.Show() : Fz.Pump()
@@ -243,7 +243,7 @@ Public Class EntryTests
         Assert.That(N("select count(*) from 新商品信息"), [Is].EqualTo(0D))
     End Sub
 
-    <Test> Public Sub F5_Count_Window_OK_Again_After_A_Refusal_Hands_On_Each_Line_Once()
+    <Test> Public Sub Count_Window_OK_Again_After_A_Refusal_Hands_On_Each_Line_Once()
         Category("上衣") : YsCm() : Mk_Sp("K0401S", "K04")
         Dim D As New frmdoc_Yw_add("K04", YwDj_Type.Pf_zsd, False, "总仓")
         D.Show() : Fz.Pump()
@@ -257,7 +257,7 @@ Public Class EntryTests
         Assert.That(D.In_data.Take(CInt(D.Innum) + 1).Select(Function(x) x.spbh & "=" & x.sl.ToString("0")), [Is].EqualTo({"K0401S=2", "K0402M=4"}), M)
     End Sub
 
-    <Test> Public Sub F4_Grid_Saves_Stock_Lower_And_Upper_Limit_In_Their_Own_Fields()
+    <Test> Public Sub Grid_Saves_Stock_Lower_And_Upper_Limit_In_Their_Own_Fields()
         Category("上衣")
         Dim F As New frmdoc_table_input
         F.Show() : Fz.Pump()
@@ -267,7 +267,7 @@ Public Class EntryTests
         Assert.That(Fz.Q("select 库存下限 & '/' & 库存上限 from 新商品信息 where 商品编号='T001'"), [Is].EqualTo("5/50"), M)
     End Sub
 
-    <Test> Public Sub F11_FrmDOC_New_Code_Counts_Up_In_Category_Past_Taken_Codes()
+    <Test> Public Sub FrmDOC_New_Code_Counts_Up_In_Category_Past_Taken_Codes()
         Category("上衣") : Mk_Sp("SP0009") : Mk_Sp("SP0010")
         CNmain.RunSql("update 新商品信息 set 类别='裤子' where 商品编号='SP0010'")
         Dim Main = FzMain.Main()
@@ -281,7 +281,7 @@ Public Class EntryTests
         Assert.That(D.TxtSpbh.Text, [Is].EqualTo("SP0011"), M)
     End Sub
 
-    <Test> Public Sub F14_Price_Source_Customer_Rule_And_Remembered_Supplier_Price()
+    <Test> Public Sub Price_Source_Customer_Rule_And_Remembered_Supplier_Price()
         Mk_Sp("A001")
         CNmain.RunSql("insert into 客户信息 (客户编号,客户,类别,单价取值,优先使用记忆的单价) values ('C01','甲','','零售价','否')")
         CNmain.RunSql("insert into wj进货单价 (供应商编号,商品编号,单价,数量,日期) values ('G01','A001',45,1,'2026-01-01')")
@@ -308,7 +308,7 @@ Public Class EntryTests
         F.BtnSelect_Sp_2.GetType.GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.BtnSelect_Sp_2, {EventArgs.Empty})
     End Sub
 
-    <Test> Public Sub F14_Unknown_Code_Offers_New_Product_In_Purchase_Only()
+    <Test> Public Sub Unknown_Code_Offers_New_Product_In_Purchase_Only()
         Dim Got As New List(Of _Ret_Input_Val)
         Dim J = Host(YwDj_Type.Jh_zsd, Got)
         Fz.Answers.Enqueue(DialogResult.Yes)
@@ -320,7 +320,7 @@ Public Class EntryTests
         Assert.That(Got, [Is].Empty)
     End Sub
 
-    <Test> Public Sub F14_Picker_Lists_Matches_And_Returns_Chosen_Codes()
+    <Test> Public Sub Picker_Lists_Matches_And_Returns_Chosen_Codes()
         Mk_Sp("A001") : Mk_Sp("A002") : Mk_Sp("B001")
         Dim Codes As String() = Nothing
         Modal(Of Frm_Input_Key_Fzb)(Sub(P)
@@ -334,7 +334,7 @@ Public Class EntryTests
         Assert.That(F.Get_Select_Sp, [Is].EqualTo({"A002"}))
     End Sub
 
-    <Test> Public Sub F14_Colour_Size_Grid_Setting_Saved_And_Applied()
+    <Test> Public Sub Colour_Size_Grid_Setting_Saved_And_Applied()
         Dim Main = FzMain.Main()
         Dim D = FzMain.Click_Open(Of FrmDOC)(Main.商品档案ToolStripMenuItem)
         Modal(Of frmYsCm_Dgv_set)(Sub(S)
@@ -349,7 +349,7 @@ Public Class EntryTests
         Assert.That({LOC_Int_DgvYsCm_Col_Width_Doc, LOC_Int_DgvYsCm_Row_Heigh_Doc}, [Is].EqualTo({80, 35}))
     End Sub
 
-    <Test> Public Sub F14_Colour_Size_Dialog_Returns_One_Line_Per_Filled_Cell()
+    <Test> Public Sub Colour_Size_Dialog_Returns_One_Line_Per_Filled_Cell()
         Mk_Sp("A001")
         CNmain.RunSql("update spysz set 颜色='红色|蓝色' where 名称='A001'")
         CNmain.RunSql("update spcmz set 尺码='S|M' where 名称='A001'")
@@ -364,7 +364,7 @@ Public Class EntryTests
         Assert.That(R.Select(Function(x) x.spbh & "," & x.Ys & "," & x.Cm & "=" & x.sl.ToString("0") & "@" & x.Dj.ToString("0")), [Is].EquivalentTo({"A001,红色,M=2@70", "A001,蓝色,S=3@70"}))
     End Sub
 
-    <Test> Public Sub F14_Colour_Size_Dialog_Enter_On_Code_Shows_That_Products_Colours_And_Sizes()
+    <Test> Public Sub Colour_Size_Dialog_Enter_On_Code_Shows_That_Products_Colours_And_Sizes()
         Mk_Sp("A002")
         CNmain.RunSql("update spysz set 颜色='红色|蓝色' where 名称='A002'")
         CNmain.RunSql("update spcmz set 尺码='S|M' where 名称='A002'")

@@ -83,7 +83,7 @@ Public Class ImportTests
         Return F
     End Function
 
-    <Test> Public Sub D8_Purchase_Need_Creates_One_Bill_Per_Supplier()
+    <Test> Public Sub Purchase_Need_Creates_One_Bill_Per_Supplier()
         Stock("S1", 4) : Stock("S2", 1)
         Sold("S1", 10) : Sold("S2", 3)
         X("insert into wj进货单价(供应商编号,商品编号,单价) values('G1','S1',8)")
@@ -122,7 +122,7 @@ Public Class ImportTests
         Assert.That(N("select 总金额 from 供应商信息 where 供应商编号='G1'"), [Is].EqualTo(48))
         Assert.That(Kcsl("S2"), [Is].EqualTo(1), "the other supplier's bill is not saved")
     End Sub
-    <Test> Public Sub D8_Pending_Purchases_Count_As_Stock_Only_When_Chosen()
+    <Test> Public Sub Pending_Purchases_Count_As_Stock_Only_When_Chosen()
         Stock("S1", 3) : Stock("S2", 1)
         Sold("S1", 6) : Sold("S2", 2)
         X("insert into 库存动态表(业务,仓库,商品编号,颜色,尺码,数量,日期) values('" & YwDj_Type.Lsd & "','总仓','S1','红','M',-100,###" & Now.AddDays(-20).ToString("yyyy-MM-dd HH:mm:ss") & "###)")
@@ -141,7 +141,7 @@ Public Class ImportTests
         Assert.That(CDec(R(1).Cells("需采购量").Value), [Is].EqualTo(1D))
     End Sub
 
-    <Test> Public Sub D8_Selected_Rows_Need_A_Supplier_Before_Bills_Are_Made()
+    <Test> Public Sub Selected_Rows_Need_A_Supplier_Before_Bills_Are_Made()
         Sold("S1", 5) : Sold("S2", 4)
         Dim F = Analysis()
         Dim R = Grid_Rows(F.DGV)
@@ -176,7 +176,7 @@ Public Class ImportTests
         Assert.That(N("select 单价 from 进货明细表 where 商品编号='S2'"), [Is].EqualTo(6))
         Assert.That(Kcsl("S2"), [Is].EqualTo(4))
     End Sub
-    <Test> Public Sub D8_Refused_Without_The_Right()
+    <Test> Public Sub Refused_Without_The_Right()
         OC_Curr_Gh_Qx = OC_Curr_Gh_Qx.Replace(":报表_采购需求分析:", ":")
         Dim F As New FrmReport_cgxqfx
         Assert.That(F.IsDisposed, [Is].True)
@@ -241,7 +241,7 @@ Public Class ImportTests
         Return Fn
     End Function
 
-    <Test> Public Sub M9_Import_From_Txt_And_Excel_Files()
+    <Test> Public Sub Import_From_Txt_And_Excel_Files()
         Dim U = Host(YwDj_Type.Jh_zsd)
         Import(U.从txt文件导入ToolStripMenuItem, Txt("S1,2" & vbCrLf & "S2 3" & vbCrLf))
         Assert.That(Lines(), [Is].EqualTo("S1 2 10.00 1;S2 3 6.00 1"))
@@ -253,7 +253,7 @@ Public Class ImportTests
         Assert.That(U.TxtSpbh.Text, [Is].EqualTo(""))
     End Sub
 
-    <Test> Public Sub M9_Txt_Bad_Lines_And_Unknown_Products_Are_Reported()
+    <Test> Public Sub Txt_Bad_Lines_And_Unknown_Products_Are_Reported()
         Dim U = Host(YwDj_Type.Jh_zsd)
         Import(U.从txt文件导入ToolStripMenuItem, Txt("S1,2,9,0.5" & vbCrLf & "S2,x" & vbCrLf & vbCrLf & "ZZ,1" & vbCrLf))
         Assert.That(Msg(), Does.Contain("第 2 条: S2,x"))
@@ -266,7 +266,7 @@ Public Class ImportTests
         Assert.That(Msg(), Does.Contain("没有可以导入的记录"))
     End Sub
 
-    <Test> Public Sub M9_Import_From_Saved_Bills()
+    <Test> Public Sub Import_From_Saved_Bills()
         Dim B = Creat_New_Windows_Cg_jh("G1")
         B.cmbck.Text = "总仓"
         B.TxtSpbh.Text = "S1"
@@ -294,7 +294,7 @@ Public Class ImportTests
         Import(S.从调拨单导入ToolStripMenuItem, "DB1") : Assert.That(Lines(), Does.StartWith("S1 8 "))
     End Sub
 
-    <Test> Public Sub M9_Pending_Bill_Read_When_No_Formal_One_And_Unknown_Number_Refused()
+    <Test> Public Sub Pending_Bill_Read_When_No_Formal_One_And_Unknown_Number_Refused()
         Dim U = Host(YwDj_Type.Jh_zsd)
         X("insert into 进货待审核单明细表(单据编号,商品编号,颜色,尺码,数量,单价,折扣) values('JH9','S2','红','M',2,4,1)")
         Import(U.从进货单导入ToolStripMenuItem, "JH9")
@@ -312,7 +312,7 @@ Public Class ImportTests
         Assert.That(Msg(), Does.Contain("不能读取到记录"))
     End Sub
 
-    <Test> Public Sub M9_Stock_Count_Imports_Uncounted_Products_By_Filter()
+    <Test> Public Sub Stock_Count_Imports_Uncounted_Products_By_Filter()
         Stock("S1", 5) : Stock("S2", 2)
         X("insert into 盘点过商品清单(仓库,商品编号,颜色,尺码) values('总仓','S2','红','M')")
         Dim U = Host(YwDj_Type.Pd_zsd)
@@ -326,7 +326,7 @@ Public Class ImportTests
         U.按条件筛选导入商品ToolStripMenuItem.PerformClick() : Fz.Pump(300)
         Assert.That(Lines(), [Is].EqualTo("S1 3 0.00 1"))
     End Sub
-    <Test> Public Sub M9_Stock_Count_Uncounted_Products_Keep_The_Filter()
+    <Test> Public Sub Stock_Count_Uncounted_Products_Keep_The_Filter()
         Sp("S3", 4, 8)
         Stock("S1", 5) : Stock("S3", 2)
         Dim U = Host(YwDj_Type.Pd_zsd)
@@ -341,7 +341,7 @@ Public Class ImportTests
         U.按条件筛选导入商品ToolStripMenuItem.PerformClick() : Fz.Pump(300)
         Assert.That(Lines(), [Is].EqualTo("S1 3 0.00 1"))
     End Sub
-    <Test> Public Sub M9_Purchase_Imports_Products_Matching_The_Filter()
+    <Test> Public Sub Purchase_Imports_Products_Matching_The_Filter()
         Dim U = Host(YwDj_Type.Jh_zsd)
         Act = Sub(D)
                   Dim S = CType(D, frmselect_sp)

@@ -122,7 +122,7 @@ Public Class MemberTests
         Return FzMain.Click_Open(Of frmhyxx_find)(M.会员信息ToolStripMenuItem)
     End Function
 
-    <Test> Public Sub G1_G2_Add_Find_Change_Delete_Member()
+    <Test> Public Sub Add_Find_Change_Delete_Member()
         Dim F = Find()
         Add_Member(F, "H001", "张三")
         Assert.That(Fz.Q("select 姓名 from 会员信息 where 会员卡号='H001'"), [Is].EqualTo("张三"))
@@ -143,7 +143,7 @@ Public Class MemberTests
         F.BtnDel.PerformClick()
         Assert.That(N("select count(*) from 会员信息"), [Is].EqualTo(0))
     End Sub
-    <Test> Public Sub G1_Birthday_Item_Finds_Todays_Members()
+    <Test> Public Sub Birthday_Item_Finds_Todays_Members()
         Hy("B1") : Hy("B2")
         CNmain.RunSql("update 会员信息 set 出生日期月=" & Now.Month & ",出生日期日=" & Now.Day & " where 会员卡号='B2'")
         Dim M = FzMain.Main()
@@ -152,7 +152,7 @@ Public Class MemberTests
         Assert.That(Ks, [Is].EqualTo({"B2"}))
     End Sub
 
-    <Test> Public Sub G4_Merge_Moves_Balance_Points_And_Records()
+    <Test> Public Sub Merge_Moves_Balance_Points_And_Records()
         Hy("A1", 100, 10) : Hy("A2", 50, 5)
         CNmain.RunSql("insert into 会员积分表 (会员卡号,积分变化,业务) values ('A1',10,'增加积分')")
         Dim M = FzMain.Main()
@@ -166,7 +166,7 @@ Public Class MemberTests
         Assert.That(N("select count(*) from 会员积分表 where 会员卡号='A2'"), [Is].EqualTo(1))
     End Sub
 
-    <Test> Public Sub G7_Change_Card_Number_Carries_Records()
+    <Test> Public Sub Change_Card_Number_Carries_Records()
         Hy("C1", 20) : Hy("C9")
         CNmain.RunSql("insert into 会员充值记录表 (会员卡号,金额) values ('C1',20)")
         CNmain.RunSql("update 会员信息 set 推荐人='C1' where 会员卡号='C9'")
@@ -187,7 +187,7 @@ Public Class MemberTests
         Return F
     End Function
 
-    <Test> Public Sub G5_Cash_Recharge_Adds_Paid_And_Bonus()
+    <Test> Public Sub Cash_Recharge_Adds_Paid_And_Bonus()
         Hy("R1", 10)
         Dim F = Hycz("R1")
         F.txtczje.Text = "100" : F.txtzsje.Text = "20"
@@ -198,7 +198,7 @@ Public Class MemberTests
         Assert.That(N("select sum(金额) from 出入金记录 where 会员卡号='R1'"), [Is].EqualTo(100))
     End Sub
 
-    <Test> Public Sub B5_Barcode_Recharge_Routes_By_Prefix_And_Is_Refused()
+    <Test> Public Sub Barcode_Recharge_Routes_By_Prefix_And_Is_Refused()
         Hy("R2", 0)
         ZFB_config.Config.appId = "app" ' the parameters the vendor's server hands out
         WxPayAPI.WxPayConfig.APPID = "a" : WxPayAPI.WxPayConfig.MCHID = "m" : WxPayAPI.WxPayConfig.KEY = "k" : WxPayAPI.WxPayConfig.BODY = "b"
@@ -224,7 +224,7 @@ Public Class MemberTests
         End Try
     End Sub
 
-    <Test> Public Sub G6_Batch_Recharge_Of_Selected_Members()
+    <Test> Public Sub Batch_Recharge_Of_Selected_Members()
         Hy("M1", 1) : Hy("M2", 2) : Hy("M3", 3)
         Dim F = Find()
         F.UC_find_windows_hy1.txthykh.Text = "M"
@@ -242,7 +242,7 @@ Public Class MemberTests
         Assert.That(N("select 卡内余额 from 会员信息 where 会员卡号='M3'"), [Is].EqualTo(18))
     End Sub
 
-    <Test> Public Sub G11_Recharge_Detail_Lists_The_Recharge()
+    <Test> Public Sub Recharge_Detail_Lists_The_Recharge()
         Hy("D1")
         Dim F = Hycz("D1")
         F.txtczje.Text = "30"
@@ -256,7 +256,7 @@ Public Class MemberTests
         Assert.That(Txt, Does.Contain("30"))
     End Sub
 
-    <Test> Public Sub G8_G9_G10_Add_Use_And_Cancel_Points()
+    <Test> Public Sub Add_Use_And_Cancel_Points()
         Hy("J1")
         Dim M = FzMain.Main()
         Dim A = FzMain.Click_Open(Of frmhyxx_jf_add)(M.增加积分ToolStripMenuItem)
@@ -278,7 +278,7 @@ Public Class MemberTests
         Assert.That(C.DGV.Rows.Count, [Is].EqualTo(0))
     End Sub
 
-    <Test> Public Sub G9_Points_Overdraw_Refused()
+    <Test> Public Sub Points_Overdraw_Refused()
         Hy("J2", 0, 10)
         Dim M = FzMain.Main()
         Dim U = FzMain.Click_Open(Of frmhyxx_jf_use)(M.使用积分ToolStripMenuItem)
@@ -289,7 +289,7 @@ Public Class MemberTests
         Assert.That(N("select 积分点数 from 会员信息 where 会员卡号='J2'"), [Is].EqualTo(10))
     End Sub
 
-    <Test> Public Sub G12_Member_Settings_And_Both_Points_Rates()
+    <Test> Public Sub Member_Settings_And_Both_Points_Rates()
         CNmain.RunSql("insert into 会员类别 (类别名称,折扣) values ('金卡',0.8)")
         CNmain.RunSql("insert into 类别 (类别,项目) values ('上衣','商品')")
         Dim M = FzMain.Main()
@@ -313,7 +313,7 @@ Public Class MemberTests
         Assert.That(N("select 积分比率 from 类别积分设置表 where 项目='商品' and 类别编号='上衣'"), [Is].EqualTo(2))
     End Sub
 
-    <Test> Public Sub M4_Import_Members_From_Excel()
+    <Test> Public Sub Import_Members_From_Excel()
         Dim Fn = IO.Path.Combine(Fz.DbDir, "hy.xls")
         Dim Cols = "会员卡号,姓名,证件号,联系电话,手机,email,qq,出生日期,联系地址,备注,会员类别,允许透支消费上限,卡密码,不享受优惠,折扣,设有消费次数,允许消费次数,积分点数,设有消费时间,起始消费时间,终止消费时间,卡内余额".Split(","c)
         Dim Vals = "X1,王五,,,139,,,1980-05-06,,,银卡,0,,否,0.9,否,0,40,否,,,60".Split(","c)
@@ -331,7 +331,7 @@ Public Class MemberTests
         Assert.That(N("select 卡内余额 from 会员信息 where 会员卡号='X1'"), [Is].EqualTo(60))
         Assert.That(N("select count(*) from 会员类别 where 类别名称='银卡'"), [Is].EqualTo(1))
     End Sub
-    <Test> Public Sub M5_Import_Excel_Without_Card_Numbers_Adds_No_Member()
+    <Test> Public Sub Import_Excel_Without_Card_Numbers_Adds_No_Member()
         Dim Fn = IO.Path.Combine(Fz.DbDir, "hy0.xls")
         Dim Cols = "会员卡号,姓名,证件号,联系电话,手机,email,qq,出生日期,联系地址,备注,会员类别,允许透支消费上限,卡密码,不享受优惠,折扣,设有消费次数,允许消费次数,积分点数,设有消费时间,起始消费时间,终止消费时间,卡内余额".Split(","c)
         Dim Vals = ",王五,,,139,,,1980-05-06,,,银卡,0,,否,0.9,否,0,40,否,,,60".Split(","c)
@@ -346,7 +346,7 @@ Public Class MemberTests
         Fz.Pump(100)
         Assert.That(N("select count(*) from 会员信息"), [Is].EqualTo(0), String.Join("|", Fz.Msgs))
     End Sub
-    <Test> Public Sub G13_Member_Refused_Once_Uses_Reach_The_Allowed_Count()
+    <Test> Public Sub Member_Refused_Once_Uses_Reach_The_Allowed_Count()
         Hy("C1")
         CNmain.RunSql("update 会员信息 set 设有消费次数=true,允许消费次数=2,消费次数=2 where 会员卡号='C1'")
         Dim M = FzMain.Main()
@@ -359,7 +359,7 @@ Public Class MemberTests
         Assert.That(R, [Is].Not.EqualTo(DialogResult.OK), String.Join("|", Fz.Msgs))
         Assert.That(Fz.Msgs, Has.Some.Contains("消费次数已用完"))
     End Sub
-    <Test> Public Sub G2_Change_Member_Password_From_Retail()
+    <Test> Public Sub Change_Member_Password_From_Retail()
         Hy("P1")
         CNmain.RunSql("update 会员信息 set 卡密码='111' where 会员卡号='P1'")
         Dim M = FzMain.Main()
@@ -391,7 +391,7 @@ Public Class MemberTests
         Fz.Pump(50)
     End Sub
 
-    <Test> Public Sub G12_IC_Card_Reader_Connect_Read_And_Write()
+    <Test> Public Sub IC_Card_Reader_Connect_Read_And_Write()
         Environment.SetEnvironmentVariable("FZSALE_IC_DIR", Fz.DbDir)
         Dim M = FzMain.Main()
         Dim S = FzMain.Click_Open(Of frmset)(M.系统设置ToolStripMenuItem1)

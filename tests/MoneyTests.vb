@@ -31,7 +31,7 @@ Public Class MoneyTests
         Return T4.Num("select sum(金额) from 出入金记录 where 结算方式='" & Mc & "'")
     End Function
 
-    <Test> Public Sub C4_Receive_Customer_Payment_Against_Bill()
+    <Test> Public Sub Receive_Customer_Payment_Against_Bill()
         Kh("K1", 1000)
         Dim M = FzMain.Main()
         Dim F = FzMain.Click_Open(Of frmsk)(M.销售收款ToolStripMenuItem)
@@ -50,7 +50,7 @@ Public Class MoneyTests
         Assert.That(Crj("现金"), [Is].EqualTo(300))
     End Sub
 
-    <Test> Public Sub C5_C7_Customer_Advance_Then_Listed()
+    <Test> Public Sub Customer_Advance_Then_Listed()
         Kh("K1", 0)
         Dim M = FzMain.Main()
         Dim F = FzMain.Click_Open(Of Frmsk_Ys)(M.销售预收ToolStripMenuItem)
@@ -66,7 +66,7 @@ Public Class MoneyTests
         Assert.That(L.DGV.Rows(0).Cells("单位编号").Value.ToString, [Is].EqualTo("K1"))
     End Sub
 
-    <Test> Public Sub C4_Advance_Is_Used_Before_Cash()
+    <Test> Public Sub Advance_Is_Used_Before_Cash()
         Kh("K1", 1000)
         Dim M = FzMain.Main()
         Dim Y = FzMain.Click_Open(Of Frmsk_Ys)(M.销售预收ToolStripMenuItem)
@@ -83,7 +83,7 @@ Public Class MoneyTests
         Assert.That(T4.Num("select 应收款 from 批发总表 where 单据编号='QCJZ_K1'"), [Is].EqualTo(200))
     End Sub
 
-    <Test> Public Sub D4_Pay_Supplier_Against_Bill()
+    <Test> Public Sub Pay_Supplier_Against_Bill()
         Gys("G1", 800)
         Dim M = FzMain.Main()
         Dim F = FzMain.Click_Open(Of frmfk)(M.采购付款ToolStripMenuItem)
@@ -100,7 +100,7 @@ Public Class MoneyTests
     End Sub
 
     ''' <summary>The 费用支出 row of the list has '' as 收款期限, a date column in 批发总表's rows.</summary>
-    <Test> Public Sub C4_Receipt_Takes_Opening_Bill_And_Unpaid_Expense()
+    <Test> Public Sub Receipt_Takes_Opening_Bill_And_Unpaid_Expense()
         Kh("K1", 1000)
         Fz.Q("insert into 类别 (顺序,类别,类别层次,项目) values (1,'运费',1,'费用')") : SysVal_read("费用")
         Dim M = FzMain.Main()
@@ -127,7 +127,7 @@ Public Class MoneyTests
     End Sub
 
     ''' <summary>The 其它收入 row of the list has '' as 收款期限, a date column (付款期限) in 进货总表's rows.</summary>
-    <Test> Public Sub D4_Payment_Takes_Opening_Bill_And_Unpaid_Other_Income()
+    <Test> Public Sub Payment_Takes_Opening_Bill_And_Unpaid_Other_Income()
         Gys("G1", 800)
         Fz.Q("insert into 类别 (顺序,类别,类别层次,项目) values (1,'租金',1,'收入')") : SysVal_read("收入")
         Dim M = FzMain.Main()
@@ -152,7 +152,7 @@ Public Class MoneyTests
         Assert.That(T4.Num("select count(*) from 付款单明细 where 业务类型='其它收入' and 本次付款=70 and 付款期限=''"), [Is].EqualTo(1))
     End Sub
 
-    <Test> Public Sub D5_D7_Prepay_Supplier_Then_Listed()
+    <Test> Public Sub Prepay_Supplier_Then_Listed()
         Gys("G1", 0)
         Dim M = FzMain.Main()
         Dim F = FzMain.Click_Open(Of Frmfk_yf)(M.采购预付ToolStripMenuItem)
@@ -166,7 +166,7 @@ Public Class MoneyTests
         Assert.That(L.DGV.Rows.Count, [Is].EqualTo(2), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub I1_I3_Other_Income_Of_Company_Then_Deleted_Restores_Balance()
+    <Test> Public Sub Other_Income_Of_Company_Then_Deleted_Restores_Balance()
         Fz.Q("insert into 类别 (顺序,类别,类别层次,项目) values (1,'租金',1,'收入')") : SysVal_read("收入")
         Dim M = FzMain.Main()
         Dim F = FzMain.Click_Open(Of frmqtsr)(M.其它收入ToolStripMenuItem)
@@ -188,7 +188,7 @@ Public Class MoneyTests
         Assert.That(T4.Num("select count(*) from 出入金记录"), [Is].EqualTo(0))
     End Sub
 
-    <Test> Public Sub I2_I4_Expense_With_Customer_Then_Deleted()
+    <Test> Public Sub Expense_With_Customer_Then_Deleted()
         Kh("K1", 0)
         Fz.Q("insert into 类别 (顺序,类别,类别层次,项目) values (1,'运费',1,'费用')") : SysVal_read("费用")
         Dim M = FzMain.Main()
@@ -219,7 +219,7 @@ Public Class MoneyTests
         Assert.That(T4.Num("select 总金额 from 客户信息 where 客户编号='K1'"), [Is].EqualTo(0))
     End Sub
 
-    <Test> Public Sub I5_Transfer_Between_Accounts()
+    <Test> Public Sub Transfer_Between_Accounts()
         Dim M = FzMain.Main()
         Dim Z = FzMain.Click_Open(Of frmzz)(M.转帐ToolStripMenuItem)
         Z.cmbjsfs_sou.Text = "现金" : Z.cmbjsfs_dsg.Text = "微信" : Z.txtzzje.Text = "50"
@@ -230,7 +230,7 @@ Public Class MoneyTests
         Assert.That(T4.Num("select count(*) from 出入金记录"), [Is].EqualTo(2))
     End Sub
 
-    <Test> Public Sub I6_Settlement_Methods_Opening_Balance_And_Default()
+    <Test> Public Sub Settlement_Methods_Opening_Balance_And_Default()
         ' The opening period as the program reads it at start (期初建帐 missing counts as 1).
         Fz.Q("insert into 新系统设置 (参数名,值) values ('期初建帐','1')")
         Dim M = FzMain.Main()
@@ -253,7 +253,7 @@ Public Class MoneyTests
         Assert.That(S.cmbjsfs.Text, [Is].EqualTo("银行"))
     End Sub
 
-    <Test> Public Sub I6b_Swapped_Settlement_Method_Names_Keep_Their_Records()
+    <Test> Public Sub Swapped_Settlement_Method_Names_Keep_Their_Records()
         Fz.Q("insert into 结算方式 (顺序,名称,金额) values (20,'甲',0)")
         Fz.Q("insert into 结算方式 (顺序,名称,金额) values (21,'乙',0)")
         Fz.Q("insert into 出入金记录 (结算方式,金额,日期) values ('甲',10,'2026-01-01 00:00:00')")
@@ -269,7 +269,7 @@ Public Class MoneyTests
         Assert.That(Crj("甲"), [Is].EqualTo(20))
     End Sub
 
-    <Test> Public Sub I7_Income_Category_Added()
+    <Test> Public Sub Income_Category_Added()
         Dim M = FzMain.Main()
         T4.Dlg(Of frmlb)(Sub(f)
                           T4.Dlg(Of frmlb_mc)(Sub(n)
@@ -283,7 +283,7 @@ Public Class MoneyTests
         Assert.That(T4.Num("select count(*) from 类别 where 项目='收入' and 类别='利息'"), [Is].EqualTo(1), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub I8_Document_Note_Saved()
+    <Test> Public Sub Document_Note_Saved()
         Dim M = FzMain.Main()
         T4.Dlg(Of Frminfo)(Sub(f)
                             T4.SetCell(f.DGV, 0, "名称", "月结")
@@ -293,7 +293,7 @@ Public Class MoneyTests
         Assert.That(T4.Num("select count(*) from 类别 where 项目='业务单据的备注' and 类别='月结'"), [Is].EqualTo(1), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub I9_Month_End_Closing_Refuses_Older_Documents_And_Is_Undone()
+    <Test> Public Sub Month_End_Closing_Refuses_Older_Documents_And_Is_Undone()
         Kh("K1", 0)
         Dim M = FzMain.Main()
         M.结束期初ToolStripMenuItem.PerformClick()
@@ -313,7 +313,7 @@ Public Class MoneyTests
         Assert.That(T4.Num("select count(*) from 收款单"), [Is].EqualTo(1), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub I9_Closing_Refused_In_Opening_Period()
+    <Test> Public Sub Closing_Refused_In_Opening_Period()
         Dim M = FzMain.Main()
         Dim F = FzMain.Click_Open(Of frmjz)(M.结帐ToolStripMenuItem)
         F.BtnJz.PerformClick()
@@ -321,7 +321,7 @@ Public Class MoneyTests
         Assert.That(Fz.Msgs, Has.Some.Contains("期初建帐状态"))
     End Sub
 
-    <Test> Public Sub I5_Transfer_Of_Zero_Is_Refused()
+    <Test> Public Sub Transfer_Of_Zero_Is_Refused()
         Dim M = FzMain.Main()
         Dim Z = FzMain.Click_Open(Of frmzz)(M.转帐ToolStripMenuItem)
         Z.cmbjsfs_sou.Text = "现金" : Z.cmbjsfs_dsg.Text = "微信" : Z.txtzzje.Text = "0"
@@ -331,7 +331,7 @@ Public Class MoneyTests
         Assert.That(T4.Num("select count(*) from 出入金记录"), [Is].EqualTo(0))
     End Sub
 
-    <Test> Public Sub I1_Other_Income_Print_Failure_Keeps_Entry_Rows()
+    <Test> Public Sub Other_Income_Print_Failure_Keeps_Entry_Rows()
         Dim M = FzMain.Main()
         Dim F = FzMain.Click_Open(Of frmqtsr)(M.其它收入ToolStripMenuItem)
         Dim N = F.DGV.Rows.Count
@@ -340,7 +340,7 @@ Public Class MoneyTests
         Assert.That(F.DGV.Rows.Count, [Is].EqualTo(N))
     End Sub
 
-    <Test> Public Sub I2_Expense_Print_Failure_Keeps_Entry_Rows()
+    <Test> Public Sub Expense_Print_Failure_Keeps_Entry_Rows()
         Dim M = FzMain.Main()
         Dim F = FzMain.Click_Open(Of frmfyzc)(M.费用支出ToolStripMenuItem)
         Dim N = F.DGV.Rows.Count

@@ -76,7 +76,7 @@ Public Class OfflineTests
         Return F
     End Function
 
-    <Test> Public Sub L3_Upload_Still_Runs_After_A_Cancelled_Checkout()
+    <Test> Public Sub Upload_Still_Runs_After_A_Cancelled_Checkout()
         Dim F = Sell()
         FzMain.Ring(F, "A1")
         Dim Seen As New HashSet(Of Form)
@@ -92,7 +92,7 @@ Public Class OfflineTests
         Assert.That(S("select count(*) from 零售总表"), [Is].EqualTo(1), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub L3_Offline_Sale_Uploaded_From_Till_Menu()
+    <Test> Public Sub Offline_Sale_Uploaded_From_Till_Menu()
         Dim F = Sell()
         F.MnuOfflineSale_Upload.PerformClick() : Fz.Pump(100)
         Assert.That(S("select count(*) from 零售总表"), [Is].EqualTo(1), String.Join("|", Fz.Msgs))
@@ -107,7 +107,7 @@ Public Class OfflineTests
         Assert.That(N("select 总销售数量 from 新商品信息 where 商品编号='A1'"), [Is].EqualTo(0))
     End Sub
 
-    <Test> Public Sub L4_Master_Data_Downloaded_After_Upload()
+    <Test> Public Sub Master_Data_Downloaded_After_Upload()
         Srv.RunSql("insert into 新商品信息 (商品编号,商品名称,零售价,使用) values ('B2','新品B2',50,1)")
         Srv.RunSql("insert into 会员信息 (会员卡号,姓名) values ('H9','张三')")
         Dim F = Sell()
@@ -124,7 +124,7 @@ Public Class OfflineTests
     End Sub
 
     ''' <summary>The colour/size barcodes that 商品档案 writes (spyscmzjm) come down too, so the offline till finds a barcode the main till finds.</summary>
-    <Test> Public Sub L4_Barcodes_Downloaded_For_The_Offline_Till()
+    <Test> Public Sub Barcodes_Downloaded_For_The_Offline_Till()
         Srv.RunSql("insert into spyscmzjm (助记码,商品编号,颜色,尺码) values ('69A1','A1','均色','均码')")
         Dim F = Sell()
         F.MnuOfflineSale_Down.PerformClick() : Fz.Pump(100)
@@ -135,7 +135,7 @@ Public Class OfflineTests
     End Sub
 
     ''' <summary>Nothing moves when the server can't be reached or already holds the bill number: all tables roll back together.</summary>
-    <Test> Public Sub L3_Upload_Refused_Keeps_Local_Bills()
+    <Test> Public Sub Upload_Refused_Keeps_Local_Bills()
         Dim F = Sell()
         WindowsApplication1.Mdl_读系统表.write_gsxx_simp_para("SQLDBname", "gone")
         F.MnuOfflineSale_Upload.PerformClick() : Fz.Pump(100)
@@ -156,7 +156,7 @@ Public Class OfflineTests
     End Sub
 
     ''' <summary>Leaving the program uploads the offline bills only when 退出时自动启动上传单据操作 is set.</summary>
-    <Test> Public Sub L3_Upload_At_Exit_Only_When_Set()
+    <Test> Public Sub Upload_At_Exit_Only_When_Set()
         Sell()
         StartHelp.OnDlg(Of frmexitsystem)(Sub(D) D.btnexit.PerformClick())
         WindowsApplication1.Mdl_读系统表.write_gsxx_simp_para("退出时自动启动上传单据操作", "0") : read_gsxx()
@@ -173,7 +173,7 @@ Public Class OfflineTests
     End Sub
 
     ''' <summary>Member points and totals of offline sales are added to the server's, and the local counters start again.</summary>
-    <Test> Public Sub L3_Upload_Adds_Member_Totals()
+    <Test> Public Sub Upload_Adds_Member_Totals()
         Dim F = Sell()
         For Each Db In {CNmain, Srv}
             Db.RunSql("insert into 会员信息 (会员卡号,姓名,消费累计金额,消费次数,允许消费次数,积分点数,最高消费金额,最新消费日期) values ('H1','王五',50,2,10,5,50,'2024-03-05 10:00:00')")

@@ -51,7 +51,7 @@ Public Class ProductTests
         Return If(V Is Nothing OrElse IsDBNull(V), 0D, CDec(V))
     End Function
 
-    <Test> Public Sub F1_Add_Change_Delete_Product()
+    <Test> Public Sub Add_Change_Delete_Product()
         Category("上衣")
         Dim M = FzMain.Main()
         Dim F = AddSp(M, "A001", "衬衫")
@@ -70,7 +70,7 @@ Public Class ProductTests
         Assert.That(N("select count(*) from 新商品信息 where 商品编号='A001' and 删除=0"), [Is].EqualTo(0D), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub F1_Rejects_Duplicate_Code_And_Style_Codes()
+    <Test> Public Sub Rejects_Duplicate_Code_And_Style_Codes()
         Category("上衣")
         Dim M = FzMain.Main()
         Dim F = AddSp(M, "A001", "衬衫")
@@ -89,7 +89,7 @@ Public Class ProductTests
         Assert.That(Fz.Q("select 助记码 from spyscmzjm where 商品编号='A002'"), [Is].EqualTo("K-RED"), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub F2_Search_Finds_Product_By_Name()
+    <Test> Public Sub Search_Finds_Product_By_Name()
         Category("上衣")
         Dim M = FzMain.Main()
         AddSp(M, "A001", "衬衫") : AddSp(M, "B002", "裤子")
@@ -100,7 +100,7 @@ Public Class ProductTests
         Assert.That(Bh, [Is].EqualTo({"A001"}), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub F6_F7_Colour_And_Size_Groups_Save()
+    <Test> Public Sub Colour_And_Size_Groups_Save()
         Dim M = FzMain.Main()
         Dim G = FzMain.Click_Open(Of frmGroup_Ys)(M.设置颜色组ToolStripMenuItem)
         G.DGV.Rows(0).Cells("组名称").Value = "基本色" : G.DGV.Rows(0).Cells("颜色01").Value = "红" : G.DGV.Rows(0).Cells("颜色02").Value = "蓝"
@@ -112,7 +112,7 @@ Public Class ProductTests
         Assert.That(Fz.Q("select 尺码 from spcmz where 名称='童码'"), [Is].EqualTo("110|120"), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub F6_F7_Groups_Keep_The_35th_Colour_And_Size()
+    <Test> Public Sub Groups_Keep_The_35th_Colour_And_Size()
         Dim M = FzMain.Main()
         Dim G = FzMain.Click_Open(Of frmGroup_Ys)(M.设置颜色组ToolStripMenuItem)
         G.DGV.Rows(0).Cells("组名称").Value = "全色"
@@ -126,7 +126,7 @@ Public Class ProductTests
         Assert.That("" & Fz.Q("select 尺码 from spcmz where 名称='全码'"), Does.EndWith("|S34|S35"), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub F1_Product_Without_Colour_Group_Opens_Without_Error()
+    <Test> Public Sub Product_Without_Colour_Group_Opens_Without_Error()
         CNmain.RunSql("insert into 新商品信息(商品编号,商品名称,颜色,尺码,零售价,使用) values('S1','商品S1','红','M',20,1)")
         Dim M = FzMain.Main()
         Dim F = FzMain.Click_Open(Of FrmDOC)(M.商品档案ToolStripMenuItem)
@@ -136,7 +136,7 @@ Public Class ProductTests
         Assert.That(Fz.Msgs, [Is].Empty)
     End Sub
 
-    <Test> Public Sub F8_Colour_List_From_Group_Window()
+    <Test> Public Sub Colour_List_From_Group_Window()
         Dim M = FzMain.Main()
         Dim G = FzMain.Click_Open(Of frmGroup_Ys)(M.设置颜色组ToolStripMenuItem)
         Modal(Sub(F)
@@ -149,7 +149,7 @@ Public Class ProductTests
         Assert.That(Fz.Q("select 编号 from 颜色尺码表 where 项目='颜色' and 名称='紫'"), [Is].EqualTo("99"), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub F9_Category_Tree_Add_Son_And_Other_Attribute()
+    <Test> Public Sub Category_Tree_Add_Son_And_Other_Attribute()
         Dim M = FzMain.Main()
         Dim Names As New Queue(Of String)({"男装", "衬衫"})
         Modal(Sub(F)
@@ -170,7 +170,7 @@ Public Class ProductTests
         Assert.That(SysVal_Qtsx_name, Does.Contain("纯棉"))
     End Sub
 
-    <Test> Public Sub F10_Simple_List_Saves_Unit()
+    <Test> Public Sub Simple_List_Saves_Unit()
         Dim M = FzMain.Main()
         Modal(Sub(F)
                   Dim I = CType(F, Frminfo)
@@ -182,7 +182,7 @@ Public Class ProductTests
         Assert.That(SysVal_Dw_name, Does.Contain("件"))
     End Sub
 
-    <Test> Public Sub F2_Delete_Selected_Products()
+    <Test> Public Sub Delete_Selected_Products()
         Category("上衣")
         Dim M = FzMain.Main()
         AddSp(M, "A001", "衬衫") : AddSp(M, "B002", "裤子")
@@ -196,7 +196,7 @@ Public Class ProductTests
         Assert.That(N("select count(*) from 新商品信息 where 商品编号='A001' and 删除=0"), [Is].EqualTo(1D))
     End Sub
 
-    <Test> Public Sub F3_Batch_Change_Price_Of_Found_Products()
+    <Test> Public Sub Batch_Change_Price_Of_Found_Products()
         Category("上衣")
         Dim M = FzMain.Main()
         AddSp(M, "A001", "衬衫", "100") : AddSp(M, "B002", "裤子", "80")
@@ -216,7 +216,7 @@ Public Class ProductTests
         Assert.That(N("select 零售价 from 新商品信息 where 商品编号='B002'"), [Is].EqualTo(75D))
     End Sub
 
-    <Test> Public Sub F3_Batch_Change_Price_Refuses_Zero_Multiplier()
+    <Test> Public Sub Batch_Change_Price_Refuses_Zero_Multiplier()
         Category("上衣")
         Dim M = FzMain.Main()
         AddSp(M, "A001", "衬衫", "100")
@@ -236,7 +236,7 @@ Public Class ProductTests
         Assert.That(Fz.Msgs, Has.Some.Contains("折扣要求大于0"))
     End Sub
 
-    <Test> Public Sub F2_Search_By_Price_Range_Without_Upper_Bound()
+    <Test> Public Sub Search_By_Price_Range_Without_Upper_Bound()
         Category("上衣")
         Dim M = FzMain.Main()
         AddSp(M, "A001", "衬衫", "100") : AddSp(M, "B002", "裤子", "30")
@@ -249,7 +249,7 @@ Public Class ProductTests
         Assert.That(Bh, [Is].EqualTo({"A001"}), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub F13_Print_Labels_Through_Report()
+    <Test> Public Sub Print_Labels_Through_Report()
         Category("上衣")
         Dim M = FzMain.Main()
         AddSp(M, "A001", "衬衫")
@@ -269,7 +269,7 @@ Public Class ProductTests
         Assert.That(Txt, Does.Contain("A001"))
     End Sub
 
-    <Test> Public Sub E13_Change_Stock_From_Search_Makes_Count_Document()
+    <Test> Public Sub Change_Stock_From_Search_Makes_Count_Document()
         Category("上衣")
         Dim M = FzMain.Main()
         AddSp(M, "A001", "衬衫")
@@ -289,7 +289,7 @@ Public Class ProductTests
         Assert.That(N("select sum(数量) from 库存动态表 where 商品编号='A001'"), [Is].EqualTo(7D))
     End Sub
 
-    <Test> Public Sub K17_Opening_Stock_And_Cost()
+    <Test> Public Sub Opening_Stock_And_Cost()
         Category("上衣")
         Dim M = FzMain.Main()
         AddSp(M, "A001", "衬衫")
@@ -338,7 +338,7 @@ Public Class ProductTests
         M.从excel文件导入商品信息ToolStripMenuItem.PerformClick() : Fz.Pump(50)
     End Sub
 
-    <Test> Public Sub M1_Import_Products_From_Xlsx_And_Xls()
+    <Test> Public Sub Import_Products_From_Xlsx_And_Xls()
         Dim M = FzMain.Main()
         Import(M, Xls("sp.xlsx", {"X01", "690001", "棉袄", "", "外套", "", "", "", "", "件", "199", "0.9"}, {"X02", "", "毛衣", "", "外套", "", "", "", "", "", "88"}), False)
         Assert.That(Fz.Msgs.Last, Does.Contain("导入成功了 2 个"), String.Join("|", Fz.Msgs))
@@ -350,7 +350,7 @@ Public Class ProductTests
         Assert.That(Fz.Q("select 商品名称 from 新商品信息 where 商品编号='X03'"), [Is].EqualTo("围巾"), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub M1_Existing_Code_Updated_Only_When_Overwrite_Ticked()
+    <Test> Public Sub Existing_Code_Updated_Only_When_Overwrite_Ticked()
         Dim M = FzMain.Main()
         Import(M, Xls("a.xlsx", {"X01", "", "棉袄", "", "外套", "", "", "", "", "件", "199"}), False)
         Import(M, Xls("b.xlsx", {"X01", "", "新棉袄", "", "外套", "", "", "", "", "件", "150"}), False)
@@ -361,7 +361,7 @@ Public Class ProductTests
         Assert.That(N("select count(*) from 新商品信息"), [Is].EqualTo(1D))
     End Sub
 
-    <Test> Public Sub M7_Export_Product_List_To_Excel()
+    <Test> Public Sub Export_Product_List_To_Excel()
         Category("上衣")
         Dim M = FzMain.Main()
         AddSp(M, "A001", "衬衫")
@@ -387,7 +387,7 @@ Public Class ProductTests
         End Using
     End Sub
 
-    <Test> Public Sub C8_D10_Remembered_Customer_And_Supplier_Prices()
+    <Test> Public Sub Remembered_Customer_And_Supplier_Prices()
         Category("上衣")
         CNmain.RunSql("insert into 客户信息 (客户编号,客户) values ('K01','甲商行')")
         CNmain.RunSql("insert into 供应商信息 (供应商编号,供应商) values ('G01','乙厂')")
@@ -417,7 +417,7 @@ Public Class ProductTests
         Assert.That(SP.Get_Gys_dj("A001", "G01", "进货价"), [Is].EqualTo(41D))
     End Sub
 
-    <Test> Public Sub E14_Product_Window_Shows_Stock_By_Colour_And_Size()
+    <Test> Public Sub Product_Window_Shows_Stock_By_Colour_And_Size()
         Category("上衣")
         Dim M = FzMain.Main()
         Dim F = AddSp(M, "A001", "衬衫")
@@ -427,7 +427,7 @@ Public Class ProductTests
         Assert.That(Vals, Does.Contain("统色"))
         Assert.That(Vals.Any(Function(v) v.Trim = "5" OrElse v.Trim.StartsWith("5.")), [Is].True, String.Join(",", Vals))
     End Sub
-    <Test> Public Sub M1_M7_Sheet_Written_By_Export_Reads_Back()
+    <Test> Public Sub Sheet_Written_By_Export_Reads_Back()
         Dim Dt As New DataTable
         Dt.Columns.Add("商品编号") : Dt.Columns.Add("商品名称") : Dt.Columns.Add("零售价")
         Dt.Rows.Add("A001", "衬衫", "99")
@@ -438,7 +438,7 @@ Public Class ProductTests
         Assert.That(Back.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName), [Is].EqualTo({"商品编号", "商品名称", "零售价"}))
         Assert.That(Back.Rows(0).ItemArray, [Is].EqualTo({"A001", "衬衫", "99"}))
     End Sub
-    <Test> Public Sub F12_Search_Conditions_Saved_And_Used_By_Product_Search()
+    <Test> Public Sub Search_Conditions_Saved_And_Used_By_Product_Search()
         Category("上衣")
         Dim M = FzMain.Main()
         AddSp(M, "A001", "衬衫")
@@ -464,7 +464,7 @@ Public Class ProductTests
         CNmain.RunSql("insert into spyscmb (仓库,商品编号,颜色,尺码,数量) values ('总仓','" & Spbh & "','均色','均码',5)")
     End Sub
 
-    <Test> Public Sub F2_Single_Select_Loads_Record_And_Multi_Select_Rings_Up()
+    <Test> Public Sub Single_Select_Loads_Record_And_Multi_Select_Rings_Up()
         Mk_Sp("A001") : Mk_Sp("A002")
         Dim M = FzMain.Main()
         Dim D = FzMain.Click_Open(Of FrmDOC)(M.商品档案ToolStripMenuItem)
@@ -488,7 +488,7 @@ Public Class ProductTests
         Assert.That(Fz.Msgs, Has.Some.Contains("请先选择表格中的商品"))
         Assert.That(Q.DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("商品编号").Value)), [Is].EquivalentTo({"A001", "A002"}), String.Join("|", Fz.Msgs))
     End Sub
-    <Test> Public Sub F1_Picture_And_Branch_Price_Saved_With_Product()
+    <Test> Public Sub Picture_And_Branch_Price_Saved_With_Product()
         Category("上衣")
         CNmain.RunSql("insert into 门店信息 (名称,编号,顺序) values ('东店','02',2)")
         LOA_Int_FDJG_Use = 1
@@ -514,7 +514,7 @@ Public Class ProductTests
         Assert.That(N("select length(图片) from 新商品图片 where 商品编号='A001'"), [Is].EqualTo(CDec(New IO.FileInfo(Png2).Length)), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub F1_Colour_Size_Codes_Load_Beside_A_Stored_Row_Without_Colour()
+    <Test> Public Sub Colour_Size_Codes_Load_Beside_A_Stored_Row_Without_Colour()
         Category("上衣")
         Dim F = AddSp(FzMain.Main(), "A001", "衬衫")
         Dim Ys = CStr(Fz.Q("select 颜色 from spysz where 名称='A001'")), Cm = CStr(Fz.Q("select 尺码 from spcmz where 名称='A001'"))

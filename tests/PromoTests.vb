@@ -13,7 +13,7 @@ Public Class PromoTests
         Fz.Stop()
     End Sub
 
-    <Test> Public Sub B26_Voucher_Add_Find_Change_Delete()
+    <Test> Public Sub Voucher_Add_Find_Change_Delete()
         Dim M = FzMain.Main()
         Dlg(Of frmdjj_input)(Sub(D)
                                  D.txtjhm.Text = "Q001" : D.txtje.Text = "50" : D.txtminje.Text = "200"
@@ -39,7 +39,7 @@ Public Class PromoTests
         Assert.That(N("select count(*) from 代金券"), [Is].EqualTo(0))
     End Sub
 
-    <Test> Public Sub B26_Voucher_Use_Rules()
+    <Test> Public Sub Voucher_Use_Rules()
         Dim D As New Class_djj._Djj With {.Mc = "券", .Jhm = "Q2", .Je = 30, .Syfs = "累计扣款", .Start_Rq = Now.AddDays(-1), .End_Rq = Now.AddDays(1), .Min_Xfje = 100}
         Assert.That(Class_djj.Djj_Add(D), [Is].True)
         ' below the minimum spend, then more than the voucher holds: refused, nothing changes
@@ -53,7 +53,7 @@ Public Class PromoTests
         Assert.That(Class_djj.Jhm_Check_Use(True, True, "Q2", "L3", 150, 1, ""), [Is].False)
     End Sub
 
-    <Test> Public Sub B24_Define_Spend_And_Save_Activity_And_Delete_It()
+    <Test> Public Sub Define_Spend_And_Save_Activity_And_Delete_It()
         Dim M = FzMain.Main()
         Dim F = FzMain.Click_Open(Of frmqt_hd)(M.零售活动定义ToolStripMenuItem)
         Dlg(Of frmqt_hd_input)(Sub(H)
@@ -69,7 +69,7 @@ Public Class PromoTests
         Assert.That(N("select count(*) from 零售活动"), [Is].EqualTo(0))
     End Sub
 
-    <Test> Public Sub K10_K11_Pay_Settings_Saved_And_Read_Back()
+    <Test> Public Sub Pay_Settings_Saved_And_Read_Back()
         Dim M = FzMain.Main()
         Dim S = FzMain.Click_Open(Of frmset)(M.系统设置ToolStripMenuItem1)
         S.Set_CurFrm(S.btnzfbpay)
@@ -86,7 +86,7 @@ Public Class PromoTests
         Assert.That(WxPayAPI.WxPayConfig.SUB_MCHID, [Is].EqualTo("1900001"))
     End Sub
 
-    <Test> Public Sub L1_Offline_Settings_Saved_And_Refused_On_Local_Db()
+    <Test> Public Sub Offline_Settings_Saved_And_Refused_On_Local_Db()
         Dim M = FzMain.Main()
         Dim S = FzMain.Click_Open(Of frmset)(M.系统设置ToolStripMenuItem1)
         S.Set_CurFrm(S.BtnOfflineSale)
@@ -151,7 +151,7 @@ Public Class PromoTests
     End Sub
 #End Region
 
-    <Test> Public Sub B11_Spend_Reduction_Applied_At_Checkout_And_Saved()
+    <Test> Public Sub Spend_Reduction_Applied_At_Checkout_And_Saved()
         Mk_Sp("A1", 90) : Mk_Sp("B1", 60)
         Def_Mj("满100减20", 100, 20)
         Dim F = Till("A1", "B1")
@@ -163,7 +163,7 @@ Public Class PromoTests
         Assert.That(N("select sum(金额) from 出入金记录"), [Is].EqualTo(130))
     End Sub
 
-    <Test> Public Sub B11_Spend_Reduction_Limits_And_Precedence()
+    <Test> Public Sub Spend_Reduction_Limits_And_Precedence()
         Mk_Sp("A1", 250)
         Def_Mj("满100减20", 100, 20)
         Def_Mj("满200减50", 200, 50)
@@ -183,7 +183,7 @@ Public Class PromoTests
         Assert.That(MyHD.Mdl_零售活动.Check_MjHD(F, Mc, Je), [Is].False, "no reduction on a return")
     End Sub
 
-    <Test> Public Sub B5_Barcode_Payment_At_Checkout_Refused_Sale_Stays_Open()
+    <Test> Public Sub Barcode_Payment_At_Checkout_Refused_Sale_Stays_Open()
         Mk_Sp("A1", 100)
         Try
             ZFB_config.Config.sj_Zfbzh = "shop@alipay" : ZFB_config.Config.appId = "app"
@@ -198,7 +198,7 @@ Public Class PromoTests
         End Try
     End Sub
 
-    <Test> Public Sub B26_Voucher_Used_At_Checkout()
+    <Test> Public Sub Voucher_Used_At_Checkout()
         Mk_Sp("A1", 100)
         Class_djj.Djj_Add(New Class_djj._Djj With {.Mc = "券", .Jhm = "Q9", .Je = 120, .Syfs = "累计扣款", .Start_Rq = Now.AddDays(-1), .End_Rq = Now.AddDays(1), .Min_Xfje = 0})
         Dim F = Till("A1")
@@ -208,7 +208,7 @@ Public Class PromoTests
         Assert.That(CStr(Fz.Q("select 结算方式||'/'||金额 from 出入金记录")), [Is].EqualTo("代金券/100"))
     End Sub
 
-    <Test> Public Sub B25_Promotion_Document_Price_At_Till_Within_Its_Quantity()
+    <Test> Public Sub Promotion_Document_Price_At_Till_Within_Its_Quantity()
         Mk_Sp("A1", 100)
         CNmain.RunSql("insert into spyscmzjm (助记码,商品编号,颜色,尺码) values ('69A1','A1','均色','均码')")
         Dim Fd = FzMain.Click_Open(Of frmset_spcx_find)(FzMain.Main().商品促销管理ToolStripMenuItem)
@@ -232,7 +232,7 @@ Public Class PromoTests
         Assert.That(CDec(Application.OpenForms.OfType(Of frmqt).Last.txthjje.Text), [Is].EqualTo(100D), "promotion quantity used up")
     End Sub
 
-    <Test> Public Sub B11_Item_Discount_Activity_Applied_When_Rung_Up()
+    <Test> Public Sub Item_Discount_Activity_Applied_When_Rung_Up()
         Mk_Sp("A1", 100)
         CNmain.RunSql("insert into spyscmzjm (助记码,商品编号,颜色,尺码) values ('69A1','A1','均色','均码')")
         Dim Fh = FzMain.Click_Open(Of frmqt_hd)(FzMain.Main().零售活动定义ToolStripMenuItem)
@@ -251,7 +251,7 @@ Public Class PromoTests
         Assert.That(CStr(Fz.Q("select 金额||'/'||活动名称 from 零售明细表")), [Is].EqualTo("80/八折"))
     End Sub
 
-    <Test> Public Sub B25_Return_Of_Sold_Out_Promotion_Item_Lowers_Sold_Count()
+    <Test> Public Sub Return_Of_Sold_Out_Promotion_Item_Lowers_Sold_Count()
         Mk_Sp("A1", 100)
         Dim Fmt = "yyyy-MM-dd HH:mm:ss"
         CNmain.RunSql("insert into 商品促销单总表 (单据编号,日期,起始时间,终止时间,促销门店,有效,只限会员参加,合计数量,合计已销售数量) values ('CX1','" & Now.ToString(Fmt) & "','" & Now.AddDays(-1).ToString(Fmt) & "','" & Now.AddDays(1).ToString(Fmt) & "',':所有门店:',1,0,1,0)")
@@ -268,7 +268,7 @@ Public Class PromoTests
         Assert.That(N("select 合计已销售数量 from 商品促销单总表"), [Is].EqualTo(0))
     End Sub
 
-    <Test> Public Sub B24_Pick_Any_Combo_Split_Middle_Row_Leaves_Later_Rows()
+    <Test> Public Sub Pick_Any_Combo_Split_Middle_Row_Leaves_Later_Rows()
         For Each B In {"A1", "B1", "C1", "D1"}
             Mk_Sp(B, 100)
         Next
@@ -285,7 +285,7 @@ Public Class PromoTests
         Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(8 * 50D + 3 * 100D))
     End Sub
 
-    <Test> Public Sub B24_Renaming_Activity_To_A_Used_Name_Keeps_The_Activity()
+    <Test> Public Sub Renaming_Activity_To_A_Used_Name_Keeps_The_Activity()
         For Each Mc In {"满100减20", "满200减50"}
             MyHD.Mdl_零售活动.HD_mjje_Add(New MyHD.Mdl_零售活动._HD_MJJE With {.mc = Mc, .bz = "", .StartTime = Now.AddDays(-1), .EndTime = Now.AddDays(1), .HdStoreName = ":所有门店:", .SaleJe = 100, .DecJe = 20, .Salesplb = "所有商品"})
         Next
@@ -299,7 +299,7 @@ Public Class PromoTests
         Assert.That(N("select count(*) from 零售活动"), [Is].EqualTo(2))
     End Sub
 
-    <Test> Public Sub L2_Offline_Start_Decision()
+    <Test> Public Sub Offline_Start_Decision()
         Dim Qc = LOA_Int_qcjz_flag
         Try
             WindowsApplication1.Mdl_读系统表.write_gsxx_simp_para("DbType", "access")

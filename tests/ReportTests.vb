@@ -81,36 +81,36 @@ Public Class ReportTests
 #End Region
 
     ''' <summary>Each report lists the saved wholesale bill (1 x S1 at 20, cost 10) with these figures.</summary>
-    <TestCase("zhxs_销售汇总ToolStripMenuItem", "", "销售金额", "20", TestName:="J12_Sales_Summary")>
-    <TestCase("zhxs_销售明细ToolStripMenuItem", "", "销售数量", "1", TestName:="J13_Sales_Detail")>
-    <TestCase("zhxs_年报ToolStripMenuItem", "", "销售毛利", "10", TestName:="J14_Sales_Year")>
-    <TestCase("zhxs_月报ToolStripMenuItem", "", "销售金额", "20", TestName:="J14_Sales_Month")>
-    <TestCase("zhxs_日报ToolStripMenuItem", "", "销售成本", "10", TestName:="J14_Sales_Day")>
-    <TestCase("zhxs_分时段ToolStripMenuItem", "", "单据数", "1", TestName:="J14_Sales_Hour")>
-    <TestCase("zhxs_销售排行ToolStripMenuItem", "", "销售金额", "20", TestName:="J15_Sales_Ranking")>
-    <TestCase("zhxs_销售比较ToolStripMenuItem", "", "金额增减", "20", TestName:="J16_Sales_Comparison")>
-    <TestCase("zhkc_库存查询ToolStripMenuItem", "", "库存数量", "4", TestName:="J5_Stock_On_Hand")>
-    <TestCase("zhkc_库存汇总ToolStripMenuItem", "", "本期出库数量", "1", TestName:="J6_Stock_Summary")>
-    <TestCase("zhkc_库存明细ToolStripMenuItem", "", "变动数量", "-1", TestName:="J7_Stock_Detail")>
-    <TestCase("zhkc_综合业务表ToolStripMenuItem", "", "销售金额", "20", TestName:="J11_Business_Summary")>
-    <TestCase("zhcx_经营报表ToolStripMenuItem", "", "金额", "20", TestName:="J20_Business_Report")>
-    <TestCase("zhkh_客户应收帐簿ToolStripMenuItem", "K1", "应收金额", "20", TestName:="J21_Customer_Ledger")>
-    <TestCase("zhkh_销售汇总ToolStripMenuItem", "K1", "销售金额", "20", TestName:="J23_Customer_Sales_Summary")>
-    <TestCase("zhkh_客户销售商品查询ToolStripMenuItem", "K1", "销售数量", "1", TestName:="J24_Customer_Products")>
-    <TestCase("zhywy_业务员业绩明细ToolStripMenuItem", "", "销售金额", "20", TestName:="J36_Salesperson_Detail")>
-    <TestCase("zhcw_店铺运营情况ToolStripMenuItem", "", "销售毛利", "10", TestName:="J39_Store_Operations")>
-    Public Sub J_Report_Shows_Wholesale_Bill(ByVal ItemName As String, ByVal Kh As String, ByVal ColName As String, ByVal Expected As String)
+    <TestCase("zhxs_销售汇总ToolStripMenuItem", "", "销售金额", "20", TestName:="Sales_Summary")>
+    <TestCase("zhxs_销售明细ToolStripMenuItem", "", "销售数量", "1", TestName:="Sales_Detail")>
+    <TestCase("zhxs_年报ToolStripMenuItem", "", "销售毛利", "10", TestName:="Sales_Year")>
+    <TestCase("zhxs_月报ToolStripMenuItem", "", "销售金额", "20", TestName:="Sales_Month")>
+    <TestCase("zhxs_日报ToolStripMenuItem", "", "销售成本", "10", TestName:="Sales_Day")>
+    <TestCase("zhxs_分时段ToolStripMenuItem", "", "单据数", "1", TestName:="Sales_Hour")>
+    <TestCase("zhxs_销售排行ToolStripMenuItem", "", "销售金额", "20", TestName:="Sales_Ranking")>
+    <TestCase("zhxs_销售比较ToolStripMenuItem", "", "金额增减", "20", TestName:="Sales_Comparison")>
+    <TestCase("zhkc_库存查询ToolStripMenuItem", "", "库存数量", "4", TestName:="Stock_On_Hand")>
+    <TestCase("zhkc_库存汇总ToolStripMenuItem", "", "本期出库数量", "1", TestName:="Stock_Summary")>
+    <TestCase("zhkc_库存明细ToolStripMenuItem", "", "变动数量", "-1", TestName:="Stock_Detail")>
+    <TestCase("zhkc_综合业务表ToolStripMenuItem", "", "销售金额", "20", TestName:="Business_Summary")>
+    <TestCase("zhcx_经营报表ToolStripMenuItem", "", "金额", "20", TestName:="Business_Report")>
+    <TestCase("zhkh_客户应收帐簿ToolStripMenuItem", "K1", "应收金额", "20", TestName:="Customer_Ledger")>
+    <TestCase("zhkh_销售汇总ToolStripMenuItem", "K1", "销售金额", "20", TestName:="Customer_Sales_Summary")>
+    <TestCase("zhkh_客户销售商品查询ToolStripMenuItem", "K1", "销售数量", "1", TestName:="Customer_Products")>
+    <TestCase("zhywy_业务员业绩明细ToolStripMenuItem", "", "销售金额", "20", TestName:="Salesperson_Detail")>
+    <TestCase("zhcw_店铺运营情况ToolStripMenuItem", "", "销售毛利", "10", TestName:="Store_Operations")>
+    Public Sub Report_Shows_Wholesale_Bill(ByVal ItemName As String, ByVal Kh As String, ByVal ColName As String, ByVal Expected As String)
         Dim F = Run(ItemName, Kh)
         Assert.That(Col(F, ColName), Does.Contain(Expected), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub J8_Low_Stock_Alert_Lists_Shortage()
+    <Test> Public Sub Low_Stock_Alert_Lists_Shortage()
         X("update 新商品信息 set 库存下限=10 where 商品编号='S1'")
         Dim F = Run("zhkc_库存报警ToolStripMenuItem")
         Assert.That(Col(F, "欠缺数量"), Does.Contain("6"))
     End Sub
 
-    <Test> Public Sub J17_Return_Statistics_Count_Wholesale_Return()
+    <Test> Public Sub Return_Statistics_Count_Wholesale_Return()
         Dim P = FzMain.Click_Open(Of frmpf)(M.批发退货ToolStripMenuItem1)
         P.Uc_kh1.SetBh("K1")
         Input(P, "S1")
@@ -119,7 +119,7 @@ Public Class ReportTests
         Assert.That(Col(F, "退货数量"), Does.Contain("1"), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub J18_Sales_By_Store_Needs_Store_Then_Lists()
+    <Test> Public Sub Sales_By_Store_Needs_Store_Then_Lists()
         Dim F = Run("zhxs_按门店统计商品ToolStripMenuItem")
         Assert.That(Fz.Msgs, Does.Contain("请先选择统计的门店！"))
         Dim C = CType(F.Controls.Find("ChkStoreName", True)(0), CheckedListBox)
@@ -129,16 +129,16 @@ Public Class ReportTests
     End Sub
 
     ''' <summary>J27-J34: supplier and purchase reports on a purchase receipt of 1 x S1 at 10.</summary>
-    <TestCase("zhgys_供应商应付帐簿ToolStripMenuItem", "G1", "应付金额", "10", TestName:="J27_Supplier_Ledger")>
-    <TestCase("zhgys_往来明细ToolStripMenuItem", "", "合计金额", "10", TestName:="J28_Supplier_Account_Detail")>
-    <TestCase("zhgys_采购汇总ToolStripMenuItem", "", "采购金额", "10", TestName:="J29_Supplier_Purchase_Summary")>
-    <TestCase("zhgys_采购明细ToolStripMenuItem", "", "采购数量", "1", TestName:="J29_Supplier_Purchase_Detail")>
-    <TestCase("zhgys_供应商采购商品查询ToolStripMenuItem", "", "采购数量", "1", TestName:="J30_Supplier_Products")>
-    <TestCase("zhgys_商品采购价差异ToolStripMenuItem", "", "进货次数", "1", TestName:="J31_Purchase_Price_Difference")>
-    <TestCase("zhcg_商品采购汇总ToolStripMenuItem", "", "采购金额", "10", TestName:="J32_Purchase_Summary")>
-    <TestCase("zhcg_商品采购明细ToolStripMenuItem", "", "采购金额", "10", TestName:="J33_Purchase_Detail")>
-    <TestCase("zhcg_采购排行ToolStripMenuItem", "", "采购数量", "1", TestName:="J34_Purchase_Ranking")>
-    Public Sub J_Report_Shows_Purchase(ByVal ItemName As String, ByVal Gys As String, ByVal ColName As String, ByVal Expected As String)
+    <TestCase("zhgys_供应商应付帐簿ToolStripMenuItem", "G1", "应付金额", "10", TestName:="Supplier_Ledger")>
+    <TestCase("zhgys_往来明细ToolStripMenuItem", "", "合计金额", "10", TestName:="Supplier_Account_Detail")>
+    <TestCase("zhgys_采购汇总ToolStripMenuItem", "", "采购金额", "10", TestName:="Supplier_Purchase_Summary")>
+    <TestCase("zhgys_采购明细ToolStripMenuItem", "", "采购数量", "1", TestName:="Supplier_Purchase_Detail")>
+    <TestCase("zhgys_供应商采购商品查询ToolStripMenuItem", "", "采购数量", "1", TestName:="Supplier_Products")>
+    <TestCase("zhgys_商品采购价差异ToolStripMenuItem", "", "进货次数", "1", TestName:="Purchase_Price_Difference")>
+    <TestCase("zhcg_商品采购汇总ToolStripMenuItem", "", "采购金额", "10", TestName:="Purchase_Summary")>
+    <TestCase("zhcg_商品采购明细ToolStripMenuItem", "", "采购金额", "10", TestName:="Purchase_Detail")>
+    <TestCase("zhcg_采购排行ToolStripMenuItem", "", "采购数量", "1", TestName:="Purchase_Ranking")>
+    Public Sub Report_Shows_Purchase(ByVal ItemName As String, ByVal Gys As String, ByVal ColName As String, ByVal Expected As String)
         Dim J = FzMain.Click_Open(Of Frmjh)(M.采购进货ToolStripMenuItem1)
         J.Uc_Gys1.SetBh("G1")
         Input(J, "S1")
@@ -147,7 +147,7 @@ Public Class ReportTests
         Assert.That(Col(F, ColName), Does.Contain(Expected), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub J1_J2_J3_Hubs_Open_Every_Tab()
+    <Test> Public Sub Hubs_Open_Every_Tab()
         Dim L As New frmenter("进入系统") '登录写下 进入系统 的时间（零售交班报表从它起算）
         L.Show() : Fz.Pump(50)
         L.Cmbgh.Text = "001" : L.TxtPass.Text = ""
@@ -164,14 +164,14 @@ Public Class ReportTests
         Assert.That(Fz.Msgs, [Is].Empty)
     End Sub
 
-    <Test> Public Sub J21_J18_J40_Reports_Ask_For_Their_Key_Filter()
+    <Test> Public Sub Reports_Ask_For_Their_Key_Filter()
         Run("zhkh_客户应收帐簿ToolStripMenuItem")
         Run("zhgys_供应商应付帐簿ToolStripMenuItem")
         Run("zhcw_分店价格比较ToolStripMenuItem")
         Assert.That(Fz.Msgs, [Is].EqualTo({"请先选择客户！", "请先选择供应商！", "请先选择分店名称！"}))
     End Sub
 
-    <Test> Public Sub J13_Sales_Detail_Needs_A_Business_Type()
+    <Test> Public Sub Sales_Detail_Needs_A_Business_Type()
         Dim F = FzMain.Click_Open(Of Form)(Item("zhxs_销售明细ToolStripMenuItem"))
         CType(F.Controls.Find("chkyw_ls", True)(0), CheckBox).Checked = False
         CType(F.Controls.Find("chkyw_pf", True)(0), CheckBox).Checked = False
@@ -182,7 +182,7 @@ Public Class ReportTests
         Assert.That(Col(F, "销售数量"), [Is].EqualTo({"0"}), "retail only: the wholesale bill is left out")
     End Sub
 
-    <Test> Public Sub J46_Preview_A_Report_Grid()
+    <Test> Public Sub Preview_A_Report_Grid()
         Dim Dir = Path.Combine(Fz.DbDir, "prn")
         Environment.SetEnvironmentVariable("FZSALE_PRINT_DIR", Dir)
         Try
@@ -206,7 +206,7 @@ Public Class ReportTests
         End Try
     End Sub
 
-    <Test> Public Sub J48_Chart_Of_A_Report()
+    <Test> Public Sub Chart_Of_A_Report()
         Dim F = Run("zhxs_销售汇总ToolStripMenuItem")
         Dim Ch As frmchart = Nothing
         Fz.OnDialog = Sub(D As Form)
@@ -224,7 +224,7 @@ Public Class ReportTests
         Assert.That(Ch.Y_Vals, [Is].EqualTo({20D}))
     End Sub
 
-    <Test> Public Sub K16_Grid_Column_Settings_Saved_And_Read_Back()
+    <Test> Public Sub Grid_Column_Settings_Saved_And_Read_Back()
         Dim F = Run("zhxs_销售汇总ToolStripMenuItem")
         Fz.OnDialog = Sub(D As Form)
                           If TypeOf D Is frmDgvMenu AndAlso D.Tag Is Nothing Then
@@ -246,7 +246,7 @@ Public Class ReportTests
     End Sub
 
     ''' <summary>商品查询's grid has more columns than Mono's DataGridView sorts in a stable way.</summary>
-    <Test> Public Sub K16_Column_Moved_Up_Is_Shown_And_Saved_In_That_Order()
+    <Test> Public Sub Column_Moved_Up_Is_Shown_And_Saved_In_That_Order()
         Dim F = FzMain.Click_Open(Of frmDoc_Find)(M.商品查询ToolStripMenuItem)
         Click(F, "BtnFind")
         Fz.OnDialog = Sub(D As Form)
@@ -317,21 +317,21 @@ Public Class ReportTests
         O.GetType.GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).Invoke(O, Args)
     End Sub
 
-    <TestCase("zhxs_零售活动统计ToolStripMenuItem", "活动名称", "赠送商品", TestName:="J19_Retail_Activity_Statistics")>
-    <TestCase("zhhy_余额统计ToolStripMenuItem", "卡内余额", "100", TestName:="J41_Member_Balance")>
-    <TestCase("zhhy_余额统计ToolStripMenuItem", "期间充值", "100", TestName:="J41_Member_Balance_Recharged")>
-    <TestCase("zhhy_购物汇总会员ToolStripMenuItem", "购物金额", "20", TestName:="J42_Member_Shopping_By_Member")>
-    <TestCase("zhhy_购物汇总商品ToolStripMenuItem", "购物数量", "1", TestName:="J42_Member_Shopping_By_Product")>
-    <TestCase("zhhy_购物明细ToolStripMenuItem", "商品编号", "A1", TestName:="J42_Member_Shopping_Detail")>
-    <TestCase("zhhy_积分汇总ToolStripMenuItem", "期间积分变化", "50", TestName:="J43_Member_Points_Summary")>
-    <TestCase("zhhy_积分明细ToolStripMenuItem", "积分变化", "50", TestName:="J43_Member_Points_Detail")>
-    Public Sub J_Report_Shows_Member_Sale(ByVal ItemName As String, ByVal ColName As String, ByVal Expected As String)
+    <TestCase("zhxs_零售活动统计ToolStripMenuItem", "活动名称", "赠送商品", TestName:="Retail_Activity_Statistics")>
+    <TestCase("zhhy_余额统计ToolStripMenuItem", "卡内余额", "100", TestName:="Member_Balance")>
+    <TestCase("zhhy_余额统计ToolStripMenuItem", "期间充值", "100", TestName:="Member_Balance_Recharged")>
+    <TestCase("zhhy_购物汇总会员ToolStripMenuItem", "购物金额", "20", TestName:="Member_Shopping_By_Member")>
+    <TestCase("zhhy_购物汇总商品ToolStripMenuItem", "购物数量", "1", TestName:="Member_Shopping_By_Product")>
+    <TestCase("zhhy_购物明细ToolStripMenuItem", "商品编号", "A1", TestName:="Member_Shopping_Detail")>
+    <TestCase("zhhy_积分汇总ToolStripMenuItem", "期间积分变化", "50", TestName:="Member_Points_Summary")>
+    <TestCase("zhhy_积分明细ToolStripMenuItem", "积分变化", "50", TestName:="Member_Points_Detail")>
+    Public Sub Report_Shows_Member_Sale(ByVal ItemName As String, ByVal ColName As String, ByVal Expected As String)
         Member_Sale()
         Dim F = Run(ItemName)
         Assert.That(Col(F, ColName), Does.Contain(Expected), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub J44_Birthday_Members_Lists_Today_Only()
+    <Test> Public Sub Birthday_Members_Lists_Today_Only()
         Dim D = Today
         X("insert into 会员信息 (会员卡号,姓名,出生日期,出生日期年,出生日期月,出生日期日,停用) values ('B1','今天','1990-" & D.ToString("MM-dd") & "',1990," & D.Month & "," & D.Day & ",false)")
         D = D.AddDays(40)
@@ -341,7 +341,7 @@ Public Class ReportTests
     End Sub
 #End Region
 
-    <Test> Public Sub J35_Salesperson_Summary_Includes_Zero_Rebate_When_Ticked()
+    <Test> Public Sub Salesperson_Summary_Includes_Zero_Rebate_When_Ticked()
         Dim F = Run("zhywy_业务员业绩汇总ToolStripMenuItem")
         Assert.That(Col(F, "销售金额"), [Is].EqualTo({"0"}), "rows with rebate rate 0 are left out by default")
         CType(F.Controls.Find("chkInFdlZero", True)(0), CheckBox).Checked = True
@@ -349,14 +349,14 @@ Public Class ReportTests
         Assert.That(Col(F, "销售金额"), Does.Contain("20"), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub B17_Shift_Report_Without_Login_Record_Starts_Today()
+    <Test> Public Sub Shift_Report_Without_Login_Record_Starts_Today()
         X("delete from 系统日志 where 内容='进入系统'")
         Dim F = FzMain.Click_Open(Of frmreport_jbbb)(Item("zhcx_零售交班报表ToolStripMenuItem"))
         Assert.That(F, [Is].Not.Null, String.Join("|", Fz.Msgs))
         Assert.That(F.DTPrq1.Value, [Is].EqualTo(Today))
     End Sub
 
-    <Test> Public Sub J26_Customers_Over_Credit_Limit_And_Overdue_Bills()
+    <Test> Public Sub Customers_Over_Credit_Limit_And_Overdue_Bills()
         X("update 客户信息 set 欠款上限=10 where 客户编号='K1'")
         X("insert into 客户信息(客户编号,客户,欠款上限) values('K2','客户二',10)")
         Dim K = FzMain.Click_Open(Of frmkh_Find)(Item("zhkh_欠款超上限的客户ToolStripMenuItem"))
@@ -370,7 +370,7 @@ Public Class ReportTests
         Assert.That(Col(P, "单据编号").Where(Function(v) v <> "").Count, [Is].EqualTo(1), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub J40_Branch_Price_Comparison()
+    <Test> Public Sub Branch_Price_Comparison()
         X("insert into 门店信息(名称,顺序) values('分店一',9)")
         X("insert into 分店价格表(商品编号,门店名称,有效,零售价,零售折扣,会员价) values('S1','总店',true,20,1,20)")
         X("insert into 分店价格表(商品编号,门店名称,有效,零售价,零售折扣,会员价) values('S1','分店一',true,18,1,17)")
@@ -384,7 +384,7 @@ Public Class ReportTests
         Assert.That(Col(F, "总店" & vbCrLf & "库存数"), [Is].EqualTo({"4"}))
     End Sub
 
-    <Test> Public Sub J46_Export_A_Report_Grid_To_Excel()
+    <Test> Public Sub Export_A_Report_Grid_To_Excel()
         Dim Fn = Path.Combine(Fz.DbDir, "out.xls")
         Dim F = Run("zhxs_销售汇总ToolStripMenuItem")
         Dim Seen As New HashSet(Of Form)
@@ -410,7 +410,7 @@ Public Class ReportTests
         End Using
     End Sub
 
-    <Test> Public Sub J8_Low_Stock_Alert_With_Pending_Orders_Keeps_Product_Without_Any()
+    <Test> Public Sub Low_Stock_Alert_With_Pending_Orders_Keeps_Product_Without_Any()
         X("update 新商品信息 set 库存下限=10 where 商品编号='S1'")
         Dim F = FzMain.Click_Open(Of Form)(Item("zhkc_库存报警ToolStripMenuItem"))
         CType(F.Controls.Find("chkjhyd", True)(0), CheckBox).Checked = True
@@ -418,7 +418,7 @@ Public Class ReportTests
         Assert.That(Col(F, "商品编号"), Does.Contain("S1"), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub J6_Stock_Summary_Opening_From_Closing_Without_Movements()
+    <Test> Public Sub Stock_Summary_Opening_From_Closing_Without_Movements()
         X("insert into 新商品信息(商品编号,商品名称,进货价,批发价,零售价,成本单价,使用,数量) values('S2','商品S2',10,20,20,10,1,7)")
         Dim D = Get_CurMonth_First_DateAndTime().AddDays(-5)
         X("insert into 结帐表_日期(结帐日期,发生时间,工号) values ('" & D.ToString(OC_format_DateTime) & "','" & D.ToString(OC_format_DateTime) & "','001')")
@@ -428,7 +428,7 @@ Public Class ReportTests
         Assert.That(Convert.ToDecimal(If(IsDBNull(Row.Cells("上期结存数量").Value), 0, Row.Cells("上期结存数量").Value)), [Is].EqualTo(7), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub J39_Store_Operations_Counts_A_Bill_At_Midnight()
+    <Test> Public Sub Store_Operations_Counts_A_Bill_At_Midnight()
         X("update 批发总表 set 日期='" & New Date(Now.Year, Now.Month, 1).ToString(OC_format_DateTime) & "'")
         Dim F = Run("zhcw_店铺运营情况ToolStripMenuItem")
         Assert.That(Col(F, "销售金额"), Does.Contain("20"), String.Join("|", Fz.Msgs))

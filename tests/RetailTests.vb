@@ -97,7 +97,7 @@ Public Class RetailTests
         Return D
     End Function
 
-    <Test> Public Sub B4_Sale_Cash_With_Change_Saved_Printed_Drawer()
+    <Test> Public Sub Sale_Cash_With_Change_Saved_Printed_Drawer()
         Mk_Sp("A1", 100, 10, 60)
         Dim Prn = Dir_Env("FZSALE_PRINT_DIR"), Dev = Dir_Env("FZSALE_DEVICE_DIR")
         Set_Para("钱箱", "1", "开箱端口", "COM1", "使用客显", "1", "客显端口", "COM2")
@@ -122,7 +122,7 @@ Public Class RetailTests
         Assert.That(IO.File.Exists(IO.Path.Combine(Dev, "COM2")), [Is].True, "customer display not written")
     End Sub
 
-    <Test> Public Sub B4_Two_Methods_Split()
+    <Test> Public Sub Two_Methods_Split()
         Mk_Sp("A1", 100, 10)
         Dim F = Open_Qt()
         Ring(F, "69A1")
@@ -140,7 +140,7 @@ Public Class RetailTests
         Assert.That(CStr(Fz.Q("select 结算方式 from 零售总表")), [Is].EqualTo("现金,微信"))
     End Sub
 
-    <Test> Public Sub B4_Short_Payment_Refused()
+    <Test> Public Sub Short_Payment_Refused()
         Mk_Sp("A1", 100, 10)
         Dim F = Open_Qt()
         Ring(F, "69A1")
@@ -158,7 +158,7 @@ Public Class RetailTests
     End Sub
 
     ''' <summary>With the shipped settings (no shop account) 支付宝 and 微信 amounts still ask for the payment code, and nothing is saved unpaid.</summary>
-    <Test> Public Sub B5_Alipay_And_WeChat_Amounts_Not_Saved_Unpaid()
+    <Test> Public Sub Alipay_And_WeChat_Amounts_Not_Saved_Unpaid()
         Mk_Sp("A1", 150, 10)
         Dim F = Open_Qt()
         Ring(F, "69A1")
@@ -170,7 +170,7 @@ Public Class RetailTests
     End Sub
 
     ''' <summary>With the vendor's WeChat parameters read at start (stubs/VendorServer on its own port), a WeChat code reaches micropay, which answers unpaid.</summary>
-    <Test> Public Sub B5_WeChat_Code_Reaches_Micropay_With_Vendor_Parameters()
+    <Test> Public Sub WeChat_Code_Reaches_Micropay_With_Vendor_Parameters()
         Dim Dir = IO.Path.Combine(Fz.DbDir, "vendor") : IO.Directory.CreateDirectory(Dir)
         IO.File.WriteAllText(IO.Path.Combine(Dir, "pay_para.ashx.wx.txt"), "APPID=WXAPP1" & vbLf & "MCHID=WXMCH1" & vbLf & "KEY=WXKEY1" & vbLf)
         Dim Srv = Fz.Start_Vendor(Dir, "")
@@ -195,7 +195,7 @@ Public Class RetailTests
         End Try
     End Sub
 
-    <Test> Public Sub B2_Return_Mode_Raises_Stock()
+    <Test> Public Sub Return_Mode_Raises_Stock()
         Mk_Sp("A1", 100, 10)
         Dim F = Open_Qt()
         Click(F.optth)
@@ -208,7 +208,7 @@ Public Class RetailTests
         Assert.That(CDec(Fz.Q("select 金额 from 出入金记录")), [Is].EqualTo(-100D))
     End Sub
 
-    <Test> Public Sub B2_Not_Enough_Stock_Refused()
+    <Test> Public Sub Not_Enough_Stock_Refused()
         Mk_Sp("A1", 100, 0)
         LOA_Int_xskcbztx = 3
         Dim F = Open_Qt()
@@ -217,7 +217,7 @@ Public Class RetailTests
         Assert.That(Fz.Msgs.Any(Function(m) m.Contains("库存不足")), [Is].True)
     End Sub
 
-    <Test> Public Sub B3_Edit_Quantity_Delete_Discounts_Round_Cancel()
+    <Test> Public Sub Edit_Quantity_Delete_Discounts_Round_Cancel()
         Mk_Sp("A1", 100, 10) : Mk_Sp("B1", 33.3D, 10)
         Dim F = Open_Qt()
         Ring(F, "69A1") : Ring(F, "69B1")
@@ -249,7 +249,7 @@ Public Class RetailTests
         Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(0D))
     End Sub
 
-    <Test> Public Sub B3_Round_Off_Over_Limit_Refused()
+    <Test> Public Sub Round_Off_Over_Limit_Refused()
         Mk_Sp("B1", 33.3D, 10)
         Dim F = Open_Qt()
         Ring(F, "69B1")
@@ -260,7 +260,7 @@ Public Class RetailTests
         Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(33.3D))
     End Sub
 
-    <Test> Public Sub B8_Hold_And_Recall()
+    <Test> Public Sub Hold_And_Recall()
         MyQTLS.Mdl_QTLS.JYGQ_TotalNum = 0
         Mk_Sp("A1", 100, 10)
         Dim F = Open_Qt()
@@ -284,7 +284,7 @@ Public Class RetailTests
         Assert.That(MyQTLS.Mdl_QTLS.JYGQ_TotalNum, [Is].EqualTo(0))
     End Sub
 
-    <Test> Public Sub B12_Cash_In_And_Out()
+    <Test> Public Sub Cash_In_And_Out()
         Dim F = Open_Qt()
         On_Dialogs(Sub(D)
                        If TypeOf D Is frmqt_crj Then
@@ -297,7 +297,7 @@ Public Class RetailTests
         Assert.That(CStr(Fz.Q("select group_concat(金额) from (select 金额 from 出入金记录 order by id)")), [Is].EqualTo("50,-50"))
     End Sub
 
-    <Test> Public Sub B12_Negative_Cash_Out_Refused()
+    <Test> Public Sub Negative_Cash_Out_Refused()
         Dim F = Open_Qt()
         On_Dialogs(Sub(D)
                        If TypeOf D Is frmqt_crj Then
@@ -311,7 +311,7 @@ Public Class RetailTests
         Assert.That(Fz.Msgs, Has.Member("请录入正确的金额！"))
     End Sub
 
-    <Test> Public Sub B18_Lock_And_Unlock()
+    <Test> Public Sub Lock_And_Unlock()
         Dim F = Open_Qt()
         On_Dialogs(Sub(D)
                        If TypeOf D Is frmqt_LockScreen Then
@@ -328,7 +328,7 @@ Public Class RetailTests
         Assert.That(CInt(Fz.Q("select count(*) from 系统日志 where 内容 like '%解锁屏幕%'")), [Is].EqualTo(1))
     End Sub
 
-    <Test> Public Sub B19_Calculator_Starts()
+    <Test> Public Sub Calculator_Starts()
         Dim Xcalc As Func(Of List(Of String)) = Function() IO.Directory.GetDirectories("/proc").Where(Function(d) IO.File.Exists(d & "/comm") AndAlso IO.File.ReadAllText(d & "/comm").Trim = "xcalc").ToList
         Dim Before = Xcalc()
         Dim F = Open_Qt()
@@ -349,7 +349,7 @@ Public Class RetailTests
         Diagnostics.Process.GetProcessById(CInt(IO.Path.GetFileName(Started))).Kill()
     End Sub
 
-    <Test> Public Sub B23_Leave_Retail()
+    <Test> Public Sub Leave_Retail()
         Dim F = Open_Qt()
         On_Dialogs(Sub(D) If TypeOf D Is Frmqt_close Then CType(D, Frmqt_close).btnclose_ls.PerformClick())
         Click(F.btnexit)
@@ -367,7 +367,7 @@ Public Class RetailTests
         Assert.That(F.lbhykh.Text, [Is].EqualTo(Kh))
     End Sub
 
-    <Test> Public Sub B6_Member_With_Empty_Dates_Taken_And_Sale_Saved()
+    <Test> Public Sub Member_With_Empty_Dates_Taken_And_Sale_Saved()
         Mk_Sp("A1", 100, 10)
         ' no birthday, no card dates, no validity period: as an imported or hand-added member
         CNmain.RunSql("insert into 会员信息 (会员卡号,姓名,卡内余额,出生日期,起始消费时间,终止消费时间) values ('V1','张三',0,'','','')")
@@ -382,7 +382,7 @@ Public Class RetailTests
         Assert.That(CStr(Fz.Q("select 会员卡号||'/'||合计金额 from 零售总表")), [Is].EqualTo("V1/90"))
     End Sub
 
-    <Test> Public Sub B6_Clearing_The_Member_Card_Keeps_The_Promotion_Price()
+    <Test> Public Sub Clearing_The_Member_Card_Keeps_The_Promotion_Price()
         Mk_Sp("A1", 100, 10)
         Dim Fmt = "yyyy-MM-dd HH:mm:ss"
         CNmain.RunSql("insert into 商品促销单总表 (单据编号,日期,起始时间,终止时间,促销门店,有效,只限会员参加,合计数量,合计已销售数量) values ('CX1','" & Now.ToString(Fmt) & "','" & Now.AddDays(-1).ToString(Fmt) & "','" & Now.AddDays(1).ToString(Fmt) & "',':所有门店:',1,0,10,0)")
@@ -396,7 +396,7 @@ Public Class RetailTests
         Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(80D), "promotion price after the card is cleared")
     End Sub
 
-    <Test> Public Sub B6_B7_Member_Card_Pay_Then_Debt_And_Settle()
+    <Test> Public Sub Member_Card_Pay_Then_Debt_And_Settle()
         Mk_Sp("A1", 100, 10)
         CNmain.RunSql("insert into 会员信息 (会员卡号,姓名,卡内余额,出生日期,建卡日期,最后变更日期,最新消费日期,起始消费时间,终止消费时间) values ('V1','张三',500,'2000-01-01','2020-01-01','2020-01-01','2020-01-01','2020-01-01','2099-01-01')")
         LOA_Int_HY_QK = 1
@@ -432,7 +432,7 @@ Public Class RetailTests
         Assert.That(CInt(Fz.Q("select count(*) from 零售总表 where 欠款=1")), [Is].EqualTo(0))
         Assert.That(CDec(Fz.Q("select 金额 from 出入金记录 where 备注='结清欠款'")), [Is].EqualTo(90D))
     End Sub
-    <Test> Public Sub B6_Return_Paid_Partly_By_Card_Takes_Back_The_Sale_Points()
+    <Test> Public Sub Return_Paid_Partly_By_Card_Takes_Back_The_Sale_Points()
         Mk_Sp("A1", 100, 10)
         CNmain.RunSql("update 新商品信息 set 积分商品=1")
         CNmain.RunSql("insert into 会员信息 (会员卡号,姓名,卡内余额,积分点数,出生日期,建卡日期,最后变更日期,最新消费日期,起始消费时间,终止消费时间) values ('V1','张三',500,0,'2000-01-01','2020-01-01','2020-01-01','2020-01-01','2020-01-01','2099-01-01')")
@@ -461,7 +461,7 @@ Public Class RetailTests
         Click(F.BtnJs_Cash)
     End Sub
 
-    <Test> Public Sub B13_B14_Drawer_Button_And_Reprint()
+    <Test> Public Sub Drawer_Button_And_Reprint()
         Mk_Sp("A1", 100, 10)
         Dim Prn = Dir_Env("FZSALE_PRINT_DIR"), Dev = Dir_Env("FZSALE_DEVICE_DIR")
         Set_Para("开箱端口", "COM3", "开箱指令", "指令1_适用接POS小票打印机")
@@ -485,7 +485,7 @@ Public Class RetailTests
         Assert.That(Txt, Does.Contain(Djbh))
     End Sub
 
-    <Test> Public Sub B14_Reprint_Of_A_Bill_With_Lines_Without_Colour_And_Size()
+    <Test> Public Sub Reprint_Of_A_Bill_With_Lines_Without_Colour_And_Size()
         Mk_Sp("A1", 100, 10) : Mk_Sp("B1", 50, 10)
         Dim Prn = Dir_Env("FZSALE_PRINT_DIR")
         Dim F = Open_Qt()
@@ -503,7 +503,7 @@ Public Class RetailTests
         Assert.That(String.Join("", IO.Directory.GetFiles(Prn).Select(Function(x) IO.File.ReadAllText(x))), Does.Contain(Djbh))
     End Sub
 
-    <Test> Public Sub B16_B17_Cash_Records_Find_And_Shift_Report()
+    <Test> Public Sub Cash_Records_Find_And_Shift_Report()
         MyProg.Mdl_公共子程序.Sysrec_Add(Now.AddHours(-1), "001", "进入系统") ' the login record (Fz.Start logs in without the login window)
         Mk_Sp("A1", 100, 10)
         Dim F = Open_Qt()
@@ -526,7 +526,7 @@ Public Class RetailTests
         Assert.That(Rb.txtreport.Text, Does.Contain("100.00"))
         Assert.That(Rb.txtreport.Text, Does.Contain("30.00"))
     End Sub
-    <Test> Public Sub B9_Return_Against_Original_Receipt()
+    <Test> Public Sub Return_Against_Original_Receipt()
         Mk_Sp("A1", 100, 10)
         Dim F = Open_Qt()
         Ring(F, "69A1") : Ring(F, "69A1")
@@ -551,7 +551,7 @@ Public Class RetailTests
         Assert.That(CDec(Fz.Q("select 合计金额 from 零售总表 where 退货='退货'")), [Is].EqualTo(-200D))
         Assert.That(CDec(Fz.Q("select sum(金额) from 出入金记录")), [Is].EqualTo(0D))
     End Sub
-    <Test> Public Sub B10_Give_Item_Free()
+    <Test> Public Sub Give_Item_Free()
         Mk_Sp("A1", 100, 10) : Mk_Sp("B1", 50, 10)
         Dim F = Open_Qt()
         Ring(F, "69A1") : Ring(F, "69B1")
@@ -571,7 +571,7 @@ Public Class RetailTests
     End Sub
 
 
-    <Test> Public Sub B1_TouchScreenLS_Sells_From_Category_Buttons_And_LS_Hides_Close_Retail()
+    <Test> Public Sub TouchScreenLS_Sells_From_Category_Buttons_And_LS_Hides_Close_Retail()
         Mk_Sp("A1", 100, 10)
         CNmain.RunSql("insert into 类别 (类别,项目,类别层次,顺序) values ('鞋类','商品',1,99)")
         CNmain.RunSql("update 新商品信息 set 类别='鞋类' where 商品编号='A1'")
@@ -605,7 +605,7 @@ Public Class RetailTests
         End Try
     End Sub
 
-    <Test> Public Sub B15_Find_Bills_And_Settle_Unpaid()
+    <Test> Public Sub Find_Bills_And_Settle_Unpaid()
         Mk_Sp("A1", 100, 10)
         CNmain.RunSql("insert into 会员信息 (会员卡号,姓名,卡内余额,出生日期,建卡日期,最后变更日期,最新消费日期,起始消费时间,终止消费时间) values ('V1','张三',0,'2000-01-01','2020-01-01','2020-01-01','2020-01-01','2020-01-01','2099-01-01')")
         LOA_Int_HY_QK = 1
@@ -634,7 +634,7 @@ Public Class RetailTests
         Assert.That(CDec(Fz.Q("select 金额 from 出入金记录 where 备注='结清欠款'")), [Is].EqualTo(90D))
     End Sub
 
-    <Test> Public Sub B20_New_Product_From_POS_Then_Sold()
+    <Test> Public Sub New_Product_From_POS_Then_Sold()
         Dim F = Open_Qt()
         Dim D = FzMain.Click_Open(Of FrmDOC)(F.Btnaddsp)
         Assert.That(D, [Is].Not.Null)
@@ -646,7 +646,7 @@ Public Class RetailTests
         Assert.That(CDec(F.txthjje.Text), [Is].EqualTo(80D))
     End Sub
 
-    <Test> Public Sub B21_Function_Menu_Opens_Windows()
+    <Test> Public Sub Function_Menu_Opens_Windows()
         Dim F = Open_Qt()
         Assert.That(FzMain.Click_Open(Of frmqt_find)(F.MnuLsjr_Find), [Is].Not.Null, "零售单查询")
         Assert.That(FzMain.Click_Open(Of frmqt_crj_find)(F.MnuCrjjr_Find), [Is].Not.Null, "出入金查询")
@@ -664,7 +664,7 @@ Public Class RetailTests
         Assert.That(Seen, [Is].EqualTo({"frmqt_RePrn", "frmqt_crj", "frmqt_LockScreen"}))
     End Sub
 
-    <Test> Public Sub B22_Second_Screen_Mirrors_The_Basket()
+    <Test> Public Sub Second_Screen_Mirrors_The_Basket()
         Mk_Sp("A1", 100, 10)
         Set_Para("双屏启用", "1")
         Dim F = Open_Qt()
@@ -683,7 +683,7 @@ Public Class RetailTests
     End Sub
 
 
-    <Test> Public Sub M10_Import_Lines_From_Txt_And_Excel()
+    <Test> Public Sub Import_Lines_From_Txt_And_Excel()
         Mk_Sp("A1", 100, 10) : Mk_Sp("B1", 50, 10)
         Dim Txt = IO.Path.Combine(Fz.DbDir, "in.txt")
         IO.File.WriteAllText(Txt, "69A1,2" & vbCrLf & "B1 1 40" & vbCrLf & "ZZ,1" & vbCrLf)
@@ -733,7 +733,7 @@ Public Class RetailTests
         End Try
     End Sub
 
-    <Test> Public Sub B3_Delete_Removes_Only_The_Selected_Line()
+    <Test> Public Sub Delete_Removes_Only_The_Selected_Line()
         Mk_Sp("A1", 100, 10) : Mk_Sp("B1", 33.3D, 10)
         Dim F = Open_Qt()
         Ring(F, "69A1") : Ring(F, "69B1")
@@ -743,7 +743,7 @@ Public Class RetailTests
         Assert.That(CInt(Fz.Q("select count(*) from 系统日志 where 内容 like '%删除商品%'")), [Is].EqualTo(1))
     End Sub
 
-    <Test> Public Sub B2_Bill_Line_Text_Is_Drawn()
+    <Test> Public Sub Bill_Line_Text_Is_Drawn()
         Mk_Sp("A1", 100, 10)
         Dim F = Open_Qt()
         Ring(F, "69A1")
@@ -761,7 +761,7 @@ Public Class RetailTests
         Assert.That(Ink, [Is].GreaterThan(0), "no text in the line's 商品编号 cell")
     End Sub
 
-    <Test> Public Sub B4_Change_Window_Close_Button_Closes_It()
+    <Test> Public Sub Change_Window_Close_Button_Closes_It()
         Mk_Sp("A1", 100, 10)
         Dim F = Open_Qt()
         Ring(F, "69A1")
@@ -781,7 +781,7 @@ Public Class RetailTests
         Assert.That(Application.OpenForms.OfType(Of frmqt_zl).Any, [Is].False)
     End Sub
 
-    <Test> Public Sub B17_Exit_System_Signs_Off_In_Shift_Report()
+    <Test> Public Sub Exit_System_Signs_Off_In_Shift_Report()
         Mk_Sp("A1", 100, 10)
         Dim F = Open_Qt()
         Sell_Cash(F, "69A1", 100)

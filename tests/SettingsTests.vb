@@ -65,7 +65,7 @@ Public Class SettingsTests
         Return D
     End Function
 
-    <Test> Public Sub K1_Settings_Hub_Opens_Every_Window()
+    <Test> Public Sub Settings_Hub_Opens_Every_Window()
         Open_Main()
         Dim S = FzMain.Click_Open(Of frmset)(M.系统设置ToolStripMenuItem1)
         Dim Want As New Dictionary(Of String, Type) From {
@@ -82,7 +82,7 @@ Public Class SettingsTests
         Assert.That(Fz.Msgs, [Is].Empty)
     End Sub
 
-    <Test> Public Sub K8_Other_Business_Setting_Saved_And_Read_Back()
+    <Test> Public Sub Other_Business_Setting_Saved_And_Read_Back()
         Open_Main()
         Dim S = FzMain.Click_Open(Of frmset)(M.系统设置ToolStripMenuItem1)
         S.btnqtyw.PerformClick() : Fz.Pump(20)
@@ -96,7 +96,7 @@ Public Class SettingsTests
         Assert.That(LOC_Str_default_DOC_FIND_Sort_Fx, [Is].EqualTo("从大到小"))
     End Sub
 
-    <Test> Public Sub K9_SMS_Settings_Saved_And_Test_Message_Sent_To_Server()
+    <Test> Public Sub SMS_Settings_Saved_And_Test_Message_Sent_To_Server()
         Open_Main()
         Dim Port As Integer
         Dim L As New Sockets.TcpListener(IPAddress.Loopback, 0)
@@ -128,7 +128,7 @@ Public Class SettingsTests
         End Try
     End Sub
 
-    <Test> Public Sub K9_SMS_Send_Fails_When_Server_Answers_An_Error()
+    <Test> Public Sub SMS_Send_Fails_When_Server_Answers_An_Error()
         Open_Main()
         Dim S = FzMain.Click_Open(Of frmset)(M.系统设置ToolStripMenuItem1)
         S.btnsendesms.PerformClick() : Fz.Pump(20)
@@ -141,7 +141,7 @@ Public Class SettingsTests
         Assert.That(Fz.Msgs.Last, Does.StartWith("短信发送失败！"))
     End Sub
 
-    <Test> Public Sub K12_Company_Info_And_Machine_Number_Saved_And_Read_Back()
+    <Test> Public Sub Company_Info_And_Machine_Number_Saved_And_Read_Back()
         Open_Main()
         On_Dialog(Of FrmSet_gsxx)(Sub(G)
                                       G.txtgsmc.Text = "测试服装店"
@@ -156,7 +156,7 @@ Public Class SettingsTests
         Assert.That(LOC_Str_gsdh, [Is].EqualTo("010-1234"))
     End Sub
 
-    <Test> Public Sub K12_Machine_Number_Picker_Lists_Machines()
+    <Test> Public Sub Machine_Number_Picker_Lists_Machines()
         Open_Main()
         Dim F As New FrmSet_Jqbh_default
         F.Show() : Fz.Pump(50)
@@ -164,7 +164,7 @@ Public Class SettingsTests
         Assert.That(F.DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(Col).Value)), Does.Contain("01"))
     End Sub
 
-    <Test> Public Sub K14_Print_Setup_Template_Saved_And_Read_Back()
+    <Test> Public Sub Print_Setup_Template_Saved_And_Read_Back()
         Open_Main()
         On_Dialog(Of frmset_prn)(Sub(P)
                                      P.txtreport.Text = "打印格式_批发单_A4_210x297.frx"
@@ -181,7 +181,7 @@ Public Class SettingsTests
         Assert.That(LOC_Str_PrnFile_report, [Is].EqualTo("打印格式_批发单_A4_210x297.frx"), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub K2_Retail_Button_Text_And_Option_Saved_Then_Shown_By_The_Till()
+    <Test> Public Sub Retail_Button_Text_And_Option_Saved_Then_Shown_By_The_Till()
         Open_Main()
         Dim L = Hub(Of frmset_LS)("btnls")
         Dim R = L.dgv.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells("功能名称").Value) = "计算器")
@@ -203,7 +203,7 @@ Public Class SettingsTests
         Assert.That(Q.MnuComputer.Text, [Is].EqualTo("算盘 F12"))
     End Sub
 
-    <Test> Public Sub K3_Drawer_And_Display_Saved_And_Test_Buttons_Write_To_Their_Ports()
+    <Test> Public Sub Drawer_And_Display_Saved_And_Test_Buttons_Write_To_Their_Ports()
         Dim Dev = Dir_Env("FZSALE_DEVICE_DIR")
         Open_Main()
         Dim W = Hub(Of frmset_wjsb)("btnwjsb")
@@ -222,7 +222,7 @@ Public Class SettingsTests
     End Sub
 
     ''' <summary>K4, and the settings store rule: a saved setting is read back after a restart and changes what the code does.</summary>
-    <Test> Public Sub K4_Second_Screen_Saved_Kept_After_Restart_And_Used_By_The_Screen()
+    <Test> Public Sub Second_Screen_Saved_Kept_After_Restart_And_Used_By_The_Screen()
         Open_Main()
         Dim S2 = Hub(Of frmset_screen2)("btnscreen2")
         S2.chkscreen2_disp.Checked = True
@@ -238,7 +238,7 @@ Public Class SettingsTests
         Assert.That(F.Timer1.Interval, [Is].EqualTo(7000))
     End Sub
 
-    <Test> Public Sub K14_Modify_Format_Asks_The_Designer_For_The_Template()
+    <Test> Public Sub Modify_Format_Asks_The_Designer_For_The_Template()
         Dim Prn = Dir_Env("FZSALE_PRINT_DIR")
         Open_Main()
         Dim P = FzMain.Click_Open(Of frmset_prn)(M.打印设置ToolStripMenuItem)
@@ -254,7 +254,7 @@ Public Class SettingsTests
         Assert.That(T, Does.Contain("行1: 1" & vbTab & "001" & vbTab & "张三"))
     End Sub
 
-    <Test> Public Sub K21_Unsaved_Document_Listed_And_Reopened_From_Temp_Rows()
+    <Test> Public Sub Unsaved_Document_Listed_And_Reopened_From_Temp_Rows()
         Open_Main()
         WindowsApplication1.Mdl_读系统表.write_gsxx_simp_para("批发进货创建临时文件", "1") : read_gsxx() '单据临时保存开着(临时单据由它写入)
         CNmain.RunSql("insert into 新商品信息(商品编号,商品名称,颜色,尺码,成本单价,使用) values('T1','商品T1','红','M',10,1)")
@@ -271,7 +271,7 @@ Public Class SettingsTests
         Assert.That(L.DGV.Rows.Cast(Of DataGridViewRow).Where(Function(x) CStr(x.Cells("生成日期").Value) = "2026-01-02 10:00:00"), [Is].Empty)
     End Sub
 
-    <Test> Public Sub K15_Store_With_Warehouse_Added()
+    <Test> Public Sub Store_With_Warehouse_Added()
         Open_Main()
         Dim F = FzMain.Click_Open(Of FrmStore_Ck_Jqbh)(M.定义门店信息及门店所属的仓库和机器信息ToolStripMenuItem)
         On_Dialog(Of Frmlb_jq)(Sub(D)
@@ -290,7 +290,7 @@ Public Class SettingsTests
         Assert.That(Fz.Q("select 门店名称 from 仓库信息 where 名称='二店仓'"), [Is].EqualTo("二店"), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub K20_End_Opening_Period_Writes_Opening_Stock()
+    <Test> Public Sub End_Opening_Period_Writes_Opening_Stock()
         Open_Main()
         write_sysinfo_simp_para("期初建帐", "1") '新建帐套（清空所有数据后也是）处在期初
         CNmain.RunSql("insert into 新商品信息(商品编号,商品名称,颜色,尺码,成本单价,使用,数量) values('S1','商品S1','红','M',10,1,5)")
@@ -305,7 +305,7 @@ Public Class SettingsTests
         Assert.That(Fz.Q("select count(*) from 库存动态表"), [Is].EqualTo(1), "a second 结束期初 writes nothing")
     End Sub
 
-    <Test> Public Sub E12_Warehouse_List_Shows_Warehouses()
+    <Test> Public Sub Warehouse_List_Shows_Warehouses()
         Open_Main()
         Dim F As New Frmckxx
         F.Show() : Fz.Pump(50)

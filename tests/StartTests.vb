@@ -54,7 +54,7 @@ Public Class StartTests
         Fz.Stop()
     End Sub
 
-    <Test> Public Sub A2_Login_Lists_And_Accepts_Seeded_Staff()
+    <Test> Public Sub Login_Lists_And_Accepts_Seeded_Staff()
         OC_Curr_Gh = ""
         CNmain.RunSql("delete from [系统日志]")
         Dim F As New frmenter("进入系统")
@@ -66,7 +66,7 @@ Public Class StartTests
         Assert.That(StartHelp.Logs("001", "进入系统"), [Is].EqualTo(1))
     End Sub
 
-    <Test> Public Sub A2_Login_Refuses_Empty_Unknown_And_Wrong_Password()
+    <Test> Public Sub Login_Refuses_Empty_Unknown_And_Wrong_Password()
         StartHelp.Add_Yg("002", "Abc")
         Dim F As New frmenter("进入系统")
         F.Show() : Fz.Pump()
@@ -82,7 +82,7 @@ Public Class StartTests
         Assert.That(OC_Curr_Gh, [Is].EqualTo("002"))
     End Sub
 
-    <Test> Public Sub A2_Login_Hides_Staff_With_The_Hide_Right()
+    <Test> Public Sub Login_Hides_Staff_With_The_Hide_Right()
         StartHelp.Add_Yg("002", "", "隐藏组", ":进入系统::登录时隐藏此工号:")
         StartHelp.Add_Yg("003", "", "隐藏组2", ":登录时隐藏此工号:")
         StartHelp.Add_Yg("004", "")
@@ -91,7 +91,7 @@ Public Class StartTests
         Assert.That(F.Cmbgh.Items.Cast(Of Object).Select(Function(x) x.ToString), [Is].EqualTo({"001", "004"}))
     End Sub
 
-    <Test> Public Sub A3_Supervisor_Authorisation_Needs_The_Right()
+    <Test> Public Sub Supervisor_Authorisation_Needs_The_Right()
         StartHelp.Add_Yg("002", "", "收银员", ":进入系统::零售登录:")
         Dim F As New frmenter("零售_取消交易")
         F.Show() : Fz.Pump()
@@ -108,7 +108,7 @@ Public Class StartTests
         Assert.That(F2.DialogResult, [Is].EqualTo(DialogResult.OK))
     End Sub
 
-    <Test> Public Sub A4_Change_Own_Password_From_Login()
+    <Test> Public Sub Change_Own_Password_From_Login()
         Dim F As New frmenter("进入系统")
         F.Show() : Fz.Pump()
         StartHelp.OnDlg(Of frmchgpass)(Sub(D)
@@ -158,7 +158,7 @@ Public Class StartMainTests
         Fz.Stop()
     End Sub
 
-    <Test> Public Sub A1_LeftBar_Switches_Panels_And_Items_Open_Windows()
+    <Test> Public Sub LeftBar_Switches_Panels_And_Items_Open_Windows()
         Dim M = FzMain.Main()
         Assert.That(M.PanMid_base.Visible, [Is].True)
         Assert.That(M.Lbcurgh.Text & "|" & M.LbStoreName.Text, [Is].EqualTo("001|总店"))
@@ -170,7 +170,7 @@ Public Class StartMainTests
         Assert.That(F, [Is].Not.Null)
     End Sub
 
-    <Test> Public Sub A5_Change_Operator_Closes_Windows_And_Logs()
+    <Test> Public Sub Change_Operator_Closes_Windows_And_Logs()
         StartHelp.Add_Yg("002", "p2")
         Dim M = WindowsApplication1.My.MyProject.Forms.frmmain
         M.Show() : Fz.Pump(100)
@@ -197,7 +197,7 @@ Public Class StartMainTests
         GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(App, New List(Of String)(A).AsReadOnly)
     End Sub
 
-    <Test> Public Sub A6_Switches_LS_TouchScreenLS_And_U()
+    <Test> Public Sub Switches_LS_TouchScreenLS_And_U()
         Try
             Args()
             FzMain.Main()
@@ -228,7 +228,7 @@ Public Class StartMainTests
         End Try
     End Sub
 
-    <Test> Public Sub A8_Settings_And_Lookups_Read_At_Start()
+    <Test> Public Sub Settings_And_Lookups_Read_At_Start()
         Assert.That(OC_Curr_jqbh, [Is].EqualTo("01"))
         Assert.That(OC_Curr_StoreName, [Is].EqualTo("总店"))
         ' the stored vendor addresses cannot be decrypted: the built-in addresses apply
@@ -238,7 +238,7 @@ Public Class StartMainTests
         Assert.That(OCEAN_ftp_listupdate, [Is].EqualTo("ftp://updatehost.example/httpdocs/progam/update_fx.txt"))
     End Sub
 
-    <Test> Public Sub A9_Startup_Notice_And_Reminders()
+    <Test> Public Sub Startup_Notice_And_Reminders()
         write_sysinfo_simp_para("提示", "明天盘点" & vbLf & "请勿开单")
         CNmain.RunSql("insert into [会员信息] ([会员卡号],[出生日期月],[出生日期日],[零售未付欠款]) values ('H1'," & Today.Month & "," & Today.Day & ",0)")
         CNmain.RunSql("insert into [会员信息] ([会员卡号],[出生日期月],[出生日期日],[零售未付欠款]) values ('H2',1,1,5)")
@@ -262,7 +262,7 @@ Public Class StartMainTests
         Assert.That(StartHelp.Open_Of(Of FrmStart_Promt)(), [Is].Null)
     End Sub
 
-    <Test> Public Sub A10_Shortcut_Keys_Open_Their_Windows()
+    <Test> Public Sub Shortcut_Keys_Open_Their_Windows()
         Dim M = FzMain.Main()
         M.BtnShortCuts_Keys.PerformClick() : Fz.Pump(100)
         Assert.That(M.ContextMenu_ShortCuts_Key.Visible, [Is].True)
@@ -278,7 +278,7 @@ Public Class StartMainTests
         Assert.That(Seen And M.Visible And Not M.IsDisposed, [Is].True)
     End Sub
 
-    <Test> Public Sub A11_Exit_Logs_And_Backs_Up()
+    <Test> Public Sub Exit_Logs_And_Backs_Up()
         Dim Bak = Path.Combine(Fz.DbDir, "bak")
         LOC_Str_bakdbpath = Bak : LOC_Str_bak_mode = "覆盖"
         StartHelp.OnDlg(Of frmexitsystem)(Sub(D)
@@ -293,7 +293,7 @@ Public Class StartMainTests
         Assert.That(StartHelp.Logs("001", "退出系统"), [Is].EqualTo(1))
     End Sub
 
-    <Test> Public Sub A13_About_Shows_Version_And_Unregistered()
+    <Test> Public Sub About_Shows_Version_And_Unregistered()
         Dim M = FzMain.Main()
         Dim Ver As String = Nothing, Reg As String = Nothing, Dog As String = Nothing
         StartHelp.OnDlg(Of frmabout)(Sub(D)
@@ -307,7 +307,7 @@ Public Class StartMainTests
         Assert.That(M.lbreginfo.Text, [Is].EqualTo("未注册"))
     End Sub
 
-    <Test> Public Sub J45_System_Log_Filtered_By_Date_And_Staff()
+    <Test> Public Sub System_Log_Filtered_By_Date_And_Staff()
         CNmain.RunSql("delete from [系统日志]")
         StartHelp.Add_Yg("002", "")
         Sysrec_Add(Now.AddDays(-3), "002", "退出系统")
@@ -324,7 +324,7 @@ Public Class StartMainTests
         Assert.That(F.DGV.Rows.Count, [Is].EqualTo(1))
     End Sub
 
-    <Test> Public Sub K33_Toolbox_Menu_Opens_Its_Items()
+    <Test> Public Sub Toolbox_Menu_Opens_Its_Items()
         Dim M = FzMain.Main()
         FzMain.Click_Open(Of Form)(M.UcLeft_Sys)
         FzMain.Click_Open(Of Form)(M.Uc_Btn_Mid_alltool)
@@ -391,7 +391,7 @@ Public Class StartUpdateTests
         Return F
     End Function
 
-    <Test> Public Sub K30_Newer_Version_Found_And_Downloaded()
+    <Test> Public Sub Newer_Version_Found_And_Downloaded()
         Serve("9.9.9.9")
         Fz.Answers.Enqueue(DialogResult.No)
         Dim F = Check()
@@ -403,7 +403,7 @@ Public Class StartUpdateTests
         Assert.That(File.ReadAllText(Pkg), [Is].EqualTo("PACKAGE 9.9.9.9"))
     End Sub
 
-    <Test> Public Sub K30_Current_Version_And_Unreachable_Server()
+    <Test> Public Sub Current_Version_And_Unreachable_Server()
         Check()
         Assert.That(Fz.Msgs, [Is].EqualTo({"版本信息文件不存在,请检查网络是否连接正常！"}))
         For Each Fm In Application.OpenForms.Cast(Of Form).ToList

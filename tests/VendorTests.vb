@@ -40,7 +40,7 @@ Public Class VendorTests
         Return File.ReadAllLines(F).Where(Function(x) x.Split(vbTab(0))(1).EndsWith(Page)).ToArray
     End Function
 
-    <Test> Public Sub A11_Exit_Uploads_And_Downloads()
+    <Test> Public Sub Exit_Uploads_And_Downloads()
         ' the built-in https addresses, unchanged: the stand-in answers them on 443 too
         Assert.That({ASHX.mdl_ashx.LOA_Str_splib, ASHX.mdl_ashx.LOA_Str_userlist},
                     [Is].EqualTo({"https://www.salehost.example/xcx/splib.ashx", "https://www.salehost.example/xcx/userlist.ashx"}))
