@@ -56,7 +56,7 @@ Friend NotInheritable Class T4
     End Function
 End Class
 
-''' <summary>H1-H6, K18, K19, M2, M3, M5: customers and suppliers.</summary>
+''' <summary>Customers and suppliers: records, categories, credit grades, opening balances, labels, import and export.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class CustomerTests
     <SetUp> Public Sub SetUp()

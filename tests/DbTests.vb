@@ -6,7 +6,7 @@ Imports WindowsApplication1
 Imports WindowsApplication1.MyProg
 Imports WindowsApplication1.MyVal
 
-''' <summary>Issue 3: the database layer (MyDB over the OleDb stand-in) and the database tools.</summary>
+''' <summary>The database layer (MyDB over the OleDb stand-in) and the database tools.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class DbTests
     <SetUp> Public Sub SetUp()
@@ -164,7 +164,7 @@ Public Class DbTests
         Assert.That(Arc.GetOneData("select 金额 from 零售明细表"), [Is].EqualTo(19.9D))
         Arc.Close()
 
-        ' K27 移回单据: login for 系统设置, then the archive file
+        ' 移回单据: login for 系统设置, then the archive file
         Answer_Login_And_File(Fn)
         M.移回单据ToolStripMenuItem.PerformClick() : Fz.Pump(100)
         Assert.That(N("select count(*) from 零售总表 where 单据编号='LS-IN'"), [Is].EqualTo(1))

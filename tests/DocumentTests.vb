@@ -6,7 +6,7 @@ Imports WindowsApplication1
 Imports WindowsApplication1.MyProg
 Imports WindowsApplication1.MyVal
 
-''' <summary>C, D, E, K5, P1: purchase, wholesale and stock documents run from frmmain.</summary>
+''' <summary>Purchase, wholesale and stock documents run from frmmain: saving, numbering, review, void, find and print.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class DocumentTests
     Private M As frmmain

@@ -4,7 +4,7 @@ Imports WindowsApplication1
 Imports WindowsApplication1.MyProg
 Imports WindowsApplication1.MyVal
 
-''' <summary>F4, F5, F11, F14: product entry windows that no menu opens (grid entry, style number entry, numbering rule, the entry bar).</summary>
+''' <summary>Product entry windows that no menu opens (grid entry, style number entry, numbering rule, the entry bar).</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class EntryTests
     <SetUp> Public Sub SetUp()

@@ -5,7 +5,7 @@ Imports WindowsApplication1
 Imports WindowsApplication1.MyProg
 Imports WindowsApplication1.MyVal
 
-''' <summary>D8 purchase-need analysis to purchase bills, M9 import of lines into a document (UC_input_key).</summary>
+''' <summary>Purchase-need analysis to purchase bills, and import of lines into a document (UC_input_key).</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class ImportTests
     Private Done As New HashSet(Of Form)
@@ -67,7 +67,7 @@ Public Class ImportTests
     End Function
 #End Region
 
-#Region "D8"
+#Region "purchase need"
     ''' <summary>Sales of a product in the last 10 days, as wholesale bills leave them in 库存动态表.</summary>
     Private Shared Sub Sold(ByVal Spbh As String, ByVal Sl As Decimal)
         X("insert into 库存动态表(业务,仓库,商品编号,颜色,尺码,数量,日期) values('" & YwDj_Type.Pf_zsd & "','总仓','" & Spbh & "','红','M'," & -Sl & ",###" & Now.AddDays(-1).ToString("yyyy-MM-dd HH:mm:ss") & "###)")
@@ -184,7 +184,7 @@ Public Class ImportTests
     End Sub
 #End Region
 
-#Region "M9"
+#Region "import of lines"
     Private Got() As _Ret_Input_Val
     ''' <summary>UC_input_key on a plain form, set up as a document sets it, handing on through MouseClick.</summary>
     Private Function Host(ByVal DjType As String) As UC_input_key

@@ -107,7 +107,7 @@ Public Module Mt
     End Function
 End Module
 
-''' <summary>G1-G12, M4: members.</summary>
+''' <summary>Members: records, recharges, points, settings, card reader and import.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class MemberTests
     <SetUp> Public Sub SetUp()

@@ -3,7 +3,7 @@ Imports NUnit.Framework
 Imports WindowsApplication1
 Imports WindowsApplication1.MyProg
 
-''' <summary>C4, C5, C7, D4, D5, D7, I1-I9: receipts, payments, other income, expenses, transfers, settlement methods, closing.</summary>
+''' <summary>Receipts, payments, other income, expenses, transfers, settlement methods, closing.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class MoneyTests
     <SetUp> Public Sub SetUp()

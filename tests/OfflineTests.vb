@@ -7,7 +7,7 @@ Imports WindowsApplication1.MyVal
 Imports WindowsApplication1.OffLineSale
 
 ''' <summary>
-''' L3 upload of offline bills and L4 upload then download. The main database is SQL Server (the stand-in's
+''' Upload of offline bills, and upload then download. The main database is SQL Server (the stand-in's
 ''' catalog fzsql in FZSALE_SQLDIR); the local offline database is fzdb.mdb in the program folder, which
 ''' under NUnit is the runner's folder (Application.StartupPath), so the test puts it there and removes it.
 ''' </summary>

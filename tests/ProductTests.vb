@@ -3,7 +3,7 @@ Imports NUnit.Framework
 Imports WindowsApplication1
 Imports WindowsApplication1.MyProg
 
-''' <summary>F1-F14, E13, E14, K17, M1, M7, C8, D10: products and basic data.</summary>
+''' <summary>Products and basic data.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class ProductTests
     <SetUp> Public Sub SetUp()
@@ -33,7 +33,7 @@ Public Class ProductTests
         CNmain.RunSql("insert into 类别 (顺序,类别,类别层次,项目) values (1,'" & Mc & "',1,'" & Xm & "')")
         SysVal_read(Xm)
     End Sub
-    ''' <summary>Adds a product through the product window (F1).</summary>
+    ''' <summary>Adds a product through the product window (商品档案).</summary>
     Private Function AddSp(ByVal M As frmmain, ByVal Bh As String, ByVal Mc As String, Optional ByVal Lsj As String = "99") As FrmDOC
         Dim F = FzMain.Click_Open(Of FrmDOC)(M.商品档案ToolStripMenuItem)
         If F Is Nothing Then F = Application.OpenForms.OfType(Of FrmDOC).First
@@ -273,7 +273,7 @@ Public Class ProductTests
         Category("上衣")
         Dim M = FzMain.Main()
         AddSp(M, "A001", "衬衫")
-        LOA_Int_qcjz_flag = 0 ' opening balances ended (K20)
+        LOA_Int_qcjz_flag = 0 ' opening balances ended
         Dim F = FzMain.Click_Open(Of frmDoc_Find)(M.商品查询ToolStripMenuItem)
         F.BtnFind.PerformClick() : Fz.Pump(50)
         F.DGV.CurrentCell = F.DGV.Rows.Cast(Of DataGridViewRow).First(Function(x) "" & x.Cells("商品编号").Value = "A001").Cells("商品编号")

@@ -3,7 +3,7 @@ Imports NUnit.Framework
 Imports WindowsApplication1
 Imports WindowsApplication1.MyProg
 
-''' <summary>B24 activities, B26 vouchers, K10/K11 pay settings, L1 offline settings.</summary>
+''' <summary>Activities, vouchers and promotion prices at the till; pay settings and offline settings.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class PromoTests
     <SetUp> Public Sub SetUp()

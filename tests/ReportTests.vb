@@ -6,7 +6,7 @@ Imports WindowsApplication1
 Imports WindowsApplication1.MyProg
 Imports WindowsApplication1.MyVal
 
-''' <summary>J1-J48, K16: report windows opened from frmmain, run on a wholesale bill (and a purchase
+''' <summary>Report windows opened from frmmain, run on a wholesale bill (and a purchase
 ''' receipt) saved through the program's own document windows.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class ReportTests
@@ -128,7 +128,7 @@ Public Class ReportTests
         Assert.That(Col(F, "商品编号"), Does.Contain("S1"))
     End Sub
 
-    ''' <summary>J27-J34: supplier and purchase reports on a purchase receipt of 1 x S1 at 10.</summary>
+    ''' <summary>Supplier and purchase reports on a purchase receipt of 1 x S1 at 10.</summary>
     <TestCase("zhgys_供应商应付帐簿ToolStripMenuItem", "G1", "应付金额", "10", TestName:="Supplier_Ledger")>
     <TestCase("zhgys_往来明细ToolStripMenuItem", "", "合计金额", "10", TestName:="Supplier_Account_Detail")>
     <TestCase("zhgys_采购汇总ToolStripMenuItem", "", "采购金额", "10", TestName:="Supplier_Purchase_Summary")>
@@ -269,7 +269,7 @@ Public Class ReportTests
         Click(F2, "BtnFind")
         Assert.That(Grid(F2).Columns("类别").DisplayIndex, [Is].EqualTo(Grid(F2).Columns("商品名称").DisplayIndex - 1), "layout read back on a new window")
     End Sub
-#Region "J19 J41-J44: member and retail reports"
+#Region "member and retail reports"
     ''' <summary>Member V1: 100 recharged at 会员充值, 50 points at 增加积分, then a retail sale at 前台零售 of
     ''' S1 (20) with A1 given free (赠送商品).</summary>
     Private Sub Member_Sale()

@@ -4,7 +4,7 @@ Imports NUnit.Framework
 Imports WindowsApplication1
 Imports WindowsApplication1.MyVal
 
-''' <summary>B1-B23: front-desk retail (frmqt) opened from frmmain.</summary>
+''' <summary>Front-desk retail (frmqt) opened from frmmain.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class RetailTests
     <SetUp> Public Sub SetUp()
@@ -564,7 +564,7 @@ Public Class RetailTests
         Assert.That(CStr(Fz.Q("select 金额||'/'||活动名称 from 零售明细表 where 商品编号='B1'")), [Is].EqualTo("0/赠送商品"))
         Assert.That(CDec(Fz.Q("select sum(数量) from spyscmb where 商品编号='B1'")), [Is].EqualTo(9D))
     End Sub
-#Region "round 2"
+#Region "other till windows and functions"
     Private Shared Sub Args(ByVal ParamArray A() As String)
         Dim App = WindowsApplication1.My.MyProject.Application
         GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(App, New List(Of String)(A).AsReadOnly)

@@ -7,7 +7,7 @@ Imports WindowsApplication1
 Imports WindowsApplication1.MyProg
 Imports WindowsApplication1.MyVal
 
-''' <summary>K1-K20, E12: the settings hub and its windows, company and machine, print setup, stores
+''' <summary>The settings hub and its windows, company and machine, print setup, stores
 ''' and warehouses, the opening period, all opened from frmmain.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class SettingsTests
@@ -221,7 +221,7 @@ Public Class SettingsTests
         Assert.That(Kx, Does.EndWith(Chr(27) & "QA8.80" & vbCr), "price 8.8 shown")
     End Sub
 
-    ''' <summary>K4, and the settings store rule: a saved setting is read back after a restart and changes what the code does.</summary>
+    ''' <summary>The second screen, and the settings store rule: a saved setting is read back after a restart and changes what the code does.</summary>
     <Test> Public Sub Second_Screen_Saved_Kept_After_Restart_And_Used_By_The_Screen()
         Open_Main()
         Dim S2 = Hub(Of frmset_screen2)("btnscreen2")

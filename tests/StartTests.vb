@@ -44,7 +44,7 @@ Public Module StartHelp
     End Function
 End Module
 
-''' <summary>A2, A3, A4: the login window, supervisor re-authorisation, change of one's own password; the rights rule.</summary>
+''' <summary>The login window, supervisor re-authorisation, change of one's own password; the rights rule.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class StartTests
     <SetUp> Public Sub SetUp()
@@ -148,7 +148,7 @@ Public Class StartTests
     End Sub
 End Class
 
-''' <summary>A1, A5, A8-A13, J45, K33: the main window and the system menu.</summary>
+''' <summary>The main window and the system menu.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class StartMainTests
     <SetUp> Public Sub SetUp()
@@ -334,7 +334,7 @@ Public Class StartMainTests
     End Sub
 End Class
 
-''' <summary>K30: the software update against an FTP server on this machine at the built-in address.</summary>
+''' <summary>The software update against an FTP server on this machine at the built-in address.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class StartUpdateTests
     Private Ftp As Process

@@ -4,7 +4,7 @@ Imports WindowsApplication1.MyProg
 Imports WindowsApplication1.MyVal
 
 ''' <summary>
-''' K32, the download helper of Install_AccessDatabaseEngine: it downloads the installer of the
+''' The download helper of Install_AccessDatabaseEngine: it downloads the installer of the
 ''' Access (Jet/ACE) database engine and offers to run it. The address comes from a setting, in
 ''' this order: 新系统信息 "Access引擎下载地址", the environment variable FZSALE_ACE_URL, else the
 ''' vendor's web host the program holds (OCEAN_http_url) with /down/AccessDatabaseEngine.exe.

@@ -4,7 +4,7 @@ Imports WindowsApplication1.MyProg
 Imports WindowsApplication1.MyVal
 
 ''' <summary>
-''' Quick setup (A15 快速设置 on the main window, and the last step of the old-version import M8):
+''' Quick setup (快速设置 on the main window, and the last step of the old-version import FrmSet_In_old_mdb):
 ''' company name, this till's number with its store and default retail, wholesale and purchase
 ''' warehouses (默认机器信息), and the cost method. A store or warehouse typed in that does not
 ''' exist yet is added. With Close_Exit_System_Flag set (after the import) saving ends the program,

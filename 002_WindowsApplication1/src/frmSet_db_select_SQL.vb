@@ -3,7 +3,7 @@ Imports WindowsApplication1.MyProg
 Imports WindowsApplication1.MyVal
 
 ''' <summary>
-''' K6, the SQL Server side of the database connection: server, database, login and password
+''' The SQL Server side of the database connection: server, database, login and password
 ''' (新系统信息 SQLServerName, SQLDBname, SQLUsername, SQLPassword). Like frmset_db_select_Mdb it is a
 ''' page of the settings window and the dialog of 公司信息's 设置 button (SQL_Db_Select). The
 ''' connection is tested first (Test_Link_SQL). With Save_Flag False only the LOC_Str_SQL* values

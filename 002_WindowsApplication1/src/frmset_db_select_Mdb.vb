@@ -3,7 +3,7 @@ Imports WindowsApplication1.MyProg
 Imports WindowsApplication1.MyVal
 
 ''' <summary>
-''' K6, the Access side of the database connection: the folder that holds the main database
+''' The Access side of the database connection: the folder that holds the main database
 ''' fzdb.mdb (新系统信息.数据库路径). It is a page of the settings window (frmset, 数据库设置) and the
 ''' dialog of 公司信息's 设置 button (Mdb_Db_Select). The connection is tested before anything is
 ''' kept. With Save_Flag False (from 公司信息) only LOC_Str_dbpath is set, and 公司信息 writes it

@@ -1,7 +1,7 @@
 #!/bin/bash
 # Starts the vendor stand-ins that fzsale.exe reaches at its built-in addresses (the hosts file points the
 # vendor host names at this machine, see .ci/run): the web stand-in vendor_server.py on http 80 and https
-# 443 (its certificate: tls_setup.sh, run here first) and the FTP update server update_ftp.py on 21 (K30)
+# 443 (its certificate: tls_setup.sh, run here first) and the FTP update server update_ftp.py on 21
 # with the built-in FTP login. Needs root. Runs until stopped (Ctrl+C or kill), then stops both.
 #   stubs/VendorServer/serve.sh [DIR]     (DIR: /tmp/fzsale_vendor if none)
 # DIR/log.txt receives the web requests (answers: DIR/<page>.txt, see vendor_server.py); the update reads

@@ -1,5 +1,5 @@
 #!/usr/bin/python3
-# Stand-in for the vendor's FTP update server (K30): FrmSet_SoftUpdate reads update_fx.txt and the update
+# Stand-in for the vendor's FTP update server: FrmSet_SoftUpdate reads update_fx.txt and the update
 # package from the built-in OCEAN_ftp_ftppath (ftp://updatehost.example/httpdocs/progam/) with the built-in
 # login. pyftpdlib (Debian python3-pyftpdlib, so Debian's python3) on loopback, one read-only user, and
 # SIZE answered in ASCII mode too, as vsftpd and IIS do: the update reads the file size (GetFileSize) on a

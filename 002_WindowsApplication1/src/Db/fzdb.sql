@@ -4,7 +4,7 @@
 -- Declared types map back to Jet types: DECIMAL = currency/number, DATETIME = date,
 -- BIT = yes/no, INTEGER = long/counter, NVARCHAR/TEXT COLLATE NOCASE = text/memo
 -- (compared without case, as Jet does), IMAGE = OLE object.
--- Tables and columns: shared schema notes (schema.md); seed rows: what the start-up and the jobs need.
+-- Tables and columns: those the program's SQL uses; seed rows: what the start-up and the windows need.
 
 PRAGMA encoding = "UTF-8";
 BEGIN TRANSACTION;

@@ -1,5 +1,5 @@
 -- fzdb_emp.sql: turns a database made from fzdb.sql into the empty template fzdb_emp.mdb
--- (same tables, no rows): used by 移出单据 (K26), the member export and offline selling.
+-- (same tables, no rows): used by 移出单据, the member export and offline selling.
 -- Build: sqlite3 fzdb_emp.mdb < fzdb.sql, then sqlite3 fzdb_emp.mdb < fzdb_emp.sql
 BEGIN TRANSACTION;
 DELETE FROM [新系统设置];
