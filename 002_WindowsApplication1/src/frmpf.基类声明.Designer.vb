@@ -1,4 +1,0 @@
-Partial Class frmpf
-    Inherits System.Windows.Forms.Form
-
-End Class
