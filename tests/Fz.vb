@@ -22,7 +22,7 @@ Public Module Fz
 
     Public ReadOnly Property ExeDir As String
         Get
-            Return Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(Fz).Assembly.Location), "..", "..", "..", "002_WindowsApplication1", "src", "bin", "Debug"))
+            Return Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(Fz).Assembly.Location), "..", "..", "..", "WindowsApplication1", "src", "bin", "Debug"))
         End Get
     End Property
 
