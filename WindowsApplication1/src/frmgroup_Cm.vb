@@ -180,12 +180,7 @@ Public Class frmgroup_Cm
     End Sub
 
     Private Sub DGV_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellEndEdit
-        ' The typed text is committed after CellValidating, so the rules are applied again once
-        ' the edit has ended.
-        If DGV.Columns(e.ColumnIndex).Name.ToUpper = UCase("组名称") Then
-            Dim V As String = "" & DGV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
-            If Not V.Equals(OC_Str_Rules(V)) Then DGV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = OC_Str_Rules(V)
-        End If
+        Dgv_Cell_Str_Rules(DGV, e, "组名称")
     End Sub
 
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click

@@ -117,6 +117,16 @@ Partial Module Mdl_公共子程序
         Return Str
     End Function
 
+    ''' <summary>
+    ''' 表格中 ColName 列的单元格编辑结束时，按 OC_Str_Rules 规范其中的文字。输入的文字在
+    ''' CellValidating 之后才写入单元格，所以在 CellEndEdit 里再规范一次。
+    ''' </summary>
+    Public Sub Dgv_Cell_Str_Rules(ByVal Dgv As DataGridView, ByVal e As DataGridViewCellEventArgs, ByVal ColName As String)
+        If Dgv.Columns(e.ColumnIndex).Name.ToUpper <> ColName.ToUpper Then Exit Sub
+        Dim V As String = "" & Dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+        If Not V.Equals(OC_Str_Rules(V)) Then Dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = OC_Str_Rules(V)
+    End Sub
+
     Public Function OC_Str_Rules_BZ(ByVal Str As String) As String
         Str = Str.Replace("'", "")
         Str = Str.Replace("""", "")
