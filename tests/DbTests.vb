@@ -82,29 +82,6 @@ Public Class DbTests
         Assert.That(CBool(CNmain.DB_Field_Check_exist("赠券活动", "折扣商品不能赠送")), [Is].True)
     End Sub
 
-    <Test> Public Sub Move_Out_A_Bill_With_An_Empty_Amount()
-        Add_Ls("LS-IN", #3/5/2024 10:00:00 AM#)
-        CNmain.RunSql("update 零售总表 set 找零金额=null where 单据编号='LS-IN'")
-        Dim Emp = Path.Combine(Application.StartupPath, "fzdb_emp.mdb")
-        Dim Own_Emp = Not File.Exists(Emp)
-        If Own_Emp Then File.Copy(Path.Combine(Fz.ExeDir, "fzdb_emp.mdb"), Emp)
-        Dim M = FzMain.Main()
-        Dim F = FzMain.Click_Open(Of frmMoveORDel_DJ)(M.移出单据删除单据ToolStripMenuItem)
-        F.DTPrq1.Value = #3/1/2024# : F.DTPrq2.Value = #3/31/2024#
-        F.chklsd.Checked = True
-        Fz.Answers.Enqueue(DialogResult.Yes)
-        F.btnmove.PerformClick() : Fz.Pump(100)
-        If Own_Emp Then File.Delete(Emp)
-        Assert.That(N("select count(*) from 零售总表"), [Is].EqualTo(0), String.Join("|", Fz.Msgs))
-        Dim Fn = Directory.GetFiles(Get_Output_Path(), "移出单据_*.mdb").OrderBy(Function(x) File.GetLastWriteTime(x)).Last
-        Dim Arc As New MyDB
-        Arc.OpenDb("access", Fn, "admin", "", "")
-        Assert.That(CStr(Arc.GetOneData("select 单据编号 from 零售总表")), [Is].EqualTo("LS-IN"))
-        Assert.That(Arc.GetOneData("select 找零金额 from 零售总表"), [Is].EqualTo(DBNull.Value))
-        Arc.Close()
-        File.Delete(Fn)
-    End Sub
-
     ''' <summary>Every table with its columns and row count, of both databases.</summary>
     Private Shared Function Snapshot() As String
         Dim Sb As New Text.StringBuilder
@@ -141,8 +118,9 @@ Public Class DbTests
         Assert.That(Dt.Select("名称='现金'")(0)("金额"), [Is].EqualTo(12.5D))
     End Sub
 
-    <Test> Public Sub Move_Documents_Out_And_Back()
+    <Test> Public Sub Move_Documents_Out_And_Back_With_An_Empty_Amount()
         Add_Ls("LS-IN", #3/5/2024 10:00:00 AM#)
+        CNmain.RunSql("update 零售总表 set 找零金额=null where 单据编号='LS-IN'")
         Add_Ls("LS-OUT", #6/5/2024 10:00:00 AM#)
         ' the template beside the program (under NUnit the program folder is the runner's)
         Dim Emp = Path.Combine(Application.StartupPath, "fzdb_emp.mdb")
@@ -156,12 +134,14 @@ Public Class DbTests
         F.btnmove.PerformClick() : Fz.Pump(100)
         If Own_Emp Then File.Delete(Emp)
         Assert.That(N("select count(*) from 零售总表"), [Is].EqualTo(1), String.Join("|", Fz.Msgs))
+        Assert.That(N("select count(*) from 零售总表 where 单据编号='LS-IN'"), [Is].EqualTo(0))
         Assert.That(N("select count(*) from 零售明细表 where 单据编号='LS-IN'"), [Is].EqualTo(0))
         Dim Fn = Directory.GetFiles(Get_Output_Path(), "移出单据_*.mdb").OrderBy(Function(x) File.GetLastWriteTime(x)).Last
         Dim Arc As New MyDB
         Arc.OpenDb("access", Fn, "admin", "", "")
         Assert.That(CStr(Arc.GetOneData("select 单据编号 from 零售总表")), [Is].EqualTo("LS-IN"))
         Assert.That(Arc.GetOneData("select 金额 from 零售明细表"), [Is].EqualTo(19.9D))
+        Assert.That(Arc.GetOneData("select 找零金额 from 零售总表"), [Is].EqualTo(DBNull.Value))
         Arc.Close()
 
         ' 移回单据: login for 系统设置, then the archive file

@@ -313,26 +313,13 @@ Public Class ImportTests
     End Sub
 
     <Test> Public Sub Stock_Count_Imports_Uncounted_Products_By_Filter()
-        Stock("S1", 5) : Stock("S2", 2)
+        Sp("T3", 4, 8)
+        Stock("S1", 5) : Stock("S2", 2) : Stock("T3", 2)
         X("insert into 盘点过商品清单(仓库,商品编号,颜色,尺码) values('总仓','S2','红','M')")
         Dim U = Host(YwDj_Type.Pd_zsd)
         Act = Sub(D)
                   Dim S = CType(D, frmselect_sp)
-                  S.txtsl.Text = "3"
-                  S.cmbpdstate.Text = "未盘点过的商品"
-                  Fz.Answers.Enqueue(DialogResult.Yes)
-                  S.BtnFind.PerformClick()
-              End Sub
-        U.按条件筛选导入商品ToolStripMenuItem.PerformClick() : Fz.Pump(300)
-        Assert.That(Lines(), [Is].EqualTo("S1 3 0.00 1"))
-    End Sub
-    <Test> Public Sub Stock_Count_Uncounted_Products_Keep_The_Filter()
-        Sp("S3", 4, 8)
-        Stock("S1", 5) : Stock("S3", 2)
-        Dim U = Host(YwDj_Type.Pd_zsd)
-        Act = Sub(D)
-                  Dim S = CType(D, frmselect_sp)
-                  S.UC_find_windows_sp1.Txtspbh.Text = "S1"
+                  S.UC_find_windows_sp1.Txtspbh.Text = "S"
                   S.txtsl.Text = "3"
                   S.cmbpdstate.Text = "未盘点过的商品"
                   Fz.Answers.Enqueue(DialogResult.Yes)

@@ -166,10 +166,14 @@ Public Class MoneyTests
         Assert.That(L.DGV.Rows.Count, [Is].EqualTo(2), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub Other_Income_Of_Company_Then_Deleted_Restores_Balance()
+    <Test> Public Sub Other_Income_Keeps_Entry_Rows_On_Print_Failure_Then_Of_Company_Deleted_Restores_Balance()
         Fz.Q("insert into 类别 (顺序,类别,类别层次,项目) values (1,'租金',1,'收入')") : SysVal_read("收入")
         Dim M = FzMain.Main()
         Dim F = FzMain.Click_Open(Of frmqtsr)(M.其它收入ToolStripMenuItem)
+        Dim N = F.DGV.Rows.Count
+        F.Prn_Dj("", True, IO.Path.Combine(Fz.DbDir, "none.frx"))
+        Assert.That(Fz.Msgs.Last, Does.StartWith("打印失败！"))
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(N))
         F.Optdwtype_gs.Checked = True
         T4.SetLb(F.DGV, F, 0, "收入类别", "租金")
         T4.SetCell(F.DGV, 0, "金额", "66")
@@ -188,11 +192,15 @@ Public Class MoneyTests
         Assert.That(T4.Num("select count(*) from 出入金记录"), [Is].EqualTo(0))
     End Sub
 
-    <Test> Public Sub Expense_With_Customer_Then_Deleted()
+    <Test> Public Sub Expense_Keeps_Entry_Rows_On_Print_Failure_Then_With_Customer_Deleted()
         Kh("K1", 0)
         Fz.Q("insert into 类别 (顺序,类别,类别层次,项目) values (1,'运费',1,'费用')") : SysVal_read("费用")
         Dim M = FzMain.Main()
         Dim F = FzMain.Click_Open(Of frmfyzc)(M.费用支出ToolStripMenuItem)
+        Dim N = F.DGV.Rows.Count
+        F.Prn_Dj("", True, IO.Path.Combine(Fz.DbDir, "none.frx"))
+        Assert.That(Fz.Msgs.Last, Does.StartWith("打印失败！"))
+        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(N))
         F.Optdwtype_kh.Checked = True
         F.Uc_kh1.SetBh("K1")
         T4.SetLb(F.DGV, F, 0, "费用类别", "运费")
@@ -219,10 +227,16 @@ Public Class MoneyTests
         Assert.That(T4.Num("select 总金额 from 客户信息 where 客户编号='K1'"), [Is].EqualTo(0))
     End Sub
 
-    <Test> Public Sub Transfer_Between_Accounts()
+    <Test> Public Sub Transfer_Between_Accounts_After_Refusing_Zero()
         Dim M = FzMain.Main()
         Dim Z = FzMain.Click_Open(Of frmzz)(M.转帐ToolStripMenuItem)
-        Z.cmbjsfs_sou.Text = "现金" : Z.cmbjsfs_dsg.Text = "微信" : Z.txtzzje.Text = "50"
+        Z.cmbjsfs_sou.Text = "现金" : Z.cmbjsfs_dsg.Text = "微信" : Z.txtzzje.Text = "0"
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        Z.btnok.PerformClick()
+        Assert.That(Fz.Msgs, Does.Contain("转帐金额录入有误！"))
+        Assert.That(T4.Num("select count(*) from 出入金记录"), [Is].EqualTo(0))
+        Fz.Answers.Clear()
+        Z.txtzzje.Text = "50"
         Fz.Answers.Enqueue(DialogResult.Yes)
         Z.btnok.PerformClick()
         Assert.That(Jsfs("现金"), [Is].EqualTo(-50), String.Join("|", Fz.Msgs))
@@ -319,33 +333,5 @@ Public Class MoneyTests
         F.BtnJz.PerformClick()
         Assert.That(T4.Num("select count(*) from 结帐表_日期"), [Is].EqualTo(0))
         Assert.That(Fz.Msgs, Has.Some.Contains("期初建帐状态"))
-    End Sub
-
-    <Test> Public Sub Transfer_Of_Zero_Is_Refused()
-        Dim M = FzMain.Main()
-        Dim Z = FzMain.Click_Open(Of frmzz)(M.转帐ToolStripMenuItem)
-        Z.cmbjsfs_sou.Text = "现金" : Z.cmbjsfs_dsg.Text = "微信" : Z.txtzzje.Text = "0"
-        Fz.Answers.Enqueue(DialogResult.Yes)
-        Z.btnok.PerformClick()
-        Assert.That(Fz.Msgs, Does.Contain("转帐金额录入有误！"))
-        Assert.That(T4.Num("select count(*) from 出入金记录"), [Is].EqualTo(0))
-    End Sub
-
-    <Test> Public Sub Other_Income_Print_Failure_Keeps_Entry_Rows()
-        Dim M = FzMain.Main()
-        Dim F = FzMain.Click_Open(Of frmqtsr)(M.其它收入ToolStripMenuItem)
-        Dim N = F.DGV.Rows.Count
-        F.Prn_Dj("", True, IO.Path.Combine(Fz.DbDir, "none.frx"))
-        Assert.That(Fz.Msgs.Last, Does.StartWith("打印失败！"))
-        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(N))
-    End Sub
-
-    <Test> Public Sub Expense_Print_Failure_Keeps_Entry_Rows()
-        Dim M = FzMain.Main()
-        Dim F = FzMain.Click_Open(Of frmfyzc)(M.费用支出ToolStripMenuItem)
-        Dim N = F.DGV.Rows.Count
-        F.Prn_Dj("", True, IO.Path.Combine(Fz.DbDir, "none.frx"))
-        Assert.That(Fz.Msgs.Last, Does.StartWith("打印失败！"))
-        Assert.That(F.DGV.Rows.Count, [Is].EqualTo(N))
     End Sub
 End Class

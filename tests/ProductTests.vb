@@ -196,44 +196,30 @@ Public Class ProductTests
         Assert.That(N("select count(*) from 新商品信息 where 商品编号='A001' and 删除=0"), [Is].EqualTo(1D))
     End Sub
 
-    <Test> Public Sub Batch_Change_Price_Of_Found_Products()
+    <Test> Public Sub Batch_Change_Price_Of_Found_Products_After_Refusing_Zero_Multiplier()
         Category("上衣")
         Dim M = FzMain.Main()
         AddSp(M, "A001", "衬衫", "100") : AddSp(M, "B002", "裤子", "80")
         Dim F = FzMain.Click_Open(Of frmDoc_Find)(M.商品查询ToolStripMenuItem)
         F.BtnFind.PerformClick() : Fz.Pump(50)
-        Modal(Sub(D)
-                  If TypeOf D Is Frmselect_window Then
-                      CType(D, Frmselect_window).btnall.PerformClick()
-                  ElseIf TypeOf D Is FrmDoc_Tool_Chg Then
-                      Dim T = CType(D, FrmDoc_Tool_Chg)
-                      T.cmbdjnew.Text = "零售价" : T.cmbdjsou.Text = "进货价" : T.optzk.Checked = True : T.txtchgdj_zk.Text = "1.5"
-                      Clk(T.btnchgdj) : T.Close()
-                  End If
-              End Sub)
-        F.批量更改ToolStripMenuItem.PerformClick() : Fz.Pump(50)
-        Assert.That(N("select 零售价 from 新商品信息 where 商品编号='A001'"), [Is].EqualTo(75D), String.Join("|", Fz.Msgs))
-        Assert.That(N("select 零售价 from 新商品信息 where 商品编号='B002'"), [Is].EqualTo(75D))
-    End Sub
-
-    <Test> Public Sub Batch_Change_Price_Refuses_Zero_Multiplier()
-        Category("上衣")
-        Dim M = FzMain.Main()
-        AddSp(M, "A001", "衬衫", "100")
-        Dim F = FzMain.Click_Open(Of frmDoc_Find)(M.商品查询ToolStripMenuItem)
-        F.BtnFind.PerformClick() : Fz.Pump(50)
+        Dim After_Zero As Decimal = -1
         Modal(Sub(D)
                   If TypeOf D Is Frmselect_window Then
                       CType(D, Frmselect_window).btnall.PerformClick()
                   ElseIf TypeOf D Is FrmDoc_Tool_Chg Then
                       Dim T = CType(D, FrmDoc_Tool_Chg)
                       T.cmbdjnew.Text = "零售价" : T.cmbdjsou.Text = "进货价" : T.optzk.Checked = True : T.txtchgdj_zk.Text = "0"
+                      Clk(T.btnchgdj)
+                      After_Zero = N("select 零售价 from 新商品信息 where 商品编号='A001'")
+                      T.txtchgdj_zk.Text = "1.5"
                       Clk(T.btnchgdj) : T.Close()
                   End If
               End Sub)
         F.批量更改ToolStripMenuItem.PerformClick() : Fz.Pump(50)
-        Assert.That(N("select 零售价 from 新商品信息 where 商品编号='A001'"), [Is].EqualTo(100D), String.Join("|", Fz.Msgs))
+        Assert.That(After_Zero, [Is].EqualTo(100D), String.Join("|", Fz.Msgs))
         Assert.That(Fz.Msgs, Has.Some.Contains("折扣要求大于0"))
+        Assert.That(N("select 零售价 from 新商品信息 where 商品编号='A001'"), [Is].EqualTo(75D), String.Join("|", Fz.Msgs))
+        Assert.That(N("select 零售价 from 新商品信息 where 商品编号='B002'"), [Is].EqualTo(75D))
     End Sub
 
     <Test> Public Sub Search_By_Price_Range_Without_Upper_Bound()

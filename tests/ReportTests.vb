@@ -104,10 +104,13 @@ Public Class ReportTests
         Assert.That(Col(F, ColName), Does.Contain(Expected), String.Join("|", Fz.Msgs))
     End Sub
 
-    <Test> Public Sub Low_Stock_Alert_Lists_Shortage()
+    <Test> Public Sub Low_Stock_Alert_Lists_Shortage_Also_With_Pending_Orders()
         X("update 新商品信息 set 库存下限=10 where 商品编号='S1'")
         Dim F = Run("zhkc_库存报警ToolStripMenuItem")
         Assert.That(Col(F, "欠缺数量"), Does.Contain("6"))
+        CType(F.Controls.Find("chkjhyd", True)(0), CheckBox).Checked = True
+        Click(F, "BtnFind")
+        Assert.That(Col(F, "商品编号"), Does.Contain("S1"), String.Join("|", Fz.Msgs))
     End Sub
 
     <Test> Public Sub Return_Statistics_Count_Wholesale_Return()
@@ -408,14 +411,6 @@ Public Class ReportTests
             Dim Cells = Enumerable.Range(0, Sh.LastRowNum + 1).Select(Function(r) Sh.GetRow(r)).Where(Function(r) r IsNot Nothing).SelectMany(Function(r) r.Cells).Select(Function(c) c.ToString).ToList
             Assert.That(Cells, Does.Contain("销售金额").And.Contain("商品S1").And.Contain("20"))
         End Using
-    End Sub
-
-    <Test> Public Sub Low_Stock_Alert_With_Pending_Orders_Keeps_Product_Without_Any()
-        X("update 新商品信息 set 库存下限=10 where 商品编号='S1'")
-        Dim F = FzMain.Click_Open(Of Form)(Item("zhkc_库存报警ToolStripMenuItem"))
-        CType(F.Controls.Find("chkjhyd", True)(0), CheckBox).Checked = True
-        Click(F, "BtnFind")
-        Assert.That(Col(F, "商品编号"), Does.Contain("S1"), String.Join("|", Fz.Msgs))
     End Sub
 
     <Test> Public Sub Stock_Summary_Opening_From_Closing_Without_Movements()

@@ -284,31 +284,23 @@ Public Class RetailTests
         Assert.That(MyQTLS.Mdl_QTLS.JYGQ_TotalNum, [Is].EqualTo(0))
     End Sub
 
-    <Test> Public Sub Cash_In_And_Out()
+    <Test> Public Sub Cash_In_And_Out_After_Refusing_A_Negative_Cash_Out()
         Dim F = Open_Qt()
+        Dim Je = "-50"
         On_Dialogs(Sub(D)
                        If TypeOf D Is frmqt_crj Then
                            Dim C = CType(D, frmqt_crj)
-                           C.cmbjsfs.Text = "现金" : C.txtje.Text = "50" : C.btnok.PerformClick()
-                       End If
-                   End Sub)
-        Click(F.BtnRj)
-        Click(F.BtnCj)
-        Assert.That(CStr(Fz.Q("select group_concat(金额) from (select 金额 from 出入金记录 order by id)")), [Is].EqualTo("50,-50"))
-    End Sub
-
-    <Test> Public Sub Negative_Cash_Out_Refused()
-        Dim F = Open_Qt()
-        On_Dialogs(Sub(D)
-                       If TypeOf D Is frmqt_crj Then
-                           Dim C = CType(D, frmqt_crj)
-                           C.cmbjsfs.Text = "现金" : C.txtje.Text = "-50" : C.btnok.PerformClick()
+                           C.cmbjsfs.Text = "现金" : C.txtje.Text = Je : C.btnok.PerformClick()
                            If C.DialogResult = DialogResult.None Then C.Close()
                        End If
                    End Sub)
         Click(F.BtnCj)
         Assert.That(CInt(Fz.Q("select count(*) from 出入金记录")), [Is].EqualTo(0), "a cash-out of -50 booked as +50")
         Assert.That(Fz.Msgs, Has.Member("请录入正确的金额！"))
+        Je = "50"
+        Click(F.BtnRj)
+        Click(F.BtnCj)
+        Assert.That(CStr(Fz.Q("select group_concat(金额) from (select 金额 from 出入金记录 order by id)")), [Is].EqualTo("50,-50"))
     End Sub
 
     <Test> Public Sub Lock_And_Unlock()
