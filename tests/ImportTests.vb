@@ -251,6 +251,12 @@ Public Class ImportTests
         Import(U.从Excel文件导入ToolStripMenuItem, Xls(".xlsx", {"条码", "数量", "单价", "折扣"}, {"S1", 5, 7.5, 0.8}, {"S2", 1, 3, 1}))
         Assert.That(Lines(), [Is].EqualTo("S1 5 7.50 0.8;S2 1 3.00 1"))
         Assert.That(U.TxtSpbh.Text, [Is].EqualTo(""))
+        ' a file the spreadsheet program holds open (it lets others only read it) is read all the same
+        Dim Fn = Xls(".xls", {"商品编号", "数量"}, {"S2", 2})
+        Using Held As New IO.FileStream(Fn, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.Read)
+            Import(U.从Excel文件导入ToolStripMenuItem, Fn)
+        End Using
+        Assert.That(Lines(), [Is].EqualTo("S2 2 6.00 1"))
     End Sub
 
     <Test> Public Sub Txt_Bad_Lines_And_Unknown_Products_Are_Reported()

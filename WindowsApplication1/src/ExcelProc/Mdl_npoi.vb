@@ -111,7 +111,7 @@ Module Mdl_npoi
                 If ofd.ShowDialog <> DialogResult.OK Then Return Nothing
                 XlsFN = ofd.FileName
             End If
-            Dim fs As New IO.FileStream(XlsFN, IO.FileMode.Open)
+            Dim fs As New IO.FileStream(XlsFN, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
 
             Dim type As String = IO.Path.GetExtension(XlsFN)
             Dim IWorkbook As NPOI.SS.UserModel.IWorkbook
