@@ -99,4 +99,27 @@ Public Class VendorTests
         Assert.That(Class_ocean.Get_ocean_ftp_sql_http_info("softup", Mode), [Is].True)
         Assert.That(Mode, [Is].EqualTo("noproc"))
     End Sub
+
+    <Test> Public Sub Update_Package_Saved_In_Update_Folder()
+        ' the package name in the version file with a folder part: the package still goes into update\
+        Dim Old_Start = OCEAN_ftp_startpath
+        Dim Root = Path.Combine(Dir, "ftp")
+        Directory.CreateDirectory(Path.Combine(Root, "httpdocs", "progam"))
+        File.WriteAllText(Path.Combine(Root, "httpdocs", "fzsale_setup.exe"), "PACKAGE")
+        Dim Script = Path.GetFullPath(Path.Combine(Fz.ExeDir, "..", "..", "..", "..", "stubs", "VendorServer", "update_ftp.py"))
+        Dim Ftp = Process.Start(New ProcessStartInfo("/usr/bin/python3", String.Format("""{0}"" ""{1}"" ""{2}"" ""{3}"" 0", Script, Root, OCEAN_ftp_userid, OCEAN_ftp_ftppw)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Try
+            OCEAN_ftp_ftppath = "ftp://127.0.0.1:" & Ftp.StandardOutput.ReadLine().Split(" "c)(1) & "/httpdocs/progam/"
+            OCEAN_ftp_startpath = Dir : Class_ocean.Ftp_re_set()
+            Directory.CreateDirectory(OCEAN_ftp_updatepath)
+            File.WriteAllText(OCEAN_ftp_LocalVerInfoFileName, "新版本=9.9.9.9" & vbCrLf & "升级包=../fzsale_setup.exe" & vbCrLf)
+            Dim F = FzMain.Click_Open(Of FrmSet_SoftUpdate)(FzMain.Main().检查更新ToolStripMenuItem)
+            Assert.That(F.updateXMl(OCEAN_ftp_LocalVerInfoFileName), [Is].True)
+            Assert.That(File.Exists(Path.Combine(Dir, "update", "fzsale_setup.exe")), [Is].True)
+            Assert.That(File.Exists(Path.Combine(Dir, "fzsale_setup.exe")), [Is].False)
+        Finally
+            Ftp.Kill() : Ftp.WaitForExit() : Ftp.Dispose()
+            OCEAN_ftp_startpath = Old_Start : Class_ocean.Ftp_re_set()
+        End Try
+    End Sub
 End Class

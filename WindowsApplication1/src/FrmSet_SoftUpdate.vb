@@ -147,7 +147,7 @@ Public Class FrmSet_SoftUpdate
                 Return False
             Else
                 TextBox1.AppendText("开始执行升级包..." + vbCrLf)
-                Process.Start(OCEAN_ftp_updatepath + "\" & Get_New_UpdateFileName(OCEAN_ftp_LocalVerInfoFileName))
+                Process.Start(OCEAN_ftp_updatepath + "\" & Path.GetFileName(Get_New_UpdateFileName(OCEAN_ftp_LocalVerInfoFileName)))
                 TextBox1.AppendText("升级完毕！" + vbCrLf)
             End If
 
@@ -286,7 +286,7 @@ Public Class FrmSet_SoftUpdate
         Dim up As Boolean = False
         TextBox1.AppendText("下载更新包:" + Get_New_UpdateFileName(OCEAN_ftp_LocalVerInfoFileName) + vbCrLf)
         Dim DownloadUrl As String = OCEAN_ftp_ftppath + Get_New_UpdateFileName(OCEAN_ftp_LocalVerInfoFileName)
-        Dim localPath As String = OCEAN_ftp_updatepath + "\" & Get_New_UpdateFileName(OCEAN_ftp_LocalVerInfoFileName)
+        Dim localPath As String = OCEAN_ftp_updatepath + "\" & Path.GetFileName(Get_New_UpdateFileName(OCEAN_ftp_LocalVerInfoFileName))
         If downfile(DownloadUrl, localPath, ProgressBar1, "下载升级包") = False Then
             Return False
         End If
