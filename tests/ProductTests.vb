@@ -74,9 +74,11 @@ Public Class ProductTests
         Category("上衣")
         Dim M = FzMain.Main()
         Dim F = AddSp(M, "A001", "衬衫")
+        CNmain.RunSql("update spysz set 颜色='红' where 名称='A001'")
         AddSp(M, "A001", "T恤")
         Assert.That(Fz.Q("select 商品名称 from 新商品信息 where 商品编号='A001'"), [Is].EqualTo("衬衫"))
         Assert.That(Fz.Msgs, Has.Some.Contains("已存在"))
+        Assert.That(Fz.Q("select 颜色 from spysz where 名称='A001'"), [Is].EqualTo("红"))
         ' 款式编码 (style code per colour/size) may equal neither its own nor another product's code
         For Each Zjm In {"A002", "A001"}
             F.TxtSpbh.Text = "A002" : F.Txtspmc.Text = "T恤" : F.CmbLb.Text = "上衣"

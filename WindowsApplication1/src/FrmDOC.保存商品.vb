@@ -240,15 +240,7 @@ Partial Public Class FrmDOC
             MessageBox.Show("请先定义商品的尺码!")
             Return False
         End If
-        ' Delete-then-insert keeps exactly one colour set and one size set per product code.
-        ' Quotes are doubled so the code can sit inside the SQL literal.
-        CNmain.RunSql("delete * from  spysz where 名称='" & Replace(TxtSpbh.Text, "'", "''") & "'")
-        CNmain.RunSql("insert into spysz (名称,颜色) values ('" & Replace(TxtSpbh.Text, "'", "''") & "','" & Replace(ysstr, "'", "''") & "')")
-        CNmain.RunSql("delete * from  spcmz where 名称='" & Replace(TxtSpbh.Text, "'", "''") & "'")
-        CNmain.RunSql("insert into spcmz (名称,尺码) values ('" & Replace(TxtSpbh.Text, "'", "''") & "','" & Replace(cmstr, "'", "''") & "')")
         Me.Cursor = Cursors.WaitCursor
-        ' The colour and size sets above are written before SP_Add runs, so they stay replaced
-        ' even when SP_Add returns False.
         Write_xx_To_SP(SP)
         ' The category is kept here and restored at the end, so the next product entered keeps it
         ' even after the window is cleared.
@@ -257,6 +249,12 @@ Partial Public Class FrmDOC
             Me.Cursor = Cursors.Default
             Return False
         End If
+        ' Delete-then-insert keeps exactly one colour set and one size set per product code.
+        ' Quotes are doubled so the code can sit inside the SQL literal.
+        CNmain.RunSql("delete * from  spysz where 名称='" & Replace(TxtSpbh.Text, "'", "''") & "'")
+        CNmain.RunSql("insert into spysz (名称,颜色) values ('" & Replace(TxtSpbh.Text, "'", "''") & "','" & Replace(ysstr, "'", "''") & "')")
+        CNmain.RunSql("delete * from  spcmz where 名称='" & Replace(TxtSpbh.Text, "'", "''") & "'")
+        CNmain.RunSql("insert into spcmz (名称,尺码) values ('" & Replace(TxtSpbh.Text, "'", "''") & "','" & Replace(cmstr, "'", "''") & "')")
         If Clear_Windows = True Then
             ' The code is captured before Clear_Val, because OC_Bh_Add_1 builds the next code from
             ' it.
