@@ -89,6 +89,11 @@ Public Class ProductTests
         F.DGVyscmzjm.Rows(0).Cells(1).Value = "K-RED"
         F.BtnAdd.PerformClick() : Fz.Pump(50)
         Assert.That(Fz.Q("select 助记码 from spyscmzjm where 商品编号='A002'"), [Is].EqualTo("K-RED"), String.Join("|", Fz.Msgs))
+        ' A rename refused because the new code exists keeps the old code's colour set
+        F.Load_Spxx("A001", True) : F.TxtSpbh.Text = "A002"
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        F.BtnChg.PerformClick() : Fz.Pump(50)
+        Assert.That(Fz.Q("select 颜色 from spysz where 名称='A001'"), [Is].EqualTo("红"), String.Join("|", Fz.Msgs))
     End Sub
 
     <Test> Public Sub Search_Finds_Product_By_Name()

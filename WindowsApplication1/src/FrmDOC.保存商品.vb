@@ -304,6 +304,12 @@ Partial Public Class FrmDOC
             MessageBox.Show("请先定义商品的尺码!")
             Exit Sub
         End If
+        Me.Cursor = Cursors.WaitCursor
+        Write_xx_To_SP(SP)
+        If SP.SP_Chg(LbSou_Spbh.Text, "更改商品", True) = False Then
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         '更新商品颜色集
         CNmain.RunSql("delete * from  spysz where 名称='" & Replace(LbSou_Spbh.Text, "'", "''") & "'")
         ' Rows under both the old and the new code are removed, so that after a rename only one
@@ -314,12 +320,6 @@ Partial Public Class FrmDOC
         CNmain.RunSql("delete * from  spcmz where 名称='" & Replace(LbSou_Spbh.Text, "'", "''") & "'")
         CNmain.RunSql("delete * from  spcmz where 名称='" & Replace(TxtSpbh.Text, "'", "''") & "'")
         CNmain.RunSql("insert into spcmz (名称,尺码) values ('" & Replace(TxtSpbh.Text, "'", "''") & "','" & Replace(cmstr, "'", "''") & "')")
-        Me.Cursor = Cursors.WaitCursor
-        Write_xx_To_SP(SP)
-        If SP.SP_Chg(LbSou_Spbh.Text, "更改商品", True) = False Then
-            Me.Cursor = Cursors.Default
-            Exit Sub
-        End If
         Me.Cursor = Cursors.Default
         If Save_xx_ToolStripMenuItem.Checked = False Then
             Clear_Val(False)
