@@ -268,6 +268,27 @@ Public Class PromoTests
         Assert.That(N("select 合计已销售数量 from 商品促销单总表"), [Is].EqualTo(0))
     End Sub
 
+    <Test> Public Sub Promotion_Document_Merge_Keeps_Sold_Count_And_Store_Header_Click()
+        Mk_Sp("A1", 100)
+        Dim Fmt = "yyyy-MM-dd HH:mm:ss"
+        CNmain.RunSql("insert into 商品促销单总表 (单据编号,日期,起始时间,终止时间,促销门店,有效,只限会员参加,合计数量,合计金额,合计已销售数量,工号,门店名称,单据备注) values ('CX1','" & Now.ToString(Fmt) & "','" & Now.AddDays(-1).ToString(Fmt) & "','" & Now.AddDays(1).ToString(Fmt) & "',':所有门店:',1,0,5,400,3,'001','','')")
+        CNmain.RunSql("insert into 商品促销单明细表 (单据编号,商品编号,颜色,尺码,数量,已销售数量,单价,折扣,金额,备注) values ('CX1','A1','均色','均码',2,1,80,1,160,'')")
+        CNmain.RunSql("insert into 商品促销单明细表 (单据编号,商品编号,颜色,尺码,数量,已销售数量,单价,折扣,金额,备注) values ('CX1','A1','均色','均码',3,2,80,1,240,'')")
+        Dim D As New frmset_spcx_dj
+        D.Show() : D.Load_Dj("CX1", False)
+        ' header clicks, as Windows raises CellClick for them (Mono's grid does not)
+        Dim Click = D.GetType.GetMethod("DgvStoreName_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Click.Invoke(D, {D.DgvStoreName, New DataGridViewCellEventArgs(D.DgvStoreName.Columns("参于").Index, -1)})
+        Click.Invoke(D, {D.DgvStoreName, New DataGridViewCellEventArgs(-1, 0)})
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        D.相同商品进行合并ToolStripMenuItem.PerformClick()
+        Assert.That(D.DGV.Rows.Count, [Is].EqualTo(1))
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        D.BtnSave.PerformClick()
+        Assert.That(N("select 已销售数量 from 商品促销单明细表"), [Is].EqualTo(3), String.Join("|", Fz.Msgs))
+        Assert.That(N("select 合计已销售数量 from 商品促销单总表"), [Is].EqualTo(3))
+    End Sub
+
     <Test> Public Sub Pick_Any_Combo_Split_Middle_Row_Leaves_Later_Rows()
         For Each B In {"A1", "B1", "C1", "D1"}
             Mk_Sp(B, 100)

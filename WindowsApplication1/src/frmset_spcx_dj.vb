@@ -115,7 +115,8 @@ Public Class frmset_spcx_dj
     Private Sub DgvStoreName_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DgvStoreName.CellClick
         optcx_1_StoreName.Checked = True
         ' Any click in the store grid switches to specific-store mode. A click in the 参于 column
-        ' toggles between □ and √.
+        ' toggles between □ and √. A header click has no cell and stops after the switch.
+        If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Exit Sub
         If DgvStoreName.Columns(e.ColumnIndex).Name.ToString = "参于" Then
             If DgvStoreName.Rows(e.RowIndex).Cells("参于").Value.ToString = "□" Then
                 DgvStoreName.Rows(e.RowIndex).Cells("参于").Value = "√"
@@ -1106,10 +1107,11 @@ Save_Err:
                 If DGV.Rows(i).Cells("商品编号").Value = DGV.Rows(j).Cells("商品编号").Value And DGV.Rows(i).Cells("颜色").Value = DGV.Rows(j).Cells("颜色").Value And DGV.Rows(i).Cells("尺码").Value = DGV.Rows(j).Cells("尺码").Value AndAlso Not DGV.Rows(i).Cells("商品编号").Value.ToString = "已合并" Then
                     If DGV.Rows(i).Cells("单价").Value = DGV.Rows(j).Cells("单价").Value Then
                         If DGV.Rows(i).Cells("折扣").Value = DGV.Rows(j).Cells("折扣").Value Then
-                            ' Only 数量 and 金额 are summed into the kept row. The quantity and amount
-                            ' totals are unchanged by a merge, so they are not recalculated.
+                            ' 数量, 金额 and 已销售数量 are summed into the kept row. The totals are
+                            ' unchanged by a merge, so they are not recalculated.
                             DGV.Rows(i).Cells("数量").Value += DGV.Rows(j).Cells("数量").Value
                             DGV.Rows(i).Cells("金额").Value += DGV.Rows(j).Cells("金额").Value
+                            DGV.Rows(i).Cells("已销售数量").Value += DGV.Rows(j).Cells("已销售数量").Value
                             DGV.Rows(j).Cells("商品编号").Value = "已合并"
                             hbs += 1
                         Else
