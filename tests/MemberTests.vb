@@ -289,6 +289,22 @@ Public Class MemberTests
         Assert.That(N("select 积分点数 from 会员信息 where 会员卡号='J2'"), [Is].EqualTo(10))
     End Sub
 
+    <Test> Public Sub Points_Exchange_Undone_When_Deduction_Fails()
+        Hy("J3", 0, 100)
+        CNmain.RunSql("insert into 新商品信息 (商品编号,商品名称,颜色组,尺码组,颜色,尺码,零售价,会员价,零售折扣,成本单价,单位,使用) values ('A1','品A1','均色','均码','均色','均码',100,100,1,0,'件',1)")
+        CNmain.RunSql("insert into spyscmb (仓库,商品编号,颜色,尺码,数量) values ('总仓','A1','均色','均码',10)")
+        Dim U = FzMain.Click_Open(Of frmhyxx_jf_use)(FzMain.Main().使用积分ToolStripMenuItem)
+        U.txthykh.Text = "J3" : U.txtjf.Focus() : Fz.Pump(50)
+        U.txtjf.Text = "30" : U.cmbck.Text = "总仓"
+        U.lbspbh1.Text = "A1" : U.lbspys1.Text = "均色" : U.lbspcm1.Text = "均码" : U.txtSL1.Text = "1"
+        CNmain.RunSql("drop table 会员积分表") ' the points record cannot be written
+        U.btnok.PerformClick()
+        Assert.That(Fz.Msgs, Has.Some.Contains("更新会员积分失败"))
+        Assert.That(N("select count(*) from 零售总表"), [Is].EqualTo(0), "exchange document kept")
+        Assert.That(N("select 数量 from spyscmb where 商品编号='A1'"), [Is].EqualTo(10))
+        Assert.That(N("select 积分点数 from 会员信息 where 会员卡号='J3'"), [Is].EqualTo(100))
+    End Sub
+
     <Test> Public Sub Member_Settings_And_Both_Points_Rates()
         CNmain.RunSql("insert into 会员类别 (类别名称,折扣) values ('金卡',0.8)")
         CNmain.RunSql("insert into 类别 (类别,项目) values ('上衣','商品')")

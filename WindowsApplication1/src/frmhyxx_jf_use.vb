@@ -158,7 +158,8 @@ Public Class frmhyxx_jf_use
             '添加积分换购的商品单据
             Dim str_SpDj As String = ""
             ' The product document is saved before the points are deducted. If that save returns
-            ' an empty number, the method leaves before any points are taken.
+            ' an empty number, the method leaves before any points are taken. Otherwise its
+            ' transaction is still open and is committed or rolled back with the deduction.
             If IN_Rec_num <> -1 Then
                 Dim Fm As New frmqt(True)
                 str_SpDj = Fm.Hyxx_jf_Use(cmbck.Text, txthykh.Text)
@@ -173,11 +174,14 @@ Public Class frmhyxx_jf_use
             ' were exchanged, the retail document number is appended to the note.
             If Not HY.Jf_Add_Dec(txthykh.Text, -1 * JF_Dec_Val, DTPrq.Value, _
                 HY.Jf_Add_Dec_Ywlx.UseJf, cmbbz.Text & IIf(str_SpDj = "", "", ",赠送商品，零售单号:" & str_SpDj)) Then
+                CNmain.Rollback()
                 Exit Sub
             End If
+            CNmain.Commit()
 
 
         Catch ex As Exception
+            CNmain.Rollback()
             MessageBox.Show("保存出错！" & vbCrLf & ex.Message)
             Exit Sub
         Finally

@@ -21,8 +21,8 @@ Partial Public Class frmqt : Inherits System.Windows.Forms.Form
     Private Function Save_Lsdj(ByVal JS_Type As Integer, Optional ByVal SouDjbh As String = "") As String
         '=======================锁定联机上传开关
         Cur_OfflineSale_UploadingOR_Downing_Flag = True
-        ' True only while the transaction begun below is open; Catch and Finally roll back only
-        ' when it is set.
+        ' True only while the transaction begun below is open and not yet handed on; Catch and
+        ' Finally roll back only when it is set.
         Dim ADO_Transaction_Flag As Boolean = False
         '--------------------------------------------------
         If END_QCJZ(False) = False Then
@@ -493,8 +493,10 @@ Partial Public Class frmqt : Inherits System.Windows.Forms.Form
                 Dim ZsjfSl = CLdjj.Zjhd_Get_Zssl(Me)  '处理促销积分
                 '*****************************************************************
             End If
-            ' Drawer, printing and the final change window all run after the commit.
-            CNmain.Commit()
+            ' Drawer, printing and the final change window all run after the commit. A points
+            ' gift (type 2) is left uncommitted: its caller commits it with the points deduction
+            ' or rolls both back.
+            If JS_Type <> 2 Then CNmain.Commit()
             ' Clearing the flag right after Commit stops the Rollback in Finally, and the one in
             ' Catch, from running against a sale that is already committed.
             ADO_Transaction_Flag = False
