@@ -224,6 +224,26 @@ Public Class MemberTests
         End Try
     End Sub
 
+    <Test> Public Sub Paid_Barcode_Recharge_Whose_Save_Fails_Is_Reported()
+        Hy("R3", 0)
+        WxPayAPI.WxPayConfig.APPID = "a" : WxPayAPI.WxPayConfig.MCHID = "m" : WxPayAPI.WxPayConfig.KEY = "k" : WxPayAPI.WxPayConfig.BODY = "b"
+        WxPayAPI.MicroPay.Test_Set_Answer_Paid(True)
+        Try
+            Dim F = Hycz("R3")
+            F.txtczje.Text = "50" : F.cmbjsfs.Text = "微信"
+            Dlg(Of frmpay_input_fkm)(Sub(P)
+                                         P.txtfkm.Text = "131234567890"
+                                         P.btnok.PerformClick()
+                                     End Sub)
+            CNmain.RunSql("drop table 会员充值记录表") ' the top-up cannot be written
+            F.btnok.PerformClick()
+            Assert.That(Fz.Msgs, Has.Some.Contains("微信已收款 50"), String.Join("|", Fz.Msgs))
+            Assert.That(N("select 卡内余额 from 会员信息 where 会员卡号='R3'"), [Is].EqualTo(0))
+        Finally
+            WxPayAPI.MicroPay.Test_Set_Answer_Paid(False) : WxPayAPI.WxPayConfig.APPID = ""
+        End Try
+    End Sub
+
     <Test> Public Sub Batch_Recharge_Of_Selected_Members()
         Hy("M1", 1) : Hy("M2", 2) : Hy("M3", 3)
         Dim F = Find()

@@ -301,6 +301,8 @@ Public Class frmhyxx_hycz
             End If
         Else
             CNmain.Rollback()
+            ' A mobile payment taken above is not undone by the rollback, so the cashier is told.
+            If HY.HYCZD.Jsfs = "微信" Or HY.HYCZD.Jsfs = "支付宝" Then MessageBox.Show(HY.HYCZD.Jsfs & "已收款 " & HY.HYCZD.Czje.ToString(LOA_Str_dj_xsd) & " 元，但充值没有保存，请核对处理！")
         End If
 
     End Sub
