@@ -198,6 +198,21 @@ Public Class PromoTests
         End Try
     End Sub
 
+    <Test> Public Sub Paid_Barcode_Checkout_Whose_Save_Fails_Is_Reported()
+        Mk_Sp("A1", 100)
+        WxPayAPI.WxPayConfig.APPID = "a" : WxPayAPI.WxPayConfig.MCHID = "m" : WxPayAPI.WxPayConfig.KEY = "k" : WxPayAPI.WxPayConfig.BODY = "b"
+        WxPayAPI.MicroPay.Test_Set_Answer_Paid(True)
+        Try
+            Dim F = Till("A1")
+            CNmain.RunSql("drop table 零售明细表") ' the sale cannot be written
+            Checkout(F, "微信", 100, Fkm:="131234567890")
+            Assert.That(Fz.Msgs, Has.Some.Contains("微信已收款 100"), String.Join("|", Fz.Msgs))
+            Assert.That(N("select count(*) from 零售总表"), [Is].EqualTo(0))
+        Finally
+            WxPayAPI.MicroPay.Test_Set_Answer_Paid(False) : WxPayAPI.WxPayConfig.APPID = ""
+        End Try
+    End Sub
+
     <Test> Public Sub Voucher_Used_At_Checkout()
         Mk_Sp("A1", 100)
         Class_djj.Djj_Add(New Class_djj._Djj With {.Mc = "券", .Jhm = "Q9", .Je = 120, .Syfs = "累计扣款", .Start_Rq = Now.AddDays(-1), .End_Rq = Now.AddDays(1), .Min_Xfje = 0})

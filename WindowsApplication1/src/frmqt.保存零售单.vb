@@ -550,7 +550,14 @@ Partial Public Class frmqt : Inherits System.Windows.Forms.Form
             f_Qtjs.Dispose()
             If f_zl.Visible Then f_zl.Close()
             Me.Cursor = Cursors.Default
-            If ADO_Transaction_Flag = True Then CNmain.Rollback()
+            If ADO_Transaction_Flag = True Then
+                CNmain.Rollback()
+                ' A mobile payment taken in the payment dialog is not undone by the rollback, so
+                ' the cashier is told.
+                For Each Q As frmqt_jywc.QtJs_struc In f_Qtjs.Qtjs
+                    If Not TH_Flag AndAlso Q.je > 0 AndAlso (Q.name = "支付宝" OrElse Q.name = "微信") Then MessageBox.Show(Q.name & "已收款 " & Q.je.ToString(LOA_Str_dj_xsd) & " 元，但零售单没有保存，请核对处理！")
+                Next
+            End If
             Cur_OfflineSale_UploadingOR_Downing_Flag = False
         End Try
     End Function
