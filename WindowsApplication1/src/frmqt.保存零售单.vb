@@ -161,6 +161,8 @@ Partial Public Class frmqt : Inherits System.Windows.Forms.Form
                 End With
                 Str0 = hy.Hy_CZ(hy.HYCZD, True, True)
                 If Str0 = "" Then
+                    CNmain.Rollback()
+                    Cur_OfflineSale_UploadingOR_Downing_Flag = False
                     Save_Lsdj = ""
                     Exit Function
                 End If
