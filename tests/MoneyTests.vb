@@ -244,6 +244,19 @@ Public Class MoneyTests
         Assert.That(T4.Num("select count(*) from 出入金记录"), [Is].EqualTo(2))
     End Sub
 
+    <Test> Public Sub Transfer_Failing_On_Incoming_Entry_Changes_Neither_Account()
+        ' The target account's record refuses writes, as one locked by another user would.
+        Fz.Q("create trigger 锁定微信 before update on 结算方式 when old.名称='微信' begin select raise(abort,'记录已锁定'); end")
+        Dim M = FzMain.Main()
+        Dim Z = FzMain.Click_Open(Of frmzz)(M.转帐ToolStripMenuItem)
+        Z.cmbjsfs_sou.Text = "现金" : Z.cmbjsfs_dsg.Text = "微信" : Z.txtzzje.Text = "50"
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        Z.btnok.PerformClick()
+        Assert.That(Jsfs("现金"), [Is].EqualTo(0), String.Join("|", Fz.Msgs))
+        Assert.That(T4.Num("select count(*) from 出入金记录"), [Is].EqualTo(0))
+        Assert.That(Fz.Msgs, Has.None.Contains("转帐成功"))
+    End Sub
+
     <Test> Public Sub Settlement_Methods_Opening_Balance_And_Default()
         ' The opening period as the program reads it at start (期初建帐 missing counts as 1).
         Fz.Q("insert into 新系统设置 (参数名,值) values ('期初建帐','1')")

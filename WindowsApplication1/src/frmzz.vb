@@ -79,8 +79,10 @@ Public Class frmzz
         mydjstruct_out.Bz = cmbdjbz.Text
         mydjstruct_out.Jqbh = OC_Curr_jqbh
 
-        ' The incoming entry is only added once the outgoing one has been recorded.
-        If Not MyDJ.Mdl_金额_收款单_付款单.Crjjr_Add(mydjstruct_out) Then Exit Sub
+        ' The incoming entry is only added once the outgoing one has been recorded. Both entries
+        ' are in one transaction, so if either fails neither account changes.
+        CNmain.BeginTransaction()
+        If Not MyDJ.Mdl_金额_收款单_付款单.Crjjr_Add(mydjstruct_out) Then CNmain.Rollback() : Exit Sub
 
         Dim mydjstruct_in As New MyDJ.Mdl_金额_收款单_付款单._DJStruct_Crjjr
 
@@ -96,7 +98,8 @@ Public Class frmzz
         mydjstruct_in.Bz = cmbdjbz.Text
         mydjstruct_in.Jqbh = OC_Curr_jqbh
 
-        If Not MyDJ.Mdl_金额_收款单_付款单.Crjjr_Add(mydjstruct_in) Then Exit Sub
+        If Not MyDJ.Mdl_金额_收款单_付款单.Crjjr_Add(mydjstruct_in) Then CNmain.Rollback() : Exit Sub
+        CNmain.Commit()
 
         MessageBox.Show("转帐成功!" & vbCrLf & "您可以在【出入金查询】窗口查看")
 
