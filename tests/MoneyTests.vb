@@ -280,6 +280,22 @@ Public Class MoneyTests
         Assert.That(S.cmbjsfs.Text, [Is].EqualTo("银行"))
     End Sub
 
+    <Test> Public Sub Opening_Balance_Save_Failing_Keeps_Old_Balance()
+        Fz.Q("insert into 新系统设置 (参数名,值) values ('期初建帐','1')")
+        Dim M = FzMain.Main()
+        Dim F = FzMain.Click_Open(Of frmjsfs)(M.结算方式ToolStripMenuItem)
+        T4.SetCell(F.DGV, F.DGV.Rows.Cast(Of DataGridViewRow).First(Function(x) "" & x.Cells("名称").Value = "现金").Index, "金额", "1000")
+        F.BtnSave.PerformClick()
+        ' The cash records then refuse new rows, as a table locked by another user would.
+        Fz.Q("create trigger 锁定出入金 before insert on 出入金记录 begin select raise(abort,'表已锁定'); end")
+        Fz.Msgs.Clear()
+        T4.SetCell(F.DGV, F.DGV.Rows.Cast(Of DataGridViewRow).First(Function(x) "" & x.Cells("名称").Value = "现金").Index, "金额", "2000")
+        F.BtnSave.PerformClick()
+        Assert.That(Jsfs("现金"), [Is].EqualTo(1000), String.Join("|", Fz.Msgs))
+        Assert.That(Crj("现金"), [Is].EqualTo(1000))
+        Assert.That(Fz.Msgs, Has.None.Contains("信息已保存"))
+    End Sub
+
     <Test> Public Sub Swapped_Settlement_Method_Names_Keep_Their_Records()
         Fz.Q("insert into 结算方式 (顺序,名称,金额) values (20,'甲',0)")
         Fz.Q("insert into 结算方式 (顺序,名称,金额) values (21,'乙',0)")

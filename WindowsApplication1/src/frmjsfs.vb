@@ -313,10 +313,15 @@ Public Class frmjsfs
                 Next
             Next
 
+            ' The opening balances are saved in the same transaction, so if they fail the name
+            ' changes and the old balances are kept as they were.
+            If QC_JE_Save() = False Then
+                CNmain.Rollback()
+                LOC_Str_JSFS_Default_PF = Old_Default_PF
+                LOC_Str_JSFS_Default_JH = Old_Default_JH
+                Return False
+            End If
             CNmain.Commit()
-            ' This runs after the commit and outside the transaction. If it fails, the name
-            ' changes stay saved, and its result is not checked.
-            QC_JE_Save()
             If Prompt_Falg = True Then
                 MsgBox("信息已保存！", MsgBoxStyle.OkOnly)
             End If
