@@ -305,6 +305,20 @@ Public Class SettingsTests
         Assert.That(Fz.Q("select count(*) from 库存动态表"), [Is].EqualTo(1), "a second 结束期初 writes nothing")
     End Sub
 
+    <Test> Public Sub End_Opening_Period_Failing_Keeps_The_Period_Open()
+        Open_Main()
+        write_sysinfo_simp_para("期初建帐", "1")
+        CNmain.RunSql("insert into spyscmb(仓库,商品编号,颜色,尺码,数量) values('总仓','S1','红','M',5)")
+        CNmain.RunSql("insert into spyscmb(仓库,商品编号,颜色,尺码,数量) values('总仓','S2','红','M',3)")
+        ' The stock records refuse S2's row, as a table locked by another user would.
+        CNmain.RunSql("create trigger 锁定S2 before insert on 库存动态表 when new.商品编号='S2' begin select raise(abort,'表已锁定'); end")
+        Fz.Answers.Enqueue(DialogResult.Yes)
+        M.结束期初ToolStripMenuItem.PerformClick() : Fz.Pump(100)
+        Assert.That(Read_sysinfo_simp_para("期初建帐"), [Is].EqualTo("1"), String.Join("|", Fz.Msgs))
+        Assert.That(Fz.Q("select count(*) from 库存动态表"), [Is].EqualTo(0))
+        Assert.That(LOA_Int_qcjz_flag, [Is].EqualTo(1))
+    End Sub
+
     <Test> Public Sub Warehouse_List_Shows_Warehouses()
         Open_Main()
         Dim F As New Frmckxx

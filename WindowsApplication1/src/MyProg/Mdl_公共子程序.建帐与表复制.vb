@@ -77,24 +77,28 @@ Partial Module Mdl_公共子程序
 
 
         Try
-            ' Both the flag and the saved settings are written before any stock record. If a
-            ' record fails part way, the function returns False with the flag already stored as 0.
+            ' The flag is cleared in memory first, then the stock records and the saved settings
+            ' are written in one transaction that Write_sysinfo commits last. If a record fails
+            ' part way, it is rolled back and the period stays open.
             LOA_Int_qcjz_flag = 0 '必须放在前面，因为调用了kcdtb_add 函数
-            Write_sysinfo()
+            CNmain.BeginTransaction()
             If Not I = -1 Then
                 For GG = 0 To Sp.Kcdtb_Arr.GetUpperBound(0)
-                    ' Stops at the first record that kcdtb_add rejects. Lab_U7 then returns False
-                    ' without showing the completion message.
+                    ' Stops at the first record that kcdtb_add rejects. Lab_U7 then rolls back and
+                    ' returns False without showing the completion message.
                     If Not Sp.kcdtb_add(Sp.Kcdtb_Arr(GG)) Then
                         GoTo Lab_U7
                     End If
                 Next
             End If
+            Write_sysinfo()
             If Prompt_Already_NoQcstate_Flag = True Then MessageBox.Show("结束期初操作完成，您可以开始录入业务单据！")
 
             Return True
 
         Catch ex As Exception
+            CNmain.Rollback()
+            LOA_Int_qcjz_flag = 1
             MsgBox("结束期初状态失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return False
         Finally
@@ -102,6 +106,8 @@ Partial Module Mdl_公共子程序
         End Try
 
 Lab_U7:
+        CNmain.Rollback()
+        LOA_Int_qcjz_flag = 1
         If IsNothing(mRs) = False Then mRs.Close()
         Return False
     End Function
