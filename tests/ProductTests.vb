@@ -133,6 +133,22 @@ Public Class ProductTests
         Assert.That("" & Fz.Q("select 尺码 from spcmz where 名称='全码'"), Does.EndWith("|S34|S35"), String.Join("|", Fz.Msgs))
     End Sub
 
+    ''' <summary>The database's 255-character text fields refuse a longer group; the saved groups stay.</summary>
+    <Test> Public Sub Groups_Too_Long_For_Their_Field_Keep_The_Saved_Groups()
+        Dim Ysz = Fz.Q("select count(*) from spysz"), Cmz = Fz.Q("select count(*) from spcmz")
+        Fz.Q("create trigger 颜色长度 before insert on spysz when length(new.颜色)>255 begin select raise(abort,'字段太长'); end")
+        Fz.Q("create trigger 尺码长度 before insert on spcmz when length(new.尺码)>255 begin select raise(abort,'字段太长'); end")
+        Dim M = FzMain.Main()
+        Dim G = FzMain.Click_Open(Of frmGroup_Ys)(M.设置颜色组ToolStripMenuItem)
+        For I = 1 To 35 : G.DGV.Rows(0).Cells("颜色" & I.ToString("00")).Value = "颜色第" & I & "号加长名称" : Next
+        G.BtnSave.PerformClick() : Fz.Pump(50)
+        Assert.That(Fz.Q("select count(*) from spysz"), [Is].EqualTo(Ysz), String.Join("|", Fz.Msgs))
+        Dim C = FzMain.Click_Open(Of frmgroup_Cm)(M.设置尺码组ToolStripMenuItem)
+        For I = 1 To 35 : C.DGV.Rows(0).Cells("尺码" & I.ToString("00")).Value = "尺码第" & I & "号加长名称" : Next
+        C.BtnSave.PerformClick() : Fz.Pump(50)
+        Assert.That(Fz.Q("select count(*) from spcmz"), [Is].EqualTo(Cmz), String.Join("|", Fz.Msgs))
+    End Sub
+
     <Test> Public Sub Product_Without_Colour_Group_Opens_Without_Error()
         CNmain.RunSql("insert into 新商品信息(商品编号,商品名称,颜色,尺码,零售价,使用) values('S1','商品S1','红','M',20,1)")
         Dim M = FzMain.Main()

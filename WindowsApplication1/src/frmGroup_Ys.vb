@@ -246,7 +246,9 @@ Public Class frmGroup_Ys
             Next
             ' The whole spysz table is rebuilt from the grid. This delete runs only after every
             ' row has passed the duplicate-colour check above, so a rejected save leaves the table
-            ' unchanged. Groups with a blank name are dropped.
+            ' unchanged. Groups with a blank name are dropped. The delete and the inserts share one
+            ' transaction, so an insert that fails leaves the old groups in place.
+            CNmain.BeginTransaction()
             CNmain.RunSql("delete * from spysz ")
 
             For j As Integer = 0 To count
@@ -259,6 +261,7 @@ Public Class frmGroup_Ys
                     CNmain.RunSql("update 新商品信息 set 颜色组='" & ysaryname(j).Replace("'", "''") & "' where 颜色组='" & yscolary(j).Replace("'", "''") & "'")
                 End If
             Next
+            CNmain.Commit()
 
             If Prompt_Falg Then MsgBox("信息已保存！")
             ' Reloading resets 原名称 to the saved names, so a second save does not repeat the rename
@@ -267,6 +270,7 @@ Public Class frmGroup_Ys
             Call Load_yszxx_dgv()
             Return True
         Catch ex As Exception
+            CNmain.Rollback()
             MsgBox("保存失败！" & vbNewLine & vbNewLine & ex.Message, MsgBoxStyle.Critical)
             Return False
         Finally

@@ -247,7 +247,9 @@ Public Class frmgroup_Cm
                 End If
             Next i
             ' The spcmz table is emptied and rebuilt from the grid on every save. A group with a
-            ' name but no sizes is not inserted, so saving drops it.
+            ' name but no sizes is not inserted, so saving drops it. The delete and the inserts
+            ' share one transaction, so an insert that fails leaves the old groups in place.
+            CNmain.BeginTransaction()
             CNmain.RunSql("delete * from spcmz ")
             For i As Integer = 0 To kx
                 If newzz(i) <> "" Then
@@ -262,6 +264,7 @@ Public Class frmgroup_Cm
                     CNmain.RunSql("update 新商品信息 set 尺码组='" & zxx(i).Replace("'", "''") & "' where 尺码组='" & yzxx(i).Replace("'", "''") & "'")
                 End If
             Next i
+            CNmain.Commit()
             If Prompt_Falg = True Then MsgBox("信息已保存！")
             SysVal_read("尺码组")
             ' Reloading resets 原名称 to the names just saved, so saving again does not repeat the
@@ -269,6 +272,7 @@ Public Class frmgroup_Cm
             Load_cmzxx_dgv()
             Return True
         Catch ex As Exception
+            CNmain.Rollback()
             MsgBox("保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return False
         Finally
