@@ -131,6 +131,30 @@ Public Class ReportTests
         Assert.That(Col(F, "商品编号"), Does.Contain("S1"))
     End Sub
 
+    ''' <summary>With S1 and S2 bought and sold, the detail window opened from the S1 row lists S1 only.</summary>
+    <TestCase("zhxs_按门店统计商品ToolStripMenuItem", "Btnlookmx", TestName:="Sales_By_Store_Row_Detail")>
+    Public Sub Summary_Row_Detail_Lists_That_Product(ByVal ItemName As String, ByVal Btn As String)
+        X("insert into 新商品信息(商品编号,商品名称,颜色,尺码,进货价,批发价,零售价,成本单价,使用,数量) values('S2','商品S2','红','M',10,20,20,10,1,5)")
+        X("insert into spyscmzjm(助记码,商品编号,颜色,尺码) values('S2','S2','红','M')")
+        Dim J = FzMain.Click_Open(Of Frmjh)(M.采购进货ToolStripMenuItem1)
+        J.Uc_Gys1.SetBh("G1")
+        Input(J, "S1", "S2")
+        Click(J, "BtnSave")
+        Dim P = FzMain.Click_Open(Of frmpf)(M.批发销售ToolStripMenuItem1)
+        P.Uc_kh1.SetBh("K1")
+        Input(P, "S2")
+        Click(P, "BtnSave")
+        Dim F = FzMain.Click_Open(Of Form)(Item(ItemName))
+        Dim Stores = F.Controls.Find("ChkStoreName", True)
+        If Stores.Length > 0 Then CType(Stores(0), CheckedListBox).SetItemChecked(CType(Stores(0), CheckedListBox).Items.IndexOf("总店"), True)
+        If F.Controls.Find("chkInFdlZero", True).Length > 0 Then CType(F.Controls.Find("chkInFdlZero", True)(0), CheckBox).Checked = True
+        Click(F, "BtnFind")
+        Dim G = Grid(F)
+        G.CurrentCell = G.Rows.Cast(Of DataGridViewRow).First(Function(r) "S1".Equals(r.Cells("商品编号").Value)).Cells("商品编号")
+        Dim D = FzMain.Click_Open(Of Form)(F.Controls.Find(Btn, True)(0))
+        Assert.That(Col(D, "商品编号").Where(Function(v) v <> "").Distinct.ToList, [Is].EqualTo({"S1"}), String.Join("|", Fz.Msgs))
+    End Sub
+
     ''' <summary>Supplier and purchase reports on a purchase receipt of 1 x S1 at 10.</summary>
     <TestCase("zhgys_供应商应付帐簿ToolStripMenuItem", "G1", "应付金额", "10", TestName:="Supplier_Ledger")>
     <TestCase("zhgys_往来明细ToolStripMenuItem", "", "合计金额", "10", TestName:="Supplier_Account_Detail")>

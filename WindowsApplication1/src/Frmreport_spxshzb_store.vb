@@ -414,6 +414,7 @@ Public Class Frmreport_spxshzb_store
         ' below are set.
         Copy_UC_find_windows_sp(UC_find_windows_sp1, Str_pw.UC_find_windows_sp1)
         Str_pw.Find_SP_Window_FLag_SetAndRet = True
+        If sp_bh <> "" Then Str_pw.UC_find_windows_sp1.Txtspbh.Text = sp_bh
         Str_pw.DTPrq1.Value = DTPrq1.Value
         Str_pw.DTPrq2.Value = DTPrq2.Value
 
