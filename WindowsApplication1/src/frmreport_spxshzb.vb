@@ -361,6 +361,10 @@ Public Class frmreport_spxshzb
         ' detail form sets in its Load.
         Copy_UC_find_windows_sp(UC_find_windows_sp1, X.UC_find_windows_sp1)
         X.Find_SP_Window_FLag_SetAndRet = Find_SP_Window_FLag_SetAndRet
+        If Mxbh_St <> "" Then
+            X.UC_find_windows_sp1.Txtspbh.Text = Mxbh_St
+            X.Find_SP_Window_FLag_SetAndRet = True
+        End If
         X.Uc_Gys1.SetBh(Uc_Gys1.GetBh)
         X.Uc_kh1.SetBh(Uc_kh1.GetBh)
         X.cmbgh.Text = cmbgh.Text
