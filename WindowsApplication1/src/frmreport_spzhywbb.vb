@@ -331,6 +331,10 @@ Public Class frmreport_spzhywbb
         Mdl_公共子程序.Copy_UC_find_windows_sp(Me.UC_find_windows_sp1, frm.UC_find_windows_sp1)
 
         frm.Find_SP_Window_FLag_SetAndRet = Me.Find_SP_Window_FLag_SetAndRet
+        If spBH <> "" Then
+            frm.UC_find_windows_sp1.Txtspbh.Text = spBH
+            frm.Find_SP_Window_FLag_SetAndRet = True
+        End If
         frm.Find_sp()
 
     End Sub
