@@ -225,6 +225,10 @@ Public Class frmreport_ywyhzb
         frmmx.Show()
         Call Copy_UC_find_windows_sp(UC_find_windows_sp1, frmmx.UC_find_windows_sp1)
         frmmx.Find_SP_Window_FLag_SetAndRet = Find_SP_Window_FLag_SetAndRet
+        If ssMx <> "" Then
+            frmmx.UC_find_windows_sp1.Txtspbh.Text = ssMx
+            frmmx.Find_SP_Window_FLag_SetAndRet = True
+        End If
         frmmx.chkInFdlZero.Checked = chkInFdlZero.Checked
         frmmx.DTPrq1.Value = DTPrq1.Value
         frmmx.DTPrq2.Value = DTPrq2.Value
