@@ -221,6 +221,10 @@ Public Class frmreport_spcghzb
         Call Copy_UC_find_windows_sp(Me.UC_find_windows_sp1, F.UC_find_windows_sp1)
 
         F.Find_SP_Window_FLag_SetAndRet = Find_SP_Window_FLag_SetAndRet
+        If Temp_bh <> "" Then
+            F.UC_find_windows_sp1.Txtspbh.Text = Temp_bh
+            F.Find_SP_Window_FLag_SetAndRet = True
+        End If
 
 
         F.Uc_Gys1.SetBh(Uc_Gys1.GetBh)
