@@ -137,6 +137,7 @@ Public Class ReportTests
     <TestCase("zhkc_综合业务表ToolStripMenuItem", "btnlookmx", TestName:="Business_Summary_Row_Detail")>
     <TestCase("zhywy_业务员业绩汇总ToolStripMenuItem", "Btnlookmx", TestName:="Salesperson_Summary_Row_Detail")>
     <TestCase("zhcg_商品采购汇总ToolStripMenuItem", "Btnlookmx", TestName:="Purchase_Summary_Row_Detail")>
+    <TestCase("zhkc_库存汇总ToolStripMenuItem", "btnlookmx", TestName:="Stock_Summary_Row_Detail")>
     Public Sub Summary_Row_Detail_Lists_That_Product(ByVal ItemName As String, ByVal Btn As String)
         X("insert into 新商品信息(商品编号,商品名称,颜色,尺码,进货价,批发价,零售价,成本单价,使用,数量) values('S2','商品S2','红','M',10,20,20,10,1,5)")
         X("insert into spyscmzjm(助记码,商品编号,颜色,尺码) values('S2','S2','红','M')")

@@ -333,6 +333,11 @@ Public Class frmreport_spkchzb
 
         ' Copying the flag through the property also resizes the detail form's filter panel.
         FMX.Find_SP_Window_FLag_SetAndRet = Find_SP_Window_FLag_SetAndRet
+        ' The last grid row is the totals row, whose 商品编号 holds 合计.
+        If sp_BH <> "" AndAlso DGV.CurrentRow.Index <> DGV.Rows.Count - 1 Then
+            FMX.UC_find_windows_sp1.Txtspbh.Text = sp_BH
+            FMX.Find_SP_Window_FLag_SetAndRet = True
+        End If
         FMX.UC_find_windows_sp1.Panyscm.Visible = True
         FMX.Find_sp()
     End Sub
