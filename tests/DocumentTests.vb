@@ -66,7 +66,7 @@ Public Class DocumentTests
         ElseIf TypeOf F Is frmselect_sp Then
             A = Sub()
                     CType(F, frmselect_sp).txtsl.Text = "2"
-                    CType(F, frmselect_sp).cmbpdstate.Text = "未盘点过的商品" '"所有商品" lists only counted ones
+                    CType(F, frmselect_sp).cmbpdstate.Text = "未盘点过的商品"
                     Fz.Answers.Enqueue(DialogResult.Yes)
                     CType(F, frmselect_sp).BtnFind.PerformClick()
                     If Not F.IsDisposed AndAlso F.Visible Then F.Close()
@@ -456,6 +456,21 @@ Public Class DocumentTests
         Assert.That(F.DGV.Rows.Count, [Is].EqualTo(1), Msg())
         Click(F, "BtnSave")
         Assert.That(Kcsl("S1"), [Is].EqualTo(2), Msg())
+    End Sub
+
+    <Test> Public Sub Stock_Count_Selection_Of_All_And_Of_Uncounted_Products()
+        Stock("S1", 5, 10)
+        Dim S As New frmselect_sp(YwDj_Type.Pd_zsd, "总仓")
+        S.Show()
+        S.txtsl.Text = "1"
+        S.cmbpdstate.Text = "所有商品"
+        S.Find_sp()
+        Assert.That(S.Rec_num, [Is].EqualTo(0), "stock never counted belongs to all products")
+        X("insert into 盘点过商品清单(商品编号,颜色,尺码,仓库) values('S1','红','M','总仓')")
+        S.cmbpdstate.Text = "未盘点过的商品"
+        S.Find_sp()
+        Assert.That(S.Rec_num, [Is].EqualTo(-1), "nothing is left uncounted")
+        S.Dispose()
     End Sub
 
     <Test> Public Sub Batch_Print_Reaches_Typed_Printer()

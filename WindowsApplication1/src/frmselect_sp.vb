@@ -110,9 +110,9 @@ Public Class frmselect_sp
                 Loop
             End If
             ' Uncounted means stock rows with a nonzero quantity in this warehouse that have no
-            ' matching product, colour and size row in the counted list. Every other state takes
-            ' the counted rows as they are.
-            If cmbpdstate.Text = "未盘点过的商品" Then
+            ' matching product, colour and size row in the counted list. 所有商品 takes the counted
+            ' rows followed by the uncounted ones; every other state takes the counted rows as they are.
+            If cmbpdstate.Text = "未盘点过的商品" OrElse cmbpdstate.Text = "所有商品" Then
                 ' An empty array has upper bound -1, so the loops run zero times instead of
                 ' failing on Nothing.
                 If IsNothing(_Ret_Input_Val) Then ReDim _Ret_Input_Val(-1)
@@ -130,6 +130,11 @@ Public Class frmselect_sp
                     Next ii
                 Next i
                 icount = -1
+                Ret_Input_Val = Nothing
+                If cmbpdstate.Text = "所有商品" Then
+                    Ret_Input_Val = _Ret_Input_Val
+                    icount = _Ret_Input_Val.GetUpperBound(0)
+                End If
                 For i = 0 To all_Ret_Input_Val.GetUpperBound(0)
                     If all_Ret_Input_Val(i).spbh <> "" Then
                         icount = icount + 1
